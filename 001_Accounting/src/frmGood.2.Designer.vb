@@ -1,0 +1,53 @@
+Partial Class frmGood
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents pnlBottom As System.Windows.Forms.Panel
+    Friend WithEvents btnClose As System.Windows.Forms.Button
+    Friend WithEvents btnUpdate As System.Windows.Forms.Button
+    Friend WithEvents btnInsert As System.Windows.Forms.Button
+    Friend WithEvents btnQuantity As System.Windows.Forms.Button
+    Friend WithEvents btnGHistory As System.Windows.Forms.Button
+    Friend WithEvents gbxFilter As System.Windows.Forms.GroupBox
+    Friend WithEvents btnCancel As System.Windows.Forms.Button
+    Friend WithEvents btnOK As System.Windows.Forms.Button
+    Friend WithEvents cboGName As System.Windows.Forms.ComboBox
+    Friend WithEvents txtDescription As System.Windows.Forms.TextBox
+    Friend WithEvents cboSName As System.Windows.Forms.ComboBox
+    Friend WithEvents cboPtName As System.Windows.Forms.ComboBox
+    Friend WithEvents tls As System.Windows.Forms.ToolStrip
+    Friend WithEvents btnFilter As System.Windows.Forms.ToolStripButton
+    Friend WithEvents btnRefresh As System.Windows.Forms.ToolStripButton
+    Friend WithEvents btnSearch As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparator2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents chkWS As System.Windows.Forms.CheckBox
+    Friend WithEvents chkOS As System.Windows.Forms.CheckBox
+    Friend WithEvents lblSumTedad As System.Windows.Forms.Label
+    Friend WithEvents txtSum As System.Windows.Forms.TextBox
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents txtRial As System.Windows.Forms.TextBox
+    Friend WithEvents Panel1 As System.Windows.Forms.Panel
+    Friend WithEvents chkRial As System.Windows.Forms.CheckBox
+    Friend WithEvents chkQuantity As System.Windows.Forms.CheckBox
+    Friend WithEvents btnPrint As System.Windows.Forms.ToolStripDropDownButton
+    Friend WithEvents mnuAllRows As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuSelectedRows As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnDelete As System.Windows.Forms.Button
+    Friend WithEvents chkInActive As System.Windows.Forms.CheckBox
+    Friend WithEvents chkActive As System.Windows.Forms.CheckBox
+    Friend WithEvents chkZero As System.Windows.Forms.CheckBox
+    Friend WithEvents btnBarCode As System.Windows.Forms.Button
+    Friend WithEvents chkTemp As System.Windows.Forms.CheckBox
+    Friend WithEvents ToolStripSeparator3 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents btnImport As System.Windows.Forms.ToolStripButton
+    Friend WithEvents btnGroupUpdate As System.Windows.Forms.Button
+    Friend WithEvents chkOrderPoint As System.Windows.Forms.CheckBox
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents cboDescription As System.Windows.Forms.ComboBox
+    Friend WithEvents lbxGGroups As System.Windows.Forms.CheckedListBox
+    Friend WithEvents mskIDate As ZalleNix.Utility.Controls.DatePicker
+End Class

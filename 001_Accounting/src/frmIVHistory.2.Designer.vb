@@ -1,0 +1,59 @@
+Partial Class frmIVHistory
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents tls As System.Windows.Forms.ToolStrip
+    Friend WithEvents btnRefresh As System.Windows.Forms.ToolStripButton
+    Friend WithEvents btnFilter As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparator2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents btnSearch As System.Windows.Forms.ToolStripButton
+    Friend WithEvents pnlBottom As System.Windows.Forms.Panel
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents txtTotal As System.Windows.Forms.TextBox
+    Friend WithEvents lblSum As System.Windows.Forms.Label
+    Friend WithEvents txtSum As System.Windows.Forms.TextBox
+    Friend WithEvents btnClose As System.Windows.Forms.Button
+    Friend WithEvents gbxFilter As System.Windows.Forms.GroupBox
+    Friend WithEvents cboPtName As System.Windows.Forms.ComboBox
+    Friend WithEvents cboGName As System.Windows.Forms.ComboBox
+    Friend WithEvents chkReturned As System.Windows.Forms.CheckBox
+    Friend WithEvents btnCancel As System.Windows.Forms.Button
+    Friend WithEvents btnOK As System.Windows.Forms.Button
+    Friend WithEvents chkMaster As System.Windows.Forms.CheckBox
+    Friend WithEvents dgv As System.Windows.Forms.DataGridView
+    Friend WithEvents btnGCPrint As System.Windows.Forms.Button
+    Friend WithEvents btnPrint As System.Windows.Forms.ToolStripDropDownButton
+    Friend WithEvents mnuAllRows As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuSelectedRows As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents pnlSBottom As System.Windows.Forms.Panel
+    Friend WithEvents pnlProp5 As System.Windows.Forms.Panel
+    Friend WithEvents cboProp5 As System.Windows.Forms.ComboBox
+    Friend WithEvents pnlProp2 As System.Windows.Forms.Panel
+    Friend WithEvents cboProp2 As System.Windows.Forms.ComboBox
+    Friend WithEvents pnlProp1 As System.Windows.Forms.Panel
+    Friend WithEvents cboProp1 As System.Windows.Forms.ComboBox
+    Friend WithEvents pnlProp3 As System.Windows.Forms.Panel
+    Friend WithEvents cboProp3 As System.Windows.Forms.ComboBox
+    Friend WithEvents pnlProp4 As System.Windows.Forms.Panel
+    Friend WithEvents cboProp4 As System.Windows.Forms.ComboBox
+    Friend WithEvents pnlProp6 As System.Windows.Forms.Panel
+    Friend WithEvents cboProp6 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboPName As System.Windows.Forms.ComboBox
+    Friend WithEvents cboGGName As System.Windows.Forms.ComboBox
+    Friend WithEvents cboPGName As System.Windows.Forms.ComboBox
+    Friend WithEvents chkBenefit As System.Windows.Forms.CheckBox
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents txtBenefit As System.Windows.Forms.TextBox
+    Friend WithEvents lb As System.Windows.Forms.CheckedListBox
+    Friend WithEvents chkBnf As System.Windows.Forms.CheckBox
+    Friend WithEvents lblGName As System.Windows.Forms.Label
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents lblProp1 As System.Windows.Forms.Label
+    Friend WithEvents lblProp2 As System.Windows.Forms.Label
+    Friend WithEvents lblProp3 As System.Windows.Forms.Label
+    Friend WithEvents lblProp4 As System.Windows.Forms.Label
+    Friend WithEvents lblProp5 As System.Windows.Forms.Label
+    Friend WithEvents lblProp6 As System.Windows.Forms.Label
+    Friend WithEvents lblPName As System.Windows.Forms.Label
+
+End Class

@@ -1,0 +1,55 @@
+Partial Class frmIVHistory
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Label6 As Label
+    Friend WithEvents Label7 As Label
+    Friend WithEvents Label8 As Label
+    Friend WithEvents cboUser As ComboBox
+    Friend WithEvents mskTDate As ZalleNix.Utility.Controls.DatePicker
+    Friend WithEvents mskFDate As ZalleNix.Utility.Controls.DatePicker
+    Friend WithEvents lblIDate As Label
+    Friend WithEvents Label2 As Label
+    Friend WithEvents Label1 As Label
+    Friend WithEvents cboMtID As ComboBox
+    Friend WithEvents Label9 As Label
+    Friend WithEvents RadifNo As DataGridViewTextBoxColumn
+    Friend WithEvents GCode As DataGridViewTextBoxColumn
+    Friend WithEvents SpecialCode As DataGridViewTextBoxColumn
+    Friend WithEvents IDate As DataGridViewTextBoxColumn
+    Friend WithEvents GName As DataGridViewTextBoxColumn
+    Friend WithEvents BaseQuantity As DataGridViewTextBoxColumn
+    Friend WithEvents Oft As DataGridViewTextBoxColumn
+    Friend WithEvents Tedad As DataGridViewTextBoxColumn
+    Friend WithEvents colWTedad As DataGridViewTextBoxColumn
+    Friend WithEvents Fi As DataGridViewTextBoxColumn
+    Friend WithEvents FiNP As DataGridViewTextBoxColumn
+    Friend WithEvents Discount As DataGridViewTextBoxColumn
+    Friend WithEvents SanadID As DataGridViewTextBoxColumn
+    Friend WithEvents Factor As DataGridViewTextBoxColumn
+    Friend WithEvents Code As DataGridViewTextBoxColumn
+    Friend WithEvents PID As DataGridViewTextBoxColumn
+    Friend WithEvents PName As DataGridViewTextBoxColumn
+    Friend WithEvents SID As DataGridViewTextBoxColumn
+    Friend WithEvents SName As DataGridViewTextBoxColumn
+    Friend WithEvents PtID As DataGridViewTextBoxColumn
+    Friend WithEvents PtName As DataGridViewTextBoxColumn
+    Friend WithEvents Benefit As DataGridViewTextBoxColumn
+    Friend WithEvents Perecent As DataGridViewTextBoxColumn
+    Friend WithEvents Prop1 As DataGridViewTextBoxColumn
+    Friend WithEvents Prop2 As DataGridViewTextBoxColumn
+    Friend WithEvents Prop3 As DataGridViewTextBoxColumn
+    Friend WithEvents Prop4 As DataGridViewTextBoxColumn
+    Friend WithEvents Prop5 As DataGridViewTextBoxColumn
+    Friend WithEvents Prop6 As DataGridViewTextBoxColumn
+    Friend WithEvents Amount As DataGridViewTextBoxColumn
+    Friend WithEvents Description As DataGridViewTextBoxColumn
+    Friend WithEvents HTel As DataGridViewTextBoxColumn
+    Friend WithEvents STel As DataGridViewTextBoxColumn
+    Friend WithEvents MTel As DataGridViewTextBoxColumn
+    Friend WithEvents Fax As DataGridViewTextBoxColumn
+    Friend WithEvents HAddress As DataGridViewTextBoxColumn
+    Friend WithEvents SAddress As DataGridViewTextBoxColumn
+    Friend WithEvents IVID As DataGridViewTextBoxColumn
+    Friend WithEvents Label10 As Label
+    Friend WithEvents txtPerecent As TextBox
+End Class

@@ -1,0 +1,56 @@
+Partial Class frmInVoiceFF
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents lblProp2 As System.Windows.Forms.Label
+    Friend WithEvents pnlProp1 As System.Windows.Forms.Panel
+    Friend WithEvents cboProp1 As System.Windows.Forms.ComboBox
+    Friend WithEvents lblProp1 As System.Windows.Forms.Label
+    Friend WithEvents pnlProp3 As System.Windows.Forms.Panel
+    Friend WithEvents cboProp3 As System.Windows.Forms.ComboBox
+    Friend WithEvents lblProp3 As System.Windows.Forms.Label
+    Friend WithEvents pnlProp5 As System.Windows.Forms.Panel
+    Friend WithEvents cboProp5 As System.Windows.Forms.ComboBox
+    Friend WithEvents lblProp5 As System.Windows.Forms.Label
+    Friend WithEvents pnlProp4 As System.Windows.Forms.Panel
+    Friend WithEvents cboProp4 As System.Windows.Forms.ComboBox
+    Friend WithEvents lblProp4 As System.Windows.Forms.Label
+    Friend WithEvents pnlProp6 As System.Windows.Forms.Panel
+    Friend WithEvents cboProp6 As System.Windows.Forms.ComboBox
+    Friend WithEvents lblProp6 As System.Windows.Forms.Label
+    Friend WithEvents btnPInsert As System.Windows.Forms.Button
+    Friend WithEvents txtInvNo As System.Windows.Forms.TextBox
+    Friend WithEvents lblInvNo As System.Windows.Forms.Label
+    Friend WithEvents btnGInsert As System.Windows.Forms.Button
+    Friend WithEvents btnGUpdate As System.Windows.Forms.Button
+    Friend WithEvents cboFee As System.Windows.Forms.ComboBox
+    Friend WithEvents btnQuantity As System.Windows.Forms.Button
+    Friend WithEvents txtGCode As System.Windows.Forms.TextBox
+    Friend WithEvents txtTotal As System.Windows.Forms.TextBox
+    Friend WithEvents cboUnit As System.Windows.Forms.ComboBox
+    Friend WithEvents rdbSelectedRows As System.Windows.Forms.RadioButton
+    Friend WithEvents rdbAllRows As System.Windows.Forms.RadioButton
+    Friend WithEvents chkBnf As System.Windows.Forms.CheckBox
+    Friend WithEvents btnOut As System.Windows.Forms.Button
+    Friend WithEvents btnIn As System.Windows.Forms.Button
+    Friend WithEvents txtDiscount As System.Windows.Forms.TextBox
+    Friend WithEvents cboDType As System.Windows.Forms.ComboBox
+    Friend WithEvents lblFee As System.Windows.Forms.Label
+    Friend WithEvents cmsDataGridView As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents mnuUpdateRow As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuRemoveRow As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents gbxStatus As System.Windows.Forms.GroupBox
+    Friend WithEvents rdbTemporary As System.Windows.Forms.RadioButton
+    Friend WithEvents rdbPermanent As System.Windows.Forms.RadioButton
+    Friend WithEvents txtWDiscount As System.Windows.Forms.TextBox
+    Friend WithEvents lblTotal As System.Windows.Forms.Label
+    Friend WithEvents btnApplyDiscount As System.Windows.Forms.Button
+    Friend WithEvents ToolTip1 As System.Windows.Forms.ToolTip
+    Friend WithEvents btnCode As System.Windows.Forms.Button
+    Friend WithEvents btnImport As System.Windows.Forms.Button
+    Friend WithEvents btnBHIn As System.Windows.Forms.Button
+    Friend WithEvents lblWDiscount As System.Windows.Forms.Label
+    Friend WithEvents chkTaxCalc As System.Windows.Forms.CheckBox
+    Friend WithEvents lblWTax As System.Windows.Forms.Label
+    Friend WithEvents txtWTax As System.Windows.Forms.TextBox
+    Friend WithEvents btnCalc As System.Windows.Forms.Button
+End Class

@@ -1,0 +1,57 @@
+Partial Class frmInVoiceFF2
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents cboUnit As System.Windows.Forms.ComboBox
+    Friend WithEvents rdbSelectedRows As RadioButton
+    Friend WithEvents rdbAllRows As RadioButton
+    Friend WithEvents chkBnf As CheckBox
+    Friend WithEvents btnOut As System.Windows.Forms.Button
+    Friend WithEvents btnIn As System.Windows.Forms.Button
+    Friend WithEvents txtDiscount As System.Windows.Forms.TextBox
+    Friend WithEvents cboDType As System.Windows.Forms.ComboBox
+    Friend WithEvents lblFee As Label
+    Friend WithEvents cmsDataGridView As ContextMenuStrip
+    Friend WithEvents mnuUpdateRow As ToolStripMenuItem
+    Friend WithEvents mnuRemoveRow As ToolStripMenuItem
+    Friend WithEvents gbxStatus As GroupBox
+    Friend WithEvents rdbTemporary As RadioButton
+    Friend WithEvents rdbPermanent As RadioButton
+    Friend WithEvents txtWDiscount As TextBox
+    Friend WithEvents lblTotal As Label
+    Friend WithEvents btnApplyDiscount As Button
+    Friend WithEvents ToolTip1 As ToolTip
+    Friend WithEvents btnCode As Button
+    Friend WithEvents btnImport As Button
+    Friend WithEvents btnBHIn As Button
+    Friend WithEvents lblWDiscount As Label
+    Friend WithEvents lblWTax As Label
+    Friend WithEvents txtWTax As TextBox
+    Friend WithEvents cboMtID As ComboBox
+    Friend WithEvents nudMtPercent As NumericUpDown
+    Friend WithEvents Label8 As Label
+    Friend WithEvents Label3 As Label
+    Friend WithEvents chkDiscount As CheckBox
+    Friend WithEvents btnApplyFee As Button
+    Friend WithEvents pnlCash As Panel
+    Friend WithEvents txtGGName As TextBox
+    Friend WithEvents lblBedBes As Label
+    Friend WithEvents chkSimilar As CheckBox
+    Friend WithEvents btnUpdateFi As Button
+    Friend WithEvents txtOft As TextBox
+    Friend WithEvents lblOft As Label
+    Friend WithEvents txtBedBesKol As TextBox
+    Friend WithEvents txtBedBes As TextBox
+    Friend WithEvents lblBedBesKol As Label
+    Friend WithEvents txtSumTedad As TextBox
+    Friend WithEvents TableLayoutPanel1 As TableLayoutPanel
+    Friend WithEvents Label5 As Label
+    Friend WithEvents lblLastFee As Label
+    Friend WithEvents txtLastFee As TextBox
+    Friend WithEvents Label7 As Label
+    Friend WithEvents txtDiscountAmount As TextBox
+    Friend WithEvents lblDiscountAmount As Label
+    Friend WithEvents Label10 As Label
+    Friend WithEvents lblPDetails As Label
+    Friend WithEvents txtPureSum As TextBox
+    Friend WithEvents mskIDate As ZalleNix.Utility.Controls.DatePicker
+End Class

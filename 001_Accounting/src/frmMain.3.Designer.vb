@@ -1,0 +1,57 @@
+Partial Class frmMain
+    Inherits Telerik.WinControls.UI.RadForm
+
+    Friend WithEvents mnuParts As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator11 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuPtInsert As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuInFacts As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuMInsert As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuMoney As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator14 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuBCPrint As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuExit As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator16 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuOutFacts As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuOutFactsM As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator17 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuInFactsM As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuCHUser As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator13 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparator18 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuGGInsert As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuOutFactP As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuOutFactsP As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuFirstD As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator21 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents تنظيماتToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuCover As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents pbxMain As System.Windows.Forms.PictureBox
+    Friend WithEvents btnInFact As System.Windows.Forms.ToolStripButton
+    Friend WithEvents btnOutFact As System.Windows.Forms.ToolStripButton
+    Friend WithEvents btnHInsert As System.Windows.Forms.ToolStripButton
+    Friend WithEvents btnEqInsert As System.Windows.Forms.ToolStripButton
+    Friend WithEvents btnFInsert As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tlsMain As System.Windows.Forms.ToolStrip
+    Friend WithEvents ToolStripSeparator19 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents btnCash As System.Windows.Forms.ToolStripButton
+    Friend WithEvents btnBank As System.Windows.Forms.ToolStripButton
+    Friend WithEvents btnGood As System.Windows.Forms.ToolStripButton
+    Friend WithEvents btnPerson As System.Windows.Forms.ToolStripButton
+    Friend WithEvents btnPCheque As System.Windows.Forms.ToolStripButton
+    Friend WithEvents btnRCheque As System.Windows.Forms.ToolStripButton
+    Friend WithEvents btnBenefit As System.Windows.Forms.ToolStripButton
+    Friend WithEvents گزارشToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents خريدوفروشToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuSold As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator15 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuUInsert As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuUsers As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator12 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuBenefit As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuBought As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuSanad As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuUserLogs As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuInvoiceQ As System.Windows.Forms.ToolStripMenuItem
+End Class

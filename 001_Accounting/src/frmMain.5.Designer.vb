@@ -1,0 +1,55 @@
+Partial Class frmMain
+    Inherits Telerik.WinControls.UI.RadForm
+
+    Friend WithEvents mnuSettings As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuCredits As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tssInOut As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuIn As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuOut As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuBill As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuCharge As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator34 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents tssGHistory As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuGHistory As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator35 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuGGInsert2 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuGGroups2 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuRemoveAllDocs As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuPerBed As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator36 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuDiscounts As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuStoreReceipt As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tssFromStorageToStorage As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparator38 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuFromStorageToStorage As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuStoreReceipts As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuFromStorageToStorageList As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuInOut As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuDLock As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator40 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuPHistory As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem7 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuInFactP As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuInFactsP As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents dtp As FreeControls.PersianDateTimePicker
+    Friend WithEvents ToolStripSeparator41 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuCallerIDSettings As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator42 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparator23 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuFormalBenefit As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuGroupByGood As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuGroupByDate As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuGroupByPerson As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents lblUName As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents RadDock1 As Telerik.WinControls.UI.Docking.RadDock
+    Friend WithEvents DocumentContainer1 As Telerik.WinControls.UI.Docking.DocumentContainer
+    Friend WithEvents FluentDarkTheme1 As Telerik.WinControls.Themes.FluentDarkTheme
+    Friend WithEvents RadRibbonBarTop As Telerik.WinControls.UI.RadRibbonBar
+    Friend WithEvents rmnuFile As Telerik.WinControls.UI.RibbonTab
+    Friend WithEvents RadRibbonBarGroup2 As Telerik.WinControls.UI.RadRibbonBarGroup
+    Friend WithEvents rmnuBackUp As Telerik.WinControls.UI.RadButtonElement
+    Friend WithEvents rmnuReStore As Telerik.WinControls.UI.RadButtonElement
+    Friend WithEvents RadRibbonBarGroup3 As Telerik.WinControls.UI.RadRibbonBarGroup
+    Friend WithEvents rmnuFirstD As Telerik.WinControls.UI.RadButtonElement
+    Friend WithEvents rmnuDLock As Telerik.WinControls.UI.RadButtonElement
+End Class

@@ -1,0 +1,53 @@
+Partial Class frmMain
+    Inherits Telerik.WinControls.UI.RadForm
+
+    Friend WithEvents RadRibbonBarGroup4 As Telerik.WinControls.UI.RadRibbonBarGroup
+    Friend WithEvents rmnuNewYear As Telerik.WinControls.UI.RadButtonElement
+    Friend WithEvents rmnuYear As Telerik.WinControls.UI.RadButtonElement
+    Friend WithEvents RadRibbonBarGroup5 As Telerik.WinControls.UI.RadRibbonBarGroup
+    Friend WithEvents rmnuCHUser As Telerik.WinControls.UI.RadButtonElement
+    Friend WithEvents RadRibbonBarGroup6 As Telerik.WinControls.UI.RadRibbonBarGroup
+    Friend WithEvents rmnuTopics As Telerik.WinControls.UI.RadButtonElement
+    Friend WithEvents rmnuInvoice As Telerik.WinControls.UI.RibbonTab
+    Friend WithEvents rmnuProperty As Telerik.WinControls.UI.RibbonTab
+    Friend WithEvents rmnuPerson As Telerik.WinControls.UI.RibbonTab
+    Friend WithEvents rmnuGoods As Telerik.WinControls.UI.RibbonTab
+    Friend WithEvents rmnuCostIncome As Telerik.WinControls.UI.RibbonTab
+    Friend WithEvents rmnuCash As Telerik.WinControls.UI.RibbonTab
+    Friend WithEvents rmnuHdrBank As Telerik.WinControls.UI.RibbonTab
+    Friend WithEvents rmnuHdrSetting As Telerik.WinControls.UI.RibbonTab
+    Friend WithEvents rmnuDoc As Telerik.WinControls.UI.RibbonTab
+    Friend WithEvents rmnuReport As Telerik.WinControls.UI.RibbonTab
+    Friend WithEvents RadRibbonBarGroup7 As Telerik.WinControls.UI.RadRibbonBarGroup
+    Friend WithEvents RadRibbonBarGroup8 As Telerik.WinControls.UI.RadRibbonBarGroup
+    Friend WithEvents RibbonGroup_Storage As Telerik.WinControls.UI.RadRibbonBarGroup
+    Friend WithEvents RadRibbonBarGroup10 As Telerik.WinControls.UI.RadRibbonBarGroup
+    Friend WithEvents RadRibbonBarGroup100 As Telerik.WinControls.UI.RadRibbonBarGroup
+    Friend WithEvents rmnuInFactP As Telerik.WinControls.UI.RadButtonElement
+    Friend WithEvents rmnuInFactsP As Telerik.WinControls.UI.RadButtonElement
+    Friend WithEvents rmnuOutFactP As Telerik.WinControls.UI.RadButtonElement
+    Friend WithEvents rmnuOutFactsP As Telerik.WinControls.UI.RadButtonElement
+    Friend WithEvents rmnuInFactM As Telerik.WinControls.UI.RadDropDownButtonElement
+    Friend WithEvents rmnuInFactsM As Telerik.WinControls.UI.RadMenuItem
+    Friend WithEvents rmnuOutFactM As Telerik.WinControls.UI.RadDropDownButtonElement
+    Friend WithEvents rmnuOutFactsM As Telerik.WinControls.UI.RadMenuItem
+    Friend WithEvents rmnuStoreReceipt As Telerik.WinControls.UI.RadDropDownButtonElement
+    Friend WithEvents rmnuStoreReceipts As Telerik.WinControls.UI.RadMenuItem
+    Friend WithEvents rmnuFromStorageToStorage As Telerik.WinControls.UI.RadDropDownButtonElement
+    Friend WithEvents rmnuFromStorageToStorageList As Telerik.WinControls.UI.RadMenuItem
+    Friend WithEvents rmnuRcpInsert As Telerik.WinControls.UI.RadDropDownButtonElement
+    Friend WithEvents rmnuReceipt As Telerik.WinControls.UI.RadMenuItem
+    Friend WithEvents rmnuCategoryInsert As Telerik.WinControls.UI.RadDropDownButtonElement
+    Friend WithEvents rmnuCategory As Telerik.WinControls.UI.RadMenuItem
+    Friend WithEvents RadRibbonBarGroup11 As Telerik.WinControls.UI.RadRibbonBarGroup
+    Friend WithEvents rmnuRental As Telerik.WinControls.UI.RadDropDownButtonElement
+    Friend WithEvents rmnuRentals As Telerik.WinControls.UI.RadMenuItem
+    Friend WithEvents RadRibbonBarGroup12 As Telerik.WinControls.UI.RadRibbonBarGroup
+    Friend WithEvents rmnuGood As Telerik.WinControls.UI.RadDropDownButtonElement
+    Friend WithEvents rmnuGInsert As Telerik.WinControls.UI.RadMenuItem
+    Friend WithEvents RadRibbonBarGroup13 As Telerik.WinControls.UI.RadRibbonBarGroup
+    Friend WithEvents rmnuStorage As Telerik.WinControls.UI.RadDropDownButtonElement
+    Friend WithEvents rmnuSInsert As Telerik.WinControls.UI.RadMenuItem
+    Friend WithEvents RadRibbonBarGroup14 As Telerik.WinControls.UI.RadRibbonBarGroup
+    Friend WithEvents rmnuGGroups As Telerik.WinControls.UI.RadDropDownButtonElement
+End Class

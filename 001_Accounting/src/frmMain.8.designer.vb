@@ -1,0 +1,49 @@
+Partial Class frmMain
+    Inherits Telerik.WinControls.UI.RadForm
+
+    Friend WithEvents rmnuHType As Telerik.WinControls.UI.RadDropDownButtonElement
+    Friend WithEvents rmnuHTInsert As Telerik.WinControls.UI.RadMenuItem
+    Friend WithEvents RadRibbonBarGroup15 As Telerik.WinControls.UI.RadRibbonBarGroup
+    Friend WithEvents RadRibbonBarGroup28 As Telerik.WinControls.UI.RadRibbonBarGroup
+    Friend WithEvents rmnuBanks As Telerik.WinControls.UI.RadDropDownButtonElement
+    Friend WithEvents rmnuBInsert As Telerik.WinControls.UI.RadMenuItem
+    Friend WithEvents RadRibbonBarGroup29 As Telerik.WinControls.UI.RadRibbonBarGroup
+    Friend WithEvents rmnuFInsert As Telerik.WinControls.UI.RadDropDownButtonElement
+    Friend WithEvents rmnuFiches As Telerik.WinControls.UI.RadMenuItem
+    Friend WithEvents rmnuFBTB As Telerik.WinControls.UI.RadButtonElement
+    Friend WithEvents rmnuFBTC As Telerik.WinControls.UI.RadButtonElement
+    Friend WithEvents RadRibbonBarGroup30 As Telerik.WinControls.UI.RadRibbonBarGroup
+    Friend WithEvents rmnuPCheque As Telerik.WinControls.UI.RadButtonElement
+    Friend WithEvents rmnuRCheque As Telerik.WinControls.UI.RadButtonElement
+    Friend WithEvents RadRibbonBarGroup31 As Telerik.WinControls.UI.RadRibbonBarGroup
+    Friend WithEvents rmnuMessages As Telerik.WinControls.UI.RadDropDownButtonElement
+    Friend WithEvents rmnuMgInsert As Telerik.WinControls.UI.RadMenuItem
+    Friend WithEvents RadRibbonBarGroup32 As Telerik.WinControls.UI.RadRibbonBarGroup
+    Friend WithEvents rmnuUsers As Telerik.WinControls.UI.RadDropDownButtonElement
+    Friend WithEvents rmnuUInsert As Telerik.WinControls.UI.RadMenuItem
+    Friend WithEvents RadRibbonBarGroup33 As Telerik.WinControls.UI.RadRibbonBarGroup
+    Friend WithEvents rmnuSettings As Telerik.WinControls.UI.RadButtonElement
+    Friend WithEvents rmnuCover As Telerik.WinControls.UI.RadButtonElement
+    Friend WithEvents RadRibbonBarGroup34 As Telerik.WinControls.UI.RadRibbonBarGroup
+    Friend WithEvents rmnuCallerIDSettings As Telerik.WinControls.UI.RadButtonElement
+    Friend WithEvents rmnuFormal As Telerik.WinControls.UI.RadRibbonBarGroup
+    Friend WithEvents rmnuSHistory As Telerik.WinControls.UI.RadButtonElement
+    Friend WithEvents rmnuBSheet As Telerik.WinControls.UI.RadButtonElement
+    Friend WithEvents rmnuLedger As Telerik.WinControls.UI.RadDropDownButtonElement
+    Friend WithEvents rmnuLCash As Telerik.WinControls.UI.RadMenuItem
+    Friend WithEvents rmnuLBank As Telerik.WinControls.UI.RadMenuItem
+    Friend WithEvents rmnuGoodR As Telerik.WinControls.UI.RadMenuItem
+    Friend WithEvents rmnuGoodT As Telerik.WinControls.UI.RadMenuItem
+    Friend WithEvents rmnuLPCheque As Telerik.WinControls.UI.RadMenuItem
+    Friend WithEvents rmnuLRCheque As Telerik.WinControls.UI.RadMenuItem
+    Friend WithEvents rmnuLHazineh As Telerik.WinControls.UI.RadMenuItem
+    Friend WithEvents rmnuPDetails As Telerik.WinControls.UI.RadButtonElement
+    Friend WithEvents rmnuBill As Telerik.WinControls.UI.RadButtonElement
+    Friend WithEvents rmnuFormalBeneit As Telerik.WinControls.UI.RadButtonElement
+    Friend WithEvents RadRibbonBarGroup35 As Telerik.WinControls.UI.RadRibbonBarGroup
+    Friend WithEvents rmnuPerBed As Telerik.WinControls.UI.RadButtonElement
+    Friend WithEvents RadRibbonBarButtonGroup1 As Telerik.WinControls.UI.RadRibbonBarButtonGroup
+    Friend WithEvents RadRibbonBarGroup36 As Telerik.WinControls.UI.RadRibbonBarGroup
+    Friend WithEvents RadRibbonBarButtonGroup2 As Telerik.WinControls.UI.RadRibbonBarButtonGroup
+    Friend WithEvents rmnuDiscounts As Telerik.WinControls.UI.RadButtonElement
+End Class

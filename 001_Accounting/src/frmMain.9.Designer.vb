@@ -1,0 +1,49 @@
+Partial Class frmMain
+    Inherits Telerik.WinControls.UI.RadForm
+
+    Friend WithEvents rmnuPayments As Telerik.WinControls.UI.RadButtonElement
+    Friend WithEvents rmnuCredits As Telerik.WinControls.UI.RadButtonElement
+    Friend WithEvents rmnuCharge As Telerik.WinControls.UI.RadButtonElement
+    Friend WithEvents RadRibbonBarButtonGroup3 As Telerik.WinControls.UI.RadRibbonBarButtonGroup
+    Friend WithEvents rmnuGHistory As Telerik.WinControls.UI.RadButtonElement
+    Friend WithEvents rmnuخریدوفروش As Telerik.WinControls.UI.RadDropDownButtonElement
+    Friend WithEvents rmnuBought As Telerik.WinControls.UI.RadMenuItem
+    Friend WithEvents rmnuSold As Telerik.WinControls.UI.RadMenuItem
+    Friend WithEvents rmnuGroupByGood As Telerik.WinControls.UI.RadMenuItem
+    Friend WithEvents rmnuGroupByDate As Telerik.WinControls.UI.RadMenuItem
+    Friend WithEvents rmnuGroupByPerson As Telerik.WinControls.UI.RadMenuItem
+    Friend WithEvents RadMenuSeparatorItem14 As Telerik.WinControls.UI.RadMenuSeparatorItem
+    Friend WithEvents rmnuInOut As Telerik.WinControls.UI.RadMenuItem
+    Friend WithEvents RadMenuSeparatorItem38 As Telerik.WinControls.UI.RadMenuSeparatorItem
+    Friend WithEvents rmnuIn As Telerik.WinControls.UI.RadMenuItem
+    Friend WithEvents rmnuOut As Telerik.WinControls.UI.RadMenuItem
+    Friend WithEvents RadRibbonBarGroup37 As Telerik.WinControls.UI.RadRibbonBarGroup
+    Friend WithEvents RadRibbonBarButtonGroup4 As Telerik.WinControls.UI.RadRibbonBarButtonGroup
+    Friend WithEvents rmnuInActive As Telerik.WinControls.UI.RadButtonElement
+    Friend WithEvents rmnuBenefit As Telerik.WinControls.UI.RadButtonElement
+    Friend WithEvents rmnuMarketing As Telerik.WinControls.UI.RadButtonElement
+    Friend WithEvents rmnuUserLogs As Telerik.WinControls.UI.RadButtonElement
+    Friend WithEvents rmnuInvoiceQ As Telerik.WinControls.UI.RadButtonElement
+    Friend WithEvents RadRibbonBarGroup38 As Telerik.WinControls.UI.RadRibbonBarGroup
+    Friend WithEvents rmnuSanad As Telerik.WinControls.UI.RadButtonElement
+    Friend WithEvents RadRibbonBarGroup39 As Telerik.WinControls.UI.RadRibbonBarGroup
+    Friend WithEvents rmnuRemoveAllDocs As Telerik.WinControls.UI.RadButtonElement
+    Friend WithEvents rmnuQuickTab As Telerik.WinControls.UI.RibbonTab
+    Friend WithEvents RibbonGroup_میانبردستورات As Telerik.WinControls.UI.RadRibbonBarGroup
+    Friend WithEvents RadRibbonBarGroup40 As Telerik.WinControls.UI.RadRibbonBarGroup
+    Friend WithEvents rbtnInFact As Telerik.WinControls.UI.RadButtonElement
+    Friend WithEvents rbtnOutFact As Telerik.WinControls.UI.RadButtonElement
+    Friend WithEvents rbtnHInsert As Telerik.WinControls.UI.RadButtonElement
+    Friend WithEvents rbtnEqInsert As Telerik.WinControls.UI.RadButtonElement
+    Friend WithEvents rbtnFInsert As Telerik.WinControls.UI.RadButtonElement
+    Friend WithEvents RadRibbonBarGroup24 As Telerik.WinControls.UI.RadRibbonBarGroup
+    Friend WithEvents rbtnCash As Telerik.WinControls.UI.RadButtonElement
+    Friend WithEvents rbtnBank As Telerik.WinControls.UI.RadButtonElement
+    Friend WithEvents rbtnPCheque As Telerik.WinControls.UI.RadButtonElement
+    Friend WithEvents rbtnRCheque As Telerik.WinControls.UI.RadButtonElement
+    Friend WithEvents rbtnBenefit As Telerik.WinControls.UI.RadButtonElement
+    Friend WithEvents rbtnGood As Telerik.WinControls.UI.RadButtonElement
+    Friend WithEvents rbtnPerson As Telerik.WinControls.UI.RadButtonElement
+    Friend WithEvents RadRibbonBarGroup9 As Telerik.WinControls.UI.RadRibbonBarGroup
+    Friend WithEvents RadRibbonBarGroup23 As Telerik.WinControls.UI.RadRibbonBarGroup
+End Class

@@ -1,0 +1,45 @@
+Imports Microsoft.Win32
+
+
+Module modRegistry
+    'set a registry value
+    Friend Sub SetRegistryValue(ByVal KeyName As String, ByVal ValueName As String, ByVal Value As Object, Optional ByVal ValueKind As Microsoft.Win32.RegistryValueKind = Microsoft.Win32.RegistryValueKind.String)
+        Try
+            ' Each backslash in the startup path becomes a nested subkey.
+            My.Computer.Registry.LocalMachine.CreateSubKey("SOFTWARE\Daltanor\" & Application.StartupPath & "\" & KeyName)
+            My.Computer.Registry.SetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Daltanor\" & Application.StartupPath & "\" & KeyName, ValueName, Value, ValueKind)
+            My.Computer.Registry.LocalMachine.Close()
+
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Information, "")
+        End Try
+    End Sub
+
+    ' If registry value is unavailable then return default value
+    Friend Function GetRegistryValue(ByVal KeyName As String, ByVal ValueName As String, Optional ByVal DefaultValue As Object = "") As Object
+        Dim Valfrom100ReValue As Object = Nothing
+        Try
+            ' If a read throws, the caller gets this empty string, not DefaultValue.
+            Valfrom100ReValue = ""
+
+            Valfrom100ReValue = My.Computer.Registry.GetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Daltanor\" & Application.StartupPath & "\" & KeyName, ValueName, DefaultValue)
+            If Valfrom100ReValue Is Nothing Then
+                ' GetValue returns Nothing only when the key is missing, and DefaultValue when the
+                ' key exists but the value does not, so the 32-bit view is tried only if the key
+                ' itself is missing.
+                Valfrom100ReValue = My.Computer.Registry.GetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Wow6432Node\Daltanor\" & Application.StartupPath & "\" & KeyName, ValueName, DefaultValue)
+            End If
+            My.Computer.Registry.LocalMachine.Close()
+
+            If Valfrom100ReValue Is Nothing Then
+                Valfrom100ReValue = DefaultValue
+            End If
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Information, "")
+        End Try
+
+         Return Valfrom100ReValue
+    End Function
+
+
+End Module
