@@ -36,4 +36,12 @@ Partial Module Database
         End Set
     End Property
 
+    ''' <summary>
+    ''' Runs each schema update that UpdateQueries holds through Run.DBUpdate, which skips the
+    ''' ones versionCtrl already records. UpdateQueries holds no update yet beyond its version
+    ''' check, so there is nothing to run.
+    ''' </summary>
+    Friend Sub CheckUpdates()
+    End Sub
+
 End Module

@@ -39,7 +39,8 @@ Public Class frmAttach
         ' stalls until they finish.
         Cursor = Cursors.WaitCursor
         Dim dSources As System.Data.Sql.SqlDataSourceEnumerator = System.Data.Sql.SqlDataSourceEnumerator.Instance
-        dTable = dSources.GetDataSources
+        ' Where the platform cannot enumerate servers, the list stays empty and the instance is typed.
+        Try : dTable = dSources.GetDataSources : Catch ex As NotImplementedException : End Try
         dTable.Columns.Add("Display", GetType(String))
         dTable.Columns.Add("Value", GetType(String))
         For Each row As DataRow In dTable.Rows

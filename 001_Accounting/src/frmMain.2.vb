@@ -419,4 +419,43 @@ Partial Public Class frmMain
             nfy.ShowBalloonTip(30000)
         Next
     End Sub
+
+    ''' <summary>
+    ''' frmStart connects, checks the licence and signs the user in before the main window
+    ''' shows; the collections, today's date and the message timer are then ready for the rest.
+    ''' </summary>
+    Private Sub frmMain_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
+        frmStart.ShowDialog()
+        clcInVoices = New Collection
+        clcLedger = New Collection
+        clcIVH = New Collection
+        clcIVHistory = New Collection
+        ID = New Long() {}
+        lblNow.Text = PersianDate.NowDate
+        tmr.Start()
+    End Sub
+
+    ''' <summary>
+    ''' Shows the signed-in user; lblUName.Tag carries the user's id for RCheck and the cover.
+    ''' </summary>
+    Friend Sub UpdateUserInfo()
+        lblUName.Text = "کاربر فعال: " & CurrentUser_Text
+        lblUName.Tag = CurrentUser_Value
+    End Sub
+
+    ''' <summary>
+    ''' Applies the font size and style of the settings to the ribbon's tabs and their items.
+    ''' </summary>
+    Private Sub SetFormStyles()
+        Dim fs As FontStyle = FontStyle.Regular
+        If GetRegistryValue("Settings", "FontStyle", 0) = 1 Then fs = FontStyle.Bold
+        Dim f As New Font(Font.Name, CSng(GetRegistryValue("Settings", "FontSize", Font.Size)), fs)
+        For Each t In RadRibbonBarTop.CommandTabs
+            SetSubMenuStyle(t, f)
+        Next
+    End Sub
+
+    Private Sub mnuExit_Click(ByVal sender As Object, ByVal e As EventArgs) Handles mnuExit.Click
+        Close()
+    End Sub
 End Class

@@ -218,6 +218,10 @@ Public Class frmStart
         N.Initialize = False
     End Function
 
+    Friend Function B(ByVal msg As Boolean) As Boolean
+        Return CheckNet(msg)
+    End Function
+
     Private Sub MakeRegistry()
         On Error Resume Next
 

@@ -14,7 +14,6 @@ namespace DbcocxLib
     [System.Runtime.InteropServices.CoClassAttribute(typeof(DbcocxClass))]
     [System.Runtime.InteropServices.TypeLibTypeAttribute(((short)(2)))]
     [System.Runtime.InteropServices.GuidAttribute("2F9B9B40-169A-101C-9732-0080C8103415")]
-    [System.Runtime.InteropServices.ComSourceInterfacesAttribute("DbcocxLib._DDbcocxEvents\0\0")]
     public interface Dbcocx : _DDbcocx {
     }
 

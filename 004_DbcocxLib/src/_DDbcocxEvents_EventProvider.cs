@@ -148,6 +148,20 @@ namespace DbcocxLib
             this.m_ConnectionPointContainer = (IConnectionPointContainer)container;
         }
 
+        // Unadvises every sink still connected and releases the connection point.
+        private void Finalize()
+        {
+            lock (this)
+            {
+                if (this.m_ConnectionPoint == null) return;
+                foreach (_DDbcocxEvents_SinkHelper helper in this.m_aEventSinkHelpers)
+                    this.m_ConnectionPoint.Unadvise(helper.m_dwCookie);
+                Marshal.ReleaseComObject(this.m_ConnectionPoint);
+                this.m_ConnectionPoint = null;
+                this.m_aEventSinkHelpers = null;
+            }
+        }
+
         public void Dispose()
         {
             Finalize();

@@ -32,7 +32,21 @@ namespace ZalleNix.Utility.Controls
                     new Color[] {Color.FromArgb(234,94,0),Color.FromArgb(255,199,88),Color.FromArgb(244,129,0),Color.FromArgb(255,255,255)},
                     new Color[] {Color.FromArgb(120,25,165),Color.FromArgb(208,183,220),Color.FromArgb(160,90,193),Color.FromArgb(255,255,255)},
                     new Color[] {Color.FromArgb(106,75,61),Color.FromArgb(152,116,99),Color.FromArgb(111,73,56),Color.FromArgb(255,255,255)},
-                    new Color[] {Color.FromArgb(10,10,10),Color.FromArgb(90,90,90),Color.FromArgb(70,70,70),Color.FromArgb(255,255,255)}
+                    new Color[] {Color.FromArgb(10,10,10),Color.FromArgb(90,90,90),Color.FromArgb(70,70,70),Color.FromArgb(255,255,255)},
+                    new Color[] {Color.FromArgb(0,84,190),Color.FromArgb(120,170,240),Color.FromArgb(30,110,220),Color.FromArgb(255,255,255)},
+                    new Color[] {SystemColors.Control,SystemColors.ControlLightLight,SystemColors.ControlDark,SystemColors.ControlText},
+                    new Color[] {Color.FromArgb(30,30,30),Color.FromArgb(100,100,100),Color.FromArgb(20,20,20),Color.FromArgb(255,255,255)},
+                    new Color[] {Color.FromArgb(0,120,215),Color.FromArgb(153,201,239),Color.FromArgb(0,102,204),Color.FromArgb(255,255,255)},
+                    new Color[] {Color.FromArgb(225,225,225),Color.FromArgb(250,250,250),Color.FromArgb(173,173,173),Color.FromArgb(0,0,0)},
+                    new Color[] {Color.FromArgb(192,192,192),Color.FromArgb(235,235,235),Color.FromArgb(160,160,160),Color.FromArgb(0,0,0)},
+                    new Color[] {Color.LightSkyBlue,ControlPaint.LightLight(Color.LightSkyBlue),Color.FromArgb(84,183,255),Color.FromArgb(0,0,0)},
+                    new Color[] {Color.FromArgb(190,205,230),Color.FromArgb(240,245,252),Color.FromArgb(150,170,205),Color.FromArgb(0,0,0)},
+                    new Color[] {Color.FromArgb(123,164,224),Color.FromArgb(227,239,255),Color.FromArgb(59,97,156),Color.FromArgb(0,0,0)},
+                    new Color[] {Color.FromArgb(43,87,154),Color.FromArgb(100,140,205),Color.FromArgb(25,71,140),Color.FromArgb(255,255,255)},
+                    new Color[] {Color.FromArgb(0,80,80),Color.FromArgb(0,140,140),Color.FromArgb(0,65,65),Color.FromArgb(255,255,255)},
+                    new Color[] {Color.FromArgb(166,166,166),Color.FromArgb(230,230,230),Color.FromArgb(140,140,140),Color.FromArgb(0,0,0)},
+                    new Color[] {Color.FromArgb(110,20,130),Color.FromArgb(200,150,215),Color.FromArgb(140,50,160),Color.FromArgb(255,255,255)},
+                    new Color[] {Color.FromArgb(240,240,240),Color.FromArgb(255,255,255),Color.FromArgb(200,200,200),Color.FromArgb(0,0,0)}
                                     };
 
             // Row order must match the declaration order of PaletteColor; adding or reordering a
@@ -166,7 +180,10 @@ namespace ZalleNix.Utility.Controls
 
         public enum PaletteColor
         {
-            DeepSkyBlue, SkyBlue, PowderBlue, Teal, Green, LightGreen, Yellow, Orange, Violet, Brown, Black
+            DeepSkyBlue, SkyBlue, PowderBlue, Teal, Green, LightGreen, Yellow, Orange, Violet, Brown, Black,
+            // Added after Black so the values above keep their numbers (3 is Teal, 10 is Black).
+            Blue, Control, Darkness, AppModeDefault, Default_, LightGray, LightSkyBlue, ManagedPanel, Office2003,
+            Office_2016_Colorful, PanelFootNoteAmericanDeepTealDark1, PanelFootNoteClearDark3, Purple, White
         }
     }
 }
