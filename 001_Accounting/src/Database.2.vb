@@ -111,7 +111,7 @@ Partial Module Database
                 ' equal to 0.
                 If ExecuteScalar(checkQuery) = 0 Then
                     If Not updateWithoutAsk Then
-                        ' vbDefaultButton2 makes No the default answer, and vbRight right-aligns
+                        ' vbDefaultButton2 makes No the default answer, and vbMsgBoxRight right-aligns
                         ' the Persian text.
                         If MsgBox("نسخه نرم افزار بالاتر از نسخه پایگاه داده می باشد و جهت کارکرد صحیح نرم افزار می بایست بروزرسانی انجام گردد" & vbCrLf &
                                   vbCrLf &
@@ -119,7 +119,7 @@ Partial Module Database
                                   vbCrLf &
                                   ":شرح بروز رسانی" & vbCrLf &
                                   versionDesc,
-                                  vbRight + vbCritical + vbQuestion + vbYesNo + vbDefaultButton2,
+                                  vbMsgBoxRight + vbCritical + vbQuestion + vbYesNo + vbDefaultButton2,
                                   "حسابداری فارس") = MsgBoxResult.No Then Return False
                     End If
 

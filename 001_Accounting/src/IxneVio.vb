@@ -12,6 +12,10 @@ Module IxneVio
     ''' </summary>
     Friend CurrentUser_Text = "", CurrentUser_Value = "", strV = String.Empty
     Friend CYear As Boolean = True
+    ''' <summary>
+    ''' strCur is the number format of amounts and quantities; gMsgTitle and strTitle are message box titles.
+    ''' </summary>
+    Friend Const strCur As String = Numbers.NumberFormat, gMsgTitle As String = msgText.FarsTitle, strTitle As String = msgText.FarsTitle
 #End Region
 
 
@@ -85,7 +89,7 @@ Module IxneVio
             Next
         End If
     End Sub
-    Friend Sub FormSettings(frm As Form, Save As Boolean, Optional D As Integer = 0)
+    Friend Sub FormSettings(frm As Form, Optional Save As Boolean = False, Optional D As Integer = 0)
         Dim x As Boolean, y As Boolean, w As Boolean, h As Boolean, st As Boolean
     End Sub
     ''' <summary>
@@ -136,7 +140,7 @@ Module IxneVio
     ''' width is the default, so columns with no saved value keep their width. The grid must be on a
     ''' form, or FindForm returns Nothing.
     ''' </summary>
-    Friend Sub GridSettings(dgv As DataGridView, Save As Boolean)
+    Friend Sub GridSettings(dgv As DataGridView, Optional Save As Boolean = False)
         If Save Then
             For Each dgvc As DataGridViewColumn In dgv.Columns
                 SetRegistryValue("GridSettings\" & dgv.FindForm.Name & "." & dgv.Name, dgvc.Name, dgvc.Width, Microsoft.Win32.RegistryValueKind.String)
@@ -347,7 +351,8 @@ Module IxneVio
     ''' exceptions reach the caller. MouseUnWait in Finally also runs after both Return statements.
     ''' </summary>
     Friend Function LoadData(SQL As String, TableName As String, ByRef ds As DataSet, _
-                              cnn As SqlClient.SqlConnection, Optional ByVal Clr As Boolean = True) As Boolean
+                              Optional cnn As SqlClient.SqlConnection = Nothing, Optional ByVal Clr As Boolean = True) As Boolean
+        If cnn Is Nothing Then cnn = cnnAccounting
         MouseWait()
         If Clr Then
             If ds.Tables.Contains(TableName) Then

@@ -8,7 +8,7 @@ Public Class frmBarCodeGenerator
         ' Keeps only the top 18% of the picture, unscaled: a 100-pixel-tall picture gives an
         ' 18-pixel strip.
         Dim PictureRect As New Rectangle(0, 0, Me.Dbcocx.picture.Size.Width, Me.Dbcocx.picture.Size.Height * 0.18)
-        Dim GraphicsPicture As New Bitmap(Me.Dbcocx.picture.Size.Width, Me.Dbcocx.picture.Size.Height * 0.18)
+        Dim GraphicsPicture As New Bitmap(Me.Dbcocx.picture.Size.Width, CInt(Me.Dbcocx.picture.Size.Height * 0.18))
         Dim Drawing As Graphics = Graphics.FromImage(GraphicsPicture)
         Drawing.DrawImage(Me.Dbcocx.picture, PictureRect, PictureRect, GraphicsUnit.Pixel)
         Me.pbxBarCode.Image = GraphicsPicture

@@ -160,7 +160,7 @@ Public Class frmCredits
         txtTotal.Clear()
         dgv.Rows.Clear()
 
-        Dim GName, Amaliat = String.Empty
+        Dim GName = String.Empty, Amaliat = String.Empty
         For Each row As DataRow In ds.Tables("Credits").Rows
             GName = String.Empty
             ' The first non-null source column decides the operation label, checked in this order.

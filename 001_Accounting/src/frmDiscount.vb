@@ -208,7 +208,7 @@ Public Class frmDiscount
     Private Sub frmDiscount_Paint(sender As Object, e As PaintEventArgs) Handles Me.Paint
         ' Separator line midway between the two combos. A bottom of 29 and a top of 62 draw it at
         ' y 45.5.
-        e.Graphics.DrawLine(Pens.Black, 0, (cboAmaliat.Bottom + cboPName.Top) / 2, Me.Width, (cboAmaliat.Bottom + cboPName.Top) / 2)
+        e.Graphics.DrawLine(Pens.Black, 0, CSng((cboAmaliat.Bottom + cboPName.Top) / 2), Me.Width, CSng((cboAmaliat.Bottom + cboPName.Top) / 2))
     End Sub
 
     Private Sub cboPName_GotFocus(sender As Object, e As EventArgs) Handles cboPName.GotFocus

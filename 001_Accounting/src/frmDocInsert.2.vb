@@ -291,7 +291,7 @@ Partial Public Class frmDocInsert
         End Using
 
     End Function
-    Friend Sub dgvRowAdd(ByVal RowIndex As Integer, ByVal Amount As Double, ByVal Amaliaat As String, ByVal PType As String, ByVal PID As Long, ByVal PName As String, ByVal CID As Object, ByVal CHID As Object, ByVal SerialNo As String, ByVal RDate As String, ByVal BID As Object, ByVal BHID As Object, ByVal BName As String, ByVal AccountNo As String, ByVal AccountOwner As String, ByVal State As UInt16, ByVal RCID As Object, ByVal ORCID As Object, ByVal OriginalChequeID As Object, ByVal DcID As Object, ByVal PtID As Object, ByVal CrID As Object, ByVal Comment As String, ByVal HTID As Object, ByVal HID As Object, ByVal FTID As Object, ByVal FrID As Object, ByVal MID As Object, ByVal Description As String, Optional ByVal RState As String = "")
+    Friend Sub dgvRowAdd(ByVal RowIndex As Integer, ByVal Amount As Double, ByVal Amaliaat As String, ByVal PType As String, ByVal PID As Long, ByVal PName As String, Optional ByVal CID As Object = Nothing, Optional ByVal CHID As Object = Nothing, Optional ByVal SerialNo As String = Nothing, Optional ByVal RDate As String = Nothing, Optional ByVal BID As Object = Nothing, Optional ByVal BHID As Object = Nothing, Optional ByVal BName As String = Nothing, Optional ByVal AccountNo As String = Nothing, Optional ByVal AccountOwner As String = Nothing, Optional ByVal State As UInt16 = 0, Optional ByVal RCID As Object = Nothing, Optional ByVal ORCID As Object = Nothing, Optional ByVal OriginalChequeID As Object = Nothing, Optional ByVal DcID As Object = Nothing, Optional ByVal PtID As Object = Nothing, Optional ByVal CrID As Object = Nothing, Optional ByVal Comment As String = Nothing, Optional ByVal HTID As Object = Nothing, Optional ByVal HID As Object = Nothing, Optional ByVal FTID As Object = Nothing, Optional ByVal FrID As Object = Nothing, Optional ByVal MID As Object = Nothing, Optional ByVal Description As String = Nothing, Optional ByVal RState As String = "")
         ' The signed amount splits into two non-negative columns. For example, -1500 gives 0 and
         ' 1500, 2000 gives 2000 and 0, and zero fills neither.
         Dim dt As Object = IIf(Amount < 0, 0, Amount)
@@ -305,6 +305,13 @@ Partial Public Class frmDocInsert
                       , OriginalChequeID, DcID, PtID, CrID, Comment _
                       , HTID, HID, FTID, FrID, MID, Description, RState)
     End Sub
+    Private Function FillcboPName(p1 As Object) As Boolean
+        If Not LoadData("select PName,Code,ID from Persons order by PName", "PaymentP", ds, cnnAccounting, True) Then Return False
+        ' Code is the key MeIni finds PCode by; the combo's value is the person's ID.
+        ds.Tables("PaymentP").PrimaryKey = {ds.Tables("PaymentP").Columns("Code")}
+        RefreshDataSource(cboPName, ds.Tables("PaymentP"), "PName", "ID", True)
+        Return True
+    End Function
 
     Private Sub frmDocInsert_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
 

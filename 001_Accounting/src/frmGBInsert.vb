@@ -3,7 +3,7 @@ Public Class frmGBInsert
 
 #Region "MeIni"
     Friend Sub MeIni()
-        If Not CYear() Then Return
+        If Not CYear Then Return
         ' Disposing the default instance after the dialog closes means the next frmGBInsert access
         ' builds a fresh form.
         Using Me

@@ -48,7 +48,7 @@ Public Class frmGBars
 #Region "Insert"
     Private Sub btnInsert_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnInsert.Click
         ' CYear is checked here as well as in the dialog's MeIni.
-        If Not CYear() Then Return
+        If Not CYear Then Return
 
         ' The dialog reads this Tag as the GID for every barcode it inserts.
         frmGBInsert.Tag = Me.Tag

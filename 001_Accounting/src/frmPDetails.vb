@@ -585,7 +585,7 @@ Public Class frmPDetails
                         Pattern.Append(Ch)
                 End Select
             Next
-            Dim DV As New Data.DataView(ds.Tables("PName"))
+            Dim DV As New System.Data.DataView(ds.Tables("PName"))
             DV.RowFilter = $"PName LIKE '%{Pattern}%'"
             If DV.Count > 0 Then
                 RefreshDataSource(cboPName, DV, "PName", "Code", True)

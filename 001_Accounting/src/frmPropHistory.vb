@@ -324,7 +324,7 @@ Public Class frmPropHistory
 
         gbxFilter.Visible = False
 
-        InsertToLog("مشاهده ی گزارش " + Text + " " + dgv.Tag, frmInventory.sn.IOReportDaily)
+        InsertToLog("مشاهده ی گزارش " + Text + " " + dgv.Tag, LogType.Reports)
     End Sub
 
     Private Sub btnRefresh_Click(sender As Object, e As EventArgs) Handles btnRefresh.Click
@@ -398,7 +398,7 @@ Public Class frmPropHistory
         End If
 
 
-        InsertToLog("چاپ گزارش " + Text + " " + dgv.Tag, frmInventory.sn.IOReportDaily)
+        InsertToLog("چاپ گزارش " + Text + " " + dgv.Tag, LogType.Reports)
     End Sub
 
     Private Sub mskFDate_GotFocus(sender As Object, e As EventArgs)

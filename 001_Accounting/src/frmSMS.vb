@@ -22,7 +22,7 @@ Public Class frmSMS
 #Region " Initializations (Constructors) "
 
     Friend Sub MeIni()
-        Me.cboPort.SelectedIndex = CInt(modMain.GetRegistryValue(Me.cboPort.Name, "SelectedIndex", -1))
+        Me.cboPort.SelectedIndex = CInt(IxneVio.GetRegistryValue(Me.cboPort.Name, "SelectedIndex", -1))
         Me.MdiParent = frmMain
         Me.Show()
     End Sub
@@ -48,12 +48,12 @@ Public Class frmSMS
 
     Private Sub btnConnect_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnConnect.Click
         SetCommParameters()
-        Call modMain.MouseWait()
+        Call IxneVio.MouseWait()
         If sm.Connect = True Then
-            Call modMain.MouseUnWait()
+            Call IxneVio.MouseUnWait()
             ' Saved only after a successful connect, so the next MeIni reselects a port that
             ' worked. It is stored as a string, and CInt in MeIni turns it back into an index.
-            modMain.SetRegistryValue(Me.cboPort.Name, "SelectedIndex", Me.cboPort.SelectedIndex, Microsoft.Win32.RegistryValueKind.String)
+            IxneVio.SetRegistryValue(Me.cboPort.Name, "SelectedIndex", Me.cboPort.SelectedIndex, Microsoft.Win32.RegistryValueKind.String)
             Me.Text = sm.SMSC
             Me.txtBefore.Enabled = True
             Me.txtAfter.Enabled = True
@@ -64,7 +64,7 @@ Public Class frmSMS
             sender.Enabled = Not True
         Else
             MsgBox("امكان اتصال به مودم وجود ندارد" & vbCrLf & sm.ErrorDescription, MsgBoxStyle.Critical, sm.ErrorCode)
-            Call modMain.MouseUnWait()
+            Call IxneVio.MouseUnWait()
             Me.Text = ""
             Me.txtBefore.Enabled = False
             Me.txtAfter.Enabled = False
@@ -77,24 +77,24 @@ Public Class frmSMS
     Private Sub btnSendSMS_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnAll.Click, btnSelected.Click
         sm.Character = 2
 
-        Call modMain.MouseWait()
+        Call IxneVio.MouseWait()
         ' Lets the wait cursor appear before the send loop blocks the UI thread.
         Application.DoEvents()
         If sender Is Me.btnAll Then
             For Each dr As DataGridViewRow In frmPerBed.dgv.Rows
                 ' Rows with a blank phone number are skipped.
                 If dr.Cells("MTel").Value.ToString.Trim() <> "" Then
-                    sm.SendSMS(dr.Cells("MTel").Value.ToString(), Me.txtBefore.Text.Trim & " " & Format(dr.Cells("Bed").Value, modMain.strCur) & " " & Me.txtAfter.Text.Trim, False)
+                    sm.SendSMS(dr.Cells("MTel").Value.ToString(), Me.txtBefore.Text.Trim & " " & Format(dr.Cells("Bed").Value, IxneVio.strCur) & " " & Me.txtAfter.Text.Trim, False)
                 End If
             Next
         Else
             For Each dr As DataGridViewRow In frmPerBed.dgv.SelectedRows
                 If dr.Cells("MTel").Value.ToString.Trim() <> "" Then
-                    sm.SendSMS(dr.Cells("MTel").Value.ToString(), Me.txtBefore.Text.Trim & " " & Format(dr.Cells("Bed").Value, modMain.strCur) & " " & Me.txtAfter.Text.Trim, False)
+                    sm.SendSMS(dr.Cells("MTel").Value.ToString(), Me.txtBefore.Text.Trim & " " & Format(dr.Cells("Bed").Value, IxneVio.strCur) & " " & Me.txtAfter.Text.Trim, False)
                 End If
             Next
         End If
-        Call modMain.MouseUnWait()
+        Call IxneVio.MouseUnWait()
         Application.DoEvents()
     End Sub
 

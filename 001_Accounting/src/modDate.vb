@@ -17,7 +17,7 @@ Module modDate
         DD = DS
         ActNo = Year(DD)
         MM = Month(DD)
-        Days = Day(DD)
+        Days = DateAndTime.Day(DD)
         ProDate = Format(ActNo, "00") & "/" & Format(MM, "00") & "/" & Format(Days, "00")
 
         strDate = Trim(Str(ActNo) & "/" & "01" & "/" & "01")
@@ -72,6 +72,15 @@ L0:
     Friend Function CheckDate(ByVal obj As DatePicker) As Boolean
 
         If Not obj.IsValidSelectedDate Then
+            MsgBox("تاریخ وارد شده صحیح نیست", MsgBoxStyle.Critical, "Error")
+            CheckDate = False
+            obj.Focus()
+        Else
+            CheckDate = True
+        End If
+    End Function
+    Friend Function CheckDate(ByVal obj As MaskedTextBox) As Boolean
+        If Not PersianDate.Validate_PersianDate(obj.Text) Then
             MsgBox("تاریخ وارد شده صحیح نیست", MsgBoxStyle.Critical, "Error")
             CheckDate = False
             obj.Focus()
