@@ -76,6 +76,80 @@ Namespace SydevioSms
     <System.CodeDom.Compiler.GeneratedCodeAttribute("System.ServiceModel", "4.0.0.0"),  _
      System.Diagnostics.DebuggerStepThroughAttribute(),  _
      System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced),  _
+     System.ServiceModel.MessageContractAttribute(IsWrapped:=true, WrapperName:="SendSMSResponse", WrapperNamespace:="188.0.240.110")>  _
+    Public Class SendSMSResponse
+        
+        '''<remarks/>
+        <System.ServiceModel.MessageBodyMemberAttribute(Namespace:="", Order:=0)>  _
+        Public [return] As String
+        
+        '''<remarks/>
+        Public Sub New()
+            MyBase.New
+        End Sub
+        
+        '''<remarks/>
+        Public Sub New(ByVal [return] As String)
+            MyBase.New
+            Me.[return] = [return]
+        End Sub
+    End Class
+    
+    '''<remarks/>
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.ServiceModel", "4.0.0.0"),  _
+     System.Diagnostics.DebuggerStepThroughAttribute(),  _
+     System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced),  _
+     System.ServiceModel.MessageContractAttribute(IsWrapped:=true, WrapperName:="GetCredit", WrapperNamespace:="188.0.240.110")>  _
+    Public Class GetCreditRequest
+        
+        '''<remarks/>
+        <System.ServiceModel.MessageBodyMemberAttribute(Namespace:="", Order:=0)>  _
+        Public user As String
+        
+        '''<remarks/>
+        <System.ServiceModel.MessageBodyMemberAttribute(Namespace:="", Order:=1)>  _
+        Public pass As String
+        
+        '''<remarks/>
+        Public Sub New()
+            MyBase.New
+        End Sub
+        
+        '''<remarks/>
+        Public Sub New(ByVal user As String, ByVal pass As String)
+            MyBase.New
+            Me.user = user
+            Me.pass = pass
+        End Sub
+    End Class
+    
+    '''<remarks/>
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.ServiceModel", "4.0.0.0"),  _
+     System.Diagnostics.DebuggerStepThroughAttribute(),  _
+     System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced),  _
+     System.ServiceModel.MessageContractAttribute(IsWrapped:=true, WrapperName:="GetCreditResponse", WrapperNamespace:="188.0.240.110")>  _
+    Public Class GetCreditResponse
+        
+        '''<remarks/>
+        <System.ServiceModel.MessageBodyMemberAttribute(Namespace:="", Order:=0)>  _
+        Public [return] As String
+        
+        '''<remarks/>
+        Public Sub New()
+            MyBase.New
+        End Sub
+        
+        '''<remarks/>
+        Public Sub New(ByVal [return] As String)
+            MyBase.New
+            Me.[return] = [return]
+        End Sub
+    End Class
+    
+    '''<remarks/>
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.ServiceModel", "4.0.0.0"),  _
+     System.Diagnostics.DebuggerStepThroughAttribute(),  _
+     System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced),  _
      System.ServiceModel.MessageContractAttribute(IsWrapped:=true, WrapperName:="GetStatus", WrapperNamespace:="188.0.240.110")>  _
     Public Class GetStatusRequest
         
@@ -108,6 +182,29 @@ Namespace SydevioSms
             Me.pass = pass
             Me.batchid = batchid
             Me.unique_ids = unique_ids
+        End Sub
+    End Class
+    
+    '''<remarks/>
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.ServiceModel", "4.0.0.0"),  _
+     System.Diagnostics.DebuggerStepThroughAttribute(),  _
+     System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced),  _
+     System.ServiceModel.MessageContractAttribute(IsWrapped:=true, WrapperName:="GetStatusResponse", WrapperNamespace:="188.0.240.110")>  _
+    Public Class GetStatusResponse
+        
+        '''<remarks/>
+        <System.ServiceModel.MessageBodyMemberAttribute(Namespace:="", Order:=0)>  _
+        Public [return] As String
+        
+        '''<remarks/>
+        Public Sub New()
+            MyBase.New
+        End Sub
+        
+        '''<remarks/>
+        Public Sub New(ByVal [return] As String)
+            MyBase.New
+            Me.[return] = [return]
         End Sub
     End Class
     
