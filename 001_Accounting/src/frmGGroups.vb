@@ -88,12 +88,12 @@ Public Class frmGGroups
         End If
 
         If Me.gbxGGroups.Tag = "Insert" Then
-            cmd = New SqlCommand("select count(ID) from GGroups where GroupName=@GroupName", cnnAccounting)
+            cmd = New SqlCommand("select count(ID) from GGroups where GGName=@GroupName", cnnAccounting)
             cmd.Parameters.AddWithValue("@GroupName", txtGroupName.Text.Trim)
         Else 'Update
             ' The row being edited is excluded, so saving a group under its own name is not a
             ' duplicate.
-            cmd = New SqlCommand("select count(ID) from GGroups where GroupName=@GroupName and ID<>@ID", cnnAccounting)
+            cmd = New SqlCommand("select count(ID) from GGroups where GGName=@GroupName and ID<>@ID", cnnAccounting)
             cmd.Parameters.AddWithValue("@GroupName", txtGroupName.Text.Trim)
             cmd.Parameters.AddWithValue("@ID", dgv.SelectedRows(0).Cells("ID").Value)
         End If
@@ -108,13 +108,13 @@ Public Class frmGGroups
         Dim xxx As Integer
         Try
             If Me.gbxGGroups.Tag = "Insert" Then
-                cmd = New SqlCommand("insert into GGroups(GroupName) values(@GroupName)", cnnAccounting)
+                cmd = New SqlCommand("insert into GGroups(GGName) values(@GroupName)", cnnAccounting)
                 cmd.Parameters.AddWithValue("@GroupName", txtGroupName.Text.Trim)
             Else 'Update
                 ' The row index is kept before the grid changes, because the row is replaced
                 ' below.
                 xxx = dgv.SelectedRows(0).Index
-                cmd = New SqlCommand("update GGroups set GroupName=@GroupName where ID=@ID", cnnAccounting)
+                cmd = New SqlCommand("update GGroups set GGName=@GroupName where ID=@ID", cnnAccounting)
                 cmd.Parameters.AddWithValue("@GroupName", txtGroupName.Text.Trim)
                 cmd.Parameters.AddWithValue("@ID", dgv.SelectedRows(0).Cells("ID").Value)
             End If

@@ -1,0 +1,288 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class frmEqInsert
+    Inherits System.Windows.Forms.Form
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        If disposing AndAlso components IsNot Nothing Then
+            components.Dispose()
+        End If
+        MyBase.Dispose(disposing)
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.lblSanadID = New System.Windows.Forms.Label()
+        Me.txtSanadID = New System.Windows.Forms.TextBox()
+        Me.lblIDate = New System.Windows.Forms.Label()
+        Me.mskIDate = New ZalleNix.Utility.Controls.DatePicker()
+        Me.lblPName = New System.Windows.Forms.Label()
+        Me.cboPName = New System.Windows.Forms.ComboBox()
+        Me.lblBedBes = New System.Windows.Forms.Label()
+        Me.txtBedBes = New System.Windows.Forms.TextBox()
+        Me.lblAmaliat = New System.Windows.Forms.Label()
+        Me.cboAmaliat = New System.Windows.Forms.ComboBox()
+        Me.lblAmount = New System.Windows.Forms.Label()
+        Me.txtAmount = New System.Windows.Forms.TextBox()
+        Me.lblDescription = New System.Windows.Forms.Label()
+        Me.txtDescription = New System.Windows.Forms.TextBox()
+        Me.btnOK = New System.Windows.Forms.Button()
+        Me.btnClose = New System.Windows.Forms.Button()
+        Me.txtID = New System.Windows.Forms.TextBox()
+        Me.SuspendLayout()
+        '
+        'lblSanadID
+        '
+        Me.lblSanadID.BackColor = System.Drawing.Color.Transparent
+        Me.lblSanadID.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(178, Byte))
+        Me.lblSanadID.Location = New System.Drawing.Point(247, 12)
+        Me.lblSanadID.Name = "lblSanadID"
+        Me.lblSanadID.RightToLeft = System.Windows.Forms.RightToLeft.Yes
+        Me.lblSanadID.Size = New System.Drawing.Size(95, 21)
+        Me.lblSanadID.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.lblSanadID.TabIndex = 0
+        Me.lblSanadID.Text = "شماره سند:"
+        '
+        'txtSanadID
+        '
+        Me.txtSanadID.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(178, Byte))
+        Me.txtSanadID.ReadOnly = True
+        Me.txtSanadID.TabStop = False
+        Me.txtSanadID.Location = New System.Drawing.Point(142, 12)
+        Me.txtSanadID.Name = "txtSanadID"
+        Me.txtSanadID.RightToLeft = System.Windows.Forms.RightToLeft.Yes
+        Me.txtSanadID.Size = New System.Drawing.Size(100, 21)
+        Me.txtSanadID.TabIndex = 1
+        '
+        'lblIDate
+        '
+        Me.lblIDate.BackColor = System.Drawing.Color.Transparent
+        Me.lblIDate.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(178, Byte))
+        Me.lblIDate.Location = New System.Drawing.Point(247, 39)
+        Me.lblIDate.Name = "lblIDate"
+        Me.lblIDate.RightToLeft = System.Windows.Forms.RightToLeft.Yes
+        Me.lblIDate.Size = New System.Drawing.Size(95, 21)
+        Me.lblIDate.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.lblIDate.TabIndex = 2
+        Me.lblIDate.Text = "تاریخ:"
+        '
+        'mskIDate
+        '
+        Me.mskIDate.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(178, Byte))
+        Me.mskIDate.BackColor = System.Drawing.Color.White
+        Me.mskIDate.BorderColor = System.Drawing.Color.Black
+        Me.mskIDate.EmptyPersianDate = ""
+        Me.mskIDate.Location = New System.Drawing.Point(12, 39)
+        Me.mskIDate.Name = "mskIDate"
+        Me.mskIDate.Size = New System.Drawing.Size(230, 21)
+        Me.mskIDate.TabIndex = 3
+        '
+        'lblPName
+        '
+        Me.lblPName.BackColor = System.Drawing.Color.Transparent
+        Me.lblPName.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(178, Byte))
+        Me.lblPName.Location = New System.Drawing.Point(247, 66)
+        Me.lblPName.Name = "lblPName"
+        Me.lblPName.RightToLeft = System.Windows.Forms.RightToLeft.Yes
+        Me.lblPName.Size = New System.Drawing.Size(95, 21)
+        Me.lblPName.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.lblPName.TabIndex = 4
+        Me.lblPName.Text = "شخص:"
+        '
+        'cboPName
+        '
+        Me.cboPName.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(178, Byte))
+        Me.cboPName.FormattingEnabled = True
+        Me.cboPName.Location = New System.Drawing.Point(12, 66)
+        Me.cboPName.Name = "cboPName"
+        Me.cboPName.RightToLeft = System.Windows.Forms.RightToLeft.Yes
+        Me.cboPName.Size = New System.Drawing.Size(230, 21)
+        Me.cboPName.TabIndex = 5
+        '
+        'lblBedBes
+        '
+        Me.lblBedBes.BackColor = System.Drawing.Color.Transparent
+        Me.lblBedBes.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(178, Byte))
+        Me.lblBedBes.Location = New System.Drawing.Point(247, 93)
+        Me.lblBedBes.Name = "lblBedBes"
+        Me.lblBedBes.RightToLeft = System.Windows.Forms.RightToLeft.Yes
+        Me.lblBedBes.Size = New System.Drawing.Size(95, 21)
+        Me.lblBedBes.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.lblBedBes.TabIndex = 6
+        Me.lblBedBes.Text = "مانده حساب:"
+        '
+        'txtBedBes
+        '
+        Me.txtBedBes.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(178, Byte))
+        Me.txtBedBes.ReadOnly = True
+        Me.txtBedBes.TabStop = False
+        Me.txtBedBes.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        Me.txtBedBes.Location = New System.Drawing.Point(12, 93)
+        Me.txtBedBes.Name = "txtBedBes"
+        Me.txtBedBes.RightToLeft = System.Windows.Forms.RightToLeft.Yes
+        Me.txtBedBes.Size = New System.Drawing.Size(230, 21)
+        Me.txtBedBes.TabIndex = 7
+        '
+        'lblAmaliat
+        '
+        Me.lblAmaliat.BackColor = System.Drawing.Color.Transparent
+        Me.lblAmaliat.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(178, Byte))
+        Me.lblAmaliat.Location = New System.Drawing.Point(247, 120)
+        Me.lblAmaliat.Name = "lblAmaliat"
+        Me.lblAmaliat.RightToLeft = System.Windows.Forms.RightToLeft.Yes
+        Me.lblAmaliat.Size = New System.Drawing.Size(95, 21)
+        Me.lblAmaliat.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.lblAmaliat.TabIndex = 8
+        Me.lblAmaliat.Text = "عملیات:"
+        '
+        'cboAmaliat
+        '
+        Me.cboAmaliat.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(178, Byte))
+        Me.cboAmaliat.FormattingEnabled = True
+        Me.cboAmaliat.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.cboAmaliat.Items.AddRange(New Object() {"دریافت", "پرداخت"})
+        Me.cboAmaliat.Location = New System.Drawing.Point(12, 120)
+        Me.cboAmaliat.Name = "cboAmaliat"
+        Me.cboAmaliat.RightToLeft = System.Windows.Forms.RightToLeft.Yes
+        Me.cboAmaliat.Size = New System.Drawing.Size(230, 21)
+        Me.cboAmaliat.TabIndex = 9
+        '
+        'lblAmount
+        '
+        Me.lblAmount.BackColor = System.Drawing.Color.Transparent
+        Me.lblAmount.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(178, Byte))
+        Me.lblAmount.Location = New System.Drawing.Point(247, 147)
+        Me.lblAmount.Name = "lblAmount"
+        Me.lblAmount.RightToLeft = System.Windows.Forms.RightToLeft.Yes
+        Me.lblAmount.Size = New System.Drawing.Size(95, 21)
+        Me.lblAmount.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.lblAmount.TabIndex = 10
+        Me.lblAmount.Text = "مبلغ:"
+        '
+        'txtAmount
+        '
+        Me.txtAmount.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(178, Byte))
+        Me.txtAmount.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        Me.txtAmount.Location = New System.Drawing.Point(12, 147)
+        Me.txtAmount.Name = "txtAmount"
+        Me.txtAmount.RightToLeft = System.Windows.Forms.RightToLeft.Yes
+        Me.txtAmount.Size = New System.Drawing.Size(230, 21)
+        Me.txtAmount.TabIndex = 11
+        '
+        'lblDescription
+        '
+        Me.lblDescription.BackColor = System.Drawing.Color.Transparent
+        Me.lblDescription.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(178, Byte))
+        Me.lblDescription.Location = New System.Drawing.Point(247, 174)
+        Me.lblDescription.Name = "lblDescription"
+        Me.lblDescription.RightToLeft = System.Windows.Forms.RightToLeft.Yes
+        Me.lblDescription.Size = New System.Drawing.Size(95, 21)
+        Me.lblDescription.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.lblDescription.TabIndex = 12
+        Me.lblDescription.Text = "توضیحات:"
+        '
+        'txtDescription
+        '
+        Me.txtDescription.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(178, Byte))
+        Me.txtDescription.MaxLength = 250
+        Me.txtDescription.Location = New System.Drawing.Point(12, 174)
+        Me.txtDescription.Name = "txtDescription"
+        Me.txtDescription.RightToLeft = System.Windows.Forms.RightToLeft.Yes
+        Me.txtDescription.Size = New System.Drawing.Size(230, 21)
+        Me.txtDescription.TabIndex = 13
+        '
+        'btnOK
+        '
+        Me.btnOK.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(178, Byte))
+        Me.btnOK.Location = New System.Drawing.Point(93, 205)
+        Me.btnOK.Name = "btnOK"
+        Me.btnOK.RightToLeft = System.Windows.Forms.RightToLeft.Yes
+        Me.btnOK.Size = New System.Drawing.Size(75, 23)
+        Me.btnOK.TabIndex = 14
+        Me.btnOK.Text = "تایید"
+        Me.btnOK.UseVisualStyleBackColor = True
+        '
+        'btnClose
+        '
+        Me.btnClose.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(178, Byte))
+        Me.btnClose.DialogResult = System.Windows.Forms.DialogResult.Cancel
+        Me.btnClose.Location = New System.Drawing.Point(12, 205)
+        Me.btnClose.Name = "btnClose"
+        Me.btnClose.RightToLeft = System.Windows.Forms.RightToLeft.Yes
+        Me.btnClose.Size = New System.Drawing.Size(75, 23)
+        Me.btnClose.TabIndex = 15
+        Me.btnClose.Text = "انصراف"
+        Me.btnClose.UseVisualStyleBackColor = True
+        '
+        'txtID
+        '
+        Me.txtID.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(178, Byte))
+        Me.txtID.Visible = False
+        Me.txtID.Location = New System.Drawing.Point(302, 205)
+        Me.txtID.Name = "txtID"
+        Me.txtID.RightToLeft = System.Windows.Forms.RightToLeft.Yes
+        Me.txtID.Size = New System.Drawing.Size(40, 21)
+        Me.txtID.TabIndex = 16
+        '
+        'frmEqInsert
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.CancelButton = Me.btnClose
+        Me.ClientSize = New System.Drawing.Size(354, 237)
+        Me.Controls.Add(Me.txtID)
+        Me.Controls.Add(Me.btnClose)
+        Me.Controls.Add(Me.btnOK)
+        Me.Controls.Add(Me.txtDescription)
+        Me.Controls.Add(Me.lblDescription)
+        Me.Controls.Add(Me.txtAmount)
+        Me.Controls.Add(Me.lblAmount)
+        Me.Controls.Add(Me.cboAmaliat)
+        Me.Controls.Add(Me.lblAmaliat)
+        Me.Controls.Add(Me.txtBedBes)
+        Me.Controls.Add(Me.lblBedBes)
+        Me.Controls.Add(Me.cboPName)
+        Me.Controls.Add(Me.lblPName)
+        Me.Controls.Add(Me.mskIDate)
+        Me.Controls.Add(Me.lblIDate)
+        Me.Controls.Add(Me.txtSanadID)
+        Me.Controls.Add(Me.lblSanadID)
+        Me.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(178, Byte))
+        Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.Fixed3D
+        Me.KeyPreview = True
+        Me.MaximizeBox = False
+        Me.MinimizeBox = False
+        Me.Name = "frmEqInsert"
+        Me.RightToLeft = System.Windows.Forms.RightToLeft.Yes
+        Me.ShowInTaskbar = False
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
+        Me.Text = "دریافت و پرداخت"
+        Me.ResumeLayout(False)
+        Me.PerformLayout()
+
+    End Sub
+    Friend WithEvents lblSanadID As System.Windows.Forms.Label
+    Friend WithEvents txtSanadID As System.Windows.Forms.TextBox
+    Friend WithEvents lblIDate As System.Windows.Forms.Label
+    Friend WithEvents mskIDate As ZalleNix.Utility.Controls.DatePicker
+    Friend WithEvents lblPName As System.Windows.Forms.Label
+    Friend WithEvents cboPName As System.Windows.Forms.ComboBox
+    Friend WithEvents lblBedBes As System.Windows.Forms.Label
+    Friend WithEvents txtBedBes As System.Windows.Forms.TextBox
+    Friend WithEvents lblAmaliat As System.Windows.Forms.Label
+    Friend WithEvents cboAmaliat As System.Windows.Forms.ComboBox
+    Friend WithEvents lblAmount As System.Windows.Forms.Label
+    Friend WithEvents txtAmount As System.Windows.Forms.TextBox
+    Friend WithEvents lblDescription As System.Windows.Forms.Label
+    Friend WithEvents txtDescription As System.Windows.Forms.TextBox
+    Friend WithEvents btnOK As System.Windows.Forms.Button
+    Friend WithEvents btnClose As System.Windows.Forms.Button
+    Friend WithEvents txtID As System.Windows.Forms.TextBox
+End Class
