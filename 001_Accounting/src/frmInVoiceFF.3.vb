@@ -9,7 +9,6 @@ Imports ZalleNix.Utility
 Imports ExtensionMethods
 Imports BPA.Tools
 Imports BPA.Tools.Schema
-Imports Interop.TINYLib
 Imports pec.pcpos
 
 Partial Public Class frmInVoiceFF

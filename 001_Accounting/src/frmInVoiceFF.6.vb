@@ -38,6 +38,24 @@ Partial Public Class frmInVoiceFF
         Next
     End Sub
 
+    ''' <summary>
+    ''' The card terminal's answer to RequestPayment, a JSON object of strings. ReturnCode "100"
+    ''' means paid: btnPayment_Click then saves the invoice with the terminal's serial. Any other
+    ''' answer leaves the invoice unsaved and unsettled.
+    ''' </summary>
+    Private Sub ResponseReady(ByVal response As String)
+        txt_raw_resp.Text = response
+        ParseJson(Newtonsoft.Json.JsonConvert.DeserializeObject(Of Dictionary(Of String, String))(response))
+        If errorPos = "100" Then
+            ' The serial is used once, whether or not the save then goes through.
+            PosSerialNo = resultPos & ""
+            btnPayment_Click(btnBHIn, EventArgs.Empty)
+            PosSerialNo = Nothing
+        Else
+            MsgBox("پرداخت با کارتخوان انجام نشد" & vbCrLf & ReasonCode, MsgBoxStyle.Critical + MsgBoxStyle.MsgBoxRight, "حسابداری فارس")
+        End If
+    End Sub
+
 
 #Region "SMS"
     Private Sub SendSms(ByVal pName As String, ByVal PID As Integer, ByVal dateS As String, ByVal invoiceId As String, ByVal amount As String)

@@ -17,6 +17,104 @@ Partial Public Class frmInVoiceFF
 #Region "01 Events"
 
 #Region "04 GName Control Events"
+    ''' <summary>
+    ''' Inserts one invoice line at RowIndex. The values follow the grid's column order, the same
+    ''' grid as frmInVoiceFF2's, and the first cell is the 1-based row number RowIndex + 1.
+    ''' </summary>
+    Friend Sub dgvRowAdd(RowIndex As Integer, GCode As ULong, SpecialCode As String, GName As String, GID As ULong, GGName As String, Ratio As Single, BaseQuantity As Single, Oft As Single, RUnit As String, WUnit As String, BaseFi As Double, DiscountedFi As Double, Fi As Double, Discount As Double, DiscountText As String, Tax As Double, FeeLevel As String, SName As String, SID As ULong, PtName As String, PtID As ULong, Prop1 As String, Prop2 As String, Prop3 As String, Prop4 As String, Prop5 As String, Prop6 As String, MtPercent As Double, Description As String, Amount As Double, IVHID As ULong, FiMain As Double, Currency As Double, Currency_id As Integer, Optional RState As String = "")
+        If Ratio = 0 Then Ratio = 1
+        ' Oft comes off the size of the quantity and the sign is put back: -10 with Oft 2 gives -8.
+        Dim mBQ As Single = (Math.Abs(BaseQuantity) - Oft) * (BaseQuantity / Math.Abs(BaseQuantity))
+        dgv.Rows.Insert(RowIndex,
+                        (RowIndex + 1), GCode, SpecialCode, GName, GID, GGName, Ratio, BaseQuantity, WTedadCalc(Math.Abs(BaseQuantity), Ratio, RUnit, WUnit), Oft, WTedadCalc(Math.Abs(Oft), Ratio, RUnit, WUnit),
+                        mBQ, Math.Abs(mBQ), WTedadCalc(Math.Abs(mBQ), Ratio, RUnit, WUnit), RUnit, WUnit, BaseFi, DiscountedFi, Fi, WFiCalc(Math.Abs(BaseQuantity), Ratio, RUnit, WUnit, BaseFi),
+                        Discount, DiscountText, WFiCalc(Math.Abs(BaseQuantity), Ratio, RUnit, WUnit, DiscountedFi), Math.Round(DiscountedFi * CDec(Math.Abs(mBQ))), Tax,
+                        WFiCalc(Math.Abs(BaseQuantity), Ratio, RUnit, WUnit, Fi), FeeLevel, SName, SID, PtName, PtID,
+                        Prop1, Prop2, Prop3, Prop4, Prop5, Prop6, MtPercent, Description, Amount, IVHID, RState, FiMain, Currency, Currency_id)
+    End Sub
+
+    Private Sub cboGName_KeyUp(sender As Object, e As KeyEventArgs) Handles cboGName.KeyUp
+        ' The typed text is kept so DropDownClosed can put it back when nothing was chosen.
+        GNameTxt = cboGName.Text.Trim
+    End Sub
+
+    Private Sub cboGName_DropDownClosed(sender As Object, e As EventArgs) Handles cboGName.DropDownClosed
+        ' Numeric text stays as typed: Enter resolves it as a code or barcode.
+        If IsNumeric(GNameTxt) Then Exit Sub
+        If cboGName.SelectedItem Is Nothing Then
+            cboGName.SelectedIndex = -1
+            cboGName.Text = GNameTxt
+            mskExpireDate.SelectedDate = ""
+        Else
+            mskExpireDate.DateTime = Date.Today
+        End If
+    End Sub
+
+    Private Sub cboGName_Enter(sender As Object, e As EventArgs) Handles cboGName.Enter
+        If Not String.IsNullOrWhiteSpace(cboGName.Tag) Then cboGName.SelectedIndex = -1 : cboGName.Text = String.Empty Else Sel(sender)
+    End Sub
+
+    Private Sub cboGName_PreviewKeyDown(sender As Object, e As PreviewKeyDownEventArgs) Handles cboGName.PreviewKeyDown
+        If Not Char.IsControl(Chr(e.KeyValue)) Then sender.DroppedDown = True
+    End Sub
+
+    Private Sub cboGName_KeyDown(sender As Object, e As KeyEventArgs) Handles cboGName.KeyDown
+        ' Left opens the goods search filled with the text; Enter resolves the text as a code, a
+        ' special code, then a barcode.
+        If e.KeyCode = Keys.Left Then
+            Using t As New frmGood(True)
+                t.cboGName.Text = cboGName.Text
+                t.btnOK_Click(Nothing, Nothing)
+                If t.ShowDialog() <> DialogResult.Cancel Then cboGName.SelectedValue = t.dgv.SelectedRows(0).Cells("Code").Value
+            End Using
+            cboGName.SelectAll()
+        End If
+        If e.KeyCode <> Keys.Enter Then Exit Sub
+        If Not String.IsNullOrWhiteSpace(cboGName.Text) Then
+            lblTedad.Tag = Nothing
+            cboGName.Text = cboGName.Text.Trim
+            Dim j As String = cboGName.Text
+            ' SelectedValue only matches items of the bound source, so a filtered list is first
+            ' rebound to the whole GName table.
+            If cboGName.SelectedValue Is Nothing AndAlso IsNumeric(j) Then
+                If cboGName.DataSource IsNot ds.Tables("GName") Then RefreshDataSource(cboGName, ds.Tables("GName"), "GName", "Code", True)
+                cboGName.SelectedValue = j
+            End If
+            If cboGName.SelectedValue Is Nothing Then
+                Dim rows = ds.Tables("GName").Select(String.Format("SpecialCode = '{0}'", j.Replace("'", "''")))
+                If rows.Length > 0 Then
+                    If cboGName.DataSource IsNot ds.Tables("GName") Then RefreshDataSource(cboGName, ds.Tables("GName"), "GName", "Code", True)
+                    cboGName.SelectedValue = rows(0)("Code")
+                End If
+            End If
+            ' Character 13 of strV turns barcodes on. Codes starting 20 or 21 carry the good in
+            ' characters 3 to 7 and the quantity in thousandths in 8 to 12; 22 carries a whole
+            ' quantity.
+            If cboGName.SelectedValue Is Nothing AndAlso strV.PadRight(20, "0").Substring(13, 1) Then
+                If j.StartsWith("20") OrElse j.StartsWith("21") Then
+                    lblTedad.Tag = Val(j.PadRight(12, "0").Substring(7, 5)) / 1000 : j = j.Substring(2, 5)
+                ElseIf j.StartsWith("22") Then
+                    lblTedad.Tag = Val(j.PadRight(12, "0").Substring(7, 5)) : j = j.Substring(2, 5)
+                End If
+                Using cmd As New SqlCommand("select GID from BarCode where BarCode=@BarCode", cnnAccounting)
+                    cmd.Parameters.AddWithValue("@BarCode", j)
+                    Dim myGID = cmd.ExecuteScalar
+                    If Not IsNothing(myGID) AndAlso Not IsDBNull(myGID) Then
+                        Dim rows = ds.Tables("GName").Select(String.Format("ID = {0}", myGID))
+                        If cboGName.DataSource IsNot ds.Tables("GName") Then RefreshDataSource(cboGName, ds.Tables("GName"), "GName", "Code", True)
+                        If rows.Length > 0 Then cboGName.SelectedValue = rows(0)("Code")
+                    End If
+                End Using
+            End If
+        End If
+        If cboGName.SelectedValue Is Nothing Then
+            MsgBox("هیچ کالایی انتخاب نشده است", MsgBoxStyle.Critical + MsgBoxStyle.MsgBoxRight, "حسابداری فارس")
+            cboGName.Text = String.Empty
+        Else
+            FocusNextControl(sender.Parent, sender, e)
+        End If
+    End Sub
+
     Private Sub cboGName_Leave(sender As Object, e As EventArgs) Handles cboGName.Leave
         cboGName.Text = cboGName.Text.Trim()
         ' Without a value member there is no key to look the product up by.

@@ -244,6 +244,139 @@ Partial Public Class frmInVoiceFF2
 
     End Sub
 
+    ''' <summary>
+    ''' Saves the invoice and settles it: F8 cash into the cash box, F9 credit with a due date, F11
+    ''' the card terminal, F12 the document editor. A pro-forma, a store receipt or a transfer is
+    ''' only saved. The terminal is asked first; ResponseReady comes back here once it has answered
+    ''' paid. Settlement rows are positive for -2 and -22 and negative for -1 and -11.
+    ''' </summary>
+    Private Sub btnPayment_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPayment.Click, btnCash.Click, btnCredit.Click, btnBHIn.Click
+        If Not CYear OrElse Not pnlTop.Enabled Then Exit Sub
+        If dgv.Rows.GetRowCount(DataGridViewElementStates.Visible) < 1 Then
+            MsgBox("هیچ کالایی در فاکتور وارد نشده است", MsgBoxStyle.Critical + MsgBoxStyle.MsgBoxRight, "حسابداری فارس")
+            cboGName.Focus()
+            Exit Sub
+        End If
+        If Not CheckDate(mskIDate) Then Exit Sub
+        Dim Settle As Boolean = chkBnf.Checked AndAlso pnlBottom.Tag = 1
+        Dim PID As Long = 0
+        If cboPName.SelectedValue IsNot Nothing Then PID = ds.Tables("InFactP").Rows.Find(cboPName.SelectedValue)("ID")
+        If Settle AndAlso sender Is btnCredit AndAlso PID = 0 Then
+            MsgBox("هیچ شخصی انتخاب نشده است", MsgBoxStyle.Critical + MsgBoxStyle.MsgBoxRight, "حسابداری فارس")
+            cboPName.Focus()
+            Exit Sub
+        End If
+        If sender Is btnCash AndAlso (Settle OrElse Not chkBnf.Checked AndAlso pnlTop.Tag = -2) AndAlso cboCName.SelectedValue Is Nothing Then
+            MsgBox(lblCName.Text.Replace(":", "") & " انتخاب نشده است", MsgBoxStyle.Critical + MsgBoxStyle.MsgBoxRight, "حسابداری فارس")
+            cboCName.Focus()
+            Exit Sub
+        End If
+        Dim PayAmount As Double = Val(txtSum.Text.Replace(",", "")) - Val(txtDiscountAmount.Text.Replace(",", ""))
+        Dim PaySign As Integer = -1
+        If pnlTop.Tag = -2 OrElse pnlTop.Tag = -22 Then PaySign = 1
+        Dim RDate As String = mskIDate.SelectedDate
+        If Settle AndAlso sender Is btnCredit AndAlso frmRDate.MeIni(RDate, 0, pnlTop.Tag) <> DialogResult.OK Then Exit Sub
+        If Settle AndAlso sender Is btnBHIn AndAlso PosSerialNo Is Nothing Then
+            ' The amount goes into the first bank that has a card terminal.
+            Using cmd As New SqlCommand("select top 1 ID from Bank where PosIP<>'' order by ID", cnnAccounting)
+                Bid = cmd.ExecuteScalar & ""
+            End Using
+            If Bid = "" Then
+                MsgBox("هیچ بانکی با کارتخوان تعریف نشده است", MsgBoxStyle.Critical + MsgBoxStyle.MsgBoxRight, "حسابداری فارس")
+                Exit Sub
+            End If
+            pcposP.RequestPayment(CLng(PayAmount))
+            Exit Sub
+        End If
+        txtSerialNo.Text = PosSerialNo : PosSerialNo = Nothing
+        ' A person from the list is kept by ID, a typed name as the invoice's own PName.
+        lblPName.Tag = String.Empty : If PID = 0 Then lblPName.Tag = cboPName.Text.Trim
+        Dim SanadID As Long = Val(txtSanadID.Text)
+        If Me.Tag = "Update" Then
+            If stpD(Enums.TriAction.Update, mskIDate.SelectedDate, PID, cboPName.Text.Trim, txtDescription.Text.Trim, 0, -1, SanadID, False) < 1 Then Exit Sub
+            ' The document's invoices and lines are written again from the grid.
+            For Each q In {"delete from SHistory where IVHID in (select ID from IVHistory where IVID in (select ID from InVoice where SanadID=@SanadID))",
+                           "delete from IVHistory where IVID in (select ID from InVoice where SanadID=@SanadID)", "delete from InVoice where SanadID=@SanadID"}
+                Using cmd As New SqlCommand(q, cnnAccounting)
+                    cmd.Parameters.AddWithValue("@SanadID", SanadID)
+                    cmd.ExecuteNonQuery()
+                End Using
+            Next
+        Else
+            ' A document left by a save that stopped half way is removed first.
+            If SanadID > 0 Then stpD(Enums.TriAction.Delete, " ", -1, " ", " ", 0, -1, SanadID, False)
+            SanadID = stpD(Enums.TriAction.Insert, mskIDate.SelectedDate, PID, cboPName.Text.Trim, txtDescription.Text.Trim, pnlTop.Tag)
+            txtSanadID.Text = SanadID
+            If SanadID < 1 Then Exit Sub
+        End If
+        Dim DriverID As Long = 0
+        If cboDriver.SelectedValue IsNot Nothing Then DriverID = ds.Tables("InFactDrv").Rows.Find(cboDriver.SelectedValue)("ID")
+        ' A transfer (-2 without chkBnf) also brings the lines into the warehouse in cboCName
+        ' through a -1 invoice of the same document.
+        For Each DID As Integer In If(Not chkBnf.Checked AndAlso pnlTop.Tag = -2, {-2, -1}, {CInt(pnlTop.Tag)})
+            Dim n As Integer = 1
+            If DID <> pnlTop.Tag Then n = -1
+            Dim IVID As Long = stpInVoice(Enums.TriAction.Insert, SanadID, PID, lblPName.Tag, Val(txtCode.Text.Replace(",", "")), txtDescription.Text.Trim, "", DID, pnlBottom.Tag = 1, Val(cboMtID.SelectedValue), nudMtPercent.Value,
+                                          DriverID, If(DriverID > 0, "", cboDriver.Text.Trim), chkBnf.Checked, rdbPermanent.Checked, If(chkPrice2.Checked, txtPrice2.Text, ""))
+            If IVID < 1 Then Exit Sub
+            If n = 1 Then txtIVID.Text = IVID
+            For Each r As DataGridViewRow In dgv.Rows
+                If Not r.Visible Then Continue For
+                Dim LineID As Long = stpIVHistory(Enums.TriAction.Insert, r.Cells("FiMain").Value, r.Cells("Currency").Value, r.Cells("Currency_id").Value, r.Cells("Quantity").Value * n, r.Cells("Fi").Value,
+                    r.Cells("Prop1").Value & "", r.Cells("Prop2").Value & "", r.Cells("Prop3").Value & "", r.Cells("Prop4").Value & "", r.Cells("Prop5").Value & "", r.Cells("Prop6").Value & "", r.Cells("Description").Value & "",
+                    r.Cells("GID").Value, If(n = 1, r.Cells("SID").Value, cboCName.SelectedValue), r.Cells("PtID").Value, IVID, r.Cells("BaseFi").Value, (r.Cells("WDiscount").Value & "").Contains("ريال"),
+                    r.Cells("DiscountedFi").Value, r.Cells("MtPercent").Value, CDbl(r.Cells("BaseQuantity").Value) * n, CDbl(r.Cells("Oft").Value))
+                If LineID < 1 OrElse stpSHistory(cnnAccounting, Enums.TriAction.Insert, SanadID, LineID) < 1 Then Exit Sub
+            Next
+        Next
+        If Settle AndAlso Me.Tag <> "Update" Then
+            ' AddDiscount reads both totals with the sign of the lines.
+            If Val(txtDiscountAmount.Text.Replace(",", "")) <> 0 AndAlso Val(txtSum.Text.Replace(",", "")) <> 0 Then
+                txtSum.Tag = Val(txtSum.Text.Replace(",", "")) * -PaySign
+                txtDiscountAmount.Tag = Val(txtDiscountAmount.Text.Replace(",", "")) * -PaySign
+                If AddDiscount() Is Nothing Then Exit Sub
+            End If
+            PayAmount *= PaySign
+            Dim RowID As Long = 1
+            If sender Is btnCash Then
+                Using cmd As New SqlCommand("Insert into CHistory(SanadID,CID,PID,PName,Amount,SerialNo,Description) values(@SanadID,@CID,@PID,@PName,@Amount,'',@Description)", cnnAccounting)
+                    cmd.Parameters.AddWithValue("@SanadID", SanadID) : cmd.Parameters.AddWithValue("@CID", cboCName.SelectedValue) : cmd.Parameters.AddWithValue("@PID", PID)
+                    cmd.Parameters.AddWithValue("@PName", lblPName.Tag) : cmd.Parameters.AddWithValue("@Amount", PayAmount) : cmd.Parameters.AddWithValue("@Description", txtDescription.Text.Trim)
+                    cmd.ExecuteNonQuery()
+                    cmd.Parameters.Clear() : cmd.CommandText = "select max(ID) from CHistory"
+                    RowID = stpSHistory(cnnAccounting, Enums.TriAction.Insert, SanadID, CHID:=cmd.ExecuteScalar)
+                End Using
+                SetRegistryValue(pnlTop.Tag.ToString, "SelectedValue", cboCName.SelectedValue, Microsoft.Win32.RegistryValueKind.String)
+            ElseIf sender Is btnCredit Then
+                RowID = stpCredit(Enums.TriAction.Insert, SanadID, PID, PayAmount, RDate, txtDescription.Text.Trim, True)
+                If RowID > 0 Then RowID = stpSHistory(cnnAccounting, Enums.TriAction.Insert, SanadID, CrID:=RowID)
+            ElseIf sender Is btnBHIn Then
+                RowID = stpBHistory(Enums.TriAction.Insert, SanadID, PID, lblPName.Tag, txtSerialNo.Text, PayAmount, mskIDate.SelectedDate, Description:=txtDescription.Text.Trim, BID:=CLng(Bid))
+                If RowID > 0 Then RowID = stpSHistory(cnnAccounting, Enums.TriAction.Insert, SanadID, BHID:=RowID)
+            End If
+            If RowID < 1 Then Exit Sub
+        End If
+        If Settle AndAlso sender Is btnPayment Then frmDocInsert.MeIni(Me, SanadID, mskIDate.SelectedDate, CULng(Val(cboPName.SelectedValue)), cboPName.Text.Trim, txtDescription.Text.Trim, IIf(Me.Tag = "Update", "Update", "Insert"), pnlTop.Tag, IIf(Me.Tag = "Update", 0, PayAmount), Val(txtWTax.Text.Replace(",", "")))
+        ' SMS to the person (SendSms checks licence position 14), then the print and the reset.
+        If PID > 0 Then SendSms(cboPName.Text.Trim, PID, mskIDate.SelectedDate, txtCode.Text, txtPureSum.Text)
+        Dim pr As DataRow = Nothing
+        If PID > 0 Then pr = ds.Tables("InFactP").Rows.Find(cboPName.SelectedValue)
+        Dim f = Function(c As String) If(pr Is Nothing, "", pr(c).ToString)
+        PID2 = PID : cboPNameValue = If(PID > 0, CObj(PID), Nothing) : cboPNameText = cboPName.Text
+        Caption = f("Caption") : HTel = f("HTel") : STel = f("STel") : MTel = f("MTel") : SAddress = f("SAddress") : NickName = f("NickName") : CompanyName = f("CompanyName")
+        BusinessTitle = f("BusinessTitle") : EconomicCode = f("EconomicCode") : PostalCode = f("PostalCode") : NationalCode = f("NationalCode") : AccountNo = f("AccountNo") : ShabaNo = f("ShabaNo") : ATMCardNo = f("ATMCardNo")
+        ' The print reads the person's latest left (row 0) and right (row 1) measurements.
+        dtOpticalProps = New DataTable
+        For Each c In {"IDate", "SPH", "CYL", "AXIS", "ADD", "Height", "DistanceIPD", "NearIPD", "PRISM", "PrismBase", "FullColor", "Gradual", "ColorPercentage", "IsLeft"} : dtOpticalProps.Columns.Add(c) : Next
+        dtOpticalProps.Rows.Add() : dtOpticalProps.Rows.Add()
+        If PID > 0 AndAlso chkPrint.Checked Then
+            For Each r As DataRow In DAOpticalProps.FetchData("0000/00/00", mskIDate.SelectedDate, PID).Rows
+                For Each c As DataColumn In dtOpticalProps.Columns : dtOpticalProps.Rows(If(r("IsLeft").ToString = "L", 0, 1))(c.ColumnName) = r(c.ColumnName) : Next
+            Next
+        End If
+        PrintingIt()
+    End Sub
+
 #End Region
 
     Private Sub cboFee_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles cboFee.KeyPress
