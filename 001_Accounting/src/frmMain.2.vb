@@ -575,6 +575,30 @@ Partial Public Class frmMain
     Private Sub mnuInOut_Click(ByVal sender As Object, ByVal e As EventArgs) Handles rmnuInOut.Click, mnuInOut.Click
         OpenIVHistory(-12, True, True)
     End Sub
+    ''' <summary>
+    ''' Pro-formas are stored with Main=0, which frmIVHistory leaves out; frmInVoices lists them, one
+    ''' window per kind in clcInVoices under "-1P" / "-2P", with the same right as the invoice lists.
+    ''' </summary>
+    Private Sub mnuInFactsP_Click(ByVal sender As Object, ByVal e As EventArgs) Handles rmnuInFactsP.Click, mnuInFactsP.Click
+        If clcInVoices.Contains("-1P") Then
+            clcInVoices.Item("-1P").BringToFront()
+            Exit Sub
+        End If
+        If Not RCheck(CLng(lblUName.Tag), 200001, True) Then Exit Sub
+        Dim f As New frmInVoices
+        f.Tag = "-1P"
+        If f.MeIni(-1, False) Then clcInVoices.Add(f, "-1P")
+    End Sub
+    Private Sub mnuOutFactsP_Click(ByVal sender As Object, ByVal e As EventArgs) Handles rmnuOutFactsP.Click, mnuOutFactsP.Click
+        If clcInVoices.Contains("-2P") Then
+            clcInVoices.Item("-2P").BringToFront()
+            Exit Sub
+        End If
+        If Not RCheck(CLng(lblUName.Tag), 200002, True) Then Exit Sub
+        Dim f As New frmInVoices
+        f.Tag = "-2P"
+        If f.MeIni(-2, False) Then clcInVoices.Add(f, "-2P")
+    End Sub
 
     ''' <summary>
     ''' Sales summaries: one frmIVH under key "-2", as mnuBought keeps purchases under "-1".
@@ -918,6 +942,9 @@ Partial Public Class frmMain
         clcIVHistory = New Collection
         ID = New Long() {}
         lblNow.Text = PersianDate.NowDate
+        ' The document kinds that the lists and histories name by DID, found by their key.
+        LoadData("select DID,Babat from Babat", "Babat", dsAccounting, cnnAccounting)
+        dsAccounting.Tables("Babat").PrimaryKey = {dsAccounting.Tables("Babat").Columns("DID")}
         tmr.Start()
     End Sub
 
