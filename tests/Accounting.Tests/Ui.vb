@@ -1,0 +1,101 @@
+Imports System.Threading
+
+''' <summary>
+''' Runs test code on one STA thread that keeps a message loop, as the program's own UI thread
+''' does, and answers the program's dialogs and message boxes from a timer that ticks inside
+''' their modal loops.
+''' </summary>
+Public Module Ui
+    Private marshal As Control
+    Private ReadOnly ready As New ManualResetEvent(False)
+    Private ReadOnly waiters As New List(Of Func(Of Action))
+    Private tmr As Windows.Forms.Timer
+    Private ReadOnly answered As New HashSet(Of Form)
+
+    ''' <summary>The texts of the message boxes the program showed, in order.</summary>
+    Public ReadOnly Messages As New List(Of String)
+    ''' <summary>Answers for the next message boxes; with none queued, OK or Yes is pressed.</summary>
+    Public ReadOnly Answers As New Queue(Of DialogResult)
+
+    Private Sub EnsureThread()
+        If marshal IsNot Nothing Then Return
+        Dim t As New Thread(Sub()
+                                marshal = New Control()
+                                Dim h = marshal.Handle
+                                tmr = New Windows.Forms.Timer With {.Interval = 100}
+                                AddHandler tmr.Tick, AddressOf Tick
+                                tmr.Start()
+                                ready.Set()
+                                Application.Run()
+                            End Sub)
+        t.SetApartmentState(ApartmentState.STA)
+        t.IsBackground = True
+        t.Start()
+        ready.WaitOne()
+    End Sub
+
+    Private Sub Tick(sender As Object, e As EventArgs)
+        For Each w In waiters.ToArray()
+            Dim a = w()
+            If a IsNot Nothing Then
+                waiters.Remove(w)
+                ' Run after this tick returns, so that a dialog the action opens still gets ticks.
+                marshal.BeginInvoke(a)
+            End If
+        Next
+        For Each f In Application.OpenForms.Cast(Of Form)().ToArray()
+            If f.Visible AndAlso f.GetType().Name = "MessageBoxForm" AndAlso answered.Add(f) Then
+                Dim fld = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+                Messages.Add(If(fld Is Nothing, f.Text, CStr(fld.GetValue(f))))
+                Dim want = If(Answers.Count > 0, Answers.Dequeue(), DialogResult.None)
+                Dim buttons = f.Controls.OfType(Of Button)().ToList()
+                Dim b = buttons.FirstOrDefault(Function(x) If(want = DialogResult.None, x.DialogResult = DialogResult.OK OrElse x.DialogResult = DialogResult.Yes, x.DialogResult = want))
+                If b Is Nothing Then b = buttons.FirstOrDefault()
+                If b IsNot Nothing Then marshal.BeginInvoke(New Action(AddressOf b.PerformClick)) Else marshal.BeginInvoke(New Action(AddressOf f.Close))
+            End If
+        Next
+    End Sub
+
+    ''' <summary>Runs the action on the UI thread and rethrows what it throws.</summary>
+    Public Sub Run(action As Action)
+        EnsureThread()
+        Dim err As Exception = Nothing
+        marshal.Invoke(Sub()
+                           Try
+                               action()
+                           Catch ex As Exception
+                               err = ex
+                           End Try
+                       End Sub)
+        If err IsNot Nothing Then Throw New Exception("UI: " & err.ToString, err)
+    End Sub
+
+    Public Function Run(Of T)(f As Func(Of T)) As T
+        Dim r As T
+        Run(Sub() r = f())
+        Return r
+    End Function
+
+    ''' <summary>
+    ''' Once a visible form of type TForm shows (a modal dialog included), runs the action on it
+    ''' on the UI thread; each call answers one showing.
+    ''' </summary>
+    Public Sub OnShown(Of TForm As Form)(action As Action(Of TForm))
+        EnsureThread()
+        marshal.Invoke(Sub() waiters.Add(Function() As Action
+                                             Dim f = Application.OpenForms.OfType(Of TForm)().FirstOrDefault(Function(x) x.Visible)
+                                             If f Is Nothing Then Return Nothing
+                                             Return Sub() action(f)
+                                         End Function))
+    End Sub
+
+    ''' <summary>Forgets the message boxes seen and the answers and waiters not used.</summary>
+    Public Sub Reset()
+        EnsureThread()
+        marshal.Invoke(Sub()
+                           waiters.Clear()
+                           Messages.Clear()
+                           Answers.Clear()
+                       End Sub)
+    End Sub
+End Module
