@@ -969,12 +969,12 @@ Module IxneVio
             'CreateSubKey checks for the key.
             'If it doesn't exist, it's created.
             My.Computer.Registry.LocalMachine. _
-                CreateSubKey("SOFTWARE\Daltanor\" & Application.StartupPath & "\" & KeyName)
+                CreateSubKey("SOFTWARE\Daltanor\" & Application.StartupPath.Replace("/", "\") & "\" & KeyName)
 
             'Set value in the registry
             My.Computer.Registry.SetValue( _
-                "HKEY_LOCAL_MACHINE\SOFTWARE\Daltanor\" & Application.StartupPath & "\" & KeyName, _
-                ValueName, Value, ValueKind)
+                "HKEY_LOCAL_MACHINE\SOFTWARE\Daltanor\" & Application.StartupPath.Replace("/", "\") & "\" & KeyName, _
+                ValueName, If(ValueKind = Microsoft.Win32.RegistryValueKind.String, CStr(Value), Value), ValueKind)
 
             My.Computer.Registry.LocalMachine.Close()
         Catch ex As Exception
@@ -997,11 +997,11 @@ Module IxneVio
 
             'Get value from registry
             retVal = My.Computer.Registry.GetValue( _
-                "HKEY_LOCAL_MACHINE\SOFTWARE\Daltanor\" & Application.StartupPath & "\" & KeyName, _
+                "HKEY_LOCAL_MACHINE\SOFTWARE\Daltanor\" & Application.StartupPath.Replace("/", "\") & "\" & KeyName, _
                 ValueName, DefaultValue)
             If retVal Is Nothing Then
                 retVal = My.Computer.Registry.GetValue( _
-                "HKEY_LOCAL_MACHINE\SOFTWARE\Wow6432Node\Daltanor\" & Application.StartupPath & "\" & KeyName, _
+                "HKEY_LOCAL_MACHINE\SOFTWARE\Wow6432Node\Daltanor\" & Application.StartupPath.Replace("/", "\") & "\" & KeyName, _
                 ValueName, DefaultValue)
             End If
             My.Computer.Registry.LocalMachine.Close()

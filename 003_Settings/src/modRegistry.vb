@@ -6,8 +6,8 @@ Module modRegistry
     Friend Sub SetRegistryValue(ByVal KeyName As String, ByVal ValueName As String, ByVal Value As Object, Optional ByVal ValueKind As Microsoft.Win32.RegistryValueKind = Microsoft.Win32.RegistryValueKind.String)
         Try
             ' Each backslash in the startup path becomes a nested subkey.
-            My.Computer.Registry.LocalMachine.CreateSubKey("SOFTWARE\Daltanor\" & Application.StartupPath & "\" & KeyName)
-            My.Computer.Registry.SetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Daltanor\" & Application.StartupPath & "\" & KeyName, ValueName, Value, ValueKind)
+            My.Computer.Registry.LocalMachine.CreateSubKey("SOFTWARE\Daltanor\" & Application.StartupPath.Replace("/", "\") & "\" & KeyName)
+            My.Computer.Registry.SetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Daltanor\" & Application.StartupPath.Replace("/", "\") & "\" & KeyName, ValueName, Value, ValueKind)
             My.Computer.Registry.LocalMachine.Close()
 
         Catch ex As Exception
@@ -22,12 +22,12 @@ Module modRegistry
             ' If a read throws, the caller gets this empty string, not DefaultValue.
             Valfrom100ReValue = ""
 
-            Valfrom100ReValue = My.Computer.Registry.GetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Daltanor\" & Application.StartupPath & "\" & KeyName, ValueName, DefaultValue)
+            Valfrom100ReValue = My.Computer.Registry.GetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Daltanor\" & Application.StartupPath.Replace("/", "\") & "\" & KeyName, ValueName, DefaultValue)
             If Valfrom100ReValue Is Nothing Then
                 ' GetValue returns Nothing only when the key is missing, and DefaultValue when the
                 ' key exists but the value does not, so the 32-bit view is tried only if the key
                 ' itself is missing.
-                Valfrom100ReValue = My.Computer.Registry.GetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Wow6432Node\Daltanor\" & Application.StartupPath & "\" & KeyName, ValueName, DefaultValue)
+                Valfrom100ReValue = My.Computer.Registry.GetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Wow6432Node\Daltanor\" & Application.StartupPath.Replace("/", "\") & "\" & KeyName, ValueName, DefaultValue)
             End If
             My.Computer.Registry.LocalMachine.Close()
 
