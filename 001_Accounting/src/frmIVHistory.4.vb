@@ -178,7 +178,7 @@ Partial Public Class frmIVHistory
             Else
                 ' Rows for Tag −12 are added without RCheck and keep their signed quantities.
                 If Tag = -12 Then
-                    dgv.Rows.Add(dgv.RowCount + 1, dr("GCode"), dr("SpecialCode"), dr("IDate"), dr("GName"), dr("BaseQuantity"), dr("Oft"), dr("Tedad"), WeightTotal, dr(""), Math.Round(dr("Fi")), dr("FiNP"), _
+                    dgv.Rows.Add(dgv.RowCount + 1, dr("GCode"), dr("SpecialCode"), dr("IDate"), dr("GName"), dr("BaseQuantity"), dr("Oft"), dr("Tedad"), WeightTotal, Math.Round(dr("Fi")), dr("FiNP"), _
                                  feDiscount, dr("SanadID"), tmpString, dr("IVCode"), dr("PID"), dr("IVPName") & dr("PName"), dr("SID"), dr("SName"), dr("PtID"), dr("PtName"), Val(0), Val(0), dr("Prop1").ToString(), dr("Prop2").ToString(), dr("Prop3").ToString(), _
                                  dr("Prop4").ToString(), dr("Prop5").ToString(), dr("Prop6").ToString(), Math.Round(dr("Tedad") * dr("Fi")), dr("IVHDescription"), dr("HTel"), dr("STel"), dr("MTel"), dr("Fax"), dr("HAddress"), dr("SAddress"), dr("IVID"))
                 Else

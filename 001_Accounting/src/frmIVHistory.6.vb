@@ -65,8 +65,11 @@ Partial Public Class frmIVHistory
         If dgv.SelectedRows.Item(0).Cells("IVID").Value < 1 Then Exit Sub
         ' A form tagged -12 never opens invoices.
         If Me.Tag = -12 Then Exit Sub
-        Dim f As New frmInVoiceFF() : f.Tag = "Update" : f.pnlTop.Tag = Me.Tag.ToString.Replace("P", "") : f.pnlBottom.Tag = 1
-        f.MeIni(dgv.SelectedRows.Item(0).Cells("IVID").Value, 0UL)
+        ' The invoice kind is the row's own (DID and bnf of its line in ds), not the window's Tag:
+        ' the -1/-2/-11/-22 windows each list two kinds.
+        Dim r As DataRow = ds.Tables("IVHistory").Select("IVID=" & dgv.SelectedRows.Item(0).Cells("IVID").Value)(0)
+        Dim f As New frmInVoiceFF() : f.Tag = "Update" : f.pnlTop.Tag = r("DID") : f.pnlBottom.Tag = 1 : f.chkBnf.Checked = r("bnf")
+        f.MeIni(dgv.SelectedRows.Item(0).Cells("IVID").Value, r("SanadID"))
     End Sub
 
     Private Function FillcboGName(Optional FilterColName As String = Nothing) As Boolean

@@ -11,8 +11,7 @@ Partial Public Class frmIVHistory
     Private components As System.ComponentModel.IContainer
 
     ''' <summary>
-    ''' ds starts as Nothing. Reading a member of it before it is assigned throws
-    ''' NullReferenceException.
+    ''' Holds every table the form loads; LoadData fills it and needs it to exist.
     ''' </summary>
-    Private ds As DataSet
+    Private ds As New DataSet
 End Class
