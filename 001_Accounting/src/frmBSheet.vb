@@ -208,7 +208,7 @@ Public Class frmBSheet
                             End If
                         Next
 
-                        If R1("IDate") <= mskDate.Text AndAlso R1("Tedad") > 0 Then
+                        If R1("IDate") <= mskDate.SelectedDate AndAlso R1("Tedad") > 0 Then
                             Jam += R1("Fi") * R1("Tedad")
                         End If
                         temp = R1("GID")

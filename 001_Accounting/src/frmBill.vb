@@ -116,61 +116,61 @@ Public Class frmBill
         End If
 
         If Not LoadData("select GName,Code from Good order by GName", "GName", ds, cnnAccounting, True) Then Exit Sub
-        ' All combos bind to the one DataSet through "Table.Column" members. Every LoadData here
-        ' therefore needs its own table name, or two combos would share a list.
-        cboGName.DataSource = ds
-        cboGName.DisplayMember = "GName.GName"
-        cboGName.ValueMember = "GName.Code"
+        ' Each combo binds to its own table of the one DataSet (Mono's combos cannot follow
+        ' "Table.Column" members). Every LoadData here therefore needs its own table name.
+        cboGName.DataSource = ds.Tables("GName")
+        cboGName.DisplayMember = "GName"
+        cboGName.ValueMember = "Code"
         ' Starts with no good chosen. The SelectedIndexChanged handler returns early while
         ' SelectedValue is Nothing.
         cboGName.SelectedIndex = -1
 
         If Not LoadData("select PName,ID from Persons order by PName", "PName", ds, cnnAccounting, True) Then Exit Sub
-        cboPName.DataSource = ds
-        cboPName.DisplayMember = "PName.PName"
+        cboPName.DataSource = ds.Tables("PName")
+        cboPName.DisplayMember = "PName"
         ' The first person stays selected. Refresh reads cboPName.SelectedValue without a null
         ' check, so a person must be selected before OK.
-        cboPName.ValueMember = "PName.ID"
+        cboPName.ValueMember = "ID"
 
         If Not LoadData("select GGName,ID from GGroups order by GGName", "GGName", ds, cnnAccounting, True) Then Exit Sub
-        cboGGName.DataSource = ds
-        cboGGName.DisplayMember = "GGName.GGName"
-        cboGGName.ValueMember = "GGName.ID"
+        cboGGName.DataSource = ds.Tables("GGName")
+        cboGGName.DisplayMember = "GGName"
+        cboGGName.ValueMember = "ID"
 
         If Not LoadData("select Distinct(Prop1) from IVHistory where Prop1<>''", "Prop1", ds, cnnAccounting, True) Then Exit Sub
-        cboProp1.DataSource = ds
-        cboProp1.DisplayMember = "Prop1.Prop1"
+        cboProp1.DataSource = ds.Tables("Prop1")
+        cboProp1.DisplayMember = "Prop1"
         cboProp1.SelectedIndex = -1
         ' Clears any text left in the editable combo after deselecting.
         cboProp1.Text = ""
 
         If Not LoadData("select Distinct(Prop2) from IVHistory where Prop2<>''", "Prop2", ds, cnnAccounting, True) Then Exit Sub
-        cboProp2.DataSource = ds
-        cboProp2.DisplayMember = "Prop2.Prop2"
+        cboProp2.DataSource = ds.Tables("Prop2")
+        cboProp2.DisplayMember = "Prop2"
         cboProp2.SelectedIndex = -1
         cboProp2.Text = ""
 
         If Not LoadData("select Distinct(Prop3) from IVHistory where Prop3<>''", "Prop3", ds, cnnAccounting, True) Then Exit Sub
-        cboProp3.DataSource = ds
-        cboProp3.DisplayMember = "Prop3.Prop3"
+        cboProp3.DataSource = ds.Tables("Prop3")
+        cboProp3.DisplayMember = "Prop3"
         cboProp3.SelectedIndex = -1
         cboProp3.Text = ""
 
         If Not LoadData("select Distinct(Prop4) from IVHistory where Prop4<>''", "Prop4", ds, cnnAccounting, True) Then Exit Sub
-        cboProp4.DataSource = ds
-        cboProp4.DisplayMember = "Prop4.Prop4"
+        cboProp4.DataSource = ds.Tables("Prop4")
+        cboProp4.DisplayMember = "Prop4"
         cboProp4.SelectedIndex = -1
         cboProp4.Text = ""
 
         If Not LoadData("select Distinct(Prop5) from IVHistory where Prop5<>''", "Prop5", ds, cnnAccounting, True) Then Exit Sub
-        cboProp5.DataSource = ds
-        cboProp5.DisplayMember = "Prop5.Prop5"
+        cboProp5.DataSource = ds.Tables("Prop5")
+        cboProp5.DisplayMember = "Prop5"
         cboProp5.SelectedIndex = -1
         cboProp5.Text = ""
 
         If Not LoadData("select Distinct(Prop6) from IVHistory where Prop6<>''", "Prop6", ds, cnnAccounting, True) Then Exit Sub
-        cboProp6.DataSource = ds
-        cboProp6.DisplayMember = "Prop6.Prop6"
+        cboProp6.DataSource = ds.Tables("Prop6")
+        cboProp6.DisplayMember = "Prop6"
         cboProp6.SelectedIndex = -1
         cboProp6.Text = ""
 

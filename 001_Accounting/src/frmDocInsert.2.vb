@@ -11,10 +11,10 @@ Partial Public Class frmDocInsert
     ''' </summary>
     Friend Function MeIni(ByVal frm As Form, ByVal SanadID As Long, ByVal IDate As String, ByVal PCode As ULong, ByVal PName As String, ByVal Description As String, ByVal Action As String, ByVal Babat As Long, ByVal Mandeh As Double, Optional ByVal _Tax As Double = 0) As DialogResult
 
-        cboBabat.DataSource = dsAccounting
-        cboBabat.DisplayMember = "Babat.Babat"
-        cboBabat.ValueMember = "Babat.DID"
-        cboBabat.SelectedValue = Babat
+        cboBabat.DataSource = dsAccounting.Tables("Babat")
+        cboBabat.DisplayMember = "Babat"
+        cboBabat.ValueMember = "DID"
+        cboBabat.SelectedValue = CInt(Babat)
         txtTax.Text = _Tax
 
         ' Babat -50 hides row selection and relabels the print check. Further down, it also
@@ -158,7 +158,7 @@ Partial Public Class frmDocInsert
                     ' ToCardNo and FollowUpNo travel in the BName and AccountNo slots. Val turns a
                     ' null FollowUpNo into 0, and ToString turns a null ToCardNo into an empty
                     ' string.
-                    dgvRowAdd(dgv.RowCount, R("Amount"), Amaliaat, AmaliaatTarafeHesab, R("PID"), R("PName"), Nothing, Nothing, R("SerialNo"), R("RDate"), R("BID"), R("ID"), Nothing, R("ToCardNo").ToString, Val(R("FollowUpNo").ToString), CInt(R("State")) * -1, Nothing, Nothing, R("OriginalChequeID"), Nothing, Nothing, Nothing, R("Comment"), Nothing, Nothing, Nothing, Nothing, Nothing, R("Description"))
+                    dgvRowAdd(dgv.RowCount, R("Amount"), Amaliaat, AmaliaatTarafeHesab, R("PID"), R("PName"), Nothing, Nothing, R("SerialNo"), R("RDate"), R("BID"), R("ID"), Nothing, R("ToCardNo").ToString, Val(R("FollowUpNo").ToString), Math.Abs(CInt(R("State"))), Nothing, Nothing, R("OriginalChequeID"), Nothing, Nothing, Nothing, R("Comment"), Nothing, Nothing, Nothing, Nothing, Nothing, R("Description"))
                 Next
             End If
 

@@ -17,14 +17,14 @@ Public Class frmDocs
         mskTDate.SelectedDate = frmMain.lblNow.Text
 
         If Not IxneVio.LoadData("select Babat,DID from Babat order by Babat", "Babat", ds, cnnAccounting, True) Then Exit Sub
-        cboDID.DataSource = ds
-        cboDID.DisplayMember = "Babat.Babat"
-        cboDID.ValueMember = "Babat.DID"
+        cboDID.DataSource = ds.Tables("Babat")
+        cboDID.DisplayMember = "Babat"
+        cboDID.ValueMember = "DID"
 
         If Not IxneVio.LoadData("select UName,ID from Users order by UName", "Users", ds, cnnAccounting, True) Then Exit Sub
-        cboUName.DataSource = ds
-        cboUName.DisplayMember = "Users.UName"
-        cboUName.ValueMember = "Users.ID"
+        cboUName.DataSource = ds.Tables("Users")
+        cboUName.DisplayMember = "UName"
+        cboUName.ValueMember = "ID"
 
 
         For Each ctl As Object In gbxFilter.Controls

@@ -19,9 +19,9 @@ Public Class frmDocsM
             Exit Sub
         End If
 
-        cboUName.DataSource = ds
-        cboUName.DisplayMember = "Users.UName"
-        cboUName.ValueMember = "Users.ID"
+        cboUName.DataSource = ds.Tables("Users")
+        cboUName.DisplayMember = "UName"
+        cboUName.ValueMember = "ID"
 
         ' Clear the selection made by data binding so no user is preselected. The late-bound
         ' SelectedIndex call relies on Option Strict being off.

@@ -71,7 +71,9 @@ Partial Public Class frmFirstD
         blnFirst = True
         For Each r As DataRow In ds.Tables("Good").Rows
             ' These six values fill the six fixed columns that come before the storage columns.
-            dgvGood.Rows.Add(dgvGood.RowCount + 1, r("ID"), r("Code"), r("SpecialCode"), r("GName"), r("PtID"))
+            ' Rows go in with Insert at the end rather than Add: Mono raises RowsAdded before Add has set
+            ' the values, and the RowsAdded handlers read them.
+            dgvGood.Rows.Insert(dgvGood.RowCount, dgvGood.RowCount + 1, r("ID"), r("Code"), r("SpecialCode"), r("GName"), r("PtID"))
 
         Next
         Cmd = New SqlCommand("select sum(Amount) from vewFirstG", cnnAccounting)
@@ -88,7 +90,7 @@ Partial Public Class frmFirstD
         If Not LoadData("select * from vewPersons", "Persons", ds, cnnAccounting, True) Then Exit Sub
         blnFirst = True
         For Each r As DataRow In ds.Tables("Persons").Rows
-            dgvPersons.Rows.Add(dgvPersons.RowCount + 1, r("ID"), r("PName"))
+            dgvPersons.Rows.Insert(dgvPersons.RowCount, dgvPersons.RowCount + 1, r("ID"), r("PName"))
         Next
         ' Positive amounts are debit and negative amounts are credit. txtPBes keeps the minus
         ' sign.
@@ -106,7 +108,7 @@ Partial Public Class frmFirstD
         Next
         If Not LoadData("select ID,BName from Bank", "Bank", ds, cnnAccounting, True) Then Exit Sub
         For Each r As DataRow In ds.Tables("Bank").Rows
-            dgvBank.Rows.Add(dgvBank.RowCount + 1, r("ID"), r("BName"))
+            dgvBank.Rows.Insert(dgvBank.RowCount, dgvBank.RowCount + 1, r("ID"), r("BName"))
         Next
 
         For Each col As DataGridViewColumn In dgvCash.Columns
@@ -116,7 +118,7 @@ Partial Public Class frmFirstD
         Next
         If Not LoadData("select ID,CName from Cash", "Cash", ds, cnnAccounting, True) Then Exit Sub
         For Each r As DataRow In ds.Tables("Cash").Rows
-            dgvCash.Rows.Add(dgvCash.RowCount + 1, r("ID"), r("CName"))
+            dgvCash.Rows.Insert(dgvCash.RowCount, dgvCash.RowCount + 1, r("ID"), r("CName"))
         Next
 
         For Each col As DataGridViewColumn In dgvPCheque.Columns
@@ -131,7 +133,7 @@ Partial Public Class frmFirstD
         For Each r As DataRow In ds.Tables("PCheque").Rows
             ' The name is joined from both sources. A row stores a free-text name only when it has
             ' no person ID.
-            dgvPCheque.Rows.Add(dgvPCheque.RowCount + 1, r("SerialNo"), r("Amount") * (-1), r("IDate"), r("RDate"), r("BHPName") & r("PName"), r("PID"), r("BName"), r("BID"), r("Comment"), r("Description"), r("ID"))
+            dgvPCheque.Rows.Insert(dgvPCheque.RowCount, dgvPCheque.RowCount + 1, r("SerialNo"), r("Amount") * (-1), r("IDate"), r("RDate"), r("BHPName") & r("PName"), r("PID"), r("BName"), r("BID"), r("Comment"), r("Description"), r("ID"))
         Next
         ' The total uses the same filter as the grid query but sums the stored negative amounts,
         ' so it stays negative.
@@ -147,7 +149,7 @@ Partial Public Class frmFirstD
         If Not LoadData("SELECT vewRCheque1.*,vewRCheque2.* FROM vewRCheque1 LEFT OUTER JOIN vewRCheque2 ON vewRCheque1.ID = vewRCheque2.RCID where DID=-100", "RCheque", ds, cnnAccounting, True) Then Exit Sub
         blnFirst = True
         For Each r As DataRow In ds.Tables("RCheque").Rows
-            dgvRCheque.Rows.Add(dgvRCheque.RowCount + 1, r("SerialNo"), r("Amount"), r("IDate"), r("RDate"), r("BName"), r("RCPName") & r("PName"), r("PID"), r("AccountNo"), r("AccountOwner"), r("Description"), r("ID"))
+            dgvRCheque.Rows.Insert(dgvRCheque.RowCount, dgvRCheque.RowCount + 1, r("SerialNo"), r("Amount"), r("IDate"), r("RDate"), r("BName"), r("RCPName") & r("PName"), r("PID"), r("AccountNo"), r("AccountOwner"), r("Description"), r("ID"))
         Next
         Cmd = New SqlCommand("SELECT sum(Amount) FROM vewRCheque1 LEFT OUTER JOIN vewRCheque2 ON vewRCheque1.ID = vewRCheque2.RCID where DID=-100", cnnAccounting)
         txtRCheque.Text = Val(Cmd.ExecuteScalar.ToString)
@@ -161,7 +163,7 @@ Partial Public Class frmFirstD
         Next
         If Not LoadData("select ID,FrName,Description from FrType", "FrType", ds, cnnAccounting, True) Then Exit Sub
         For Each r As DataRow In ds.Tables("FrType").Rows
-            dgvFurniture.Rows.Add(dgvFurniture.RowCount + 1, r("ID"), r("FrName"), r("Description"))
+            dgvFurniture.Rows.Insert(dgvFurniture.RowCount, dgvFurniture.RowCount + 1, r("ID"), r("FrName"), r("Description"))
         Next
 
         For Each col As DataGridViewColumn In dgvMoney.Columns
@@ -171,7 +173,7 @@ Partial Public Class frmFirstD
         Next
         If Not LoadData("select * from vewPersons", "Money", ds, cnnAccounting, True) Then Exit Sub
         For Each r As DataRow In ds.Tables("Money").Rows
-            dgvMoney.Rows.Add(dgvMoney.RowCount + 1, r("ID"), r("PName"))
+            dgvMoney.Rows.Insert(dgvMoney.RowCount, dgvMoney.RowCount + 1, r("ID"), r("PName"))
         Next
 
         For Each page As TabPage In tbc.TabPages
@@ -307,6 +309,98 @@ Partial Public Class frmFirstD
             End Try
         End If
 
+    End Sub
+
+    ''' <summary>
+    ''' Saves the opening balances of goods, persons, banks, cash boxes, assets and capital as the
+    ''' opening document's rows (Sanad DID -100), in place of those it held, and keeps its cheques
+    ''' as they now stand, so FormClosing leaves the document alone.
+    ''' </summary>
+    Private Sub btnOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOK.Click
+        If CYear = False Then
+            Close()
+            Exit Sub
+        End If
+        If Val(txtMandeh.Text.Replace(",", "")) <> 0 AndAlso MsgBox("سند تراز نیست" & vbNewLine & vbNewLine & "آيا ادامه مي دهيد؟", MsgBoxStyle.YesNo + MsgBoxStyle.Question + MsgBoxStyle.DefaultButton2 + MsgBoxStyle.MsgBoxRight, "حسابداری فارس") = MsgBoxResult.No Then Exit Sub
+        If Val(txtSanadID.Text) < 1 Then
+            txtSanadID.Text = stpD(Enums.TriAction.Insert, "1380/01/01", -1, "", "سند افتتاحيه", -100, -1, 0, True)
+            If Val(txtSanadID.Text) < 1 Then Exit Sub
+        End If
+        Dim SanadID As Long = Val(txtSanadID.Text), IDate As String, ID As Long, Desc As String = "سند افتتاحيه"
+        Cmd = New SqlCommand("select IDate from Sanad where ID=@ID", cnnAccounting)
+        Cmd.Parameters.AddWithValue("@ID", SanadID)
+        IDate = Convert.ToString(Cmd.ExecuteScalar)
+        ' The cheques (BHistory rows with a serial, RCheque) stay; every other row goes.
+        For Each q As String In {"delete from SHistory where SanadID=@SanadID and (CHID>0 or CrID>0 or FrID>0 or MID>0 or IVHID>0 or BHID in (select ID from BHistory where SanadID=@SanadID and isnull(SerialNo,'')=''))",
+                                 "delete from CHistory where SanadID=@SanadID", "delete from Credit where SanadID=@SanadID", "delete from Furniture where SanadID=@SanadID",
+                                 "delete from Money where SanadID=@SanadID", "delete from BHistory where SanadID=@SanadID and isnull(SerialNo,'')=''",
+                                 "delete from IVHistory where IVID in (select ID from InVoice where SanadID=@SanadID)", "delete from InVoice where SanadID=@SanadID"}
+            Cmd = New SqlCommand(q, cnnAccounting)
+            Cmd.Parameters.AddWithValue("@SanadID", SanadID)
+            Cmd.ExecuteNonQuery()
+        Next
+        ' Goods: one opening invoice, a line per storage quantity at its price.
+        Dim IVID As Long = 0
+        For Each r As DataGridViewRow In dgvGood.Rows
+            For i As Integer = 6 To dgvGood.ColumnCount - 2 Step 2
+                Dim Tedad As Double = Val(Convert.ToString(r.Cells(i + 1).Value).Replace(",", ""))
+                Dim Fi As Double = Val(Convert.ToString(r.Cells(i).Value).Replace(",", ""))
+                If Tedad = 0 Then Continue For
+                If IVID < 1 Then IVID = stpInVoice(Enums.TriAction.Insert, SanadID, 0, "", 0, Desc, "", -100)
+                If IVID < 1 Then Exit Sub
+                ID = stpIVHistory(Enums.TriAction.Insert, Fi, 0, -1, Tedad, Fi, " ", " ", " ", " ", " ", " ", " ", r.Cells("ID").Value, dgvGood.Columns(i + 1).Tag, Val(Convert.ToString(r.Cells("PtID").Value)), IVID, Fi, False, Fi, 0)
+                If ID < 1 OrElse stpSHistory(cnnAccounting, Enums.TriAction.Insert, SanadID, IVHID:=ID) < 1 Then Exit Sub
+            Next
+        Next
+        ' Persons: what a person owes is a positive Credit row, what is owed to them a negative one.
+        For Each r As DataGridViewRow In dgvPersons.Rows
+            Dim Amount As Double = Val(Convert.ToString(r.Cells(3).Value).Replace(",", "")) - Val(Convert.ToString(r.Cells(4).Value).Replace(",", ""))
+            If Amount = 0 Then Continue For
+            ID = stpCredit(Enums.TriAction.Insert, SanadID, r.Cells("PID").Value, Amount, IDate, Desc, False, 0, False)
+            If ID < 1 OrElse stpSHistory(cnnAccounting, Enums.TriAction.Insert, SanadID, CrID:=ID) < 1 Then Exit Sub
+        Next
+        ' Banks: a bank row without a serial (vewFirstB).
+        For Each r As DataGridViewRow In dgvBank.Rows
+            Dim Amount As Double = Val(Convert.ToString(r.Cells(3).Value).Replace(",", ""))
+            If Amount = 0 Then Continue For
+            ID = stpBHistory(Enums.TriAction.Insert, SanadID, 0, "", "", Amount, IDate, TriState.False, 0, 0, "", Desc, r.Cells("BID").Value, "", -1, 0, False, -1)
+            If ID < 1 OrElse stpSHistory(cnnAccounting, Enums.TriAction.Insert, SanadID, BHID:=ID) < 1 Then Exit Sub
+        Next
+        For Each r As DataGridViewRow In dgvCash.Rows
+            Dim Amount As Double = Val(Convert.ToString(r.Cells(3).Value).Replace(",", ""))
+            If Amount = 0 Then Continue For
+            Cmd = New SqlCommand("Insert into CHistory(SanadID,CID,PID,PName,Amount,SerialNo,Description) values(@SanadID,@CID,0,'',@Amount,'',@Description)", cnnAccounting)
+            Cmd.Parameters.AddWithValue("@SanadID", SanadID)
+            Cmd.Parameters.AddWithValue("@CID", r.Cells("CID").Value)
+            Cmd.Parameters.AddWithValue("@Amount", Amount)
+            Cmd.Parameters.AddWithValue("@Description", Desc)
+            Cmd.ExecuteNonQuery()
+            Cmd = New SqlCommand("select max(ID) from CHistory", cnnAccounting)
+            If stpSHistory(cnnAccounting, Enums.TriAction.Insert, SanadID, CHID:=Val(Convert.ToString(Cmd.ExecuteScalar))) < 1 Then Exit Sub
+        Next
+        For Each r As DataGridViewRow In dgvFurniture.Rows
+            Dim Amount As Double = Val(Convert.ToString(r.Cells(4).Value).Replace(",", ""))
+            If Amount = 0 Then Continue For
+            ID = stpFurniture(cnnAccounting, Enums.TriAction.Insert, SanadID, 0, "", Amount, False, Desc, 0, r.Cells("FrID").Value, 0, 0, False)
+            If ID < 1 OrElse stpSHistory(cnnAccounting, Enums.TriAction.Insert, SanadID, FrID:=ID) < 1 Then Exit Sub
+        Next
+        ' Capital is shown with its sign reversed (see dgvMoney_RowsAdded).
+        For Each r As DataGridViewRow In dgvMoney.Rows
+            Dim Amount As Double = Val(Convert.ToString(r.Cells(3).Value).Replace(",", ""))
+            If Amount = 0 Then Continue For
+            ID = stpMoney(Enums.TriAction.Insert, SanadID, r.Cells("MPID").Value, Amount * -1, Desc, 0, False)
+            If ID < 1 OrElse stpSHistory(cnnAccounting, Enums.TriAction.Insert, SanadID, MID:=ID) < 1 Then Exit Sub
+        Next
+        ' The cheques are kept as they stand now.
+        For Each r As DataGridViewRow In dgvPCheque.Rows
+            r.Cells("RState").Value = Nothing
+        Next
+        For Each r As DataGridViewRow In dgvRCheque.Rows
+            r.Cells("RRState").Value = Nothing
+        Next
+        Me.Tag = "Update"
+        InsertToLog("ثبت سند افتتاحیه", 1)
+        DialogResult = DialogResult.OK
     End Sub
 
     ''' <summary>

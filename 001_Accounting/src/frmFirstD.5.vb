@@ -17,7 +17,7 @@ Partial Public Class frmFirstD
 
         Next
     End Sub
-    Private Sub txtFurniture_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtFurniture.TextChanged
+    Private Sub txtFurniture_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtFurniture.TextChanged, txtPBed.TextChanged
         FormatCur(sender, False, True)
 
         txtBed.Clear()
@@ -29,6 +29,28 @@ Partial Public Class frmFirstD
 
         Next
 
+    End Sub
+
+    ''' <summary>
+    ''' Bank, cash and goods totals may be negative; like the other asset boxes they make up txtBed.
+    ''' </summary>
+    Private Sub txtBank_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtBank.TextChanged, txtCash.TextChanged, txtGood.TextChanged
+        FormatCur(sender, False, False)
+
+        txtBed.Clear()
+        For Each ctrI As Object In gbxBed.Controls
+            If TypeOf ctrI Is TextBox Then
+                txtBed.Text = Val(txtBed.Text.Replace(",", "")) + Val(ctrI.Text.Replace(",", ""))
+            End If
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' The document is balanced when the assets (txtBed) equal the debts and capital (txtBes).
+    ''' </summary>
+    Private Sub txtBed_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtBed.TextChanged, txtBes.TextChanged
+        FormatCur(sender, False, False)
+        txtMandeh.Text = Val(txtBed.Text.Replace(",", "")) - Val(txtBes.Text.Replace(",", ""))
     End Sub
 
     Private Sub txtPBes_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtPBes.TextChanged

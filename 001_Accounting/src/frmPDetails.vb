@@ -165,7 +165,9 @@ Public Class frmPDetails
         ' The column order is RadifNo, Amount, SanadID, IDate, Comment, Bed, Bes, State, MandehP,
         ' Mandeh, so the local Amount and Sum land in Bed and Bes. RowsAdded fires here and starts
         ' the running balance.
-        dgv.Rows.Add(dgv.RowCount + 1, MandehP, "", "", Str1, Amount, Sum, "", 0, "")
+        ' Rows go in with Insert at the end rather than Add: Mono raises RowsAdded before Add has set
+        ' the values, and the RowsAdded handlers read them.
+        dgv.Rows.Insert(dgv.RowCount, dgv.RowCount + 1, MandehP, "", "", Str1, Amount, Sum, "", 0, "")
 
         dgv.Rows(0).DefaultCellStyle.BackColor = Color.LightBlue
         If Not LoadData(SQL, "PHistory", ds, cnnAccounting, True) Then
@@ -356,7 +358,7 @@ Public Class frmPDetails
                     If Not (Row("DID") = -100 AndAlso Val(Row("Amount").ToString) = 0) Then
                         ' A null IVID goes in as 0, which the double-click and due-date handlers
                         ' read as not an invoice. The Mandeh given here is replaced in RowsAdded.
-                        dgv.Rows.Add(dgv.RowCount + 1, Math.Round(Row("Amount")), Row("SanadID").ToString, Row("IDate"), Str1, Amount, Sum, "", 0, 0, Row("Description").ToString, Row("DID"), Val(Row("IVID").ToString))
+                        dgv.Rows.Insert(dgv.RowCount, dgv.RowCount + 1, Math.Round(Row("Amount")), Row("SanadID").ToString, Row("IDate"), Str1, Amount, Sum, "", 0, 0, Row("Description").ToString, Row("DID"), Val(Row("IVID").ToString))
                     End If
                 Else
                     Dim DRow = String.Empty
@@ -366,7 +368,7 @@ Public Class frmPDetails
                         DRow = Row("Description").ToString
                     End If
                     If Not (Row("DID") = -100 AndAlso Val(Row("Amount").ToString) = 0) Then
-                        dgv.Rows.Add(dgv.RowCount + 1, Math.Round(Row("Amount")), Row("SanadID").ToString, Row("IDate"), Str1, Amount, Sum, "", 0, 0, DRow, Row("DID"), Val(Row("IVID").ToString))
+                        dgv.Rows.Insert(dgv.RowCount, dgv.RowCount + 1, Math.Round(Row("Amount")), Row("SanadID").ToString, Row("IDate"), Str1, Amount, Sum, "", 0, 0, DRow, Row("DID"), Val(Row("IVID").ToString))
                     End If
                 End If
             End If
@@ -389,11 +391,11 @@ Public Class frmPDetails
                 End If
             End If
         Next
-        dgv.Rows.Add("----", "----", "----", "----", "----------", "----", "----", "----", "----", "----", "----")
+        dgv.Rows.Insert(dgv.RowCount, "----", "----", "----", "----", "----------", "----", "----", "----", "----", "----", "----")
         ' Arguments are read before the row is added, so RowCount - 2 is the last data row, whose
         ' state and balance are copied. The debit and credit totals here still include the opening
         ' row.
-        dgv.Rows.Add("", 0.0, "", "", "گردش دوره", Val(txtBed.Text.Replace(",", "")), Val(txtBes.Text.Replace(",", "")), dgv.Rows(dgv.RowCount - 2).Cells("State").Value, dgv.Rows(dgv.RowCount - 2).Cells("MandehP").Value, "")
+        dgv.Rows.Insert(dgv.RowCount, "", 0.0, "", "", "گردش دوره", Val(txtBed.Text.Replace(",", "")), Val(txtBes.Text.Replace(",", "")), dgv.Rows(dgv.RowCount - 2).Cells("State").Value, dgv.Rows(dgv.RowCount - 2).Cells("MandehP").Value, "")
         MouseUnWait()
         ' Only now is the opening row taken out, which leaves the period totals in the text boxes.
         txtBed.Text = Val(txtBed.Text.Replace(",", "")) - Val(dgv.Rows(0).Cells("Bed").Value.ToString.Replace(",", ""))

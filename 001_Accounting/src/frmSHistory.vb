@@ -375,7 +375,9 @@ Public Class frmSHistory
                 If Not (DR.Item("DID") = -100 AndAlso Val(DR.Item("Amount").ToString) = 0) Then
                     ' Values must follow the designer's column order: RadifNo, Amount, SanadID,
                     ' IDate, Comment, Bed, Bes, State, MandehP, Mandeh, Description.
-                    dgv.Rows.Add(dgv.RowCount + 1, Math.Round(DR.Item("Amount")), DR.Item("SanadID").ToString, DR.Item("IDate"), _
+                    ' Rows go in with Insert at the end rather than Add: Mono raises RowsAdded before Add has set
+                    ' the values, and the RowsAdded handlers read them.
+                    dgv.Rows.Insert(dgv.RowCount, dgv.RowCount + 1, Math.Round(DR.Item("Amount")), DR.Item("SanadID").ToString, DR.Item("IDate"), _
                                  Sharh, Bedehkar, Bestankar, "", 0, 0, _
                                  DR.Item("Description").ToString)
                 End If

@@ -218,7 +218,9 @@ Public Class frmSPrint
             If rw("DID") = -100 Then DCID = "سند افتتاحیه "
             ' The values must follow the designer's column order. RowCount + 1 gives a 1-based row
             ' number. Each Add raises RowsAdded, which updates the totals.
-            dgv.Rows.Add(dgv.RowCount + 1, Math.Round(rw("Amount")), rw("SanadID").ToString, rw("IDate"), DCID, bed, bes, "", 0, 0, rw("Description").ToString)
+            ' Rows go in with Insert at the end rather than Add: Mono raises RowsAdded before Add has set
+            ' the values, and the RowsAdded handlers read them.
+            dgv.Rows.Insert(dgv.RowCount, dgv.RowCount + 1, Math.Round(rw("Amount")), rw("SanadID").ToString, rw("IDate"), DCID, bed, bes, "", 0, 0, rw("Description").ToString)
         Next
         InsertToLog("مشاهده ی گزارش " + Text + " " + dgv.Tag, 23)
         dgv.ClearSelection()
