@@ -56,17 +56,33 @@ Public Module Ui
         Next
     End Sub
 
-    ''' <summary>Runs the action on the UI thread and rethrows what it throws.</summary>
+    ''' <summary>
+    ''' Runs the action on the UI thread and rethrows what it throws. An action still running after
+    ''' two minutes (a dialog nobody answers) fails the test, and the dialogs then open are closed so
+    ''' that the next test finds the main window alone.
+    ''' </summary>
     Public Sub Run(action As Action)
         EnsureThread()
         Dim err As Exception = Nothing
-        marshal.Invoke(Sub()
-                           Try
-                               action()
-                           Catch ex As Exception
-                               err = ex
-                           End Try
-                       End Sub)
+        Dim done As New ManualResetEvent(False)
+        marshal.BeginInvoke(Sub()
+                                Try
+                                    action()
+                                Catch ex As Exception
+                                    err = ex
+                                Finally
+                                    done.Set()
+                                End Try
+                            End Sub)
+        If Not done.WaitOne(TimeSpan.FromMinutes(2)) Then
+            marshal.BeginInvoke(Sub()
+                                    For Each f In Application.OpenForms.Cast(Of Form)().Reverse().ToArray()
+                                        If f.Modal Then f.Close()
+                                    Next
+                                End Sub)
+            done.WaitOne(TimeSpan.FromSeconds(30))
+            Throw New TimeoutException("UI: the action did not finish")
+        End If
         If err IsNot Nothing Then Throw New Exception("UI: " & err.ToString, err)
     End Sub
 
