@@ -30,7 +30,7 @@ Public Class frmL2Insert
     ''' A form shown with ShowDialog is not disposed on close, so it is disposed here.
     ''' </summary>
     Private Sub frmInsert_HandleDestroyed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.HandleDestroyed
-        Me.Dispose()
+        If Not Disposing Then Me.Dispose()
     End Sub
     Private Sub btnOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOK.Click
         cmd = New SqlCommand("select count(ID) from Level2 where Code=@Code", cnnAccounting)

@@ -30,7 +30,7 @@ Public Class frmL5Insert
         Me.ShowDialog()
     End Sub
     Private Sub frmInsert_HandleDestroyed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.HandleDestroyed
-        Dispose()
+        If Not Disposing Then Dispose()
     End Sub
     Private Sub btnOK_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnOK.Click
         cmd = New SqlCommand("select count(ID) from Level5 where Code=@Code", cnnAccounting)

@@ -26,7 +26,7 @@ Public Class frmL6Insert
         Me.ShowDialog()
     End Sub
     Private Sub frmInsert_HandleDestroyed(sender As Object, e As EventArgs) Handles Me.HandleDestroyed
-        Me.Dispose()
+        If Not Disposing Then Me.Dispose()
     End Sub
     Private Sub btnOK_Click(sender As Object, e As EventArgs) Handles btnOK.Click
         cmd = New SqlCommand("select count(ID) from Level6 where Code=@Code", cnnAccounting)

@@ -80,7 +80,7 @@ Public Class frmRDate
     End Sub
 
     Private Sub frmRDate_HandleDestroyed(sender As Object, e As EventArgs) Handles Me.HandleDestroyed
-        MyBase.Dispose()
+        If Not Disposing Then MyBase.Dispose()
     End Sub
 
 #End Region

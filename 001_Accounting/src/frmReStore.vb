@@ -10,20 +10,19 @@ Public Class frmReStore
         If Not RCheck(CurrentUser_Value, 9002, True) Then Exit Sub
         Dim ConnStr As SqlClient.SqlConnectionStringBuilder = New SqlClient.SqlConnectionStringBuilder(GetConnString("DaltanorCS"))
 
-        Dim sDatabasePath As String = ConnStr.AttachDBFilename
+        Dim sDatabasePath As String = frmNewYear.DataFile()
         If sDatabasePath <> "" Then
             ' This trims the file name back to its folder, keeping the trailing backslash, so
             ' C:\D\Acc.mdf becomes C:\D\.
-            While sDatabasePath <> "" AndAlso Not sDatabasePath.EndsWith("\")
+            While sDatabasePath <> "" AndAlso Not sDatabasePath.EndsWith(IO.Path.DirectorySeparatorChar)
                 sDatabasePath = sDatabasePath.Substring(0, sDatabasePath.Length - 1)
             End While
         End If
         Dim sDirectories() As String = System.IO.Directory.GetDirectories(sDatabasePath)
         cboYears.Items.Add("جاری")
         For i As Integer = 0 To sDirectories.Length - 1
-            ' Each year name is the folder path with its first StartupPath.Length + 6 characters
-            ' removed.
-            cboYears.Items.Add(sDirectories(i).Remove(0, Application.StartupPath.Length + 6))
+            ' Each year is a sub-folder of the data folder, named by the year.
+            cboYears.Items.Add(IO.Path.GetFileName(sDirectories(i)))
         Next
         cboYears.SelectedIndex = 0
         On Error Resume Next
@@ -83,6 +82,7 @@ Public Class frmReStore
                 Next
             End Using
             Dim ConnStr As SqlClient.SqlConnectionStringBuilder = New SqlClient.SqlConnectionStringBuilder(GetConnString("DaltanorCS"))
+            ConnStr.AttachDBFilename = frmNewYear.DataFile()
             Using cmd As New SqlClient.SqlCommand(String.Empty, MasterCnn)
                 If cboYears.SelectedIndex = 0 Then 'سال جاری
                     cmd.CommandText = String.Format("RESTORE DATABASE {0} FROM DISK='{1}\{2}.HFBF.BAK' WITH MOVE '{3}' TO '{4}', MOVE '{5}' TO '{6}\{7}.ldf'",
@@ -144,7 +144,7 @@ Public Class frmReStore
         End While
     End Sub
     Private Sub frmReStore_HandleDestroyed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.HandleDestroyed
-        MyBase.Dispose()
+        If Not Disposing Then MyBase.Dispose()
     End Sub
 
     Private Sub cboYears_KeyPress(sender As Object, e As KeyPressEventArgs) Handles cboYears.KeyPress

@@ -108,6 +108,6 @@ Public Class frmRestriction
     End Sub
 
     Private Sub frmRestriction_HandleDestroyed(sender As Object, e As EventArgs) Handles Me.HandleDestroyed
-        Me.Dispose()
+        If Not Disposing Then Me.Dispose()
     End Sub
 End Class

@@ -208,6 +208,6 @@ Public Class frmSearch
     End Sub
 
     Private Sub frmSearch_HandleDestroyed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.HandleDestroyed
-        MyBase.Dispose()
+        If Not Disposing Then MyBase.Dispose()
     End Sub
 End Class

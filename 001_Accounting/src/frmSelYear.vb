@@ -14,8 +14,8 @@ Public Class frmSelYear
         Dim sb As New SqlConnectionStringBuilder(GetConnString("DaltanorCS"))
         Dim sPath As String
 
-        sPath = sb.AttachDBFilename
-        Do While Not sPath.EndsWith("\")
+        sPath = frmNewYear.DataFile()
+        Do While Not sPath.EndsWith(IO.Path.DirectorySeparatorChar)
             sPath = sPath.Substring(0, sPath.Length - 1)
 
         Loop
@@ -28,7 +28,7 @@ Public Class frmSelYear
 
             ' Each folder name becomes a catalog suffix in btnOK_Click, e.g. catalog "Acc" plus
             ' folder "1401" gives "Acc1401".
-            cboYears.Items.Add(aDirs(iCount).Substring(aDirs(0).LastIndexOf("\") + 1))
+            cboYears.Items.Add(IO.Path.GetFileName(aDirs(iCount)))
 
         Next
 
@@ -46,7 +46,7 @@ Public Class frmSelYear
     End Sub
 
     Private Sub frmSelYear_HandleDestroyed(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.HandleDestroyed
-        MyBase.Dispose()
+        If Not Disposing Then MyBase.Dispose()
     End Sub
 
     Private Sub btnOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOK.Click

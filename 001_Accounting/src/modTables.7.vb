@@ -87,7 +87,7 @@ Partial Module modTables
                             Optional ByVal ID As Long = 0, Optional ByVal DELmsg As Boolean = True) As Long
         Dim Names = "Code,SpecialCode,GName,GGID,SID,PtID,Fi,Fi1,Fi2,Fi3,Fi4,Fi5,Fi11,Fi21,Fi31,Fi41,Fi51,PFi1,PFi2,PFi3,PFi4,PFi5,Ratio,RUnit,WUnit,ExpireWarn,MinFee,MaxFee,OrderPoint,Tax,DiscountAmount,Rial,MtPercent,Active,Description".Split(","c)
         Dim Values = {Code, SpecialCode, GName, GGID, SID, PtID, Fi, Fi1, Fi2, Fi3, Fi4, Fi5, Fi11, Fi21, Fi31, Fi41, Fi51, PFi1, PFi2, PFi3, PFi4, PFi5, Ratio, RUnit, WUnit, ExpireWarn, MinFee, MaxFee, OrderPoint, Tax, DiscountAmount, Rial, MtPercent, Active, Description}
-        Return stpTable(cnnAccounting, Action, "Good", ID, DELmsg, Names.Select(Function(n, i) New Object() {n, Values(i), Values(i) IsNot Nothing}).Concat({New Object() {"CID", CID, CID > 0}}).ToArray)
+        Return stpTable(cnnAccounting, Action, "Good", ID, DELmsg, Names.Select(Function(n, i) New Object() {n, Values(i), Values(i) IsNot Nothing}).Concat({If(CID > 0, New Object() {"CID", CID, True}, Nothing)}).ToArray)
     End Function
 
     ''' <summary>
