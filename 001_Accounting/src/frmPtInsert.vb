@@ -125,6 +125,6 @@ Public Class frmPtInsert
     End Sub
 
     Private Sub frmPtInsert_HandleDestroyed(sender As Object, e As EventArgs) Handles MyBase.HandleDestroyed
-        MyBase.Dispose()
+        If Not Disposing Then MyBase.Dispose()
     End Sub
 End Class
