@@ -38,9 +38,10 @@ Public Class frmNewYear
 
     ''' <summary>
     ''' The folder and file name of the current data file, from the connection string frmSelYear
-    ''' reads. |DataDirectory| stands for the folder modMain sets.
+    ''' reads. |DataDirectory| stands for the folder modMain sets. frmSelYear, frmReStore and
+    ''' frmLogs find the data folder through it.
     ''' </summary>
-    Private Function DataFile() As String
+    Friend Shared Function DataFile() As String
         Dim sb As New SqlConnectionStringBuilder(GetConnString("DaltanorCS"))
         Dim DataDir As String = Convert.ToString(AppDomain.CurrentDomain.GetData("DataDirectory"))
         Dim f As String = sb.AttachDBFilename
