@@ -75,7 +75,7 @@ Public Class frmAsnInsert
 
     Private Sub frmAsnInsert_HandleDestroyed(sender As Object, e As System.EventArgs) Handles Me.HandleDestroyed
         ' Disposing here makes My.Forms build a new instance the next time the form is used.
-        Me.Dispose()
+        If Not Disposing Then Me.Dispose()
     End Sub
 
     Private Sub btnOK_Click(sender As Object, e As EventArgs) Handles btnOK.Click
@@ -133,7 +133,7 @@ Public Class frmAsnInsert
                 frmAssurance.dgv.Rows.RemoveAt(i)
             Else
                 vals(0) = frmAssurance.dgv.RowCount + 1
-                frmAssurance.dgv.Rows.Add(vals)
+                frmAssurance.dgv.Rows.Insert(frmAssurance.dgv.RowCount, vals)
             End If
         End If
 
@@ -144,7 +144,9 @@ Public Class frmAsnInsert
             For Each c As Control In Me.Controls
                 If TypeOf c Is TextBoxBase Then c.Text = ""
             Next
-            cboPName.SelectedIndex = -1 : cboPName.Text = ""
+            ' A bound list moved off a chosen row lands on its first row at the first -1 (Mono),
+            ' so it is cleared twice, and a name typed next stays a typed name.
+            cboPName.SelectedIndex = -1 : cboPName.SelectedIndex = -1 : cboPName.Text = ""
             cboAType.SelectedIndex = -1 : cboAType.Text = ""
             cboState.SelectedIndex = -1 : cboState.Text = ""
             chkReturn.Checked = False
@@ -156,7 +158,7 @@ Public Class frmAsnInsert
         mskOIDate.Enabled = chkReturn.Checked
         cboOPName.Enabled = chkReturn.Checked
         If Not chkReturn.Checked Then
-            cboOPName.SelectedIndex = -1
+            cboOPName.SelectedIndex = -1 : cboOPName.SelectedIndex = -1
             cboOPName.Text = ""
         End If
     End Sub

@@ -8,9 +8,10 @@ Public Class frmAssurance
     ' If loading persons fails, the form is never shown.
     If LoadData("select PName,ID from Persons order by PName", "PName", ds, cnnAccounting) = False Then Exit Sub
     With cboPName
-      .DataSource = ds
-      .DisplayMember = "PName.PName"
-      .ValueMember = "PName.ID"
+      .DataSource = ds.Tables("PName")
+      ' Bound to the table itself with plain member names: Mono's ComboBox throws on a value set through "table.column" paths.
+      .DisplayMember = "PName"
+      .ValueMember = "ID"
     End With
     ' The table is rebuilt so a second call doesn't fail on a duplicate table name.
     If ds.Tables.Contains("Date") Then ds.Tables.Remove("Date")
@@ -21,9 +22,9 @@ Public Class frmAssurance
     ds.Tables("Date").Rows.Add(New Object() {"سررسید", "RDate"})
     ds.Tables("Date").Rows.Add(New Object() {"تاریخ مرجوع", "OIDate"})
     With cboDate
-      .DataSource = ds
-      .DisplayMember = "Date.Date"
-      .ValueMember = "Date.ID"
+      .DataSource = ds.Tables("Date")
+      .DisplayMember = "Date"
+      .ValueMember = "ID"
     End With
     mskFDate.SelectedDate = frmMain.lblNow.Text
     mskTDate.SelectedDate = frmMain.lblNow.Text
@@ -146,7 +147,7 @@ Public Class frmAssurance
       End If
       ' Values must follow the designer column order. The row number is RowCount+1 taken before
       ' the add. The sign moves into Amaliat, so Amount is shown unsigned.
-      dgv.Rows.Add(dgv.RowCount + 1, m, r("IDate"), r("PID"), r("PName") & r("APName"), r("AType"), r("SerialNo"), Math.Abs(r("Amount")), r("BName"), r("AccountNo"), r("AccountOwner"), r("RDate"), r("Babat"), r("Description"), r("State"), r("OIDate"), r("OPID"), r("OPName") & r("AOPName"), r("ID"))
+      dgv.Rows.Insert(dgv.RowCount, dgv.RowCount + 1, m, r("IDate"), r("PID"), r("PName") & r("APName"), r("AType"), r("SerialNo"), Math.Abs(r("Amount")), r("BName"), r("AccountNo"), r("AccountOwner"), r("RDate"), r("Babat"), r("Description"), r("State"), r("OIDate"), r("OPID"), r("OPName") & r("AOPName"), r("ID"))
     Next
     gbxFilter.Visible = False
   End Sub

@@ -238,7 +238,9 @@ Public Class frmAttach
             ' Hiding cuts the client height to the panel's top, e.g. 218 becomes 118 when the
             ' constructor hides it.
             Me.ClientSize = New Size(Me.ClientSize.Width, Me.ClientSize.Height + gbxProps.Bottom)
-        Else
+        ElseIf gbxProps.Top > btnClose.Bottom Then
+            ' Mono also raises VisibleChanged when the constructor hides the box inside the hidden
+            ' form; the form is cut already then and the box lies over the buttons.
             Me.ClientSize = New Size(Me.ClientSize.Width, gbxProps.Top)
         End If
     End Sub

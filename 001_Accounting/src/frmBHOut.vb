@@ -7,6 +7,8 @@ Imports System.Data.SqlClient
 ''' is written at once, and the row's RState says how frmFirstD's closing puts the database back:
 ''' "Delete" for a cheque added here; an edited saved row of an opening document that already
 ''' existed is kept hidden as "Update" (its old values) with the edited row below it as "New".
+''' Outside the opening document (frmDocInsert's "پرداخت چک جدید") the new cheque is a payment row of
+''' the voucher open there, written under its Sanad and marked "Delete" in its grid.
 ''' </summary>
 Public Class frmBHOut
     Dim ds As New DataSet
@@ -21,9 +23,10 @@ Public Class frmBHOut
     Friend Sub MeIni(ByVal Action As Enums.TriAction)
         If Not CYear Then Exit Sub
         FirstD = TryCast(Application.OpenForms("frmFirstD"), frmFirstD)
-        If FirstD Is Nothing Then Exit Sub
+        ' A voucher's bank rows have no edit dialog, so only a new cheque goes into one.
+        If FirstD Is Nothing AndAlso (Application.OpenForms("frmDocInsert") Is Nothing OrElse Action = Enums.TriAction.Update) Then Exit Sub
         Me.Action = Action
-        SanadID = Val(FirstD.txtSanadID.Text)
+        If FirstD Is Nothing Then SanadID = Val(frmDocInsert.txtSanadID.Text) Else SanadID = Val(FirstD.txtSanadID.Text)
         Using cmd As New SqlCommand("select IDate from Sanad where ID=@ID", cnnAccounting)
             cmd.Parameters.AddWithValue("@ID", SanadID)
             IDate = Convert.ToString(cmd.ExecuteScalar)
@@ -54,6 +57,13 @@ Public Class frmBHOut
             Me.Text = "اصلاح چک پرداختی"
         Else
             mskRDate.SelectedDate = frmMain.lblNow.Text
+            If FirstD Is Nothing Then
+                ' The voucher's person, remainder, date and description are offered.
+                If Val(frmDocInsert.cboPName.SelectedValue) > 0 Then cboPName.SelectedValue = CLng(frmDocInsert.cboPName.SelectedValue) Else cboPName.Text = frmDocInsert.cboPName.Text
+                txtAmount.Text = frmDocInsert.txtMandeh.Text.Replace("-", "")
+                mskRDate.SelectedDate = frmDocInsert.mskIDate.SelectedDate
+                txtDescription.Text = frmDocInsert.txtDescription.Text
+            End If
             Me.Text = "پرداخت چک جدید"
         End If
         Using Me
@@ -94,6 +104,12 @@ Public Class frmBHOut
                                      txtComment.Text.Trim, txtDescription.Text.Trim, BID, "", -1, 0, True, -1)
             If Val(txtID.Text) < 1 Then Exit Sub
             If stpSHistory(cnnAccounting, Enums.TriAction.Insert, SanadID, BHID:=Val(txtID.Text)) < 1 Then Exit Sub
+            If FirstD Is Nothing Then
+                InsertToLog("ثبت چک پرداختی شماره " & txtSerialNo.Text.Trim & " به شماره سند " & SanadID, 11)
+                ShowInDoc(Amount, PID, PName, BID)
+                btnClose.PerformClick()
+                Exit Sub
+            End If
             InsertToLog("ثبت چک پرداختی شماره " & txtSerialNo.Text.Trim & " سند افتتاحیه", 1)
         End If
 
@@ -114,10 +130,19 @@ Public Class frmBHOut
                 End If
                 SelRow(FirstD.dgvPCheque, n + 1)
             Else
-                .Rows.Add(FirstDRow(Amount, PID, "Delete"))
+                .Rows.Insert(.RowCount, FirstDRow(Amount, PID, "Delete"))
             End If
         End With
         btnClose.PerformClick()
+    End Sub
+
+    ''' <summary>
+    ''' The payment row of the voucher, as frmDocInsert shows a saved negative BHistory row.
+    ''' </summary>
+    Private Sub ShowInDoc(ByVal Amount As Double, ByVal PID As Long, ByVal PName As String, ByVal BID As Long)
+        frmDocInsert.dgvRowAdd(frmDocInsert.dgv.RowCount, Amount * -1, "پرداخت", "پرداخت چک/سند بانکی", PID, PName, Nothing, Nothing, txtSerialNo.Text.Trim, mskRDate.SelectedDate,
+                               BID, CLng(Val(txtID.Text)), Nothing, Nothing, Nothing, 0, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, txtComment.Text.Trim,
+                               Nothing, Nothing, Nothing, Nothing, Nothing, txtDescription.Text.Trim, "Delete")
     End Sub
 
     ''' <summary>

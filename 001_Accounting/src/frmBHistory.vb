@@ -137,7 +137,7 @@ Public Class frmBHistory
         End Try
         ' The opening row carries the earlier total as both Amount and Mandeh. RowsAdded leaves
         ' row 0's Mandeh as given, so every later balance starts from this value.
-        dgv.Rows.Add(dgv.RowCount + 1, "موجودي از قبل", 0L, cboBName.Text, 0L, "" _
+        dgv.Rows.Insert(dgv.RowCount, dgv.RowCount + 1, "موجودي از قبل", 0L, cboBName.Text, 0L, "" _
                            , Val(txtSum.Text.Replace(",", "")), Val(txtSum.Text.Replace(",", "")))
         Dim c As Object = String.Empty
         Dim d As Object = String.Empty
@@ -184,7 +184,7 @@ Public Class frmBHistory
             ' on.
             If chkPass.Checked Then rr = ro("RRDate")
 
-            dgv.Rows.Add(dgv.RowCount + 1, c, ro("SerialNo"), ro("BName"), ro("SanadID"), rr _
+            dgv.Rows.Insert(dgv.RowCount, dgv.RowCount + 1, c, ro("SerialNo"), ro("BName"), ro("SanadID"), rr _
                         , ro("Amount"), 0, ro("RCID"), ro("BBID"), ro("PName"), d, ro("Description"), ro("ToCardNo"), ro("FollowUpNo"), ro("DID"), ro("ID"))
         Next
         MouseUnWait()

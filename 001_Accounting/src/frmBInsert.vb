@@ -83,7 +83,7 @@ Public Class frmBInsert
             If frmBank.Created = True Then
                 ' The new row is numbered after the last row, and its two amount columns start at
                 ' zero.
-                frmBank.dgv.Rows.Add(frmBank.dgv.RowCount + 1, CLng(Val(txtCode.Text.Replace(",", ""))), txtBName.Text.Trim, txtAccountNo.Text.Trim, txtAccountType.Text.Trim, Val(0), Val(0), txtDescription.Text.Trim, mskPosIP.Text, CLng(Val(txtID.Text)), cmbPosType.Text, txtPort.Text.Trim)
+                frmBank.dgv.Rows.Insert(frmBank.dgv.RowCount, frmBank.dgv.RowCount + 1, CLng(Val(txtCode.Text.Replace(",", ""))), txtBName.Text.Trim, txtAccountNo.Text.Trim, txtAccountType.Text.Trim, Val(0), Val(0), txtDescription.Text.Trim, mskPosIP.Text, CLng(Val(txtID.Text)), cmbPosType.Text, txtPort.Text.Trim)
             End If
             InsertToLog("ثبت بانک " & txtBName.Text.Trim, 6)
             ' After an insert the dialog stays open, with the fields cleared and the next code

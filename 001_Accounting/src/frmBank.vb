@@ -34,7 +34,7 @@ Public Class frmBank
             ElseIf r("PosType") = 3 Then
                 PosName = "پارسیان"
             End If
-            dgv.Rows.Add(dgv.RowCount + 1, r("Code"), r("BName"), r("AccountNo"), r("AccountType"), r("SAmount"), r("RSAmount"), r("Description"), r("PosIP"), r("ID"), PosName, r("PosPort"))
+            dgv.Rows.Insert(dgv.RowCount, dgv.RowCount + 1, r("Code"), r("BName"), r("AccountNo"), r("AccountType"), r("SAmount"), r("RSAmount"), r("Description"), r("PosIP"), r("ID"), PosName, r("PosPort"))
         Next
 
         Dim a As FontStyle = FontStyle.Regular

@@ -12,10 +12,10 @@ Public Class frmBarCodeGenerator
         Dim Drawing As Graphics = Graphics.FromImage(GraphicsPicture)
         Drawing.DrawImage(Me.Dbcocx.picture, PictureRect, PictureRect, GraphicsUnit.Pixel)
         Me.pbxBarCode.Image = GraphicsPicture
-        Me.pbxBarCode.Image.Save(Application.StartupPath & "\BC.jpg", ImageFormat.Jpeg)
+        Me.pbxBarCode.Image.Save(Path.Combine(Application.StartupPath, "BC.jpg"), ImageFormat.Jpeg)
 
         ' Returns the saved JPEG-encoded bytes, not raw bitmap data.
-        Dim Fs As New FileStream(Application.StartupPath & "\BC.jpg", FileMode.Open, FileAccess.Read)
+        Dim Fs As New FileStream(Path.Combine(Application.StartupPath, "BC.jpg"), FileMode.Open, FileAccess.Read)
         Dim Br As New BinaryReader(Fs)
         Dim barr As Byte() = Br.ReadBytes(CInt(Fs.Length))
         Br.Close()

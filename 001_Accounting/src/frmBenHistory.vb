@@ -8,9 +8,9 @@ Public Class frmBenHistory
         FormSettings(Me, False, 0)
         GridSettings(dgv, False)
         If Not LoadData("select PtName,ID from Part order by PtName", "PtName", ds, cnnAccounting, True) Then Exit Sub
-        cboPtName.DataSource = ds
-        cboPtName.DisplayMember = "PtName.PtName"
-        cboPtName.ValueMember = "PtName.ID"
+        cboPtName.DataSource = ds.Tables("PtName")
+        cboPtName.DisplayMember = "PtName"
+        cboPtName.ValueMember = "ID"
         ' frmBenefit must have a selected row, or SelectedRows(0) throws.
         cboPtName.SelectedValue = frmBenefit.dgv.SelectedRows(0).Cells("ID").Value
         Me.Text = frmBenefit.dgv.SelectedRows(0).Cells("PtName").Value
@@ -171,7 +171,7 @@ Public Class frmBenHistory
                                 MSum += Math.Round((rowS("Fi") - RealFi) * rowS("Tedad"))
                                 Dim State As Object = "برگشت از خريد "
                                 If rowS("DID") = -2 Then State = "فروش "
-                                dgv.Rows.Add(dgv.RowCount + 1, State & rowS("GName"), rowPt("PtName"), rowS("IDate"), rowS("SanadID"), MSum, rowS("PName") & rowS("PPName"), rowS("Description"), rowS("GID"))
+                                dgv.Rows.Insert(dgv.RowCount, dgv.RowCount + 1, State & rowS("GName"), rowPt("PtName"), rowS("IDate"), rowS("SanadID"), MSum, rowS("PName") & rowS("PPName"), rowS("Description"), rowS("GID"))
                                 MSum = 0
                             End If
                             rowB("Tedad") -= rowS("Tedad")
@@ -197,7 +197,7 @@ Public Class frmBenHistory
                 Dim State As Object = "برگشت از فروش "
                 ' A sale return reverses the margin, computed as latest purchase Fi minus return
                 ' Fi, times Tedad. It is negative when the goods were sold above cost.
-                dgv.Rows.Add(dgv.RowCount + 1, State & rowR("GName"), rowPt("PtName"), rowR("IDate"), rowR("SanadID"), Math.Round((RealFi - rowR("Fi")) * rowR("Tedad")), rowR("PName") & rowR("PPName"), rowR("Description"), rowR("GID"))
+                dgv.Rows.Insert(dgv.RowCount, dgv.RowCount + 1, State & rowR("GName"), rowPt("PtName"), rowR("IDate"), rowR("SanadID"), Math.Round((RealFi - rowR("Fi")) * rowR("Tedad")), rowR("PName") & rowR("PPName"), rowR("Description"), rowR("GID"))
             Next
             '------  فروش کل بدون فاکتور فروش
             If Not LoadData("select * from vewBenefit where (DID = - 2 OR DID = - 22) AND (SID=0 OR SID is null) AND Bnf=1 and PtID=" & rowPt("ID").ToString & " and IDate>='" & strFDate & "' and IDate<='" & strTDate & "'", "Sold", ds, cnnAccounting, True) Then Exit Sub
@@ -206,9 +206,9 @@ Public Class frmBenHistory
                 ' runs for each of them.
                 If chkPtName.Checked AndAlso rowPt("ID") <> lngPtName Then Exit For
                 If rowS("DID") = -2 Then
-                    dgv.Rows.Add(dgv.RowCount + 1, "فروش " & rowS("GName"), rowPt("PtName"), rowS("IDate"), rowS("SanadID"), Math.Round(rowS("Amount")), rowS("PName") & rowS("PPName"), rowS("Description"), 0)
+                    dgv.Rows.Insert(dgv.RowCount, dgv.RowCount + 1, "فروش " & rowS("GName"), rowPt("PtName"), rowS("IDate"), rowS("SanadID"), Math.Round(rowS("Amount")), rowS("PName") & rowS("PPName"), rowS("Description"), 0)
                 Else
-                    dgv.Rows.Add(dgv.RowCount + 1, "برگشت از خريد " & rowS("GName"), rowPt("PtName"), rowS("IDate"), rowS("SanadID"), Math.Round(rowS("Amount")), rowS("PName") & rowS("PPName"), rowS("Description"), 0)
+                    dgv.Rows.Insert(dgv.RowCount, dgv.RowCount + 1, "برگشت از خريد " & rowS("GName"), rowPt("PtName"), rowS("IDate"), rowS("SanadID"), Math.Round(rowS("Amount")), rowS("PName") & rowS("PPName"), rowS("Description"), 0)
                 End If
             Next
             '------  خريد کل بدون فاکتور خريد
@@ -216,22 +216,22 @@ Public Class frmBenHistory
             For Each rowB As DataRow In ds.Tables("Bought").Rows()
                 If chkPtName.Checked AndAlso rowPt("ID") <> lngPtName Then Exit For
                 If rowB("DID") = -1 Then
-                    dgv.Rows.Add(dgv.RowCount + 1, "خرید " & rowB("GName"), rowPt("PtName"), rowB("IDate"), rowB("SanadID"), Math.Round(rowB("Amount") * -1), rowB("PName") & rowB("PPName"), rowB("Description"), 0)
+                    dgv.Rows.Insert(dgv.RowCount, dgv.RowCount + 1, "خرید " & rowB("GName"), rowPt("PtName"), rowB("IDate"), rowB("SanadID"), Math.Round(rowB("Amount") * -1), rowB("PName") & rowB("PPName"), rowB("Description"), 0)
                 Else
-                    dgv.Rows.Add(dgv.RowCount + 1, "برگشت از فروش " & rowB("GName"), rowPt("PtName"), rowB("IDate"), rowB("SanadID"), Math.Round(rowB("Amount") * -1), rowB("PName") & rowB("PPName"), rowB("Description"), 0)
+                    dgv.Rows.Insert(dgv.RowCount, dgv.RowCount + 1, "برگشت از فروش " & rowB("GName"), rowPt("PtName"), rowB("IDate"), rowB("SanadID"), Math.Round(rowB("Amount") * -1), rowB("PName") & rowB("PPName"), rowB("Description"), 0)
                 End If
             Next
             '---------------------------------------------------------------------
             If Not LoadData("select * from vewBenHazineh where PtID=" & rowPt("ID").ToString & " and IDate>='" & strFDate & "' and IDate<='" & strTDate & "'", "Hazineh", ds, cnnAccounting, True) Then Exit Sub
             For Each rowH As DataRow In ds.Tables("Hazineh").Rows
                 If chkPtName.Checked AndAlso rowPt("ID") <> lngPtName Then Exit For
-                dgv.Rows.Add(dgv.RowCount + 1, "هزینه " & rowH("HName"), rowPt("PtName"), rowH("IDate"), rowH("SanadID"), Math.Round(rowH("Amount") * -1), rowH("PName") & rowH("PPName"), rowH("Description"), 0)
+                dgv.Rows.Insert(dgv.RowCount, dgv.RowCount + 1, "هزینه " & rowH("HName"), rowPt("PtName"), rowH("IDate"), rowH("SanadID"), Math.Round(rowH("Amount") * -1), rowH("PName") & rowH("PPName"), rowH("Description"), 0)
             Next
             '---------------------------------------------------------------------
             If Not LoadData("select * from vewBenDiscount where PtID=" & rowPt("ID").ToString & " and IDate>='" & strFDate & "' and IDate<='" & strTDate & "'", "Discount", ds, cnnAccounting, True) Then Exit Sub
             For Each rowD As DataRow In ds.Tables("Discount").Rows
                 If chkPtName.Checked AndAlso rowPt("ID") <> lngPtName Then Exit For
-                dgv.Rows.Add(dgv.RowCount + 1, "تخفیف", rowPt("PtName"), rowD("IDate"), rowD("SanadID"), Math.Round(rowD("Amount") * -1), rowD("PName") & rowD("PPName"), rowD("Description"), 0)
+                dgv.Rows.Insert(dgv.RowCount, dgv.RowCount + 1, "تخفیف", rowPt("PtName"), rowD("IDate"), rowD("SanadID"), Math.Round(rowD("Amount") * -1), rowD("PName") & rowD("PPName"), rowD("Description"), 0)
             Next
         Next
         If chkPtName.Checked Then Me.Text = cboPtName.Text Else Me.Text = "همه بخشها"

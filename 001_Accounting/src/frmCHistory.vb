@@ -18,11 +18,16 @@ Public Class frmCHistory
             IxneVio.FormSettings(Me, False, 0)
             IxneVio.GridSettings(dgv, False)
         End If
+        ' The box is read before the list is bound: under Mono the first list bound in an MDI child
+        ' makes frmMain's BindingContext, which rebinds the other children's grids and moves their
+        ' selection to the first row.
+        Dim Box As DataGridViewRow = Nothing
+        If frmCash.Created AndAlso frmCash.dgv.SelectedRows.Count > 0 Then Box = frmCash.dgv.SelectedRows(0)
         If Not IxneVio.LoadData("select CName,ID from Cash order by CName", "CName", ds, cnnAccounting, True) Then Exit Sub
         RefreshDataSource(cboCName, ds.Tables("CName"), "CName", "ID", False)
-        If frmCash.Created AndAlso frmCash.dgv.SelectedRows.Count > 0 Then
-            cboCName.SelectedValue = frmCash.dgv.SelectedRows(0).Cells("ID").Value
-            Me.Text = frmCash.dgv.SelectedRows(0).Cells("CName").Value.ToString
+        If Box IsNot Nothing Then
+            cboCName.SelectedValue = Box.Cells("ID").Value
+            Me.Text = Box.Cells("CName").Value.ToString
         End If
         mskFDate.SelectedDate = frmMain.lblNow.Text
         mskTDate.SelectedDate = frmMain.lblNow.Text
@@ -125,12 +130,12 @@ Public Class frmCHistory
         If IsNothing(v) OrElse IsDBNull(v) Then v = 0
         txtSum.Text = v
         ' The opening row carries the earlier total as both Amount and Mandeh.
-        dgv.Rows.Add(dgv.RowCount + 1, "موجودي از قبل", 0L, mskFDate.SelectedDate, CDbl(v), CDbl(v), "", "", "", "", 0, 0L)
+        dgv.Rows.Insert(dgv.RowCount, dgv.RowCount + 1, "موجودي از قبل", 0L, mskFDate.SelectedDate, CDbl(v), CDbl(v), "", "", "", "", 0, 0L)
         MouseWait()
         For Each ro As DataRow In ds.Tables("CHistory").Rows
             txtSum.Text = Val(txtSum.Text.Replace(",", "")) + ro("Amount")
             Dim Amaliat As String = IIf(ro("Amount") < 0, "پرداخت", "دریافت")
-            dgv.Rows.Add(dgv.RowCount + 1, Amaliat, ro("SanadID"), ro("IDate"), ro("Amount"), 0, ro("PName").ToString, FnBabat(ro("DID")),
+            dgv.Rows.Insert(dgv.RowCount, dgv.RowCount + 1, Amaliat, ro("SanadID"), ro("IDate"), ro("Amount"), 0, ro("PName").ToString, FnBabat(ro("DID")),
                          ro("SerialNo").ToString, ro("Description").ToString, ro("DID"), ro("ID"))
         Next
         MouseUnWait()

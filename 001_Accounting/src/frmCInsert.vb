@@ -78,7 +78,7 @@ Public Class frmCInsert
         If Me.Tag = "Insert" Then
             If frmCash.Created Then
                 ' A new box starts with an Amount of 0 and a row number of RowCount + 1.
-                frmCash.dgv.Rows.Add(New Object() {frmCash.dgv.RowCount + 1, CLng(Val(txtCode.Text.Replace(",", ""))), txtCName.Text.Trim, Val(0), txtDescription.Text.Trim, CLng(Val(txtID.Text))})
+                frmCash.dgv.Rows.Insert(frmCash.dgv.RowCount, New Object() {frmCash.dgv.RowCount + 1, CLng(Val(txtCode.Text.Replace(",", ""))), txtCName.Text.Trim, Val(0), txtDescription.Text.Trim, CLng(Val(txtID.Text))})
             End If
             InsertToLog(" ثبت صندوق " & txtCName.Text.Trim, 7)
             '----------------------------------------

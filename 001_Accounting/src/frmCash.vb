@@ -28,7 +28,7 @@ Public Class frmCash
         For Each rw As DataRow In dtCash.Rows
             ' The first cell is the running row number, taken from the row count before the add,
             ' so rows are numbered 1, 2, 3 in ID order.
-            dgv.Rows.Add(dgv.RowCount + 1, rw("Code"), rw("CName"), rw("Amount"), rw("Description"), rw("ID"))
+            dgv.Rows.Insert(dgv.RowCount, dgv.RowCount + 1, rw("Code"), rw("CName"), rw("Amount"), rw("Description"), rw("ID"))
         Next
 
         Dim fs As FontStyle = FontStyle.Regular

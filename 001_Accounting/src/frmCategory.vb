@@ -68,7 +68,7 @@ Public Class frmCategory
         ' Delete is allowed only when strV is 20 characters or shorter, or its character at index
         ' 20 is 1; otherwise the form is disposed.
         If strV.ToString.Length() > 20 Then
-            If strV.PadRight(20, "0").Substring(20, 1) <> 1 Then
+            If strV.PadRight(20, "0").Substring(20, 1) <> "1" Then
                 MsgBox(".برای استفاده از این امکان باید بسته مخصوص به آن را خریداری کنید" & vbCrLf &
                 "برای اطلاعات بیشتر با شرکت نمونه افزار به شماره  00 11 22 33 - 000 و یا همراه 0000 000 0000  تماس بگیرید", MsgBoxStyle.Critical Or MsgBoxStyle.MsgBoxRight, "حسابداری نمونه")
                 Me.Dispose()

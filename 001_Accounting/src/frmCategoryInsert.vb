@@ -29,7 +29,7 @@ Public Class frmCategoryInsert
     End Sub
 
     Private Sub btnOK_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnOK.Click
-        If strV.ToString.Length > 20 AndAlso strV.PadRight(20, "0").Substring(20, 1) <> 1 Then
+        If strV.ToString.Length > 20 AndAlso strV.PadRight(20, "0").Substring(20, 1) <> "1" Then
             MsgBox(".برای استفاده از این امکان باید بسته مخصوص به آن را خریداری کنید" & vbCrLf & "برای اطلاعات بیشتر با شرکت نمونه افزار به شماره  12 34 56 78 - 000 و یا همراه 0000 000 0900  تماس بگیرید", MsgBoxStyle.MsgBoxRight Or MsgBoxStyle.Critical, "حسابداری نمونه")
             Return
         End If

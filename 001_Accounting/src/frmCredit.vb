@@ -36,9 +36,9 @@ Public Class frmCredit
         End If
         'cboBabat
         '----------------------------------------
-        cboBabat.DataSource = dsAccounting
-        cboBabat.DisplayMember = "Babat.Babat"
-        cboBabat.ValueMember = "Babat.DID"
+        cboBabat.DataSource = dsAccounting.Tables("Babat")
+        cboBabat.DisplayMember = "Babat"
+        cboBabat.ValueMember = "DID"
         If frmDocInsert.Created Then
             cboBabat.SelectedValue = frmDocInsert.cboBabat.SelectedValue
             mskIDate.SelectedDate = frmDocInsert.mskIDate.SelectedDate

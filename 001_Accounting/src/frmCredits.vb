@@ -212,7 +212,7 @@ Public Class frmCredits
 
             ' Row numbers are 1-based and rely on the grid having been cleared above. Values must
             ' follow the designer's column order.
-            dgv.Rows.Add(dgv.RowCount + 1, Amaliat, row("SanadID"), row("IDate"), row("RDate"), row("Amount"), row("PName") &
+            dgv.Rows.Insert(dgv.RowCount, dgv.RowCount + 1, Amaliat, row("SanadID"), row("IDate"), row("RDate"), row("Amount"), row("PName") &
                                      GName, Babat, row("MTel"), row("Description"), row("CrID"), row("Active"))
         Next
 

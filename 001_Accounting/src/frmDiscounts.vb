@@ -16,14 +16,14 @@ Public Class frmDiscounts
         End If
 
         If Not LoadData("select PName,ID from Persons order by PName", "PName", ds, cnnAccounting, True) Then Exit Sub
-        cboPName.DataSource = ds
-        cboPName.DisplayMember = "PName.PName"
-        cboPName.ValueMember = "PName.ID"
+        cboPName.DataSource = ds.Tables("PName")
+        cboPName.DisplayMember = "PName"
+        cboPName.ValueMember = "ID"
 
         If Not LoadData("select Babat,DID from Babat order by Babat", "Babat", ds, cnnAccounting, True) Then Exit Sub
-        cboBabat.DataSource = dsAccounting
-        cboBabat.DisplayMember = "Babat.Babat"
-        cboBabat.ValueMember = "Babat.DID"
+        cboBabat.DataSource = dsAccounting.Tables("Babat")
+        cboBabat.DisplayMember = "Babat"
+        cboBabat.ValueMember = "DID"
 
         ' The table is removed first because adding a second table named "Type" to the DataSet
         ' would throw on a repeated call to MeIni.
@@ -231,7 +231,7 @@ Public Class frmDiscounts
             If r("DID") > 0 Then cboBabat.SelectedValue = 3
             ' Users cannot add rows, so RowCount is the number of rows already added and numbering
             ' starts at 1.
-            dgv.Rows.Add(dgv.RowCount + 1, st, r("SanadID"), r("IDate"), r("Amount"), r("DPercent"), r("PName") & s, cboBabat.Text, r("Description"))
+            dgv.Rows.Insert(dgv.RowCount, dgv.RowCount + 1, st, r("SanadID"), r("IDate"), r("Amount"), r("DPercent"), r("PName") & s, cboBabat.Text, r("Description"))
         Next
 
         InsertToLog("مشاهده ی فرم تخفیف ها ", TT.Discount)

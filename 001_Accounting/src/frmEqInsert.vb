@@ -129,7 +129,7 @@ Public Class frmEqInsert
             frmEqulize.dgv.Rows.RemoveAt(i)
         Else
             vals(0) = frmEqulize.dgv.RowCount + 1
-            frmEqulize.dgv.Rows.Add(vals)
+            frmEqulize.dgv.Rows.Insert(frmEqulize.dgv.RowCount, vals)
         End If
     End Sub
 

@@ -140,7 +140,7 @@ Public Class frmEqulize
 			End If
 			' Stored amounts are shown with their sign flipped, so a stored 500 is labelled a
 			' payment and shown as -500, which the RowsAdded handler paints red.
-			dgv.Rows.Add({dgv.RowCount + 1, t, r("SanadID"), r("IDate"), r("PID"), r("PName"), r("Amount") * -1, r("Description"), r("ID"), r("DID")})
+			dgv.Rows.Insert(dgv.RowCount, {dgv.RowCount + 1, t, r("SanadID"), r("IDate"), r("PID"), r("PName"), r("Amount") * -1, r("Description"), r("ID"), r("DID")})
 		Next
 		' Hides the filter box once the rows are loaded.
 		btnCancel.PerformClick()

@@ -203,7 +203,8 @@ Public Class frmFrInsert
                 .dgv.Rows.RemoveAt(i)
             Else
                 vals(0) = .dgv.RowCount + 1
-                .dgv.Rows.Add(vals)
+                ' Insert at the end rather than Add: Mono raises RowsAdded before Add has set the values.
+                .dgv.Rows.Insert(.dgv.RowCount, vals)
             End If
         End With
     End Sub

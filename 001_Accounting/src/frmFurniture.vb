@@ -31,17 +31,17 @@ Public Class frmFurniture
         mskFDate.SelectedDate = frmMain.lblNow.Text
         mskTDate.SelectedDate = frmMain.lblNow.Text
 
-        ' Both lookups and the asset list share the one DataSet, so the display and value members
-        ' must carry the table name.
+        ' Both lookups and the asset list share the one DataSet; each combo is bound to its own
+        ' table, as Mono's combo does not follow a "Table.Column" member through a DataSet.
         If Not LoadData("select PName,ID from Persons order by PName", "PName", ds, cnnAccounting, True) Then Exit Sub
-        cboPName.DataSource = ds
-        cboPName.DisplayMember = "PName.PName"
-        cboPName.ValueMember = "PName.ID"
+        cboPName.DataSource = ds.Tables("PName")
+        cboPName.DisplayMember = "PName"
+        cboPName.ValueMember = "ID"
 
         If Not LoadData("select FrName,ID from FrType order by FrName", "FrType", ds, cnnAccounting, True) Then Exit Sub
-        cboFrName.DataSource = ds
-        cboFrName.DisplayMember = "FrType.FrName"
-        cboFrName.ValueMember = "FrType.ID"
+        cboFrName.DataSource = ds.Tables("FrType")
+        cboFrName.DisplayMember = "FrName"
+        cboFrName.ValueMember = "ID"
 
         ' Clears both combos so no person or asset type is preselected.
         For Each obj In gbxFilter.Controls
@@ -256,7 +256,8 @@ Public Class frmFurniture
             ' Values must follow the designer's column order. The first value is the row number.
             ' PName joins Furniture's own PName with the person's name, so Furniture must have a
             ' PName column.
-            dgv.Rows.Add(dgv.RowCount + 1, rw("SanadID"), rw("Code"), rw("FTID"), rw("FrName"), rw("Quantity"), rw("Amount"), _
+            ' Insert at the end rather than Add: Mono raises RowsAdded before Add has set the values.
+            dgv.Rows.Insert(dgv.RowCount, dgv.RowCount + 1, rw("SanadID"), rw("Code"), rw("FTID"), rw("FrName"), rw("Quantity"), rw("Amount"), _
                  rw("IDate"), rw("PID"), rw("PName") & rw("PPName"), rw("Disposed"), rw("Description"), rw("DID"), rw("ID"))
         Next
 

@@ -23,7 +23,7 @@ Public Class frmGGInsert
 
     Private Sub frmGGInsert_HandleDestroyed(sender As Object, e As System.EventArgs) Handles Me.HandleDestroyed
         ' Disposing here makes My.Forms build a new instance the next time the form is used.
-        Me.Dispose()
+        If Not Disposing Then Me.Dispose()
     End Sub
 
     Private Sub btnOK_Click(sender As System.Object, e As System.EventArgs) Handles btnOK.Click

@@ -25,7 +25,8 @@ Public Class frmGHistory
         ' goods list.
         cboGName.Tag = GetRegistryValue("Settings", frmSettings.cboGoodFilter.Name)
         If Not FillcboGName(cboGName.Tag) Then Exit Sub
-        cboGName.SelectedValue = GoodCode
+        ' Code is Int64 in the list; Mono's combo finds a value only of the same type.
+        cboGName.SelectedValue = CLng(GoodCode)
 
         If Not LoadData("select GGName,ID from GGroups order by GGName", "GGName", ds) Then Exit Sub
         RefreshDataSource(cboGGID, ds.Tables("GGName"), "GGName", "ID")
@@ -346,7 +347,7 @@ Public Class frmGHistory
                 Dim SumWTedad = frmInVoiceFF.WTedadCalc(Val(dr("Sum").ToString), Ratio, RUnit, WUnit)
                 ' Values follow the designer's column order. Mojoodi is set to the opening sum so
                 ' the running balance starts from it.
-                dgv.Rows.Add(
+                dgv.Rows.Insert(dgv.RowCount,
                              dgv.RowCount + 1,
                              0L, cboGName.SelectedValue, cboGName_SCode, cboGName_GName,
                              Val(dr("Sum").ToString),
@@ -389,7 +390,7 @@ Public Class frmGHistory
 
             Dim WTedad = frmInVoiceFF.WTedadCalc(Val(dtr("Tedad").ToString), Ratio, RUnit, WUnit)
             ' Mojoodi is passed as 0 and filled in by dgv_RowsAdded from the previous row.
-            dgv.Rows.Add(dgv.RowCount + 1,
+            dgv.Rows.Insert(dgv.RowCount, dgv.RowCount + 1,
                          dtr("SanadID"),
                          dtr("GCode"), dtr("SpecialCode"), dtr("GName"),
                          dtr("Tedad"), WTedad,

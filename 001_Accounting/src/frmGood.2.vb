@@ -9,8 +9,9 @@ Partial Public Class frmGood
     Public WithEvents dgv As DataGridView
 
     ''' <summary>
-    ''' The Part, Storage and GGroups tables share this DataSet, and the combos bind through
-    ''' "Table.Column" paths. Each table must therefore be loaded before its combo is bound.
+    ''' The Part, Storage and GGroups tables share this DataSet, and the combos bind to its
+    ''' tables (Mono's ComboBox does not follow "Table.Column" paths into a DataSet). Each table
+    ''' must therefore be loaded before its combo is bound.
     ''' </summary>
     Private ds As New DataSet
     Public IsModal = False
@@ -49,14 +50,14 @@ Partial Public Class frmGood
         ' The union adds a placeholder row with a null ID, so the combo can show that no part is
         ' chosen.
         If Not LoadData("select '-- هیچکدام --' PtName, null ID union select PtName,ID from Part order by PtName", "Part", ds, cnnAccounting, True) Then Return
-        cboPtName.DataSource = ds
-        cboPtName.DisplayMember = "Part.PtName"
-        cboPtName.ValueMember = "Part.ID"
+        cboPtName.DataSource = ds.Tables("Part")
+        cboPtName.DisplayMember = "PtName"
+        cboPtName.ValueMember = "ID"
 
         If Not LoadData("select '-- هیچکدام --' SName, null ID union select SName,ID from Storage order by SName", "Storage", ds, cnnAccounting, True) Then Return
-        cboSName.DataSource = ds
-        cboSName.DisplayMember = "Storage.SName"
-        cboSName.ValueMember = "Storage.ID"
+        cboSName.DataSource = ds.Tables("Storage")
+        cboSName.DisplayMember = "SName"
+        cboSName.ValueMember = "ID"
 
         If LoadData("select GGName,ID from GGroups order by GGName", "GGroups", ds, cnnAccounting, True) = False Then Exit Sub
 

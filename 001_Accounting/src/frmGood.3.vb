@@ -243,7 +243,7 @@ Partial Public Class frmGood
 
       ' The values are positional and must follow the grid's column order. The first cell is the
       ' running row number.
-      dgv.Rows.Add(dgv.RowCount + 1, ROw("Code"), ROw("SpecialCode"), ROw("GName"), Ted, WTedad, Rial,
+      dgv.Rows.Insert(dgv.RowCount, dgv.RowCount + 1, ROw("Code"), ROw("SpecialCode"), ROw("GName"), Ted, WTedad, Rial,
                    ROw("ExpireWarn"), ROw("RUnit"), ROw("WUnit"), ROw("Ratio"),
                    ROw("Fi"), ROw("Fi1"), ROw("Fi2"), ROw("Fi3"), ROw("Fi4"), ROw("Fi5"),
                    IIf(IsDBNull(ROw("MinFee")), 0, ROw("MinFee")), IIf(IsDBNull(ROw("MaxFee")), 0, ROw("MaxFee")),

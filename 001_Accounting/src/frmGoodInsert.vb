@@ -213,7 +213,7 @@ Public Class frmGoodInsert
                     vals(col.Index) = 0
                 End If
             Next
-            g.Rows.Add(vals)
+            g.Rows.Insert(g.RowCount, vals)
             g.ClearSelection()
             SelRow(g, g.RowCount - 1)
         End If

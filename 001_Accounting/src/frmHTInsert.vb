@@ -15,8 +15,9 @@ Public Class frmHTInsert
         Me.ShowDialog()
     End Sub
     Private Sub frmHTInsert_HandleDestroyed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.HandleDestroyed
-        ' Disposing here makes My.Forms build a new instance the next time the form is used.
-        Me.Dispose()
+        ' Disposing here makes My.Forms build a new instance the next time the form is used. Mono
+        ' destroys the handle again inside Dispose, so a Dispose already under way is not restarted.
+        If Not Disposing Then Me.Dispose()
     End Sub
     Private Sub btnOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOK.Click
         ' Val turns the code text into a number, so "007" is checked as 7 and an empty box as 0.

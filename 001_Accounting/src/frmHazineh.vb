@@ -224,7 +224,9 @@ Public Class frmHazineh
             End If
             ' Amount is multiplied by -1. A stored 500 (payment) shows as -500. The first cell is
             ' a 1-based row number.
-            dgv.Rows.Add(dgv.RowCount + 1, type, dr("SanadID"), dr("HTID"), dr("HName"), dr("Amount") * (-1), dr("IDate"), dr("PID"), dr("HPName") & dr("PName"), dr("PtID"), dr("PtName"), dr("Description"), dr("ID"), dr("DID"))
+            ' Rows go in with Insert at the end rather than Add: Mono raises RowsAdded before Add has set
+            ' the values, and the RowsAdded handler reads them.
+            dgv.Rows.Insert(dgv.RowCount, dgv.RowCount + 1, type, dr("SanadID"), dr("HTID"), dr("HName"), dr("Amount") * (-1), dr("IDate"), dr("PID"), dr("HPName") & dr("PName"), dr("PtID"), dr("PtName"), dr("Description"), dr("ID"), dr("DID"))
 
         Next
         ' Hides the filter box, which re-enables the toolbar and bottom panel.

@@ -444,11 +444,11 @@ Public Class frmIVH
 
             For Each dr1 As DataRow In ds.Tables("IVH").Rows
                 If GBy = GroupBy.Good Then
-                    dgv.Rows.Add(dgv.RowCount + 1, dr1("Code"), dr1("GName"), dr1("STedad"), dr1("SAmount"))
+                    dgv.Rows.Insert(dgv.RowCount, dgv.RowCount + 1, dr1("Code"), dr1("GName"), dr1("STedad"), dr1("SAmount"))
                 ElseIf GBy = GroupBy.Person Then
-                    dgv.Rows.Add(dgv.RowCount + 1, Val(dr1("Code").ToString()), dr1("PName").ToString, dr1("STedad"), dr1("SAmount"))
+                    dgv.Rows.Insert(dgv.RowCount, dgv.RowCount + 1, Val(dr1("Code").ToString()), dr1("PName").ToString, dr1("STedad"), dr1("SAmount"))
                 ElseIf GBy = GroupBy.IDate Then
-                    dgv.Rows.Add(dgv.RowCount + 1, dr1("IDate"), dr1("IDate"), dr1("STedad"), dr1("SAmount"))
+                    dgv.Rows.Insert(dgv.RowCount, dgv.RowCount + 1, dr1("IDate"), dr1("IDate"), dr1("STedad"), dr1("SAmount"))
                 End If
             Next
             MouseUnWait()

@@ -126,7 +126,7 @@ Partial Public Class frmIVHistory
                                         ' "2", so the key is "200002" followed by UserID.
                                         If RCheck(CurrentUser_Value, "20000" & Math.Abs(Tag).ToString.PadLeft(2).Substring(1) & dr("UserID"), False) = False Then Continue For
 
-                                        dgv.Rows.Add(dgv.RowCount + 1, dr("GCode"), dr("SpecialCode"), dr("IDate"), dr("GName"), BaseQuantity, dr("Oft"), Tedad, WeightTotal, Math.Round(dr("Fi")), dr("FiNP"), _
+                                        dgv.Rows.Insert(dgv.RowCount, dgv.RowCount + 1, dr("GCode"), dr("SpecialCode"), dr("IDate"), dr("GName"), BaseQuantity, dr("Oft"), Tedad, WeightTotal, Math.Round(dr("Fi")), dr("FiNP"), _
                                                      feDiscount, dr("SanadID"), tmpString, dr("IVCode"), dr("PID"), dr("IVPName") & dr("PName"), dr("SID"), dr("SName"), dr("PtID"), dr("PtName"), tmpIncome, tmpPerecent, dr("Prop1").ToString(), dr("Prop2").ToString(), dr("Prop3").ToString(), _
                                                      dr("Prop4").ToString(), dr("Prop5").ToString(), dr("Prop6").ToString(), Math.Round(Tedad * dr("Fi")), dr("IVHDescription"), dr("HTel"), dr("STel"), dr("MTel"), dr("Fax"), dr("HAddress"), dr("SAddress"), dr("IVID"))
                                         ' Resets the totals so the next matched sale starts from
@@ -150,7 +150,7 @@ Partial Public Class frmIVHistory
                     For Each drSold As DataRow In ds.Tables("Sold").Rows
                         If dr("IVHID") = drSold("IVHID") Then
                             If RCheck(CurrentUser_Value, "20000" & Math.Abs(Tag).ToString.PadLeft(2).Substring(1) & dr("UserID"), False) = False Then Continue For
-                            dgv.Rows.Add(dgv.RowCount + 1, dr("GCode"), dr("SpecialCode"), dr("IDate"), dr("GName"), BaseQuantity, dr("Oft"), Tedad, WeightTotal, Math.Round(dr("Fi")), dr("FiNP"),
+                            dgv.Rows.Insert(dgv.RowCount, dgv.RowCount + 1, dr("GCode"), dr("SpecialCode"), dr("IDate"), dr("GName"), BaseQuantity, dr("Oft"), Tedad, WeightTotal, Math.Round(dr("Fi")), dr("FiNP"),
                                          feDiscount, dr("SanadID"), tmpString, dr("IVCode"), dr("PID"), dr("IVPName") & dr("PName"), dr("SID"), dr("SName"), dr("PtID"), dr("PtName"), Math.Round(drSold("Amount")), Val(100), dr("Prop1").ToString(), dr("Prop2").ToString(), dr("Prop3").ToString(),
                                          dr("Prop4").ToString(), dr("Prop5").ToString(), dr("Prop6").ToString(), Math.Round(Tedad * dr("Fi")), dr("IVHDescription"), dr("HTel"), dr("STel"), dr("MTel"), dr("Fax"), dr("HAddress"), dr("SAddress"), dr("IVID"))
                         End If
@@ -159,7 +159,7 @@ Partial Public Class frmIVHistory
 
                     ' Purchases with SID > 0 always show zero profit.
                     If RCheck(CurrentUser_Value, "20000" & Math.Abs(Tag).ToString.PadLeft(2).Substring(1) & dr("UserID"), False) = False Then Continue For
-                    dgv.Rows.Add(dgv.RowCount + 1, dr("GCode"), dr("SpecialCode"), dr("IDate"), dr("GName"), BaseQuantity, dr("Oft"), Tedad, WeightTotal, Math.Round(dr("Fi")), dr("FiNP"),
+                    dgv.Rows.Insert(dgv.RowCount, dgv.RowCount + 1, dr("GCode"), dr("SpecialCode"), dr("IDate"), dr("GName"), BaseQuantity, dr("Oft"), Tedad, WeightTotal, Math.Round(dr("Fi")), dr("FiNP"),
                                  feDiscount, dr("SanadID"), tmpString, dr("IVCode"), dr("PID"), dr("IVPName") & dr("PName"), dr("SID"), dr("SName"), dr("PtID"), dr("PtName"), Val(0), Val(0), dr("Prop1").ToString(), dr("Prop2").ToString(), dr("Prop3").ToString(),
                                  dr("Prop4").ToString(), dr("Prop5").ToString(), dr("Prop6").ToString(), Math.Round(Tedad * dr("Fi")), dr("IVHDescription"), dr("HTel"), dr("STel"), dr("MTel"), dr("Fax"), dr("HAddress"), dr("SAddress"), dr("IVID"))
                 ElseIf Tag = -1 Then
@@ -168,7 +168,7 @@ Partial Public Class frmIVHistory
                         If dr("IVHID") = drBought("IVHID") Then
                             If RCheck(CurrentUser_Value, "20000" & Math.Abs(Tag).ToString.PadLeft(2).Substring(1) & dr("UserID"), False) = False Then Continue For
                             ' For purchases without SID, profit shows as the negated Amount.
-                            dgv.Rows.Add(dgv.RowCount + 1, dr("GCode"), dr("SpecialCode"), dr("IDate"), dr("GName"), BaseQuantity, dr("Oft"), Tedad, WeightTotal, Math.Round(dr("Fi")), dr("FiNP"),
+                            dgv.Rows.Insert(dgv.RowCount, dgv.RowCount + 1, dr("GCode"), dr("SpecialCode"), dr("IDate"), dr("GName"), BaseQuantity, dr("Oft"), Tedad, WeightTotal, Math.Round(dr("Fi")), dr("FiNP"),
                                          feDiscount, dr("SanadID"), tmpString, dr("IVCode"), dr("PID"), dr("IVPName") & dr("PName"), dr("SID"), dr("SName"), dr("PtID"), dr("PtName"), Math.Round(drBought("Amount") * -1), Val(0), dr("Prop1").ToString(), dr("Prop2").ToString(), dr("Prop3").ToString(),
                                          dr("Prop4").ToString(), dr("Prop5").ToString(), dr("Prop6").ToString(), Math.Round(Tedad * dr("Fi")), dr("IVHDescription"), dr("HTel"), dr("STel"), dr("MTel"), dr("Fax"), dr("HAddress"), dr("SAddress"), dr("IVID"))
                         End If
@@ -178,12 +178,12 @@ Partial Public Class frmIVHistory
             Else
                 ' Rows for Tag −12 are added without RCheck and keep their signed quantities.
                 If Tag = -12 Then
-                    dgv.Rows.Add(dgv.RowCount + 1, dr("GCode"), dr("SpecialCode"), dr("IDate"), dr("GName"), dr("BaseQuantity"), dr("Oft"), dr("Tedad"), WeightTotal, Math.Round(dr("Fi")), dr("FiNP"), _
+                    dgv.Rows.Insert(dgv.RowCount, dgv.RowCount + 1, dr("GCode"), dr("SpecialCode"), dr("IDate"), dr("GName"), dr("BaseQuantity"), dr("Oft"), dr("Tedad"), WeightTotal, Math.Round(dr("Fi")), dr("FiNP"), _
                                  feDiscount, dr("SanadID"), tmpString, dr("IVCode"), dr("PID"), dr("IVPName") & dr("PName"), dr("SID"), dr("SName"), dr("PtID"), dr("PtName"), Val(0), Val(0), dr("Prop1").ToString(), dr("Prop2").ToString(), dr("Prop3").ToString(), _
                                  dr("Prop4").ToString(), dr("Prop5").ToString(), dr("Prop6").ToString(), Math.Round(dr("Tedad") * dr("Fi")), dr("IVHDescription"), dr("HTel"), dr("STel"), dr("MTel"), dr("Fax"), dr("HAddress"), dr("SAddress"), dr("IVID"))
                 Else
                     If RCheck(CurrentUser_Value, "20000" & Math.Abs(Tag).ToString.PadLeft(2).Substring(1) & dr("UserID"), False) = False Then Continue For
-                    dgv.Rows.Add(dgv.RowCount + 1, dr("GCode"), dr("SpecialCode"), dr("IDate"), dr("GName"), BaseQuantity, dr("Oft"), Tedad, WeightTotal, Math.Round(dr("Fi")), dr("FiNP"), _
+                    dgv.Rows.Insert(dgv.RowCount, dgv.RowCount + 1, dr("GCode"), dr("SpecialCode"), dr("IDate"), dr("GName"), BaseQuantity, dr("Oft"), Tedad, WeightTotal, Math.Round(dr("Fi")), dr("FiNP"), _
                                  feDiscount, dr("SanadID"), tmpString, dr("IVCode"), dr("PID"), dr("IVPName") & dr("PName"), dr("SID"), dr("SName"), dr("PtID"), dr("PtName"), Val(0), Val(0), dr("Prop1").ToString(), dr("Prop2").ToString(), dr("Prop3").ToString(), _
                                  dr("Prop4").ToString(), dr("Prop5").ToString(), dr("Prop6").ToString(), Math.Round(Tedad * dr("Fi")), dr("IVHDescription"), dr("HTel"), dr("STel"), dr("MTel"), dr("Fax"), dr("HAddress"), dr("SAddress"), dr("IVID"))
 

@@ -92,9 +92,9 @@ Public Class frmInActive
                 ' A sum over no rows returns DBNull, whose text is "", and Val("") gives 0.
                 ' RowCount + 1 gives a 1-based row number because the grid has no new-row
                 ' placeholder.
-                dgv.Rows.Add(dgv.RowCount + 1, row("Code"), row("GName"), Val(cmd.ExecuteScalar.ToString))
+                dgv.Rows.Insert(dgv.RowCount, dgv.RowCount + 1, row("Code"), row("GName"), Val(cmd.ExecuteScalar.ToString))
             Else
-                dgv.Rows.Add(dgv.RowCount + 1, row("Code"), row("GName"), Val(0))
+                dgv.Rows.Insert(dgv.RowCount, dgv.RowCount + 1, row("Code"), row("GName"), Val(0))
             End If
         Next
         dgv.Tag = "از " & mskFDate.SelectedDate & " تا " & mskTDate.SelectedDate

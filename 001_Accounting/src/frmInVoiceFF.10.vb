@@ -456,7 +456,8 @@ Partial Public Class frmInVoiceFF
             ' combo.
             cboGName.SelectedIndex = -1
             cboGName.Text = String.Empty
-            cboGName.SelectedValue = dgv.SelectedRows(0).Cells("Code").Value
+            ' The list's codes are Int64 (Good.Code) and Mono matches SelectedValue by type.
+            cboGName.SelectedValue = CLng(dgv.SelectedRows(0).Cells("Code").Value)
         Catch ex As Exception
             MsgBox(ex.Message)
         End Try

@@ -203,7 +203,7 @@ Partial Public Class frmInVoiceFF
             ' Numeric text is treated as a party code. The full InFactP table is bound first so
             ' the lookup can find any party, and an unknown code stays as typed.
             If Me.cboPName.SelectedValue Is Nothing AndAlso IsNumeric(Me.cboPName.Text) = True Then
-                PCode = Me.cboPName.Text
+                PCode = Me.cboPName.Text : If Long.TryParse(PCode, Nothing) Then PCode = CLng(PCode)
                 If cboPName.DataSource IsNot ds.Tables("InFactP") Then RefreshDataSource(cboPName, ds.Tables("InFactP"), "PName", "Code", True)
                 cboPName.SelectedValue = PCode
                 cboPName.SelectedValue = PCode

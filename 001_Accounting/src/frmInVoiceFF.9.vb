@@ -78,7 +78,7 @@ Partial Public Class frmInVoiceFF
             ' rebound to the whole GName table.
             If cboGName.SelectedValue Is Nothing AndAlso IsNumeric(j) Then
                 If cboGName.DataSource IsNot ds.Tables("GName") Then RefreshDataSource(cboGName, ds.Tables("GName"), "GName", "Code", True)
-                cboGName.SelectedValue = j
+                If Long.TryParse(j, Nothing) Then cboGName.SelectedValue = CLng(j)
             End If
             If cboGName.SelectedValue Is Nothing Then
                 Dim rows = ds.Tables("GName").Select(String.Format("SpecialCode = '{0}'", j.Replace("'", "''")))
@@ -137,9 +137,9 @@ Partial Public Class frmInVoiceFF
             ds.Tables.Add("Unit")
             ds.Tables("Unit").Columns.Add("Unit", GetType(System.String))
             ds.Tables("Unit").Columns.Add("Ratio", GetType(System.Double))
-            cboUnit.DataSource = ds
-            cboUnit.DisplayMember = "Unit.Unit"
-            cboUnit.ValueMember = "Unit.Ratio"
+            cboUnit.DataSource = ds.Tables("Unit")
+            cboUnit.DisplayMember = "Unit"
+            cboUnit.ValueMember = "Ratio"
         End If
 
         Dim Ratio As Double = ds.Tables("GName").Rows.Find(cboGName.SelectedValue)("Ratio")
@@ -177,9 +177,9 @@ Partial Public Class frmInVoiceFF
             ds.Tables.Add("Fi")
             ds.Tables("Fi").Columns.Add("ID", GetType(System.Int32))
             ds.Tables("Fi").Columns.Add("Fi", GetType(System.String))
-            cboFi.DataSource = ds
-            cboFi.DisplayMember = "Fi.Fi"
-            cboFi.ValueMember = "Fi.ID"
+            cboFi.DataSource = ds.Tables("Fi")
+            cboFi.DisplayMember = "Fi"
+            cboFi.ValueMember = "ID"
         End If
 
         ' A single price (ID 0) is used unless chkBnf is checked and pnlTop.Tag is not -1. Tag -22

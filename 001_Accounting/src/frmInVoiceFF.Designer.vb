@@ -2099,6 +2099,7 @@ Partial Class frmInVoiceFF
         Me.pnlProp3.BackColor = System.Drawing.Color.Transparent
         Me.pnlProp3.Controls.Add(Me.cboProp3)
         Me.pnlProp3.Controls.Add(Me.lblProp3)
+        Me.pnlProp3.Controls.Add(Me.mskExpireDate)
         Me.pnlProp3.Location = New System.Drawing.Point(472, 90)
         Me.pnlProp3.Name = "pnlProp3"
         Me.pnlProp3.Size = New System.Drawing.Size(158, 30)

@@ -179,9 +179,9 @@ Partial Public Class frmInVoiceFF2
             ds.Tables.Add("Unit")
             ds.Tables("Unit").Columns.Add("Unit", GetType(String))
             ds.Tables("Unit").Columns.Add("Ratio", GetType(Double))
-            cboUnit.DataSource = ds
-            cboUnit.DisplayMember = "Unit.Unit"
-            cboUnit.ValueMember = "Unit.Ratio"
+            cboUnit.DataSource = ds.Tables("Unit")
+            cboUnit.DisplayMember = "Unit"
+            cboUnit.ValueMember = "Ratio"
         End If
         Dim Ratio As Double = ds.Tables("GName").Rows.Find(cboGName.SelectedValue).Item("Ratio")
         If Ratio = 0 Then Ratio = 1
@@ -214,9 +214,9 @@ Partial Public Class frmInVoiceFF2
             ds.Tables.Add("Fi")
             ds.Tables("Fi").Columns.Add("ID", GetType(Integer))
             ds.Tables("Fi").Columns.Add("Fi", GetType(String))
-            cboFi.DataSource = ds
-            cboFi.DisplayMember = "Fi.Fi"
-            cboFi.ValueMember = "Fi.ID"
+            cboFi.DataSource = ds.Tables("Fi")
+            cboFi.DisplayMember = "Fi"
+            cboFi.ValueMember = "ID"
         End If
         ' A single price from the Fi column is used unless chkBnf is checked and pnlTop.Tag is not
         ' -1; Tag -22 always uses it. Otherwise Fi1 is listed, and Fi2 to Fi5 only with right 405.

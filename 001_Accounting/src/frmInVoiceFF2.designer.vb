@@ -2149,6 +2149,7 @@ Partial Class frmInVoiceFF2
         Me.pnlProp3.BackColor = System.Drawing.Color.Transparent
         Me.pnlProp3.Controls.Add(Me.cboProp3)
         Me.pnlProp3.Controls.Add(Me.lblProp3)
+        Me.pnlProp3.Controls.Add(Me.mskExpireDate)
         Me.pnlProp3.Location = New System.Drawing.Point(448, 20)
         Me.pnlProp3.Name = "pnlProp3"
         Me.pnlProp3.Size = New System.Drawing.Size(0, 0)

@@ -6,13 +6,13 @@ Public Class frmL2Insert
     Private ds As New DataSet
     Friend Sub MeIni()
         If Not CYear Then Exit Sub
-        ' The rows load into a table named "GpName", which is why the combo members below are
-        ' prefixed "GpName.".
+        ' The rows load into a table named "GpName"; the combo is bound to that table, since Mono
+        ' lists nothing for a DataSet with "table.column" members.
         If Not LoadData("select L1Name,ID from Level1 order by Code", "GpName", ds, cnnAccounting, True) Then Exit Sub
 
-        Me.cboGpName.DataSource = ds
-        Me.cboGpName.DisplayMember = "GpName.L1Name"
-        Me.cboGpName.ValueMember = "GpName.ID"
+        Me.cboGpName.DataSource = ds.Tables("GpName")
+        Me.cboGpName.DisplayMember = "L1Name"
+        Me.cboGpName.ValueMember = "ID"
 
         If Me.Tag = "Update" Then
             For Each txt As Object In Me.Controls

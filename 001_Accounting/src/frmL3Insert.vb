@@ -9,10 +9,10 @@ Public Class frmL3Insert
     Friend Sub MeIni()
         If CYear = False Then Exit Sub
         If LoadData("select L2Name,ID from Level2 order by Code", "LgName", ds, cnnAccounting, True) = False Then Exit Sub
-        cboLgName.DataSource = ds
-        ' Binding to the DataSet requires the "LgName" table prefix on both members.
-        cboLgName.DisplayMember = "LgName.L2Name"
-        cboLgName.ValueMember = "LgName.ID"
+        cboLgName.DataSource = ds.Tables("LgName")
+        ' Bound to the table itself: Mono lists nothing for a DataSet with "table.column" members.
+        cboLgName.DisplayMember = "L2Name"
+        cboLgName.ValueMember = "ID"
 
         If Me.Tag = "Update" = True Then
             For Each ctl As Object In Me.Controls

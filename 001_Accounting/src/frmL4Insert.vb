@@ -7,10 +7,10 @@ Public Class frmL4Insert
     Friend Sub MeIni()
         If CYear = False Then Exit Sub
         If LoadData("select L3Name,ID from Level3 order by Code", "SbName", ds, cnnAccounting, True) = False Then Exit Sub
-        cboSbName.DataSource = ds
-        ' DataSet members are addressed as "table.column"; the table was loaded as "SbName".
-        cboSbName.DisplayMember = "SbName.L3Name"
-        cboSbName.ValueMember = "SbName.ID"
+        cboSbName.DataSource = ds.Tables("SbName")
+        ' Bound to the table itself: Mono lists nothing for a DataSet with "table.column" members.
+        cboSbName.DisplayMember = "L3Name"
+        cboSbName.ValueMember = "ID"
         If Me.Tag = "Update" Then
             For Each ctl In Me.Controls
                 If TypeOf ctl Is TextBoxBase OrElse TypeOf ctl Is ComboBox Then

@@ -8,12 +8,12 @@ Public Class frmL5Insert
     Dim ds As New DataSet
     Sub MeIni()
         If Not CYear Then Exit Sub
-        ' The rows load into a table named "L4Name", so the members below take the form
-        ' "table.column".
+        ' The rows load into a table named "L4Name"; the combo is bound to that table, since Mono
+        ' lists nothing for a DataSet with "table.column" members.
         If Not LoadData("select L4Name,ID from Level4 order by Code", "L4Name", ds, cnnAccounting, True) Then Exit Sub
-        cboL4Name.DataSource = ds
-        cboL4Name.DisplayMember = "L4Name.L4Name"
-        cboL4Name.ValueMember = "L4Name.ID"
+        cboL4Name.DataSource = ds.Tables("L4Name")
+        cboL4Name.DisplayMember = "L4Name"
+        cboL4Name.ValueMember = "ID"
 
         If Me.Tag = "Update" Then
             Dim ctl

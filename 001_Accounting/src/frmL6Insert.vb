@@ -6,11 +6,10 @@ Public Class frmL6Insert
     Friend Sub MeIni()
         If CYear = False Then Exit Sub
         If Not LoadData("select L5Name,ID from Level5 order by Code", "L5Name", ds, cnnAccounting, True) Then Exit Sub
-        cboL5Name.DataSource = ds
-        ' The data source is the whole DataSet, so members are prefixed with the table name
-        ' "L5Name".
-        cboL5Name.DisplayMember = "L5Name.L5Name"
-        cboL5Name.ValueMember = "L5Name.ID"
+        cboL5Name.DataSource = ds.Tables("L5Name")
+        ' Bound to the table itself: Mono lists nothing for a DataSet with "table.column" members.
+        cboL5Name.DisplayMember = "L5Name"
+        cboL5Name.ValueMember = "ID"
         If Me.Tag = "Update" Then
             For Each ctrl In Me.Controls
                 If TypeOf ctrl Is TextBoxBase OrElse TypeOf ctrl Is ComboBox Then

@@ -174,7 +174,7 @@ Public Class frmLogs
             Next
         End If
         Dim cs As New SqlClient.SqlConnectionStringBuilder(GetConnString("DaltanorCS"))
-        Dim ReportPath As String = IO.Path.GetDirectoryName(cs.AttachDBFilename)
+        Dim ReportPath As String = IO.Path.GetDirectoryName(frmNewYear.DataFile())
         ' This drops the last 5 characters of the data folder, for example "C:\Acc\Data" becomes
         ' "C:\Acc". A folder path shorter than 5 characters throws here.
         ReportPath = ReportPath.Substring(0, ReportPath.Length - 5)

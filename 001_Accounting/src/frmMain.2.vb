@@ -420,6 +420,15 @@ Partial Public Class frmMain
         Next
     End Sub
 
+    ''' <summary>
+    ''' A click on the reminder's balloon opens the messages list on its filter, which starts at
+    ''' today, and lists today's messages.
+    ''' </summary>
+    Private Sub nfy_BalloonTipClicked(ByVal sender As Object, ByVal e As EventArgs) Handles nfy.BalloonTipClicked
+        mnuMessages.PerformClick()
+        frmMessages.btnOK.PerformClick()
+    End Sub
+
 #Region " File "
     ''' <summary>
     ''' Backs the open database up into a folder the user picks. The folder is kept where frmReStore
@@ -718,11 +727,15 @@ Partial Public Class frmMain
         frmStInsert.Tag = "Insert"
         frmStInsert.MeIni()
     End Sub
-    Private Sub mnuGGroups_Click(ByVal sender As Object, ByVal e As EventArgs) Handles rmnuGGroups.Click, mnuGGroups.Click
+    ''' <summary>
+    ''' The hidden second-group items (…2) have no table or form of their own: they open the goods
+    ''' groups, as their first-level twins do.
+    ''' </summary>
+    Private Sub mnuGGroups_Click(ByVal sender As Object, ByVal e As EventArgs) Handles rmnuGGroups.Click, mnuGGroups.Click, rmnuGGroups2.Click, mnuGGroups2.Click
         If Not frmGGroups.Created Then frmGGroups.MeIni()
         frmGGroups.BringToFront()
     End Sub
-    Private Sub mnuGGInsert_Click(ByVal sender As Object, ByVal e As EventArgs) Handles rmnuGGInsert.Click, mnuGGInsert.Click
+    Private Sub mnuGGInsert_Click(ByVal sender As Object, ByVal e As EventArgs) Handles rmnuGGInsert.Click, mnuGGInsert.Click, rmnuGGInsert2.Click, mnuGGInsert2.Click
         frmGGInsert.Tag = "Insert"
         frmGGInsert.MeIni()
     End Sub
@@ -730,9 +743,13 @@ Partial Public Class frmMain
         If Not frmBarCodePrinter.Created Then frmBarCodePrinter.MeIni()
         frmBarCodePrinter.BringToFront()
     End Sub
+    ''' <summary>
+    ''' Stock by goods property is frmPropHistory, the successor of frmPrHistory, whose date box
+    ''' still takes two-digit years ("00/00/00") that no document date has.
+    ''' </summary>
     Private Sub mnuGHistory_Click(ByVal sender As Object, ByVal e As EventArgs) Handles rmnuGHistory.Click, mnuGHistory.Click
-        If Not frmPrHistory.Created Then frmPrHistory.MeIni()
-        frmPrHistory.BringToFront()
+        If Not frmPropHistory.Created Then frmPropHistory.MeIni()
+        frmPropHistory.BringToFront()
     End Sub
     Private Sub mnuInActive_Click(ByVal sender As Object, ByVal e As EventArgs) Handles rmnuInActive.Click, mnuInActive.Click
         If Not frmInActive.Created Then frmInActive.MeIni()
@@ -785,10 +802,13 @@ Partial Public Class frmMain
         frmFInsert.MeIni()
     End Sub
     Private Sub mnuFiches_Click(ByVal sender As Object, ByVal e As EventArgs) Handles rmnuFiches.Click, mnuFiches.Click
-        ' Deposits are the bank slips received; frmPayments lists them with that type chosen.
+        ' Deposits are the bank slips received in deposit documents (Babat -4, واریز به حساب);
+        ' frmPayments lists them with that type and kind chosen.
         If Not frmPayments.Created Then frmPayments.MeIni()
         frmPayments.chkType.Checked = True
         frmPayments.cboType.SelectedIndex = 2
+        frmPayments.chkBabat.Checked = True
+        frmPayments.cboBabat.SelectedValue = -4
         frmPayments.gbxFilter.Visible = True
         frmPayments.BringToFront()
     End Sub

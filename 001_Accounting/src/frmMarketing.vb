@@ -157,7 +157,7 @@ Public Class frmMarketing
                 ' example, 600,000 at 5 gives 30,000. For the fixed type the stored MtPercent
                 ' value itself is shown as the amount.
                 If cboType.SelectedIndex = 0 Then Mpr = Tedad * (drMar.Item("MtPercent") / 100)
-                dgv.Rows.Add(dgv.RowCount + 1, drMar.Item("SanadID"), drMar.Item("IDate"), frSale, drMar.Item("Code"), Tedad, drMar.Item("GName"), drMar.Item("PName"), drMar.Item("MtPercent"), Mpr, drMar.Item("DID"), drMar.Item("ID"))
+                dgv.Rows.Insert(dgv.RowCount, dgv.RowCount + 1, drMar.Item("SanadID"), drMar.Item("IDate"), frSale, drMar.Item("Code"), Tedad, drMar.Item("GName"), drMar.Item("PName"), drMar.Item("MtPercent"), Mpr, drMar.Item("DID"), drMar.Item("ID"))
             Next
         Next
         ' Profit-based commission is computed only for the percentage type with the profit basis.

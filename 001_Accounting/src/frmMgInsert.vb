@@ -12,6 +12,8 @@ Public Class frmMgInsert
                 ' e.g. txtID reads column "ID".
                 If TypeOf c Is TextBoxBase Then c.Text = frmMessages.dgv.SelectedRows(0).Cells(c.Name.Substring(3)).Value.ToString()
             Next
+            ' The date box is a date picker, not a text box, so the loop above leaves it out.
+            mskMDate.SelectedDate = frmMessages.dgv.SelectedRows(0).Cells("MDate").Value.ToString()
 
             cmd = New SqlClient.SqlCommand("select Description from Messages where ID=@ID", cnnAccounting)
             cmd.Parameters.AddWithValue("@ID", frmMessages.dgv.SelectedRows(0).Cells("ID").Value.ToString)

@@ -15,9 +15,9 @@ Public Class frmPCOut
         If Not CYear Then Exit Sub
         If Not RCheck(CurrentUser_Value, 6003, True) Then Exit Sub
         chkReturned.Checked = Returned
-        cboBabat.DataSource = dsAccounting
-        cboBabat.DisplayMember = "Babat.Babat"
-        cboBabat.ValueMember = "Babat.DID"
+        cboBabat.DataSource = dsAccounting.Tables("Babat")
+        cboBabat.DisplayMember = "Babat"
+        cboBabat.ValueMember = "DID"
         cboBabat.SelectedValue = frmDocInsert.cboBabat.SelectedValue
         ' Update lists inactive persons too; insert offers only active ones.
         If Action = TriAction.Update Then

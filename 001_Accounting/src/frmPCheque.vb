@@ -225,7 +225,7 @@ Public Class frmPCheque
             Dim OriginalChequeID As Long = Val(dr("OriginalChequeID").ToString)
             If OriginalChequeID < 0 Then OriginalChequeID = 0
             ' The values must follow the designer's column order; there are 25 of them.
-            dgv.Rows.Add(dgv.RowCount + 1, dr("SanadID"), dr("SerialNo"), Math.Abs(Val(dr("Amount").ToString)), dr("IDate"), dr("RDate"),
+            dgv.Rows.Insert(dgv.RowCount, dgv.RowCount + 1, dr("SanadID"), dr("SerialNo"), Math.Abs(Val(dr("Amount").ToString)), dr("IDate"), dr("RDate"),
                          dr("PID"), dr("BHPName").ToString & dr("PName").ToString, dr("BID"), dr("BName"), dr("DID"), FnBabat(dr("DID")),
                          Val(dr("State").ToString) = 1, IIf(Passed, "پاس شده", "پاس نشده"), 0, dr("Comment"), dr("Description"),
                          OriginalChequeID > 0, OriginalChequeID, Val(dr("OSanadID").ToString), dr("OIDate").ToString, 0, String.Empty,

@@ -17,6 +17,8 @@ Public Class frmPGInsert
                     c.Text = frmPGroups.dgv.SelectedRows(0).Cells(c.Name.Substring(3)).Value
                 End If
             Next
+            ' Mono's NumericUpDown keeps its Value when only its Text is set.
+            nudRDate.Value = frmPGroups.dgv.SelectedRows(0).Cells("RDate").Value
             Me.Text = "اصلاح گروه"
         End If
         Me.ShowDialog()
@@ -95,7 +97,7 @@ Public Class frmPGInsert
         End If
     End Sub
     Private Sub frmPGInsert_HandleDestroyed(sender As Object, e As System.EventArgs) Handles Me.HandleDestroyed
-        MyBase.Dispose()
+        If Not Disposing Then MyBase.Dispose()
     End Sub
 
     Private Sub txtDescription_GotFocus(sender As System.Object, e As System.EventArgs) Handles txtDescription.GotFocus

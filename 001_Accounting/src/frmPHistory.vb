@@ -279,7 +279,7 @@ Public Class frmPHistory
 
         ' Row 0 carries the opening balance. Its Mandeh is empty, so the running balance starts
         ' from this row's Bed minus Bes.
-        dgv.Rows.Add(dgv.RowCount + 1, PSum, "", "", State, "", "", "", "", "", "", "", "", "", "", Sum, Math.Abs(SumP), "", 0, "")
+        dgv.Rows.Insert(dgv.RowCount, dgv.RowCount + 1, PSum, "", "", State, "", "", "", "", "", "", "", "", "", "", Sum, Math.Abs(SumP), "", 0, "")
 
         dgv.Rows(0).DefaultCellStyle.BackColor = Color.LightBlue
 
@@ -444,7 +444,7 @@ Public Class frmPHistory
                 If drS("Tedad") Is DBNull.Value Then
                     ' Zero-amount lines of the opening voucher are not shown.
                     If Not (drS("DID") = -100 AndAlso Val(drS("Amount").ToString) = 0) Then
-                        dgv.Rows.Add(dgv.RowCount + 1, Math.Round(drS("Amount")), drS("SanadID").ToString, drS("IDate"), State, drS("GName").ToString, drS("Prop1").ToString, drS("Prop2").ToString, drS("Prop3").ToString, drS("Prop4").ToString, drS("Prop5").ToString, drS("Prop6").ToString, "", "", StrDate, Sum, SumP, "", 0, 0, drS("Description").ToString, drS("DID"), Val(drS("IVID").ToString))
+                        dgv.Rows.Insert(dgv.RowCount, dgv.RowCount + 1, Math.Round(drS("Amount")), drS("SanadID").ToString, drS("IDate"), State, drS("GName").ToString, drS("Prop1").ToString, drS("Prop2").ToString, drS("Prop3").ToString, drS("Prop4").ToString, drS("Prop5").ToString, drS("Prop6").ToString, "", "", StrDate, Sum, SumP, "", 0, 0, drS("Description").ToString, drS("DID"), Val(drS("IVID").ToString))
                     End If
                 Else
                     Dim txt As Object = String.Empty
@@ -456,7 +456,7 @@ Public Class frmPHistory
                     End If
 
                     If Not (drS("DID") = -100 AndAlso Val(drS("Amount").ToString) = 0) Then
-                        dgv.Rows.Add(dgv.RowCount + 1, Math.Round(drS("Amount")), drS("SanadID").ToString, drS("IDate"), State, drS("GName").ToString, drS("Prop1").ToString, drS("Prop2").ToString, drS("Prop3").ToString, drS("Prop4").ToString, drS("Prop5").ToString, drS("Prop6").ToString, Math.Abs(Val(drS("Tedad").ToString)) & " " & drS("RUnit").ToString, Format(Math.Round(Math.Abs(drS("Amount") / Val(drS("Tedad").ToString))), "###,0.####"), StrDate, Sum, SumP, "", 0, 0, txt, drS("DID"), Val(drS("IVID").ToString))
+                        dgv.Rows.Insert(dgv.RowCount, dgv.RowCount + 1, Math.Round(drS("Amount")), drS("SanadID").ToString, drS("IDate"), State, drS("GName").ToString, drS("Prop1").ToString, drS("Prop2").ToString, drS("Prop3").ToString, drS("Prop4").ToString, drS("Prop5").ToString, drS("Prop6").ToString, Math.Abs(Val(drS("Tedad").ToString)) & " " & drS("RUnit").ToString, Format(Math.Round(Math.Abs(drS("Amount") / Val(drS("Tedad").ToString))), "###,0.####"), StrDate, Sum, SumP, "", 0, 0, txt, drS("DID"), Val(drS("IVID").ToString))
                     End If
                 End If
             End If
@@ -480,10 +480,10 @@ Public Class frmPHistory
         Next
 
         ' Twenty-one values leave DID and IVID empty. The dashed SanadID reads as 0 in RowsAdded.
-        dgv.Rows.Add("----", "----", "----", "----", "----------", "----", "----", "----", "----", "----", "----", "----", "----", "----", "----", "----", "----", "----", "----", "----", "----")
+        dgv.Rows.Insert(dgv.RowCount, "----", "----", "----", "----", "----------", "----", "----", "----", "----", "----", "----", "----", "----", "----", "----", "----", "----", "----", "----", "----", "----")
         ' Row count minus 2 is the last data row, evaluated before this row is added. Its state
         ' and absolute balance become the closing figures.
-        dgv.Rows.Add("", 0.0, "", "", "گردش دوره", "", "", "", "", "", "", "", "", "", "", Val(txtBed.Text.Replace(",", "")), Val(txtBes.Text.Replace(",", "")), dgv.Rows(dgv.RowCount - 2).Cells("State").Value, dgv.Rows(dgv.RowCount - 2).Cells("MandehP").Value, "")
+        dgv.Rows.Insert(dgv.RowCount, "", 0.0, "", "", "گردش دوره", "", "", "", "", "", "", "", "", "", "", Val(txtBed.Text.Replace(",", "")), Val(txtBes.Text.Replace(",", "")), dgv.Rows(dgv.RowCount - 2).Cells("State").Value, dgv.Rows(dgv.RowCount - 2).Cells("MandehP").Value, "")
 
         MouseUnWait()
 

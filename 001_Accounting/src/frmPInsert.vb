@@ -220,7 +220,7 @@ Public Class frmPInsert
                     vals(col.Index) = ""
                 End If
             Next
-            g.Rows.Add(vals)
+            g.Rows.Insert(g.RowCount, vals)
             g.ClearSelection()
             SelRow(g, g.RowCount - 1)
         End If

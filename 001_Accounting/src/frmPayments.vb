@@ -16,15 +16,15 @@ Public Class frmPayments
             GridSettings(dgv, False)
         End If
         If Not LoadData("select PName,ID from Persons order by PName", "PName", ds, cnnAccounting, True) Then Exit Sub
-        cboPName.DataSource = ds
-        ' The DataSource is the whole DataSet, so members are given as "table.column" paths.
-        cboPName.DisplayMember = "PName.PName"
-        cboPName.ValueMember = "PName.ID"
+        cboPName.DataSource = ds.Tables("PName")
+        ' Bound to the table itself with plain member names: Mono's ComboBox throws on a value set through "table.column" paths.
+        cboPName.DisplayMember = "PName"
+        cboPName.ValueMember = "ID"
 
         If Not LoadData("select Babat,DID from Babat order by Babat", "Babat", ds, cnnAccounting, True) Then Exit Sub
-        cboBabat.DataSource = dsAccounting
-        cboBabat.DisplayMember = "Babat.Babat"
-        cboBabat.ValueMember = "Babat.DID"
+        cboBabat.DataSource = dsAccounting.Tables("Babat")
+        cboBabat.DisplayMember = "Babat"
+        cboBabat.ValueMember = "DID"
         ' The table is dropped first because MeIni can run again on the same DataSet, and adding a
         ' second "Type" table would throw.
         If ds.Tables.Contains("Type") Then ds.Tables.Remove("Type")
@@ -41,9 +41,9 @@ Public Class frmPayments
         ds.Tables("Type").Rows.Add("خرج چک", "ORC")
         ds.Tables("Type").Rows.Add("اعتباری", "Cr")
         ds.Tables("Type").Rows.Add("تخفیف", "Dc")
-        cboType.DataSource = ds
-        cboType.DisplayMember = "Type.Type"
-        cboType.ValueMember = "Type.Key"
+        cboType.DataSource = ds.Tables("Type")
+        cboType.DisplayMember = "Type"
+        cboType.ValueMember = "Key"
         ' Index 0 filters on IDate and index 1 on RDate.
         cboDate.SelectedIndex = 0
         mskFDate.SelectedDate = frmMain.lblNow.Text
@@ -343,7 +343,7 @@ Public Class frmPayments
             cboBabat.SelectedValue = dr("DID")
             If dr("DID") > 0 Then cboBabat.SelectedValue = 3
             ' The first value is a 1-based row number. The hidden ID column is left empty.
-            dgv.Rows.Add(dgv.RowCount + 1, sAmaliat, dr("SanadID"), dr("IDate"), dr("RDate"), dr("Amount"), dr("PName") & AccName, cboBabat.Text, dr("Description"))
+            dgv.Rows.Insert(dgv.RowCount, dgv.RowCount + 1, sAmaliat, dr("SanadID"), dr("IDate"), dr("RDate"), dr("Amount"), dr("PName") & AccName, cboBabat.Text, dr("Description"))
         Next
         InsertToLog("مشاهده ی کلیه ی دریافت ها و پرداخت ها " + dgv.Tag, 23)
         ' Hiding the filter box re-enables the toolbar and the bottom panel.

@@ -23,18 +23,18 @@ Friend Class frmPerBed
         FormSettings(Me, False, 0)
         GridSettings(dgv, False)
 
-        ' Both lists bind to the whole shared DataSet, so their members are given as table.column.
+        ' Both lists bind to their tables with plain member names (Mono throws on "table.column" members when a value is set).
         ' If a load fails the method exits before Show, and the form stays hidden.
         If Not LoadData("select PName,ID from Persons order by PName", "PName", ds, cnnAccounting, True) Then Exit Sub
-        cboPName.DataSource = ds
-        cboPName.DisplayMember = "PName.PName"
-        cboPName.ValueMember = "PName.ID"
+        cboPName.DataSource = ds.Tables("PName")
+        cboPName.DisplayMember = "PName"
+        cboPName.ValueMember = "ID"
         cboPName.SelectedIndex = -1
 
         If Not LoadData("select PGName,ID from PGroups order by PGName", "PGroups", ds, cnnAccounting, True) Then Exit Sub
-        cboPGName.DataSource = ds
-        cboPGName.DisplayMember = "PGroups.PGName"
-        cboPGName.ValueMember = "PGroups.ID"
+        cboPGName.DataSource = ds.Tables("PGroups")
+        cboPGName.DisplayMember = "PGName"
+        cboPGName.ValueMember = "ID"
         cboPGName.SelectedIndex = -1
 
         ' Only direct children of gbxFilter are visited. The two combos inside Panel1 were reset
@@ -240,7 +240,7 @@ Friend Class frmPerBed
                 ' lets no positive debt through.
                 If chkFromTo.Checked Then
                     If Bed >= Val(txtFrom.Text.Replace(",", "")) AndAlso Bed <= Val( _
-                    txtTo.Text.Replace(",", "")) Then dgv.Rows.Add(dgv.RowCount + 1, RowP("Code"), _
+                    txtTo.Text.Replace(",", "")) Then dgv.Rows.Insert(dgv.RowCount, dgv.RowCount + 1, RowP("Code"), _
                     RowP("Caption"), RowP("PName"), RowP("NickName"), Bed, Val(0), RowP("CompanyName"), _
                     RowP("BusinessTitle"), RowP("EconomicCode"), RowP("PostalCode"), RowP("NationalCode"), _
                     RowP("AccountNo"), RowP("ShabaNo"), RowP("ATMCardNo"), RowP("HTel"), RowP("STel"), _
@@ -251,7 +251,7 @@ Friend Class frmPerBed
                     ' Both directions are inclusive, so a debt equal to txtEqual passes either
                     ' way. Any index other than 0 falls to the lower-or-equal test.
                     If cboEqual.SelectedIndex = 0 Then 'bishtar
-                        If Bed >= Val(txtEqual.Text.Replace(",", "")) Then dgv.Rows.Add(dgv.RowCount + 1, RowP("Code"), _
+                        If Bed >= Val(txtEqual.Text.Replace(",", "")) Then dgv.Rows.Insert(dgv.RowCount, dgv.RowCount + 1, RowP("Code"), _
                         RowP("Caption"), RowP("PName"), RowP("NickName"), Bed, Val(0), RowP("CompanyName"), _
                         RowP("BusinessTitle"), RowP("EconomicCode"), RowP("PostalCode"), RowP("NationalCode"), _
                         RowP("AccountNo"), RowP("ShabaNo"), RowP("ATMCardNo"), RowP("HTel"), RowP("STel"), _
@@ -259,7 +259,7 @@ Friend Class frmPerBed
                         RowP("Description"), RowP("PGName").ToString, "فی فروش" & RowP("FiCode") + 1, _
                         RowP("MtPercent"), RowP("Active"), RowP("BirthDate"), RowP("ID"))
                     Else 'kamtar
-                        If Bed <= Val(txtEqual.Text.Replace(",", "")) Then dgv.Rows.Add(dgv.RowCount + 1, RowP("Code"), _
+                        If Bed <= Val(txtEqual.Text.Replace(",", "")) Then dgv.Rows.Insert(dgv.RowCount, dgv.RowCount + 1, RowP("Code"), _
                         RowP("Caption"), RowP("PName"), RowP("NickName"), Bed, Val(0), RowP("CompanyName"), _
                         RowP("BusinessTitle"), RowP("EconomicCode"), RowP("PostalCode"), RowP("NationalCode"), _
                         RowP("AccountNo"), RowP("ShabaNo"), RowP("ATMCardNo"), RowP("HTel"), RowP("STel"), _
@@ -269,7 +269,7 @@ Friend Class frmPerBed
                     End If
                 ElseIf chkCredit.Checked Then
                     ' A debt equal to the credit limit counts as over it.
-                    If Bed >= RowP("Credit") Then dgv.Rows.Add(dgv.RowCount + 1, RowP("Code"), _
+                    If Bed >= RowP("Credit") Then dgv.Rows.Insert(dgv.RowCount, dgv.RowCount + 1, RowP("Code"), _
                     RowP("Caption"), RowP("PName"), RowP("NickName"), Bed, Val(0), RowP("CompanyName"), _
                     RowP("BusinessTitle"), RowP("EconomicCode"), RowP("PostalCode"), RowP("NationalCode"), _
                     RowP("AccountNo"), RowP("ShabaNo"), RowP("ATMCardNo"), RowP("HTel"), RowP("STel"), _
@@ -280,7 +280,7 @@ Friend Class frmPerBed
                     ' Values go in the designer's column order, 29 cells. The first is the running
                     ' row number and Bes is always 0. In the Fee text, + binds before &, so a
                     ' FiCode of 2 shows the label followed by 3.
-                    dgv.Rows.Add(dgv.RowCount + 1, RowP("Code"), RowP("Caption"), _
+                    dgv.Rows.Insert(dgv.RowCount, dgv.RowCount + 1, RowP("Code"), RowP("Caption"), _
                     RowP("PName"), RowP("NickName"), Bed, Val(0), RowP("CompanyName"), _
                     RowP("BusinessTitle"), RowP("EconomicCode"), RowP("PostalCode"), RowP("NationalCode"), _
                     RowP("AccountNo"), RowP("ShabaNo"), RowP("ATMCardNo"), RowP("HTel"), RowP("STel"), _

@@ -362,7 +362,7 @@ Friend Class frmPersons
             If IsNothing(IDate) OrElse IsDBNull(IDate) Then IDate = ""
             ' Values must follow the designer's column order. The row number is the count so far
             ' plus 1. The fee label shows FiCode + 1, so 0 shows as 1.
-            dgv.Rows.Add(dgv.RowCount + 1, r("Code"), r("Caption"), r("PName"), r("NickName"), BedPrice, BesPrice, r("CompanyName"), r("BusinessTitle"), r("EconomicCode"), r("PostalCode"), r("NationalCode"), r("AccountNo"), r("ShabaNo"), r("ATMCardNo"), r("HTel"), r("STel"), r("MTel"), r("Fax"), r("HAddress"), r("SAddress"), r("Credit"), r("Description"), r("PGName").ToString, "فی فروش" & (r("FiCode") + 1), r("MtPercent"), r("DiscountPercent"), r("Active"), r("BirthDate"), r("ID"), r("IsDriver"), IDate)
+            dgv.Rows.Insert(dgv.RowCount, dgv.RowCount + 1, r("Code"), r("Caption"), r("PName"), r("NickName"), BedPrice, BesPrice, r("CompanyName"), r("BusinessTitle"), r("EconomicCode"), r("PostalCode"), r("NationalCode"), r("AccountNo"), r("ShabaNo"), r("ATMCardNo"), r("HTel"), r("STel"), r("MTel"), r("Fax"), r("HAddress"), r("SAddress"), r("Credit"), r("Description"), r("PGName").ToString, "فی فروش" & (r("FiCode") + 1), r("MtPercent"), r("DiscountPercent"), r("Active"), r("BirthDate"), r("ID"), r("IsDriver"), IDate)
         Next
         ' The picker allows a single selection and starts on the first row, with focus in the grid
         ' so Space works at once.

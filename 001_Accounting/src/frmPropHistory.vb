@@ -312,7 +312,7 @@ Public Class frmPropHistory
         For Each dr As DataRow In dt.Rows
             ' Row numbers come from the count before each add, so the third row gets 3. They
             ' follow load order, since sorting happens after.
-            dgv.Rows.Add(dgv.RowCount + 1, dr("GCode"), dr("GName"), dr("Prop1"), dr("Prop2"), dr("Prop3"), dr("Prop4"), dr("Prop5"), dr("Prop6"), dr("sumTedad"))
+            dgv.Rows.Insert(dgv.RowCount, dgv.RowCount + 1, dr("GCode"), dr("GName"), dr("Prop1"), dr("Prop2"), dr("Prop3"), dr("Prop4"), dr("Prop5"), dr("Prop6"), dr("sumTedad"))
         Next
 
         IxneVio.MouseUnWait()

@@ -166,7 +166,7 @@ Public Class frmRCInsert
                 End If
                 SelRow(FirstD.dgvRCheque, n + 1)
             Else
-                .Rows.Add(FirstDRow(Amount, PID, "Delete"))
+                .Rows.Insert(.RowCount, FirstDRow(Amount, PID, "Delete"))
             End If
         End With
     End Sub

@@ -13,9 +13,9 @@ Public Class frmRCOut
 
         chkReturned.Checked = Returned
 
-        cboBabat.DataSource = dsAccounting
-        cboBabat.DisplayMember = "Babat.Babat"
-        cboBabat.ValueMember = "Babat.DID"
+        cboBabat.DataSource = dsAccounting.Tables("Babat")
+        cboBabat.DisplayMember = "Babat"
+        cboBabat.ValueMember = "DID"
         cboBabat.SelectedValue = frmDocInsert.cboBabat.SelectedValue
 
         ' An update lists inactive persons too, so the saved person can still be selected.

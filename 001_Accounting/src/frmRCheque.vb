@@ -389,7 +389,7 @@ Public Class frmRCheque
             If Val(dr("OriginalChequeID")) < 0 Then dr("OriginalChequeID") = 0
             ' The values must follow the designer's column order exactly; there are 30 of them.
             ' RowCount + 1 keeps row numbers going when rows are appended.
-            dgv.Rows.Add(dgv.RowCount + 1, dr("SanadID"), dr("SerialNo"),
+            dgv.Rows.Insert(dgv.RowCount, dgv.RowCount + 1, dr("SanadID"), dr("SerialNo"),
            dr("Amount"), dr("IDate"), dr("RDate"), dr("BName"), dr("AccountNo"), dr("AccountOwner"), dr("PID"), dr("RCPName") & dr("PName"), dr("MTel"), Babs,
            dr("State"), strState, dr("BID"), dr("BBName"), dr("Description"), dr("OriginalChequeID"), dr("OriginalChequeID"), dr("DID"), dr("OID"),
            Val(dr("OSanadID").ToString), dr("OIDate").ToString, Val(dr("OPID").ToString),

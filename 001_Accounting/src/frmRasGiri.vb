@@ -52,6 +52,8 @@ Public Class frmRasGiri
         z = x / y
         MsgBox("چک به مبلغ" + vbNewLine + Format(y, "###,0.####") + vbNewLine + "و تاریخ" + vbNewLine + dtpIDate.Value.AddDays(CInt(z)).ToString, MsgBoxStyle.MsgBoxRight,
                "حسابداری فارس")
-        InsertToLog("راس گیری چک شماره " + frmRCheque.dgv.SelectedRows(0).Cells("SerialNo").Value, CommonLogType.ChequeEdit)
+        ' Opened from a voucher (frmDocInsert) there is no cheque list, and so no cheque to log.
+        Dim rc As frmRCheque = TryCast(Application.OpenForms("frmRCheque"), frmRCheque)
+        If rc IsNot Nothing AndAlso rc.dgv.SelectedRows.Count > 0 Then InsertToLog("راس گیری چک شماره " + rc.dgv.SelectedRows(0).Cells("SerialNo").Value, CommonLogType.ChequeEdit)
     End Sub
 End Class

@@ -230,7 +230,8 @@ Public Class frmRcpInsert
     End Sub
 
     Private Sub frmRcpInsert_HandleDestroyed(sender As Object, e As EventArgs) Handles MyBase.HandleDestroyed
-        Dispose()
+        ' Mono destroys the handle again inside Dispose, so a Dispose already under way is not restarted.
+        If Not Disposing Then Dispose()
     End Sub
     Private Sub btnOK_Click(sender As Object, e As EventArgs) Handles btnOK.Click
         If Not CheckDate(mskIDate) Then Exit Sub

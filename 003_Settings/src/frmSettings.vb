@@ -50,7 +50,7 @@ Public Class frmSettings
                 ' Cuts characters off the end of the path until it ends with a backslash, so
                 ' "C:\Data\Fars.mdf" becomes "C:\Data\". The path must contain a backslash.
                 btnPath.Tag = txtPath.Text.Trim
-                Do While Not btnPath.Tag.EndsWith("\")
+                Do While Not btnPath.Tag.EndsWith(IO.Path.DirectorySeparatorChar)
                     btnPath.Tag = btnPath.Tag.Substring(0, btnPath.Tag.Length - 1)
                 Loop
                 SetRegistryValue("Attach", "Dir", btnPath.Tag, RegistryValueKind.String)
@@ -82,7 +82,7 @@ Public Class frmSettings
             SetRegistryValue("Attach", "DataSource", txtDataSource.Text.Trim, RegistryValueKind.String)
             SetRegistryValue("Attach", "InitialCatalog", txtInitialCatalog.Text.Trim, RegistryValueKind.String)
             btnPath.Tag = txtPath.Text.Trim
-            Do While Not btnPath.Tag.EndsWith("\")
+            Do While Not btnPath.Tag.EndsWith(IO.Path.DirectorySeparatorChar)
                 btnPath.Tag = btnPath.Tag.Substring(0, btnPath.Tag.Length - 1)
             Loop
             SetRegistryValue("Attach", "Dir", btnPath.Tag, RegistryValueKind.String)
