@@ -49,7 +49,9 @@ Public Module Ui
                 Messages.Add(If(fld Is Nothing, f.Text, CStr(fld.GetValue(f))))
                 Dim want = If(Answers.Count > 0, Answers.Dequeue(), DialogResult.None)
                 Dim buttons = f.Controls.OfType(Of Button)().ToList()
-                Dim b = buttons.FirstOrDefault(Function(x) If(want = DialogResult.None, x.DialogResult = DialogResult.OK OrElse x.DialogResult = DialogResult.Yes, x.DialogResult = want))
+                ' Mono's message box buttons carry their answer in their text, not in DialogResult.
+                Dim isAnswer = Function(x As Button, r As DialogResult) x.DialogResult = r OrElse x.Text.Replace("&", "") = r.ToString()
+                Dim b = buttons.FirstOrDefault(Function(x) If(want = DialogResult.None, isAnswer(x, DialogResult.OK) OrElse isAnswer(x, DialogResult.Yes), isAnswer(x, want)))
                 If b Is Nothing Then b = buttons.FirstOrDefault()
                 If b IsNot Nothing Then marshal.BeginInvoke(New Action(AddressOf b.PerformClick)) Else marshal.BeginInvoke(New Action(AddressOf f.Close))
             End If

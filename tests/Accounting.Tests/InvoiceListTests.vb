@@ -1,0 +1,238 @@
+Imports System.Data.SqlClient
+Imports Accounting
+
+''' <summary>
+''' J57, J60-J63: the invoice lists (pro-formas included), the purchases and sales summaries, the
+''' line histories and the store receipts list. The invoices are entered through frmInVoiceFF
+''' from the ribbon as a user does; each test makes its own person and goods.
+''' </summary>
+<Collection("Program")>
+Public Class InvoiceListTests
+    Public Sub New(f As ProgramFixture)
+        Ui.Reset()
+    End Sub
+
+    <Fact>
+    Public Sub J57_ListsShowInvoicesOfTheirKindAndProFormasOnlyInTheirOwnList()
+        Dim w = World.Make("J57")
+        Dim buy = Invoice(Sub() ProgramFixture.Main.rmnuInFact.PerformClick(), w, w.G1Code, 2, True)
+        Dim pro = Invoice(Sub() ProgramFixture.Main.rmnuOutFactP.PerformClick(), w, w.G2Code, 1, False)
+        Dim inList = ListIVIDs(Sub() ProgramFixture.Main.rmnuInFacts.PerformClick())
+        Assert.Contains(buy, inList)
+        Assert.DoesNotContain(pro, ListIVIDs(Sub() ProgramFixture.Main.rmnuOutFacts.PerformClick()))
+        ' The other lists open on their kinds.
+        For Each item As Action In {Sub() ProgramFixture.Main.rmnuInFactsM.PerformClick(), Sub() ProgramFixture.Main.rmnuOutFactsM.PerformClick(), Sub() ProgramFixture.Main.rmnuStoreReceipts.PerformClick(), Sub() ProgramFixture.Main.rmnuFromStorageToStorageList.PerformClick()}
+            Assert.DoesNotContain(pro, ListIVIDs(item))
+        Next
+        ' The sales pro-forma list: a bad date is refused, then the filter lists it with its amount.
+        Dim f = Open(Of frmInVoices)(Sub() ProgramFixture.Main.rmnuOutFactsP.PerformClick())
+        Try
+            Dim shown = Ui.Run(Function()
+                                   Assert.Equal("لیست پیش فاکتور فروش", f.Text)
+                                   Dim good = f.mskFDate.SelectedDate
+                                   f.mskFDate.DateTime = Date.MinValue
+                                   f.btnOK.PerformClick()
+                                   Dim refused = f.gbxFilter.Visible
+                                   f.mskFDate.SelectedDate = good
+                                   f.btnOK.PerformClick()
+                                   Return refused & "|" & String.Join(",", f.dgv.Rows.Cast(Of DataGridViewRow)().Where(Function(r) CLng(r.Cells("IVID").Value) = pro).Select(Function(r) r.Cells("PName").Value & ":" & r.Cells("Amount").Value))
+                               End Function)
+            Assert.Equal($"True|{w.PName}:2,500", shown)
+            Assert.Contains("تاریخ وارد شده صحیح نیست", Ui.Messages)
+            ' A double click opens the pro-forma for edit.
+            Dim g = Open(Of frmInVoiceFF)(Sub()
+                                              Dim row = f.dgv.Rows.Cast(Of DataGridViewRow)().First(Function(r) CLng(r.Cells("IVID").Value) = pro)
+                                              f.dgv.ClearSelection() : row.Selected = True
+                                              DoubleClick(f.dgv, row.Index)
+                                          End Sub)
+            Assert.Equal("پیش فاکتور فروش|Update|1", Ui.Run(Function() g.Text.Trim & "|" & CStr(g.Tag) & "|" & g.dgv.Rows.Count))
+            Close(g)
+        Finally
+            Close(f)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub J62_LineHistoryOpensEachRowAsItsOwnKind()
+        Dim w = World.Make("J62")
+        Dim buy = Invoice(Sub() ProgramFixture.Main.rmnuInFact.PerformClick(), w, w.G1Code, 4, True)
+        Dim ret = Invoice(Sub() ProgramFixture.Main.rmnuInFactM.PerformClick(), w, w.G1Code, 1, True)
+        ' The purchase lines window (-11) lists purchases and purchase returns; each row opens as its own kind.
+        Dim list = Open(Of frmIVHistory)(Sub() ProgramFixture.Main.rmnuIn.PerformClick())
+        Try
+            Ui.Run(Sub() list.btnOK.PerformClick())
+            For Each c In {(buy, "فاکتور خرید"), (ret, "فاکتور برگشت از خرید")}
+                Dim g = Open(Of frmInVoiceFF)(Sub()
+                                                  Dim row = list.dgv.Rows.Cast(Of DataGridViewRow)().First(Function(r) CLng(r.Cells("IVID").Value) = c.Item1)
+                                                  list.dgv.ClearSelection() : row.Selected = True
+                                                  DoubleClick(list.dgv, row.Index)
+                                              End Sub)
+                Assert.Equal(c.Item2, Ui.Run(Function() g.Text.Trim))
+                Close(g)
+            Next
+        Finally
+            Close(list)
+        End Try
+        ' The sales lines window (-22) does not list the purchase.
+        Assert.DoesNotContain(buy, ListIVIDs(Sub() ProgramFixture.Main.rmnuOut.PerformClick()))
+    End Sub
+
+    <Fact>
+    Public Sub J63_StoreReceiptsListShowsTheReceiptAndOpensNothing()
+        Dim w = World.Make("J63")
+        Dim rcp = Invoice(Sub() ProgramFixture.Main.rmnuStoreReceipt.PerformClick(), w, w.G1Code, 9, False)
+        Dim list = Open(Of frmIVHistory)(Sub() ProgramFixture.Main.rmnuInOut.PerformClick())
+        Try
+            Dim opened = Ui.Run(Function()
+                                    list.btnOK.PerformClick()
+                                    Dim row = list.dgv.Rows.Cast(Of DataGridViewRow)().First(Function(r) CLng(r.Cells("IVID").Value) = rcp)
+                                    list.dgv.ClearSelection() : row.Selected = True
+                                    Dim n = Application.OpenForms.OfType(Of frmInVoiceFF)().Count
+                                    DoubleClick(list.dgv, row.Index)
+                                    Return Application.OpenForms.OfType(Of frmInVoiceFF)().Count - n
+                                End Function)
+            Assert.Equal(0, opened)
+        Finally
+            Close(list)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub J60_J61_SummariesGroupPurchasesByGoodAndSalesByPerson()
+        Dim w = World.Make("J60")
+        Invoice(Sub() ProgramFixture.Main.rmnuInFact.PerformClick(), w, w.G1Code, 3, True)
+        Invoice(Sub() ProgramFixture.Main.rmnuOutFact.PerformClick(), w, w.G2Code, 2, True)
+        Invoice(Sub() ProgramFixture.Main.rmnuOutFact.PerformClick(), w, w.G2Code, 1, True)
+        Dim bought = Open(Of frmIVH)(Sub() ProgramFixture.Main.rmnuBought.PerformClick())
+        Try
+            Assert.Contains(w.G1Name & "|3|3,000", Ui.Run(Function()
+                                                               bought.btnOK.PerformClick()
+                                                               Return Summary(bought)
+                                                           End Function))
+        Finally
+            Close(bought)
+        End Try
+        Dim sold = Open(Of frmIVH)(Sub() ProgramFixture.Main.rmnuGroupByPerson.PerformClick())
+        Try
+            Assert.Contains(w.PName & "|3|7,500", Ui.Run(Function()
+                                                              sold.btnOK.PerformClick()
+                                                              Return Summary(sold)
+                                                          End Function))
+        Finally
+            Close(sold)
+        End Try
+        For Each item As Action In {Sub() ProgramFixture.Main.rmnuGroupByGood.PerformClick(), Sub() ProgramFixture.Main.rmnuGroupByDate.PerformClick()}
+            Dim s = Open(Of frmIVH)(item)
+            Try
+                Assert.True(Ui.Run(Function()
+                                       s.btnOK.PerformClick()
+                                       Return s.dgv.Rows.Count > 0
+                                   End Function))
+            Finally
+                Close(s)
+            End Try
+        Next
+    End Sub
+
+    ' ---------- helpers ----------
+
+    ''' <summary>The rows one test makes: a person and two goods in the first warehouse, a cash box.</summary>
+    Private Class World
+        Public SID, CID, PID, PCode, G1, G1Code, G2, G2Code As Long
+        Public PName, G1Name, G2Name As String
+
+        Public Shared Function Make(tag As String) As World
+            Return Ui.Run(Function()
+                              Dim w As New World
+                              Dim u = tag & Guid.NewGuid.ToString("N").Substring(0, 6)
+                              w.SID = CLng(Val(Scalar("select min(ID) from Storage") & ""))
+                              If w.SID < 1 Then w.SID = stpStorage(Enums.TriAction.Insert, MaxCode("Storage", cnnAccounting), "انبار اصلی", "")
+                              w.CID = stpCash(Enums.TriAction.Insert, MaxCode("Cash", cnnAccounting), "صندوق " & u, "")
+                              w.PName = "شخص " & u
+                              Dim p As New BOPerson With {.Code = CUInt(MaxCode("Persons", cnnAccounting)), .PName = w.PName, .Active = True}
+                              w.PID = New DAPerson().Insert(p).Value
+                              w.PCode = p.Code
+                              w.G1Name = "کالا یک " & u
+                              w.G2Name = "کالا دو " & u
+                              w.G1Code = MaxCode("Good", cnnAccounting) : w.G1 = NewGood(w.G1Code, w.G1Name, 1000, 1500, w.SID)
+                              w.G2Code = MaxCode("Good", cnnAccounting) : w.G2 = NewGood(w.G2Code, w.G2Name, 2000, 2500, w.SID)
+                              Return w
+                          End Function)
+        End Function
+
+        Private Shared Function NewGood(code As Long, name As String, buy As Double, sell As Double, sid As Long) As Long
+            Return stpGood(Enums.TriAction.Insert, code, "", name, 0, sid, 0, buy, sell, 0, 0, 0, 0, 0, 0, 0, 0, 0, False, False, False, False, False,
+                           1, "عدد", "", 0, 0, 0, 0, False, 0, False, 0, True, "")
+        End Function
+    End Class
+
+    ''' <summary>
+    ''' Enters one invoice of one line from the ribbon item and saves it (with the cash box when it
+    ''' moves money); returns its InVoice ID.
+    ''' </summary>
+    Private Shared Function Invoice(item As Action, w As World, code As Long, qty As Double, cash As Boolean) As Long
+        Dim before = Ui.Run(Function() CLng(Val(Scalar("select max(ID) from InVoice") & "")))
+        Dim f = Open(Of frmInVoiceFF)(item)
+        Try
+            Ui.Run(Sub()
+                       f.cboPName.Focus()
+                       f.cboPName.SelectedValue = w.PCode
+                       f.cboGName.Focus()
+                       f.cboGName.SelectedValue = code
+                       f.txtTedad.Focus()
+                       f.txtTedad.Text = qty.ToString
+                       f.btnOK.Focus()
+                       If cash Then f.cboCName.SelectedValue = w.CID
+                       f.btnCash.PerformClick()
+                   End Sub)
+        Finally
+            Close(f)
+        End Try
+        Dim id = Ui.Run(Function() Scalar("select max(i.ID) from InVoice i join Sanad s on s.ID=i.SanadID where s.PID=@p0 and i.ID>@p1", w.PID, before))
+        Assert.False(IsDBNull(id), "not saved: " & String.Join(" / ", Ui.Messages))
+        Return CLng(id)
+    End Function
+
+    ''' <summary>The IVIDs a frmIVHistory list opened from the ribbon item shows for today (its filter's OK); the list is closed again.</summary>
+    Private Shared Function ListIVIDs(item As Action) As List(Of Long)
+        Dim f = Open(Of frmIVHistory)(item)
+        Try
+            Return Ui.Run(Function()
+                              f.btnOK.PerformClick()
+                              Return f.dgv.Rows.Cast(Of DataGridViewRow)().Select(Function(r) CLng(Val(Convert.ToString(r.Cells("IVID").Value)))).ToList()
+                          End Function)
+        Finally
+            Close(f)
+        End Try
+    End Function
+
+    ''' <summary>The summary's rows as name|quantity|amount, as the grid shows them.</summary>
+    Private Shared Function Summary(f As frmIVH) As String
+        Return String.Join(";", f.dgv.Rows.Cast(Of DataGridViewRow)().Select(Function(r) String.Join("|", r.Cells.Cast(Of DataGridViewCell)().Where(Function(c) c.Visible).Select(Function(c) Convert.ToString(c.FormattedValue)))))
+    End Function
+
+    Private Shared Function Scalar(sql As String, ParamArray args() As Object) As Object
+        Using cmd As New SqlCommand(sql, cnnAccounting)
+            For i = 0 To args.Length - 1 : cmd.Parameters.AddWithValue("@p" & i, args(i)) : Next
+            Return cmd.ExecuteScalar()
+        End Using
+    End Function
+
+    Private Shared Function Open(Of T As Form)(action As Action) As T
+        Return Ui.Run(Function()
+                          Dim before = Application.OpenForms.OfType(Of T)().ToList()
+                          action()
+                          Return Application.OpenForms.OfType(Of T)().Last(Function(x) Not before.Contains(x))
+                      End Function)
+    End Function
+
+    Private Shared Sub Close(f As Form)
+        If f Is Nothing Then Return
+        Ui.Run(Sub() If Not f.IsDisposed Then f.Close())
+    End Sub
+
+    Private Shared Sub DoubleClick(g As DataGridView, row As Integer)
+        Dim m = GetType(DataGridView).GetMethod("OnCellMouseDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        m.Invoke(g, {New DataGridViewCellMouseEventArgs(0, row, 1, 1, New MouseEventArgs(MouseButtons.Left, 2, 1, 1, 0))})
+    End Sub
+End Class

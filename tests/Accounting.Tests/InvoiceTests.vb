@@ -1,0 +1,539 @@
+Imports System.Data.SqlClient
+Imports Accounting
+
+''' <summary>
+''' J48-J56, J58, J59: entering and settling invoices. Each test makes its own warehouse rows,
+''' cash box, person and goods, starts the job from the ribbon (the licence-gated transfer behind
+''' its check), enters lines as a user does (good, quantity, then the OK button, which adds the
+''' line when it takes the focus) and settles with the bottom buttons (F8 cash, F9 credit, F11
+''' card terminal, F12 document editor).
+''' </summary>
+<Collection("Program")>
+Public Class InvoiceTests
+    Public Sub New(f As ProgramFixture)
+        Ui.Reset()
+    End Sub
+
+    Private Const NoGoods As String = "هیچ کالایی در فاکتور وارد نشده است"
+    Private Const NoPerson As String = "هیچ شخصی انتخاب نشده است"
+    Private Const Unsaved As String = "فاكتور ثبت نشده است"
+
+    <Fact>
+    Public Sub J48_PurchaseInvoiceIsSavedAndPaidFromTheCashBox()
+        Dim w = World.Make("J48")
+        Dim f = Open(Of frmInVoiceFF)(Sub() ProgramFixture.Main.rmnuInFact.PerformClick())
+        Try
+            Dim before = Ui.Run(Function() CLng(Val(f.txtCode.Text.Replace(",", ""))))
+            Ui.Run(Sub()
+                       Assert.Equal("فاکتور خرید", f.Text)
+                       ' Settling an empty invoice is refused.
+                       f.btnCash.PerformClick()
+                       Pick(f, w.PCode)
+                       AddLine(f, w.G1Code, 3)
+                       AddLine(f, w.G2Code, 2)
+                       Assert.Equal(2, f.dgv.Rows.Count)
+                       Assert.Equal("7,000", f.txtSum.Text)
+                       f.cboCName.SelectedValue = w.CID
+                       f.btnCash.PerformClick()
+                       ' The form is cleared for the next invoice, with the next code.
+                       Assert.Equal(0, f.dgv.Rows.Count)
+                       Assert.Equal(before + 1, CLng(Val(f.txtCode.Text.Replace(",", ""))))
+                   End Sub)
+            Assert.Contains(NoGoods, Ui.Messages)
+            Assert.Equal("-1|-1|" & before, Ui.Run(Function() Rows("select s.DID,i.DID,i.Code from Sanad s join InVoice i on i.SanadID=s.ID where s.PID=@p0", w.PID)))
+            Assert.Equal($"{w.G1}|{w.SID}|3|1000;{w.G2}|{w.SID}|2|2000", Ui.Run(Function() Lines(w.PID)))
+            Assert.Equal($"{w.CID}|-7000", Ui.Run(Function() Rows("select c.CID,c.Amount from CHistory c join Sanad s on s.ID=c.SanadID where s.PID=@p0", w.PID)))
+        Finally
+            Close(f)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub J49_SalesInvoiceIsSavedOnCreditWithADueDateAndPrinted()
+        Dim w = World.Make("J49")
+        Dim f = Open(Of frmInVoiceFF)(Sub() ProgramFixture.Main.rmnuOutFact.PerformClick())
+        Dim due As String = Nothing
+        Try
+            Ui.Run(Sub()
+                       Assert.Equal("فاکتور فروش", f.Text)
+                       AddLine(f, w.G1Code, 2)
+                       ' Credit needs a person.
+                       f.btnCredit.PerformClick()
+                       Pick(f, w.PCode)
+                       f.chkPrint.Checked = True
+                   End Sub)
+            Assert.Contains(NoPerson, Ui.Messages)
+            Ui.OnShown(Of frmRDate)(Sub(d)
+                                        due = d.mskRDate.SelectedDate
+                                        d.btnOK.PerformClick()
+                                    End Sub)
+            Ui.Run(Sub() f.btnCredit.PerformClick())
+            Assert.NotNull(due)
+            ' Sold at the sales price; the stock goes down and the person owes the amount by the due date.
+            Assert.Equal($"{w.G1}|{w.SID}|-2|1500", Ui.Run(Function() Lines(w.PID)))
+            Assert.Equal($"3000|{due}", Ui.Run(Function() Rows("select c.Amount,c.RDate from Credit c join Sanad s on s.ID=c.SanadID where s.PID=@p0 and s.DID=-2", w.PID)))
+            Assert.True(String.CompareOrdinal(due, Ui.Run(Function() CStr(Scalar("select IDate from Sanad where PID=@p0", w.PID)))) > 0)
+            ' The invoice's print lists its line, the person and the credit.
+            Dim shown = Report()
+            Assert.Contains("inv|", shown)
+            Assert.Contains(w.G1Name, shown)
+            Assert.Contains("PName:  " & w.PName, shown)
+            Assert.Contains("Cr: 3,000", shown)
+        Finally
+            NoPrint("-2")
+            Close(f)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub J50_QuickSaleIsSavedAndPaidFromTheCashBox()
+        Dim w = World.Make("J50")
+        Dim f = Open(Of frmInVoiceFF2)(Sub() ProgramFixture.Main.rmnuInvoiceQ.PerformClick())
+        Try
+            Ui.Run(Sub()
+                       Assert.Equal("فاکتور فروش سریع", f.Text)
+                       Pick2(f, w.PCode)
+                       ' Entering lines here is licence-gated (strV position 20): the demo refuses it.
+                       f.cboGName.Focus()
+                       f.cboGName.SelectedValue = w.G2Code
+                       f.txtTedad.Focus()
+                       f.btnOK.Focus()
+                       Assert.Equal(0, f.dgv.Rows.Count)
+                       ' Behind the check: the lines as the entry adds them (sales quantities negative).
+                       f.dgvRowAdd(0, w.G2Code, "", w.G2Name, w.G2, "", 1, -1, 0, "عدد", "", 2500, 2500, 2500, 0, "", 0, "فی فروش1", "انبار اصلی", w.SID, "", 0, "", "", "", "", "", "", 0, "", 2500, 0, 2500, 0, -1, "Insert")
+                       f.dgvRowAdd(1, w.G1Code, "", w.G1Name, w.G1, "", 1, -4, 0, "عدد", "", 1500, 1500, 1500, 0, "", 0, "فی فروش1", "انبار اصلی", w.SID, "", 0, "", "", "", "", "", "", 0, "", 6000, 0, 1500, 0, -1, "Insert")
+                       Assert.Equal("8,500", f.txtSum.Text)
+                       ' Cash needs a cash box.
+                       f.btnCash.PerformClick()
+                       f.cboCName.SelectedValue = w.CID
+                       f.btnCash.PerformClick()
+                       Assert.Equal(0, f.dgv.Rows.Count)
+                   End Sub)
+            Assert.Contains(Ui.Messages, Function(m) m.StartsWith(".برای استفاده از این امکان باید بسته مخصوص به آن را خریداری کنید"))
+            Assert.Contains("صندوق انتخاب نشده است", Ui.Messages)
+            Assert.Equal($"{w.G2}|{w.SID}|-1|2500;{w.G1}|{w.SID}|-4|1500", Ui.Run(Function() Lines(w.PID)))
+            Assert.Equal($"-2|{w.CID}|8500", Ui.Run(Function() Rows("select s.DID,c.CID,c.Amount from CHistory c join Sanad s on s.ID=c.SanadID where s.PID=@p0", w.PID)))
+        Finally
+            Close(f)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub J51_PurchaseProFormaIsSavedButNotSettled()
+        Dim w = World.Make("J51")
+        Dim f = Open(Of frmInVoiceFF)(Sub() ProgramFixture.Main.rmnuInFactP.PerformClick())
+        Try
+            Ui.Run(Sub()
+                       Assert.Equal("پیش فاکتور خريد", f.Text)
+                       Pick(f, w.PCode)
+                       AddLine(f, w.G2Code, 5)
+                       f.btnCash.PerformClick()
+                   End Sub)
+            ' A pro-forma is kept out of the stock (Main 0) and moves no money.
+            Assert.Equal("-1|False", Ui.Run(Function() Rows("select i.DID,i.Main from InVoice i join Sanad s on s.ID=i.SanadID where s.PID=@p0", w.PID)))
+            Assert.Equal($"{w.G2}|{w.SID}|5|2000", Ui.Run(Function() Lines(w.PID)))
+            Assert.Equal(0, Ui.Run(Function() CInt(Scalar("select count(*) from CHistory c join Sanad s on s.ID=c.SanadID where s.PID=@p0", w.PID))))
+        Finally
+            Close(f)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub J52_SalesProFormaIsSavedAndPrinted()
+        Dim w = World.Make("J52")
+        ' A sales price below the good's minimum asks first; No keeps the line out.
+        Ui.Run(Sub() stpGood(Enums.TriAction.Update, MinFee:=2000, ID:=w.G1, DELmsg:=False))
+        Dim f = Open(Of frmInVoiceFF)(Sub() ProgramFixture.Main.rmnuOutFactP.PerformClick())
+        Try
+            Ui.Run(Sub()
+                       Assert.Equal("پیش فاکتور فروش", f.Text)
+                       Pick(f, w.PCode)
+                       AnswerNo()
+                       AddLine(f, w.G1Code, 1)
+                       Assert.Equal(0, f.dgv.Rows.Count)
+                       AddLine(f, w.G1Code, 1)
+                       f.chkPrint.Checked = True
+                       f.btnCash.PerformClick()
+                   End Sub)
+            Assert.Contains(Ui.Messages, Function(m) m.StartsWith("قیمت وارد شده کمتر از حداقل قیمت است"))
+            Assert.Equal("-2|False", Ui.Run(Function() Rows("select i.DID,i.Main from InVoice i join Sanad s on s.ID=i.SanadID where s.PID=@p0", w.PID)))
+            ' The pro-forma's print shows its line in the report view.
+            Dim shown = Report()
+            Assert.Contains("pof|", shown)
+            Assert.Contains(w.G1Name, shown)
+        Finally
+            NoPrint("-2")
+            Close(f)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub J53_PurchaseReturnTakesGoodsOutAndCashBack()
+        Dim w = World.Make("J53")
+        Dim f = Open(Of frmInVoiceFF)(Sub() ProgramFixture.Main.rmnuInFactM.PerformClick())
+        Try
+            Ui.Run(Sub()
+                       Assert.Equal("فاکتور برگشت از خرید", f.Text)
+                       Pick(f, w.PCode)
+                       ' Returning goods that are not in stock asks first; No keeps the line out.
+                       AnswerNo()
+                       AddLine(f, w.G1Code, 2)
+                       Assert.Equal(0, f.dgv.Rows.Count)
+                       AddLine(f, w.G1Code, 2)
+                       f.cboCName.SelectedValue = w.CID
+                       f.btnCash.PerformClick()
+                   End Sub)
+            Assert.Contains(Ui.Messages, Function(m) m.StartsWith("این عمل موجب منفی شدن موجودی"))
+            Assert.Equal($"{w.G1}|{w.SID}|-2|1000", Ui.Run(Function() Lines(w.PID)))
+            Assert.Equal("-22|2000", Ui.Run(Function() Rows("select s.DID,c.Amount from CHistory c join Sanad s on s.ID=c.SanadID where s.PID=@p0", w.PID)))
+        Finally
+            Close(f)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub J54_SalesReturnBringsGoodsBackAndPaysCashOut()
+        Dim w = World.Make("J54")
+        Dim f = Open(Of frmInVoiceFF)(Sub() ProgramFixture.Main.rmnuOutFactM.PerformClick())
+        Try
+            Ui.Run(Sub()
+                       Assert.Equal("فاکتور برگشت از فروش", f.Text)
+                       Pick(f, w.PCode)
+                       ' A zero quantity adds nothing.
+                       AddLine(f, w.G2Code, 0)
+                       Assert.Equal(0, f.dgv.Rows.Count)
+                       AddLine(f, w.G2Code, 3)
+                       f.cboCName.SelectedValue = w.CID
+                       ' F8 settles in cash.
+                       Press(f, Keys.F8)
+                   End Sub)
+            ' Taken back at the sales price.
+            Assert.Equal($"{w.G2}|{w.SID}|3|2500", Ui.Run(Function() Lines(w.PID)))
+            Assert.Equal("-11|-7500", Ui.Run(Function() Rows("select s.DID,c.Amount from CHistory c join Sanad s on s.ID=c.SanadID where s.PID=@p0", w.PID)))
+        Finally
+            Close(f)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub J55_StoreReceiptBringsGoodsInWithoutMoney()
+        Dim w = World.Make("J55")
+        Dim f = Open(Of frmInVoiceFF)(Sub() ProgramFixture.Main.rmnuStoreReceipt.PerformClick())
+        Try
+            Ui.Run(Sub()
+                       Assert.Equal("رسید انبار", f.Text)
+                       Assert.Equal("انتقال", f.btnCash.Text)
+                       Assert.False(f.btnCredit.Visible)
+                       f.btnCash.PerformClick()
+                       Pick(f, w.PCode)
+                       AddLine(f, w.G1Code, 7)
+                       f.btnCash.PerformClick()
+                   End Sub)
+            Assert.Contains(NoGoods, Ui.Messages)
+            Assert.Equal("-1|False|True", Ui.Run(Function() Rows("select i.DID,i.bnf,i.Main from InVoice i join Sanad s on s.ID=i.SanadID where s.PID=@p0", w.PID)))
+            Assert.Equal($"{w.G1}|{w.SID}|7|1000", Ui.Run(Function() Lines(w.PID)))
+            Assert.Equal(0, Ui.Run(Function() CInt(Scalar("select count(*) from CHistory c join Sanad s on s.ID=c.SanadID where s.PID=@p0", w.PID))))
+        Finally
+            Close(f)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub J56_WarehouseTransferTakesGoodsOutAndIntoTheDestination()
+        Dim w = World.Make("J56")
+        ' The transfer is licence-gated: the ribbon item stays off in the demo, so the test opens
+        ' the form as the item would, behind the check. The demo also keeps one warehouse
+        ' (strV position 2), so that one is the destination as well.
+        Assert.False(Ui.Run(Function() ProgramFixture.Main.rmnuFromStorageToStorage.Enabled))
+        Dim f = Open(Of frmInVoiceFF)(Sub()
+                                          Dim t As New frmInVoiceFF
+                                          t.pnlTop.Tag = -2 : t.pnlBottom.Tag = 1 : t.chkBnf.Checked = False : t.Tag = "Insert"
+                                          t.MeIni(0, 0)
+                                      End Sub)
+        Try
+            Ui.Run(Sub()
+                       Assert.Equal("انتقال از انبار به انبار", f.Text)
+                       Assert.Equal("انتقال", f.btnCash.Text)
+                       Pick(f, w.PCode)
+                       AddLine(f, w.G2Code, 4)
+                       ' A transfer needs its destination.
+                       f.btnCash.PerformClick()
+                       f.cboCName.SelectedValue = w.SID
+                       f.btnCash.PerformClick()
+                   End Sub)
+            Assert.Contains("انبار مقصد انتخاب نشده است", Ui.Messages)
+            ' One document: out of the source (-2) and into the destination (-1), no money.
+            Assert.Equal($"-2|{w.G2}|{w.SID}|-4;-1|{w.G2}|{w.SID}|4", Ui.Run(Function() Rows("select i.DID,h.GID,h.SID,h.Tedad from Sanad s join InVoice i on i.SanadID=s.ID join IVHistory h on h.IVID=i.ID where s.PID=@p0 order by i.ID", w.PID)))
+            Assert.Equal(0, Ui.Run(Function() CInt(Scalar("select count(*) from CHistory c join Sanad s on s.ID=c.SanadID where s.PID=@p0", w.PID))))
+        Finally
+            Close(f)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub J58_InvoiceReopenedFromTheListIsEditedAndSavedAgain()
+        Dim w = World.Make("J58")
+        Dim f = Open(Of frmInVoiceFF)(Sub() ProgramFixture.Main.rmnuInFact.PerformClick())
+        Try
+            Ui.Run(Sub()
+                       Pick(f, w.PCode)
+                       AddLine(f, w.G1Code, 1)
+                       AddLine(f, w.G2Code, 1)
+                       f.cboCName.SelectedValue = w.CID
+                       f.btnCash.PerformClick()
+                   End Sub)
+        Finally
+            Close(f)
+        End Try
+        Dim ids = Ui.Run(Function() Rows("select i.ID,i.SanadID from InVoice i join Sanad s on s.ID=i.SanadID where s.PID=@p0", w.PID)).Split("|"c)
+        ' The invoice lists open a row as frmIVHistory's double click does (InvoiceListTests goes
+        ' through the lists themselves).
+        Dim g As frmInVoiceFF = Nothing
+        Try
+            g = Open(Of frmInVoiceFF)(Sub()
+                                          Dim t As New frmInVoiceFF() : t.Tag = "Update" : t.pnlTop.Tag = -1 : t.pnlBottom.Tag = 1 : t.chkBnf.Checked = True
+                                          t.MeIni(CULng(ids(0)), CULng(ids(1)))
+                                      End Sub)
+            Dim editor As Boolean
+            Ui.OnShown(Of frmDocInsert)(Sub(d)
+                                            editor = True
+                                            d.Close()
+                                        End Sub)
+            Ui.Run(Sub()
+                       Assert.Equal("Update", CStr(g.Tag))
+                       Assert.Equal(2, g.dgv.Rows.Count)
+                       ' The first line goes from 1 to 6; the second is removed.
+                       g.dgv.ClearSelection() : g.dgv.Rows(0).Selected = True
+                       g.mnuUpdateRow.PerformClick()
+                       g.txtTedad.Text = "6"
+                       g.btnOK.Focus()
+                       g.dgv.ClearSelection() : g.dgv.Rows(1).Selected = True
+                       g.mnuRemoveRow.PerformClick()
+                       Assert.Equal("6,000", g.txtSum.Text)
+                       ' Saved with F12, which opens the document editor for the settlement.
+                       g.btnPayment.PerformClick()
+                   End Sub)
+            Assert.True(editor)
+            Assert.True(Ui.Run(Function() g.IsDisposed))
+            Assert.Equal($"{w.G1}|{w.SID}|6|1000", Ui.Run(Function() Lines(w.PID)))
+        Finally
+            Close(g)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub J59_CardTerminalSettlesOnlyWhenItAnswersPaid()
+        Dim w = World.Make("J59")
+        ' The terminal pays into the first bank with a terminal address. The demo keeps one bank,
+        ' so a bank made earlier gets the address.
+        Dim bank = Ui.Run(Function()
+                              Dim id = CLng(Val(Scalar("select min(ID) from Bank") & ""))
+                              If id < 1 Then Return stpBank(Enums.TriAction.Insert, MaxCode("Bank", cnnAccounting), "بانک J59", "123", "جاری", "", "127.0.0.1", 1024, 0)
+                              stpBank(Enums.TriAction.Update, PosIP:="127.0.0.1", PosPort:=1024, ID:=id)
+                              Return id
+                          End Function)
+        Dim f = Open(Of frmInVoiceFF)(Sub() ProgramFixture.Main.rmnuOutFact.PerformClick())
+        Try
+            Ui.Run(Sub()
+                       Pick(f, w.PCode)
+                       AddLine(f, w.G2Code, 2)
+                       ' The terminal answers unpaid: nothing is saved and the lines stay.
+                       f.btnBHIn.PerformClick()
+                       Assert.Equal(1, f.dgv.Rows.Count)
+                   End Sub)
+            Assert.Contains(Ui.Messages, Function(m) m.StartsWith("پرداخت با کارتخوان انجام نشد"))
+            Assert.Equal(0, Ui.Run(Function() CInt(Scalar("select count(*) from Sanad where PID=@p0", w.PID))))
+            Intek.PcPosLibrary.PCPOS.TestAnswerPaid = True
+            Try
+                Ui.Run(Sub() f.btnBHIn.PerformClick())
+            Finally
+                Intek.PcPosLibrary.PCPOS.TestAnswerPaid = False
+            End Try
+            ' Paid: the invoice is saved and the amount goes into the terminal's bank with its serial.
+            Assert.Equal($"{w.G2}|{w.SID}|-2|2500", Ui.Run(Function() Lines(w.PID)))
+            Assert.Equal($"{bank}|5000|1", Ui.Run(Function() Rows("select b.BID,b.Amount,case when b.SerialNo<>'' then 1 else 0 end from BHistory b join Sanad s on s.ID=b.SanadID where s.PID=@p0", w.PID)))
+        Finally
+            Close(f)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub GoodsAreChosenByCodeAndLinesOfOneGoodAndPriceMerge()
+        Dim w = World.Make("MRG")
+        Dim f = Open(Of frmInVoiceFF)(Sub() ProgramFixture.Main.rmnuInFact.PerformClick())
+        Try
+            Ui.Run(Sub()
+                       ' A name that is no good adds nothing.
+                       f.cboGName.Focus()
+                       f.cboGName.Text = "نیست " & w.G1Name
+                       f.txtTedad.Focus()
+                       f.txtTedad.Text = "1"
+                       f.btnOK.Focus()
+                       Assert.Equal(0, f.dgv.Rows.Count)
+                       AddLine(f, w.G1Code, 2)
+                       AddLine(f, w.G1Code, 3)
+                       ' A code typed in the goods box and Enter choose the good. (Typing clears the
+                       ' box's selection; Mono's combo needs -1 twice to clear a bound selection.)
+                       f.cboGName.Focus()
+                       f.cboGName.SelectedIndex = -1 : f.cboGName.SelectedIndex = -1
+                       f.cboGName.Text = w.G2Code.ToString
+                       Press(f.cboGName, Keys.Enter)
+                       Assert.Equal(w.G2Name, f.cboGName.Text)
+                       f.txtTedad.Focus()
+                       f.txtTedad.Text = "1"
+                       f.btnOK.Focus()
+                       Assert.Equal(2, f.dgv.Rows.Count)
+                       Assert.Equal(5.0, CDbl(f.dgv.Rows(0).Cells("Quantity").Value))
+                       Assert.Equal("7,000", f.txtSum.Text)
+                       f.dgv.ClearSelection() : f.dgv.Rows(0).Selected = True
+                       f.mnuRemoveRow.PerformClick()
+                       Assert.Equal(1, f.dgv.Rows.Count)
+                       Assert.Equal("2,000", f.txtSum.Text)
+                       Assert.Equal("1", f.txtTotal.Text)
+                   End Sub)
+        Finally
+            Close(f)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ClosingWithUnsavedLinesAsksFirstAndSavesNothing()
+        Dim w = World.Make("CLS")
+        Dim f = Open(Of frmInVoiceFF)(Sub() ProgramFixture.Main.rmnuOutFact.PerformClick())
+        Ui.Run(Sub()
+                   Pick(f, w.PCode)
+                   AddLine(f, w.G1Code, 1)
+                   AnswerNo()
+                   f.btnClose.PerformClick()
+                   Assert.False(f.IsDisposed)
+                   f.btnClose.PerformClick()
+                   Assert.True(f.IsDisposed)
+               End Sub)
+        Assert.Equal(2, Ui.Messages.Where(Function(m) m.StartsWith(Unsaved)).Count)
+        Assert.Equal(0, Ui.Run(Function() CInt(Scalar("select count(*) from Sanad where PID=@p0", w.PID))))
+    End Sub
+
+    ' ---------- helpers ----------
+
+    ''' <summary>The rows one test makes: a warehouse, a cash box, a person and two goods.</summary>
+    Private Class World
+        Public SID, CID, PID, PCode, G1, G1Code, G2, G2Code As Long
+        Public PName, G1Name, G2Name As String
+
+        ''' <summary>The demo keeps one warehouse, so the first one is shared.</summary>
+        Public Shared Function Make(tag As String) As World
+            Return Ui.Run(Function()
+                              Dim w As New World
+                              Dim u = tag & Guid.NewGuid.ToString("N").Substring(0, 6)
+                              w.SID = CLng(Val(Scalar("select min(ID) from Storage") & ""))
+                              If w.SID < 1 Then w.SID = stpStorage(Enums.TriAction.Insert, MaxCode("Storage", cnnAccounting), "انبار اصلی", "", 0, 0)
+                              w.CID = stpCash(Enums.TriAction.Insert, MaxCode("Cash", cnnAccounting), "صندوق " & u, "")
+                              w.PName = "شخص " & u
+                              Dim p As New BOPerson With {.Code = CUInt(MaxCode("Persons", cnnAccounting)), .PName = w.PName, .Active = True}
+                              w.PID = New DAPerson().Insert(p).Value
+                              w.PCode = p.Code
+                              w.G1Name = "کالا یک " & u
+                              w.G2Name = "کالا دو " & u
+                              w.G1Code = MaxCode("Good", cnnAccounting) : w.G1 = NewGood(w.G1Code, w.G1Name, 1000, 1500, w.SID)
+                              w.G2Code = MaxCode("Good", cnnAccounting) : w.G2 = NewGood(w.G2Code, w.G2Name, 2000, 2500, w.SID)
+                              Return w
+                          End Function)
+        End Function
+
+        ''' <summary>A good with a purchase price (Fi) and a first sales price (Fi1) in the warehouse.</summary>
+        Private Shared Function NewGood(code As Long, name As String, buy As Double, sell As Double, sid As Long) As Long
+            Return stpGood(Enums.TriAction.Insert, code, "", name, 0, sid, 0, buy, sell, 0, 0, 0, 0, 0, 0, 0, 0, 0, False, False, False, False, False,
+                           1, "عدد", "", 0, 0, 0, 0, False, 0, False, 0, True, "")
+        End Function
+    End Class
+
+    Private Shared Function Scalar(sql As String, ParamArray args() As Object) As Object
+        Using cmd As New SqlCommand(sql, cnnAccounting)
+            For i = 0 To args.Length - 1 : cmd.Parameters.AddWithValue("@p" & i, args(i)) : Next
+            Return cmd.ExecuteScalar()
+        End Using
+    End Function
+
+    ''' <summary>The rows of a query, fields joined by | and rows by ;.</summary>
+    Private Shared Function Rows(sql As String, ParamArray args() As Object) As String
+        Dim dt As New DataTable
+        Using cmd As New SqlCommand(sql, cnnAccounting)
+            For i = 0 To args.Length - 1 : cmd.Parameters.AddWithValue("@p" & i, args(i)) : Next
+            dt.Load(cmd.ExecuteReader)
+        End Using
+        Return String.Join(";", dt.Rows.Cast(Of DataRow).Select(Function(r) String.Join("|", r.ItemArray)))
+    End Function
+
+    ''' <summary>The person's invoice lines: good, warehouse, quantity, price.</summary>
+    Private Shared Function Lines(pid As Long) As String
+        Return Rows("select h.GID,h.SID,h.Tedad,h.Fi from Sanad s join InVoice i on i.SanadID=s.ID join IVHistory h on h.IVID=i.ID where s.PID=@p0 order by h.ID", pid)
+    End Function
+
+    ''' <summary>Runs the action on the UI thread and returns the form of that type it opened.</summary>
+    Private Shared Function Open(Of T As Form)(action As Action) As T
+        Return Ui.Run(Function()
+                          Dim before = Application.OpenForms.OfType(Of T)().ToList()
+                          action()
+                          Return Application.OpenForms.OfType(Of T)().Last(Function(x) Not before.Contains(x))
+                      End Function)
+    End Function
+
+    ''' <summary>The newest report view as "name|cells|header lines"; the view is closed.</summary>
+    Private Shared Function Report() As String
+        Return Ui.Run(Function()
+                          Dim r = Application.OpenForms.OfType(Of frmCReporting)().Last()
+                          Dim t = r.lblTitle.Text & "|" & String.Join(" ", r.dgv.Rows.Cast(Of DataGridViewRow)().SelectMany(Function(x) x.Cells.Cast(Of DataGridViewCell)()).Select(Function(c) c.Value & "")) & "|" & r.txtParams.Text
+                          r.Close()
+                          Return t
+                      End Function)
+    End Function
+
+    ''' <summary>The print choice is kept per invoice kind; a test that ticks it puts it back.</summary>
+    Private Shared Sub NoPrint(kind As String)
+        Ui.Run(Sub() SetRegistryValue(kind, "Checked", False))
+    End Sub
+
+    Private Shared Sub Close(f As Form)
+        If f Is Nothing Then Return
+        Ui.Run(Sub() If Not f.IsDisposed Then f.Close())
+    End Sub
+
+    ''' <summary>Answers the next message box No: Mono's message box gives its No button DialogResult Cancel.</summary>
+    Private Shared Sub AnswerNo()
+        Ui.Answers.Enqueue(DialogResult.Cancel)
+    End Sub
+
+    Private Shared Sub Press(c As Control, key As Keys)
+        GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {New KeyEventArgs(key)})
+    End Sub
+
+    ''' <summary>Chooses the person as a user does: the name box, then on to the next field.</summary>
+    Private Shared Sub Pick(f As frmInVoiceFF, code As Long)
+        f.cboPName.Focus()
+        f.cboPName.SelectedValue = code
+        f.cboGName.Focus()
+    End Sub
+
+    ''' <summary>Enters one line as a user does: good, quantity, then the OK button, whose focus adds it.</summary>
+    Private Shared Sub AddLine(f As frmInVoiceFF, code As Long, qty As Double)
+        f.cboGName.Focus()
+        f.cboGName.SelectedValue = code
+        f.txtTedad.Focus()
+        f.txtTedad.Text = qty.ToString
+        f.btnOK.Focus()
+    End Sub
+
+    Private Shared Sub Pick2(f As frmInVoiceFF2, code As Long)
+        f.cboPName.Focus()
+        f.cboPName.SelectedValue = code
+        f.cboGName.Focus()
+    End Sub
+
+    Private Shared Sub AddLine2(f As frmInVoiceFF2, code As Long, qty As Double)
+        f.cboGName.Focus()
+        f.cboGName.SelectedValue = code
+        f.txtTedad.Focus()
+        f.txtTedad.Text = qty.ToString
+        f.btnOK.Focus()
+    End Sub
+End Class
