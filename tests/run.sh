@@ -1,6 +1,7 @@
 #!/usr/bin/env bash
-# Builds every part and runs the tests under Xvfb. Windows sign-in (Integrated Security) from
-# Mono's SqlClient needs an NTLM user file (Debian's gss-ntlmssp).
+# Builds every part and runs the tests under Xvfb, one test class at a time: each class gets a
+# program of its own, started on its own SQL Server stand-in and a fresh database. Windows
+# sign-in (Integrated Security) from Mono's SqlClient needs an NTLM user file (Debian's gss-ntlmssp).
 set -euo pipefail
 cd "$(dirname "$0")/.."
 dotnet build Accounting.slnx
@@ -8,5 +9,10 @@ export NTLM_USER_FILE="${NTLM_USER_FILE:-/tmp/ntlm_user}"
 # Paths the program builds with backslashes stay as they are under Mono.
 export MONO_IOMAP=all
 [ -f "$NTLM_USER_FILE" ] || printf 'WORKGROUP:user:password\n' > "$NTLM_USER_FILE"
-# A window manager gives the forms the activation their Activated handlers wait for.
-xvfb-run -a -s "-screen 0 1280x1024x24" bash -c 'openbox >/dev/null 2>&1 & exec dotnet test tests/Accounting.Tests --no-build --blame-hang-timeout 10m'
+status=0
+for c in $(grep -ho "^Public Class [A-Za-z]*Tests" tests/Accounting.Tests/*.vb | awk '{print $3}' | sort); do
+    echo "== $c"
+    # A window manager gives the forms the activation their Activated handlers wait for.
+    xvfb-run -a -s "-screen 0 1280x1024x24" bash -c "openbox >/dev/null 2>&1 & exec dotnet test tests/Accounting.Tests --no-build --blame-hang-timeout 10m --filter FullyQualifiedName~Accounting.Tests.$c." || status=1
+done
+exit $status

@@ -410,6 +410,7 @@ Module IxneVio
                 dt.Load(dr)
                 Return dt
             Else
+                dr.Close()
                 Return Nothing
             End If
         Catch ex As SqlException

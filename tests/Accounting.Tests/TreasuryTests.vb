@@ -54,14 +54,6 @@ Public Class TreasuryTests
     End Sub
 
     ''' <summary>
-    ''' The program's messages, less Mono's registry complaint about the key SetRegistryValue makes
-    ''' from the test host's folder (the program shows it as a message when a form saves its layout).
-    ''' </summary>
-    Private Shared Function Said() As List(Of String)
-        Return Ui.Messages.Where(Function(m) Not m.StartsWith("Could not get root for dir")).ToList()
-    End Function
-
-    ''' <summary>
     ''' Answers a plain dialog the program builds in code (no form class of its own), found by its
     ''' title, as Answer does for a form class. Called on the UI thread (from another answer).
     ''' </summary>
@@ -289,7 +281,7 @@ Public Class TreasuryTests
         Dim list = Opened(Of frmCash)()
         Try
             Click(list.btnInsert)
-            Assert.Equal({"نام صندوق وارد نشده است", "صندوقی بااین نام قبلا تعریف شده است"}, Said())
+            Assert.Equal({"نام صندوق وارد نشده است", "صندوقی بااین نام قبلا تعریف شده است"}, Ui.Messages)
             Assert.Equal(2, CInt(Scalar("select count(*) from Cash where CName in (@p0,@p1)", n1, n2)))
             Assert.Equal("اول", Scalar("select Description from Cash where CName=@p0", n1))
             Assert.Contains(n1, GridValues(list.dgv, "CName"))
@@ -339,14 +331,14 @@ Public Class TreasuryTests
             Click(ProgramFixture.Main.rmnuBanks)
             Dim list = Opened(Of frmBank)()
             If before = 0 Then
-                Assert.Equal({"نام بانک وارد نشده است", Licence}, Said())
+                Assert.Equal({"نام بانک وارد نشده است", Licence}, Ui.Messages)
                 Assert.Equal("100-200", Scalar("select AccountNo from Bank where ID=@p0", mine))
                 Assert.Equal("192.168.1.20", Scalar("select PosIP from Bank where ID=@p0", mine))
                 Assert.Equal(8888, CInt(Scalar("select PosPort from Bank where ID=@p0", mine)))
                 Assert.Equal(1, CInt(Scalar("select PosType from Bank where ID=@p0", mine)))
                 Assert.Contains(n1, GridValues(list.dgv, "BName"))
             Else
-                Assert.Equal({"نام بانک وارد نشده است", Licence, Licence}, Said())
+                Assert.Equal({"نام بانک وارد نشده است", Licence, Licence}, Ui.Messages)
             End If
             Assert.Equal(Math.Max(before, 1), CInt(Scalar("select count(*) from Bank")))
 
@@ -384,7 +376,7 @@ Public Class TreasuryTests
                                   End Sub)
             Dim count = CInt(Scalar("select count(*) from Sanad"))
             Click(ProgramFixture.Main.rmnuFInsert)
-            Assert.Equal({"بانک انتخاب نشده است", "مبلغ وارد شده مساوي صفر است"}, Said())
+            Assert.Equal({"بانک انتخاب نشده است", "مبلغ وارد شده مساوي صفر است"}, Ui.Messages)
             Assert.Equal(count, CInt(Scalar("select count(*) from Sanad")))
 
             Dim sanad = Deposit(bank, cash, 250000)
@@ -463,7 +455,7 @@ Public Class TreasuryTests
         For Each item As Object In {m.rmnuFCTCInsert, m.rmnuFBTB, m.rmnuFBTC, m.rmnuFCTC}
             Click(item)
         Next
-        Assert.Equal(Enumerable.Repeat("این امکان در این ویرایش وجود ندارد", 4), Said())
+        Assert.Equal(Enumerable.Repeat("این امکان در این ویرایش وجود ندارد", 4), Ui.Messages)
         Assert.Null(Opened(Of frmDocInsert)())
         Assert.Null(Opened(Of frmDocsM)())
     End Sub
@@ -545,7 +537,7 @@ Public Class TreasuryTests
                                           ChequeOutRow(d, bank, "P2", 300, PDate(40))
                                       End Sub)
             Assert.True(noNumber)
-            Assert.Equal({"شماره چک وارد نشده است"}, Said())
+            Assert.Equal({"شماره چک وارد نشده است"}, Ui.Messages)
 
             Click(ProgramFixture.Main.rmnuPCheque)
             Dim list = Opened(Of frmPCheque)()
@@ -570,7 +562,7 @@ Public Class TreasuryTests
             Click(list.btnFilter)
             Ui.Run(Sub() list.mskFDate.SelectedDate = "")
             Click(list.btnOK)
-            Assert.Equal({"شماره چک وارد نشده است", "تاریخ وارد شده صحیح نیست"}, Said())
+            Assert.Equal({"شماره چک وارد نشده است", "تاریخ وارد شده صحیح نیست"}, Ui.Messages)
         Finally
             CloseAll(Of frmPCheque)()
             DropBank(bank, made)
@@ -615,7 +607,7 @@ Public Class TreasuryTests
             Assert.Contains("صاحب حساب", GridValues(list.dgv, "AccountOwner"))
 
             Click(list.btnRCPass)
-            Assert.Equal({"موعد سررسيد چك هنوز نرسيده است"}, Said())
+            Assert.Equal({"موعد سررسيد چك هنوز نرسيده است"}, Ui.Messages)
 
             Ui.Run(Sub() Pick(list.dgv, "SerialNo", "R1"))
             Answer(Of frmRCPass)(Sub(f)
