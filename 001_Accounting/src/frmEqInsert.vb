@@ -146,7 +146,7 @@ Public Class frmEqInsert
         ' Numeric text is taken as a person's Code.
         If cboPName.SelectedValue Is Nothing AndAlso IsNumeric(cboPName.Text.Trim) Then
             Dim c = cboPName.Text.Trim
-            cboPName.SelectedValue = Val(c)
+            cboPName.SelectedValue = CLng(Val(c))
             If cboPName.SelectedValue Is Nothing Then cboPName.Text = c
         End If
         ShowBedBes()

@@ -252,7 +252,7 @@ Public Class frmEqulize
 			If sender.SelectedValue Is Nothing AndAlso IsNumeric(sender.Text) Then
 				Dim t = cboPName.Text
 				If cboPName.DataSource IsNot ds.Tables("PName") Then RefreshDataSource(cboPName, ds.Tables("PName"), cboPName.DisplayMember, cboPName.ValueMember, True)
-				cboPName.SelectedValue = t
+				cboPName.SelectedValue = CLng(Val(t))
 				If cboPName.SelectedValue Is Nothing Then cboPName.Text = t
 			End If
 		End If

@@ -160,7 +160,7 @@ Public Class frmOpticalProps
                     Dim tmpText As Object = cboPName.Text
                     If cboPName.DataSource IsNot ds.Tables("PName") Then _
                        RefreshDataSource(cboPName, ds.Tables("PName"), cboPName.DisplayMember, cboPName.ValueMember, True)
-                    cboPName.SelectedValue = tmpText
+                    cboPName.SelectedValue = CLng(Val(tmpText))
                     If cboPName.SelectedValue Is Nothing Then cboPName.Text = tmpText
                 End If
             End If

@@ -89,7 +89,7 @@ Public Class frmPHistory
 
                 If cboPName.DataSource IsNot ds.Tables("PName") Then RefreshDataSource(cboPName, ds.Tables("PName"), "PName", "Code", True)
 
-                cboPName.SelectedValue = FText
+                cboPName.SelectedValue = CLng(Val(FText))
 
                 If cboPName.SelectedValue Is Nothing Then cboPName.Text = FText
             End If
@@ -656,7 +656,8 @@ Public Class frmPHistory
 
         RefreshDataSource(cboPName, ds.Tables("PName"), "PName", "Code", True)
 
-        If PersonCode <> Nothing Then cboPName.SelectedValue = PersonCode
+        ' The list's values are Int64 codes; Mono finds a value only of the same type.
+        If PersonCode <> Nothing Then cboPName.SelectedValue = CLng(PersonCode)
 
         FillcboPName = True
     End Function

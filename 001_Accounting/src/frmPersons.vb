@@ -704,7 +704,7 @@ Friend Class frmPersons
                 ' Rebinds the full table first, so a code outside the currently filtered view can
                 ' still match.
                 If Not cboPName.DataSource Is ds.Tables("PName") Then RefreshDataSource(cboPName, ds.Tables("PName"), "PName", "Code", True)
-                cboPName.SelectedValue = c
+                cboPName.SelectedValue = CLng(Val(c))
                 ' An unknown code stays as text, so btnOK_Click uses it as a partial name search.
                 If cboPName.SelectedValue Is Nothing Then cboPName.Text = c
             End If

@@ -82,6 +82,11 @@ Public Class frmSydevioSms
         MouseWait()
         ' Lets the wait cursor show before the loop blocks the UI thread.
         Application.DoEvents()
+        ' Mono's service channel hands its replies to the calling thread's context, which this
+        ' waiting thread does not run, so a call could wait out its timeout: the calls are made
+        ' without the context.
+        Dim ctx = Threading.SynchronizationContext.Current
+        Threading.SynchronizationContext.SetSynchronizationContext(Nothing)
         Try
             Dim s1 As String = txtAfter.Text.Trim
             For Each r As DataRow In MobileNos.Rows
@@ -106,6 +111,7 @@ Public Class frmSydevioSms
             MsgBox("خطا در ارسال", MsgBoxStyle.Critical, "حسابداری نمونه")
             Exit Sub
         Finally
+            Threading.SynchronizationContext.SetSynchronizationContext(ctx)
             MouseUnWait()
             Application.DoEvents()
         End Try
@@ -120,6 +126,9 @@ Public Class frmSydevioSms
     End Sub
     Function TestCredit(ByVal UName As String, ByVal Pass As String, Optional ByVal msg As Boolean = True) As String
         MouseWait()
+        ' Without the thread's context, as in btnSend_Click.
+        Dim ctx = Threading.SynchronizationContext.Current
+        Threading.SynchronizationContext.SetSynchronizationContext(Nothing)
         Try
             Dim t As Object
             t = s.GetCredit(UName, Pass)
@@ -131,6 +140,7 @@ Public Class frmSydevioSms
             MsgBox("Error!")
             Return 0
         Finally
+            Threading.SynchronizationContext.SetSynchronizationContext(ctx)
             MouseUnWait()
         End Try
     End Function

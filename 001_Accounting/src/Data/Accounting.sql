@@ -889,7 +889,7 @@ CREATE PROCEDURE OpticalPropsInsert
     @ColorPercentage float,
     @IsLeft bit,
     @PID bigint,
-    @Prescription varbinary(max),
+    @Prescription varbinary(max) = NULL,
     @ID bigint OUTPUT
 AS
 INSERT INTO OpticalProps (PID, IDate, SPH, CYL, AXIS, [ADD], Height, DistanceIPD, NearIPD, PRISM, PrismBase, FullColor, Gradual, ColorPercentage, IsLeft, Prescription)
@@ -913,7 +913,7 @@ CREATE PROCEDURE OpticalPropsUpdate
     @Gradual bit,
     @ColorPercentage float,
     @IsLeft bit,
-    @Prescription varbinary(max),
+    @Prescription varbinary(max) = NULL,
     @ID bigint
 AS
 UPDATE OpticalProps
