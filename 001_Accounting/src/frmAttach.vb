@@ -101,7 +101,9 @@ Public Class frmAttach
                 cmd.Parameters.AddWithValue("@filename2", txtPath.Tag + "\" + Path.GetFileNameWithoutExtension(txtPath.Text.Trim) + ".ldf")
                 cnn.Open()
                 cmd.ExecuteNonQuery()
-                InsertToLog("اتصال بانک اطلاعاتی", InsertedId.Attached)
+                ' The form is opened before the program's connection is (Main's argument, or frmStart
+                ' when it cannot connect), and the log needs that connection and a signed-in user.
+                If cnnAccounting.State = ConnectionState.Open Then InsertToLog("اتصال بانک اطلاعاتی", InsertedId.Attached)
                 MsgBox("عملیات با موفقیت انجام شد", MsgBoxStyle.Information, String.Empty)
             Catch ex As SqlException
                 ' Error 1801 means a database with this name already exists, which is reported as

@@ -1,9 +1,10 @@
-/* Stand-in for a serial port's modem-control lines on a pseudo-terminal (for socat's pty pair).
+/* Stand-in for a serial port's modem-control lines on a pseudo-terminal (for socat's pty pair), the
+ * cable of the caller-ID device that frmCallerIDSettings listens to.
  * Mono 6.8 (Debian's) sets DTR/RTS when it opens a SerialPort; a pty has no such lines, so the
  * kernel answers ENOTTY (or EINVAL) and SerialPort.Open throws "Inappropriate ioctl for device".
  * Preloaded into mono, this makes those modem-line calls succeed on a pty (lines read as all up),
  * which is what later Mono releases do themselves. Every other ioctl goes through unchanged.
- * Build: gcc -shared -fPIC -O2 -o /tmp/ptyserial.so ptyserial.c -ldl
+ * Build: gcc -shared -fPIC -O2 -o /tmp/ptyserial.so stubs/SerialPty/ptyserial.c -ldl
  * Use:   LD_PRELOAD=/tmp/ptyserial.so xvfb-run -a mono Accounting.exe
  */
 #define _GNU_SOURCE
