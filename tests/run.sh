@@ -9,10 +9,13 @@ export NTLM_USER_FILE="${NTLM_USER_FILE:-/tmp/ntlm_user}"
 # Paths the program builds with backslashes stay as they are under Mono.
 export MONO_IOMAP=all
 [ -f "$NTLM_USER_FILE" ] || printf 'WORKGROUP:user:password\n' > "$NTLM_USER_FILE"
+# The caller-ID job opens a socat pseudo-terminal as its serial port: Mono needs stubs/SerialPty for that.
+gcc -shared -fPIC -O2 -o /tmp/ptyserial.so stubs/SerialPty/ptyserial.c -ldl
 status=0
 for c in $(grep -ho "^Public Class [A-Za-z]*Tests" tests/Accounting.Tests/*.vb | awk '{print $3}' | sort); do
     echo "== $c"
     # A window manager gives the forms the activation their Activated handlers wait for.
-    xvfb-run -a -s "-screen 0 1280x1024x24" bash -c "openbox >/dev/null 2>&1 & exec dotnet test tests/Accounting.Tests --no-build --blame-hang-timeout 10m --filter FullyQualifiedName~Accounting.Tests.$c." || status=1
+    pre=""; [ "$c" = AdminTests ] && pre=/tmp/ptyserial.so
+    LD_PRELOAD="$pre" xvfb-run -a -s "-screen 0 1280x1024x24" bash -c "openbox >/dev/null 2>&1 & exec dotnet test tests/Accounting.Tests --no-build --blame-hang-timeout 10m --filter FullyQualifiedName~Accounting.Tests.$c." || status=1
 done
 exit $status
