@@ -18,4 +18,6 @@ for c in $(grep -ho "^Public Class [A-Za-z]*Tests" tests/Accounting.Tests/*.vb |
     pre=""; [ "$c" = AdminTests ] && pre=/tmp/ptyserial.so
     LD_PRELOAD="$pre" xvfb-run -a -s "-screen 0 1280x1024x24" bash -c "openbox >/dev/null 2>&1 & exec dotnet test tests/Accounting.Tests --no-build --blame-hang-timeout 10m --filter FullyQualifiedName~Accounting.Tests.$c." || status=1
 done
+echo "== SettingsTests"
+xvfb-run -a -s "-screen 0 1280x1024x24" bash -c "openbox >/dev/null 2>&1 & exec dotnet test tests/Settings.Tests --no-build --blame-hang-timeout 10m" || status=1
 exit $status
