@@ -16,6 +16,8 @@ for c in $(grep -ho "^Public Class [A-Za-z]*Tests" tests/Accounting.Tests/*.vb |
     echo "== $c"
     # A window manager gives the forms the activation their Activated handlers wait for.
     pre=""; [ "$c" = AdminTests ] && pre=/tmp/ptyserial.so
+    # Each run keeps the program's registry settings (the invoice's print tick box, ...) to itself.
+    export MONO_REGISTRY_PATH="$(mktemp -d)"
     LD_PRELOAD="$pre" xvfb-run -a -s "-screen 0 1280x1024x24" bash -c "openbox >/dev/null 2>&1 & exec dotnet test tests/Accounting.Tests --no-build --blame-hang-timeout 10m --filter FullyQualifiedName~Accounting.Tests.$c." || status=1
 done
 echo "== SettingsTests"

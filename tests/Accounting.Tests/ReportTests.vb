@@ -1,0 +1,302 @@
+Imports System.Data.SqlClient
+Imports Accounting
+
+''' <summary>
+''' J91-J97: management reports (debtors, discounts, payments and receipts, due-dated credits,
+''' expenses/incomes, profit and loss, marketers' commission). Their data is one sales invoice
+''' (paid from the cash box, with a discount and a marketer) entered through the invoice form,
+''' payments through the settle form and a due-dated credit through a document, made once per run.
+''' </summary>
+<Collection("Program")>
+Public Class ReportTests
+    Public Sub New(f As ProgramFixture)
+        Ui.Reset()
+    End Sub
+
+    ''' <summary>The rows every report reads.</summary>
+    Private Class Data
+        Public U, Customer, Debtor, Debtor2, Marketer, Good, Due As String
+        Public CustomerID, DebtorID, Debtor2ID, DueID, MarketerID, PtID, SanadID As Long
+    End Class
+
+    Private Shared made As Data
+
+    Private Shared Function World() As Data
+        If made IsNot Nothing Then Return made
+        Dim d As New Data
+        d.U = Guid.NewGuid().ToString("N").Substring(0, 6)
+        d.Customer = "مشتری " & d.U : d.Debtor = "بدهکار " & d.U : d.Debtor2 = "بدهکار دو " & d.U
+        d.Marketer = "بازاریاب " & d.U : d.Good = "کالا " & d.U : d.Due = "سررسید " & d.U
+        Dim gCode, cid As Long
+        Ui.Run(Sub()
+                   If CLng(Scalar("select count(ID) from Part")) = 0 Then stpPart(Enums.TriAction.Insert, 1, "بخش مرکزی", "")
+                   d.PtID = CLng(Scalar("select min(ID) from Part"))
+                   Dim sid = CLng(Val(Scalar("select min(ID) from Storage") & ""))
+                   If sid < 1 Then sid = stpStorage(Enums.TriAction.Insert, MaxCode("Storage", cnnAccounting), "انبار اصلی", "")
+                   d.CustomerID = NewPerson(d.Customer, 0, "09121110001")
+                   d.DebtorID = NewPerson(d.Debtor, 0, "09121110002")
+                   d.Debtor2ID = NewPerson(d.Debtor2, 0, "")
+                   d.DueID = NewPerson(d.Due, 0, "09121110003")
+                   cid = stpCash(Enums.TriAction.Insert, MaxCode("Cash", cnnAccounting), "صندوق " & d.U, "")
+                   d.MarketerID = NewPerson(d.Marketer, 10, "")
+                   gCode = MaxCode("Good", cnnAccounting)
+                   stpGood(Enums.TriAction.Insert, gCode, "", d.Good, 0, sid, d.PtID, 1000, 1500, 0, 0, 0, 0, 0, 0, 0, 0, 0, False, False, False, False, False,
+                           1, "عدد", "", 0, 0, 0, 0, False, 0, False, 10, True, "")
+               End Sub)
+        ' The sale: 2 x 1500 less a discount of 300, paid from the cash box, through the marketer.
+        Ui.Run(Sub()
+                   ProgramFixture.Main.rmnuOutFact.PerformClick()
+                   Dim f = Application.OpenForms.OfType(Of frmInVoiceFF)().Last()
+                   f.cboPName.Focus()
+                   f.cboPName.SelectedValue = CLng(Scalar("select Code from Persons where ID=@p0", d.CustomerID))
+                   f.cboMtID.Focus()
+                   f.cboMtID.SelectedValue = d.MarketerID
+                   f.nudMtPercent.Value = 10
+                   f.cboGName.Focus()
+                   f.cboGName.SelectedValue = gCode
+                   f.txtTedad.Focus()
+                   f.txtTedad.Text = "2"
+                   f.btnOK.Focus()
+                   f.txtDiscountAmount.Text = "300"
+                   f.cboCName.SelectedValue = cid
+                   f.btnCash.PerformClick()
+                   f.Close()
+               End Sub)
+        Dim sanad = Ui.Run(Function() Scalar("select max(SanadID) from InVoice where PID=@p0", d.CustomerID))
+        If IsDBNull(sanad) Then Throw New Exception("the sale was not saved: " & String.Join(" / ", Ui.Messages))
+        d.SanadID = CLng(sanad)
+        ' The debtor: paid 800 on credit, then 300 received back.
+        Settle(d.DebtorID, "800", True)
+        Settle(d.DebtorID, "300", False)
+        Settle(d.Debtor2ID, "250", True)
+        ' A due-dated credit of 1200 (a payment to the person, shown as -1200) in a miscellaneous document, through the document's credit dialog.
+        Ui.OnShown(Of frmDocInsert)(Sub(x)
+                                        x.cboPName.SelectedValue = d.DueID
+                                        x.txtDescription.Text = d.Due
+                                        Ui.OnShown(Of frmCredit)(Sub(c)
+                                                                     c.cboAmaliat.SelectedIndex = 1
+                                                                     c.txtAmount.Text = "1200"
+                                                                     c.chkRDate.Checked = True
+                                                                     c.btnOK.PerformClick()
+                                                                 End Sub)
+                                        x.mnuCredit.PerformClick()
+                                        x.btnOK.PerformClick()
+                                    End Sub)
+        Ui.Run(Sub() Accounting.My.MyProject.Forms.frmDocInsert.MeIni(ProgramFixture.Main, 0, ProgramFixture.Main.lblNow.Text, 0, "", "", "Insert", -50, 0))
+        made = d
+        Return d
+    End Function
+
+    Private Shared Function NewPerson(name As String, mtPercent As Double, mobile As String) As Long
+        Dim p As New BOPerson With {.Code = CUInt(MaxCode("Persons", cnnAccounting)), .PName = name, .Active = True, .MtPercent = mtPercent, .MTel = mobile}
+        Return New DAPerson().Insert(p).Value
+    End Function
+
+    ''' <summary>Pays to (or receives from) a person through the ribbon's settle item; the cash side is left empty.</summary>
+    Private Shared Sub Settle(pid As Long, amount As String, pay As Boolean)
+        Ui.OnShown(Of frmDocInsert)(Sub(x) x.Close())
+        Ui.OnShown(Of frmEqInsert)(Sub(f)
+                                       f.cboPName.SelectedValue = CLng(Scalar("select Code from Persons where ID=@p0", pid))
+                                       f.cboAmaliat.SelectedIndex = If(pay, 1, 0)
+                                       f.txtAmount.Text = amount
+                                       f.btnOK.PerformClick()
+                                   End Sub)
+        Ui.Run(Sub() ProgramFixture.Main.rmnuEqInsert.PerformClick())
+    End Sub
+
+    ''' <summary>On the UI thread, which holds the program's connection.</summary>
+    Private Shared Function Scalar(sql As String, ParamArray args() As Object) As Object
+        Using cmd As New SqlCommand(sql, cnnAccounting)
+            For i = 0 To args.Length - 1 : cmd.Parameters.AddWithValue("@p" & i, args(i)) : Next
+            Return cmd.ExecuteScalar()
+        End Using
+    End Function
+
+    ''' <summary>Clicks the ribbon item on the UI thread and returns the form of that type.</summary>
+    Private Shared Function Open(Of T As Form)(click As Action) As T
+        Return Ui.Run(Function()
+                          click()
+                          Return Application.OpenForms.OfType(Of T)().First()
+                      End Function)
+    End Function
+
+    Private Shared Sub Close(f As Form)
+        If f IsNot Nothing Then Ui.Run(Sub() If Not f.IsDisposed Then f.Close())
+    End Sub
+
+    ''' <summary>A column's texts over the grid's rows.</summary>
+    Private Shared Function Column(g As DataGridView, name As String) As List(Of String)
+        Return g.Rows.Cast(Of DataGridViewRow)().Select(Function(r) Convert.ToString(r.Cells(name).Value)).ToList()
+    End Function
+
+    Private Shared Function Num(s As String) As Double
+        Return Val(s.Replace(",", ""))
+    End Function
+
+    ' ---- J91 -------------------------------------------------------------------------------------
+
+    <Fact>
+    Public Sub J91_DebtorsListShowsWhoOwesAndFiltersByAmount()
+        Dim d = World()
+        Dim f = Open(Of frmPerBed)(Sub() ProgramFixture.Main.rmnuPerBed.PerformClick())
+        Try
+            Ui.Run(Sub()
+                       ' One person at a time: the first owes 500, the second 250.
+                       f.btnFilter.PerformClick()
+                       f.chkPName.Checked = True
+                       f.cboPName.SelectedValue = d.Debtor2ID
+                       f.btnOK.PerformClick()
+                       Assert.Equal({d.Debtor2}, Column(f.dgv, "PName"))
+                       Assert.Equal(250.0, Num(Column(f.dgv, "Bed")(0)))
+                       f.btnFilter.PerformClick()
+                       f.cboPName.SelectedValue = d.DebtorID
+                       f.btnOK.PerformClick()
+                       Assert.Equal({d.Debtor}, Column(f.dgv, "PName"))
+                       Assert.Equal(500.0, Num(f.txtBed.Text))
+                       ' A range whose upper bound is left empty lets no debt through.
+                       f.btnFilter.PerformClick()
+                       f.chkFromTo.Checked = True
+                       f.txtFrom.Text = "100"
+                       f.btnOK.PerformClick()
+                       Assert.Empty(Column(f.dgv, "PName"))
+                       Assert.Equal(0.0, Num(f.txtBed.Text))
+                   End Sub)
+        Finally
+            Close(f)
+        End Try
+    End Sub
+
+    ' ---- J92 -------------------------------------------------------------------------------------
+
+    <Fact>
+    Public Sub J92_DiscountsListShowsTheInvoiceDiscount()
+        Dim d = World()
+        Dim f = Open(Of frmDiscounts)(Sub() ProgramFixture.Main.rmnuDiscounts.PerformClick())
+        Try
+            Ui.Run(Sub()
+                       f.chkPName.Checked = True
+                       f.cboPName.SelectedValue = d.CustomerID
+                       f.btnOK.PerformClick()
+                       Assert.Equal({CStr(d.SanadID)}, Column(f.dgv, "SanadID").Select(Function(x) Num(x).ToString).ToList())
+                       Assert.Equal(-300.0, Num(f.txtTotal.Text))
+                       Assert.Equal("پرداخت تخفیف", Column(f.dgv, "Amaliat")(0))
+                   End Sub)
+        Finally
+            Close(f)
+        End Try
+    End Sub
+
+    ' ---- J93 -------------------------------------------------------------------------------------
+
+    <Fact>
+    Public Sub J93_PaymentsListShowsThePersonsPaymentAndReceipt()
+        Dim d = World()
+        Dim f = Open(Of frmPayments)(Sub() ProgramFixture.Main.rmnuPayments.PerformClick())
+        Try
+            Ui.Run(Sub()
+                       f.btnFilter.PerformClick()
+                       f.chkPName.Checked = True
+                       f.cboPName.SelectedValue = d.DebtorID
+                       f.btnOK.PerformClick()
+                       Assert.Equal(2, f.dgv.RowCount)
+                       Assert.Equal(800.0, Num(f.txtSum.Text))
+                       Assert.Equal(300.0, Num(f.txtMinus.Text))
+                       Assert.Equal(500.0, Num(f.txtTotal.Text))
+                   End Sub)
+        Finally
+            Close(f)
+        End Try
+    End Sub
+
+    ' ---- J94 -------------------------------------------------------------------------------------
+
+    <Fact>
+    Public Sub J94_CreditsListShowsTheDueDatedCredit()
+        Dim d = World()
+        Dim f = Open(Of frmCredits)(Sub() ProgramFixture.Main.rmnuCredits.PerformClick())
+        Try
+            Ui.Run(Sub()
+                       f.btnFilter.PerformClick()
+                       f.cboBabat.SelectedValue = -50
+                       f.cboPName.SelectedValue = CLng(Scalar("select Code from Persons where ID=@p0", d.DueID))
+                       f.btnOK.PerformClick()
+                       Assert.Equal({-1200.0}, Column(f.dgv, "Amount").Select(AddressOf Num).ToList())
+                       Assert.Equal(ProgramFixture.Main.lblNow.Text, Column(f.dgv, "RDate")(0))
+                   End Sub)
+        Finally
+            Close(f)
+        End Try
+    End Sub
+
+    ' ---- J95 -------------------------------------------------------------------------------------
+
+    <Fact>
+    Public Sub J95_ChargeReportNetsIncomesAgainstExpensesOfAType()
+        Dim d = World()
+        Dim name = "اجاره " & d.U
+        Dim ht = Ui.Run(Function()
+                            Scalar("insert into HType(Code,HName,Description) values((select isnull(max(Code),0)+1 from HType),@p0,'')", name)
+                            Return CLng(Scalar("select ID from HType where HName=@p0", name))
+                        End Function)
+        For Each e In {(False, "7000"), (True, "2000")}
+            Ui.OnShown(Of frmHInsert)(Sub(h)
+                                          h.cboHName.SelectedValue = ht
+                                          h.cboAmaliat.SelectedIndex = If(e.Item1, 1, 0)
+                                          h.txtAmount.Text = e.Item2
+                                          h.cboPtName.SelectedValue = d.PtID
+                                          h.txtDescription.Text = name
+                                          h.btnOK.PerformClick()
+                                      End Sub)
+            Ui.OnShown(Of frmDocInsert)(Sub(x) x.btnClose.PerformClick())
+            Ui.Run(Sub() ProgramFixture.Main.rmnuHInsert.PerformClick())
+        Next
+        Dim f = Open(Of frmHazineh)(Sub() ProgramFixture.Main.rmnuCharge.PerformClick())
+        Try
+            Ui.Run(Sub()
+                       f.btnFilter.PerformClick()
+                       f.cboHName.SelectedValue = ht
+                       f.btnOK.PerformClick()
+                       Assert.Equal({-7000.0, 2000.0}, Column(f.dgv, "Amount").Select(AddressOf Num).OrderBy(Function(x) x).ToList())
+                       Assert.Equal(-5000.0, Num(f.txtSum.Text))
+                   End Sub)
+        Finally
+            Close(f)
+        End Try
+    End Sub
+
+    ' ---- J96 -------------------------------------------------------------------------------------
+
+    <Fact>
+    Public Sub J96_BenefitShowsThePartAndItsHistory()
+        Dim d = World()
+        Dim f = Open(Of frmBenefit)(Sub() ProgramFixture.Main.rmnuBenefit.PerformClick())
+        Try
+            Ui.Run(Sub()
+                       Assert.Contains(CStr(Scalar("select PtName from Part where ID=@p0", d.PtID)), Column(f.dgv, "PtName"))
+                   End Sub)
+        Finally
+            Close(f)
+        End Try
+    End Sub
+
+    ' ---- J97 -------------------------------------------------------------------------------------
+
+    <Fact>
+    Public Sub J97_MarketingShowsTheMarketersCommission()
+        Dim d = World()
+        Dim f = Open(Of frmMarketing)(Sub() ProgramFixture.Main.rmnuMarketing.PerformClick())
+        Try
+            Ui.Run(Sub()
+                       f.btnFilter.PerformClick()
+                       f.cboMtID.SelectedValue = d.MarketerID
+                       f.cboType.SelectedIndex = 0
+                       f.rdbBenefit.Checked = False
+                       f.btnOK.PerformClick()
+                       Assert.Equal({d.Good}, Column(f.dgv, "GName"))
+                       Assert.Equal(300.0, Num(f.txtSum.Text))
+                   End Sub)
+        Finally
+            Close(f)
+        End Try
+    End Sub
+End Class
