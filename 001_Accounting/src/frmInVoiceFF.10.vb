@@ -151,10 +151,10 @@ Partial Public Class frmInVoiceFF
             Next
         Next
         If Settle AndAlso Me.Tag <> "Update" Then
-            ' AddDiscount reads both totals with the sign of the settlement: a discount given on a sale is stored as paid (negative).
+            ' AddDiscount reads both totals with the sign of the lines.
             If Val(txtDiscountAmount.Text.Replace(",", "")) <> 0 AndAlso Val(txtSum.Text.Replace(",", "")) <> 0 Then
-                txtSum.Tag = Val(txtSum.Text.Replace(",", "")) * PaySign
-                txtDiscountAmount.Tag = Val(txtDiscountAmount.Text.Replace(",", "")) * PaySign
+                txtSum.Tag = Val(txtSum.Text.Replace(",", "")) * -PaySign
+                txtDiscountAmount.Tag = Val(txtDiscountAmount.Text.Replace(",", "")) * -PaySign
                 If AddDiscount() Is Nothing Then Exit Sub
             End If
             PayAmount *= PaySign

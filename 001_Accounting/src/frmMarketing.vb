@@ -47,6 +47,9 @@ Public Class frmMarketing
             frmSearch.MeIni(Me, sender)
         End If
     End Sub
+    Private Sub btnSearch_Click(sender As Object, e As EventArgs) Handles btnSearch.Click
+        frmSearch.MeIni(Me, dgv)
+    End Sub
     Private Sub dgvBHistory_ColumnHeaderMouseClick(sender As Object, e As System.Windows.Forms.DataGridViewCellMouseEventArgs) Handles dgv.ColumnHeaderMouseClick
         IxneVio.Radif(sender, False)
     End Sub

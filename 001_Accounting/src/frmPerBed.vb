@@ -411,6 +411,7 @@ Friend Class frmPerBed
         Dim constr As New SqlConnectionStringBuilder(GetConnString("FarsCS"))
         Dim path = IO.Path.GetDirectoryName(constr.AttachDBFilename)
         path = path.Substring(0, path.Length - 5)
+        frmCReporting.Reporting(path & "\Reports", "prs", ds.Tables("prs"), "Bed=" & txtBed.Text & "&Filter=" & dgv.Tag & "&IDate=" & frmMain.lblNow.Text)
         InsertToLog("چاپ گزارش " + Text + " " + dgv.Tag, 23)
     End Sub
 

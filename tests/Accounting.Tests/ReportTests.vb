@@ -43,6 +43,21 @@ Public Class ReportTests
                    stpGood(Enums.TriAction.Insert, gCode, "", d.Good, 0, sid, d.PtID, 1000, 1500, 0, 0, 0, 0, 0, 0, 0, 0, 0, False, False, False, False, False,
                            1, "عدد", "", 0, 0, 0, 0, False, 0, False, 10, True, "")
                End Sub)
+        ' The stock: 5 bought at 1000 from a supplier, paid from the cash box.
+        Ui.Run(Sub()
+                   ProgramFixture.Main.rmnuInFact.PerformClick()
+                   Dim f = Application.OpenForms.OfType(Of frmInVoiceFF)().Last()
+                   f.cboPName.Focus()
+                   f.cboPName.SelectedValue = CLng(Scalar("select Code from Persons where ID=@p0", NewPerson("فروشنده " & d.U, 0, "")))
+                   f.cboGName.Focus()
+                   f.cboGName.SelectedValue = gCode
+                   f.txtTedad.Focus()
+                   f.txtTedad.Text = "5"
+                   f.btnOK.Focus()
+                   f.cboCName.SelectedValue = cid
+                   f.btnCash.PerformClick()
+                   f.Close()
+               End Sub)
         ' The sale: 2 x 1500 less a discount of 300, paid from the cash box, through the marketer.
         Ui.Run(Sub()
                    ProgramFixture.Main.rmnuOutFact.PerformClick()
@@ -103,6 +118,22 @@ Public Class ReportTests
                                    End Sub)
         Ui.Run(Sub() ProgramFixture.Main.rmnuEqInsert.PerformClick())
     End Sub
+
+    ''' <summary>On the UI thread: the rows a query gives.</summary>
+    Private Shared Function LoadRows(sql As String, ParamArray args() As Object) As List(Of Object())
+        Dim rows As New List(Of Object())
+        Using cmd As New SqlCommand(sql, cnnAccounting)
+            For i = 0 To args.Length - 1 : cmd.Parameters.AddWithValue("@p" & i, args(i)) : Next
+            Using r = cmd.ExecuteReader()
+                While r.Read()
+                    Dim v(r.FieldCount - 1) As Object
+                    r.GetValues(v)
+                    rows.Add(v)
+                End While
+            End Using
+        End Using
+        Return rows
+    End Function
 
     ''' <summary>On the UI thread, which holds the program's connection.</summary>
     Private Shared Function Scalar(sql As String, ParamArray args() As Object) As Object
@@ -166,6 +197,48 @@ Public Class ReportTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub J91_DebtorIsPrintedAndSettledFromTheList()
+        Dim d = World()
+        Dim name = "بدهکار سه " & d.U
+        Dim pid = Ui.Run(Function() NewPerson(name, 0, ""))
+        Dim code = Ui.Run(Function() CLng(Scalar("select Code from Persons where ID=@p0", pid)))
+        Settle(pid, "400", True)
+        Dim f = Open(Of frmPerBed)(Sub() ProgramFixture.Main.rmnuPerBed.PerformClick())
+        Try
+            Ui.Run(Sub()
+                       f.btnFilter.PerformClick()
+                       f.chkPName.Checked = True
+                       f.cboPName.SelectedValue = pid
+                       f.btnOK.PerformClick()
+                       f.mnuAllRows.PerformClick()
+                       Dim view = Application.OpenForms.OfType(Of frmCReporting)().Last()
+                       Assert.Equal("گزارش prs", view.Text)
+                       Assert.Equal(name, view.dgv.Rows(0).Cells("PName").Value)
+                       Assert.Contains("Bed: 400", view.txtParams.Text)
+                       view.Close()
+                   End Sub)
+            ' The settle button opens the settle form on the selected debtor; receiving the debt clears it.
+            Dim shown As Object = Nothing
+            Ui.OnShown(Of frmDocInsert)(Sub(x) x.Close())
+            Ui.OnShown(Of frmEqInsert)(Sub(e)
+                                           shown = e.cboPName.SelectedValue
+                                           e.cboAmaliat.SelectedIndex = 0
+                                           e.txtAmount.Text = "400"
+                                           e.btnOK.PerformClick()
+                                       End Sub)
+            Ui.Run(Sub() f.btnEqInset.PerformClick())
+            Assert.Equal(code, CLng(shown))
+            Ui.Run(Sub()
+                       f.btnFilter.PerformClick()
+                       f.btnOK.PerformClick()
+                       Assert.Empty(Column(f.dgv, "PName"))
+                   End Sub)
+        Finally
+            Close(f)
+        End Try
+    End Sub
+
     ' ---- J92 -------------------------------------------------------------------------------------
 
     <Fact>
@@ -178,8 +251,10 @@ Public Class ReportTests
                        f.cboPName.SelectedValue = d.CustomerID
                        f.btnOK.PerformClick()
                        Assert.Equal({CStr(d.SanadID)}, Column(f.dgv, "SanadID").Select(Function(x) Num(x).ToString).ToList())
-                       Assert.Equal(-300.0, Num(f.txtTotal.Text))
-                       Assert.Equal("پرداخت تخفیف", Column(f.dgv, "Amaliat")(0))
+                       ' A sale's discount stands in its document like a receipt from the person, so the sale balances.
+                       Assert.Equal(300.0, Num(f.txtTotal.Text))
+                       Assert.Equal("دریافت تخفیف", Column(f.dgv, "Amaliat")(0))
+                       Assert.Equal(0.0, CDbl(Scalar("select sum(Amount) from vewSHistory where SanadID=@p0", d.SanadID)))
                    End Sub)
         Finally
             Close(f)
@@ -228,6 +303,34 @@ Public Class ReportTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub J94_CreditPastThePersonsLimitIsAskedAndCanBeRefused()
+        Dim d = World()
+        Dim pid = Ui.Run(Function()
+                             Dim p As New BOPerson With {.Code = CUInt(MaxCode("Persons", cnnAccounting)), .PName = "سقف " & d.U, .Active = True, .Credit = 1000}
+                             Return New DAPerson().Insert(p).Value
+                         End Function)
+        ' A payment is never checked; a receipt that takes the person past 1000 is asked, and No keeps it out.
+        For Each e In {(0, "900", DialogResult.None), (0, "200", DialogResult.Cancel), (1, "1500", DialogResult.None), (0, "1700", DialogResult.Yes)}
+            If e.Item3 <> DialogResult.None Then Ui.Answers.Enqueue(e.Item3)
+            Ui.OnShown(Of frmDocInsert)(Sub(x)
+                                            x.cboPName.SelectedValue = pid
+                                            Ui.OnShown(Of frmCredit)(Sub(c)
+                                                                         c.cboAmaliat.SelectedIndex = e.Item1
+                                                                         c.txtAmount.Text = e.Item2
+                                                                         c.btnOK.PerformClick()
+                                                                         If c.Visible Then c.Close()
+                                                                     End Sub)
+                                            x.mnuCredit.PerformClick()
+                                            x.btnOK.PerformClick()
+                                            If x.Visible Then x.Close()
+                                        End Sub)
+            Ui.Run(Sub() Accounting.My.MyProject.Forms.frmDocInsert.MeIni(ProgramFixture.Main, 0, ProgramFixture.Main.lblNow.Text, 0, "", "", "Insert", -50, 0))
+        Next
+        Assert.Equal("900;-1500;1700", Ui.Run(Function() String.Join(";", From r In LoadRows("select Amount from Credit where PID=@p0 order by ID", pid) Select CStr(CDbl(r(0))))))
+        Assert.Equal(2, Ui.Messages.Where(Function(m) m.StartsWith("بدهی این شخص از سقف اعتباری خواهد گذشت")).Count())
+    End Sub
+
     ' ---- J95 -------------------------------------------------------------------------------------
 
     <Fact>
@@ -272,7 +375,22 @@ Public Class ReportTests
         Dim f = Open(Of frmBenefit)(Sub() ProgramFixture.Main.rmnuBenefit.PerformClick())
         Try
             Ui.Run(Sub()
-                       Assert.Contains(CStr(Scalar("select PtName from Part where ID=@p0", d.PtID)), Column(f.dgv, "PtName"))
+                       Dim part = CStr(Scalar("select PtName from Part where ID=@p0", d.PtID))
+                       Dim row = Column(f.dgv, "PtName").IndexOf(part)
+                       Assert.True(row >= 0)
+                       ' A double click opens the part's history, which lists the sale of the good.
+                       f.dgv.ClearSelection()
+                       f.dgv.Rows(row).Selected = True
+                       GetType(DataGridView).GetMethod("OnCellDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).
+                           Invoke(f.dgv, {New DataGridViewCellEventArgs(0, row)})
+                       Dim h = Application.OpenForms.OfType(Of frmBenHistory)().Single()
+                       Assert.Equal(part, h.Text)
+                       h.btnOK.PerformClick()
+                       ' Sold 2 at 1500 from the lot bought at 1000; the discount given takes 300 off.
+                       Dim sale = h.dgv.Rows.Cast(Of DataGridViewRow)().Single(Function(r) CStr(r.Cells("Amaliat").Value).Contains(d.Good))
+                       Assert.Equal(1000.0, Num(CStr(sale.Cells("Benefit").Value)))
+                       Assert.Contains(h.dgv.Rows.Cast(Of DataGridViewRow)(), Function(r) CStr(r.Cells("Amaliat").Value) = "تخفیف" AndAlso Num(CStr(r.Cells("SanadID").Value)) = d.SanadID AndAlso Num(CStr(r.Cells("Benefit").Value)) = -300)
+                       h.Close()
                    End Sub)
         Finally
             Close(f)
