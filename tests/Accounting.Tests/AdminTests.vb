@@ -14,17 +14,6 @@ Public Class AdminTests
         Port = f.Port
     End Sub
 
-    Private Shared Function Scalar(sql As String, ParamArray args() As Object) As Object
-        Return Ui.Run(Function()
-                          Using cmd As New SqlCommand(sql, IxneVio.cnnAccounting)
-                              For i = 0 To args.Length - 1
-                                  cmd.Parameters.AddWithValue("@p" & i, args(i))
-                              Next
-                              Return cmd.ExecuteScalar()
-                          End Using
-                      End Function)
-    End Function
-
     Private Shared Function Unique(prefix As String) As String
         Return prefix & " " & Guid.NewGuid().ToString("N").Substring(0, 6)
     End Function

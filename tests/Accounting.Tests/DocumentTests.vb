@@ -319,35 +319,6 @@ Public Class DocumentTests
         Return String.Join(" ", g.Rows.Cast(Of DataGridViewRow)().SelectMany(Function(r) r.Cells.Cast(Of DataGridViewCell)()).Select(Function(c) Convert.ToString(c.FormattedValue) & "|" & Convert.ToString(c.Value)))
     End Function
 
-    Private Shared Function Scalar(sql As String, ParamArray args() As Object) As Object
-        Using cmd As New SqlCommand(sql, cnnAccounting)
-            For i = 0 To args.Length - 1 : cmd.Parameters.AddWithValue("@p" & i, args(i)) : Next
-            Return cmd.ExecuteScalar()
-        End Using
-    End Function
-
-    Private Shared Function Rows(sql As String, ParamArray args() As Object) As String
-        Dim dt As New DataTable
-        Using cmd As New SqlCommand(sql, cnnAccounting)
-            For i = 0 To args.Length - 1 : cmd.Parameters.AddWithValue("@p" & i, args(i)) : Next
-            dt.Load(cmd.ExecuteReader)
-        End Using
-        Return String.Join(";", dt.Rows.Cast(Of DataRow).Select(Function(r) String.Join("|", r.ItemArray)))
-    End Function
-
-    Private Shared Function Open(Of T As Form)(action As Action) As T
-        Return Ui.Run(Function()
-                          Dim before = Application.OpenForms.OfType(Of T)().ToList()
-                          action()
-                          Return Application.OpenForms.OfType(Of T)().Last(Function(x) Not before.Contains(x))
-                      End Function)
-    End Function
-
-    Private Shared Sub Close(f As Form)
-        If f Is Nothing Then Return
-        Ui.Run(Sub() If Not f.IsDisposed Then f.Close())
-    End Sub
-
     ''' <summary>Edits one cell as a user does: begin edit, the new value, end edit.</summary>
     Private Shared Sub Edit(g As DataGridView, row As Integer, col As Integer, value As String)
         Dim flags = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance

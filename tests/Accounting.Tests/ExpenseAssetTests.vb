@@ -13,17 +13,6 @@ Public Class ExpenseAssetTests
         Return Guid.NewGuid().ToString("N").Substring(0, 8)
     End Function
 
-    Private Shared Function Scalar(sql As String, ParamArray p() As Object) As Object
-        Return Ui.Run(Function()
-                          Using cmd As New SqlCommand(sql, IxneVio.cnnAccounting)
-                              For i = 0 To p.Length - 1
-                                  cmd.Parameters.AddWithValue("@p" & i, p(i))
-                              Next
-                              Return cmd.ExecuteScalar()
-                          End Using
-                      End Function)
-    End Function
-
     ''' <summary>
     ''' The program's messages, less those of Mono's registry under the test host (the registry
     ''' key is named after the host's folder, which Mono cannot open).

@@ -137,34 +137,6 @@ Public Class InvoiceListTests
     ' ---------- helpers ----------
 
     ''' <summary>The rows one test makes: a person and two goods in the first warehouse, a cash box.</summary>
-    Private Class World
-        Public SID, CID, PID, PCode, G1, G1Code, G2, G2Code As Long
-        Public PName, G1Name, G2Name As String
-
-        Public Shared Function Make(tag As String) As World
-            Return Ui.Run(Function()
-                              Dim w As New World
-                              Dim u = tag & Guid.NewGuid.ToString("N").Substring(0, 6)
-                              w.SID = CLng(Val(Scalar("select min(ID) from Storage") & ""))
-                              If w.SID < 1 Then w.SID = stpStorage(Enums.TriAction.Insert, MaxCode("Storage", cnnAccounting), "انبار اصلی", "")
-                              w.CID = stpCash(Enums.TriAction.Insert, MaxCode("Cash", cnnAccounting), "صندوق " & u, "")
-                              w.PName = "شخص " & u
-                              Dim p As New BOPerson With {.Code = CUInt(MaxCode("Persons", cnnAccounting)), .PName = w.PName, .Active = True}
-                              w.PID = New DAPerson().Insert(p).Value
-                              w.PCode = p.Code
-                              w.G1Name = "کالا یک " & u
-                              w.G2Name = "کالا دو " & u
-                              w.G1Code = MaxCode("Good", cnnAccounting) : w.G1 = NewGood(w.G1Code, w.G1Name, 1000, 1500, w.SID)
-                              w.G2Code = MaxCode("Good", cnnAccounting) : w.G2 = NewGood(w.G2Code, w.G2Name, 2000, 2500, w.SID)
-                              Return w
-                          End Function)
-        End Function
-
-        Private Shared Function NewGood(code As Long, name As String, buy As Double, sell As Double, sid As Long) As Long
-            Return stpGood(Enums.TriAction.Insert, code, "", name, 0, sid, 0, buy, sell, 0, 0, 0, 0, 0, 0, 0, 0, 0, False, False, False, False, False,
-                           1, "عدد", "", 0, 0, 0, 0, False, 0, False, 0, True, "")
-        End Function
-    End Class
 
     ''' <summary>
     ''' Enters one invoice of one line from the ribbon item and saves it (with the cash box when it
@@ -210,26 +182,6 @@ Public Class InvoiceListTests
     Private Shared Function Summary(f As frmIVH) As String
         Return String.Join(";", f.dgv.Rows.Cast(Of DataGridViewRow)().Select(Function(r) String.Join("|", r.Cells.Cast(Of DataGridViewCell)().Where(Function(c) c.Visible).Select(Function(c) Convert.ToString(c.FormattedValue)))))
     End Function
-
-    Private Shared Function Scalar(sql As String, ParamArray args() As Object) As Object
-        Using cmd As New SqlCommand(sql, cnnAccounting)
-            For i = 0 To args.Length - 1 : cmd.Parameters.AddWithValue("@p" & i, args(i)) : Next
-            Return cmd.ExecuteScalar()
-        End Using
-    End Function
-
-    Private Shared Function Open(Of T As Form)(action As Action) As T
-        Return Ui.Run(Function()
-                          Dim before = Application.OpenForms.OfType(Of T)().ToList()
-                          action()
-                          Return Application.OpenForms.OfType(Of T)().Last(Function(x) Not before.Contains(x))
-                      End Function)
-    End Function
-
-    Private Shared Sub Close(f As Form)
-        If f Is Nothing Then Return
-        Ui.Run(Sub() If Not f.IsDisposed Then f.Close())
-    End Sub
 
     Private Shared Sub DoubleClick(g As DataGridView, row As Integer)
         Dim m = GetType(DataGridView).GetMethod("OnCellMouseDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)

@@ -416,66 +416,10 @@ Public Class InvoiceTests
     ' ---------- helpers ----------
 
     ''' <summary>The rows one test makes: a warehouse, a cash box, a person and two goods.</summary>
-    Private Class World
-        Public SID, CID, PID, PCode, G1, G1Code, G2, G2Code As Long
-        Public PName, G1Name, G2Name As String
-
-        ''' <summary>The demo keeps one warehouse, so the first one is shared.</summary>
-        Public Shared Function Make(tag As String) As World
-            Return Ui.Run(Function()
-                              Dim w As New World
-                              Dim u = tag & Guid.NewGuid.ToString("N").Substring(0, 6)
-                              w.SID = CLng(Val(Scalar("select min(ID) from Storage") & ""))
-                              If w.SID < 1 Then w.SID = stpStorage(Enums.TriAction.Insert, MaxCode("Storage", cnnAccounting), "انبار اصلی", "", 0, 0)
-                              w.CID = stpCash(Enums.TriAction.Insert, MaxCode("Cash", cnnAccounting), "صندوق " & u, "")
-                              w.PName = "شخص " & u
-                              Dim p As New BOPerson With {.Code = CUInt(MaxCode("Persons", cnnAccounting)), .PName = w.PName, .Active = True}
-                              w.PID = New DAPerson().Insert(p).Value
-                              w.PCode = p.Code
-                              w.G1Name = "کالا یک " & u
-                              w.G2Name = "کالا دو " & u
-                              w.G1Code = MaxCode("Good", cnnAccounting) : w.G1 = NewGood(w.G1Code, w.G1Name, 1000, 1500, w.SID)
-                              w.G2Code = MaxCode("Good", cnnAccounting) : w.G2 = NewGood(w.G2Code, w.G2Name, 2000, 2500, w.SID)
-                              Return w
-                          End Function)
-        End Function
-
-        ''' <summary>A good with a purchase price (Fi) and a first sales price (Fi1) in the warehouse.</summary>
-        Private Shared Function NewGood(code As Long, name As String, buy As Double, sell As Double, sid As Long) As Long
-            Return stpGood(Enums.TriAction.Insert, code, "", name, 0, sid, 0, buy, sell, 0, 0, 0, 0, 0, 0, 0, 0, 0, False, False, False, False, False,
-                           1, "عدد", "", 0, 0, 0, 0, False, 0, False, 0, True, "")
-        End Function
-    End Class
-
-    Private Shared Function Scalar(sql As String, ParamArray args() As Object) As Object
-        Using cmd As New SqlCommand(sql, cnnAccounting)
-            For i = 0 To args.Length - 1 : cmd.Parameters.AddWithValue("@p" & i, args(i)) : Next
-            Return cmd.ExecuteScalar()
-        End Using
-    End Function
-
-    ''' <summary>The rows of a query, fields joined by | and rows by ;.</summary>
-    Private Shared Function Rows(sql As String, ParamArray args() As Object) As String
-        Dim dt As New DataTable
-        Using cmd As New SqlCommand(sql, cnnAccounting)
-            For i = 0 To args.Length - 1 : cmd.Parameters.AddWithValue("@p" & i, args(i)) : Next
-            dt.Load(cmd.ExecuteReader)
-        End Using
-        Return String.Join(";", dt.Rows.Cast(Of DataRow).Select(Function(r) String.Join("|", r.ItemArray)))
-    End Function
 
     ''' <summary>The person's invoice lines: good, warehouse, quantity, price.</summary>
     Private Shared Function Lines(pid As Long) As String
         Return Rows("select h.GID,h.SID,h.Tedad,h.Fi from Sanad s join InVoice i on i.SanadID=s.ID join IVHistory h on h.IVID=i.ID where s.PID=@p0 order by h.ID", pid)
-    End Function
-
-    ''' <summary>Runs the action on the UI thread and returns the form of that type it opened.</summary>
-    Private Shared Function Open(Of T As Form)(action As Action) As T
-        Return Ui.Run(Function()
-                          Dim before = Application.OpenForms.OfType(Of T)().ToList()
-                          action()
-                          Return Application.OpenForms.OfType(Of T)().Last(Function(x) Not before.Contains(x))
-                      End Function)
     End Function
 
     ''' <summary>The newest report view as "name|cells|header lines"; the view is closed.</summary>
@@ -491,11 +435,6 @@ Public Class InvoiceTests
     ''' <summary>The print choice is kept per invoice kind; a test that ticks it puts it back.</summary>
     Private Shared Sub NoPrint(kind As String)
         Ui.Run(Sub() SetRegistryValue(kind, "Checked", False))
-    End Sub
-
-    Private Shared Sub Close(f As Form)
-        If f Is Nothing Then Return
-        Ui.Run(Sub() If Not f.IsDisposed Then f.Close())
     End Sub
 
     ''' <summary>Answers the next message box No: Mono's message box gives its No button DialogResult Cancel.</summary>

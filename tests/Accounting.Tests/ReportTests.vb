@@ -77,7 +77,7 @@ Public Class ReportTests
                    f.btnCash.PerformClick()
                    f.Close()
                End Sub)
-        Dim sanad = Ui.Run(Function() Scalar("select max(SanadID) from InVoice where PID=@p0", d.CustomerID))
+        Dim sanad = Scalar("select max(SanadID) from InVoice where PID=@p0", d.CustomerID)
         If IsDBNull(sanad) Then Throw New Exception("the sale was not saved: " & String.Join(" / ", Ui.Messages))
         d.SanadID = CLng(sanad)
         ' The debtor: paid 800 on credit, then 300 received back.
@@ -117,42 +117,6 @@ Public Class ReportTests
                                        f.btnOK.PerformClick()
                                    End Sub)
         Ui.Run(Sub() ProgramFixture.Main.rmnuEqInsert.PerformClick())
-    End Sub
-
-    ''' <summary>On the UI thread: the rows a query gives.</summary>
-    Private Shared Function LoadRows(sql As String, ParamArray args() As Object) As List(Of Object())
-        Dim rows As New List(Of Object())
-        Using cmd As New SqlCommand(sql, cnnAccounting)
-            For i = 0 To args.Length - 1 : cmd.Parameters.AddWithValue("@p" & i, args(i)) : Next
-            Using r = cmd.ExecuteReader()
-                While r.Read()
-                    Dim v(r.FieldCount - 1) As Object
-                    r.GetValues(v)
-                    rows.Add(v)
-                End While
-            End Using
-        End Using
-        Return rows
-    End Function
-
-    ''' <summary>On the UI thread, which holds the program's connection.</summary>
-    Private Shared Function Scalar(sql As String, ParamArray args() As Object) As Object
-        Using cmd As New SqlCommand(sql, cnnAccounting)
-            For i = 0 To args.Length - 1 : cmd.Parameters.AddWithValue("@p" & i, args(i)) : Next
-            Return cmd.ExecuteScalar()
-        End Using
-    End Function
-
-    ''' <summary>Clicks the ribbon item on the UI thread and returns the form of that type.</summary>
-    Private Shared Function Open(Of T As Form)(click As Action) As T
-        Return Ui.Run(Function()
-                          click()
-                          Return Application.OpenForms.OfType(Of T)().First()
-                      End Function)
-    End Function
-
-    Private Shared Sub Close(f As Form)
-        If f IsNot Nothing Then Ui.Run(Sub() If Not f.IsDisposed Then f.Close())
     End Sub
 
     ''' <summary>A column's texts over the grid's rows.</summary>
@@ -327,7 +291,7 @@ Public Class ReportTests
                                         End Sub)
             Ui.Run(Sub() Accounting.My.MyProject.Forms.frmDocInsert.MeIni(ProgramFixture.Main, 0, ProgramFixture.Main.lblNow.Text, 0, "", "", "Insert", -50, 0))
         Next
-        Assert.Equal("900;-1500;1700", Ui.Run(Function() String.Join(";", From r In LoadRows("select Amount from Credit where PID=@p0 order by ID", pid) Select CStr(CDbl(r(0))))))
+        Assert.Equal("900;-1500;1700", Rows("select Amount from Credit where PID=@p0 order by ID", pid))
         Assert.Equal(2, Ui.Messages.Where(Function(m) m.StartsWith("بدهی این شخص از سقف اعتباری خواهد گذشت")).Count())
     End Sub
 

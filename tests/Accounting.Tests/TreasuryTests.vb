@@ -13,18 +13,6 @@ Public Class TreasuryTests
         Return prefix & " " & Guid.NewGuid().ToString("N").Substring(0, 8)
     End Function
 
-    ''' <summary>The first value of a query on the program's own connection, on the UI thread.</summary>
-    Private Shared Function Scalar(sql As String, ParamArray p() As Object) As Object
-        Return Ui.Run(Function()
-                          Using cmd As New SqlCommand(sql, IxneVio.cnnAccounting)
-                              For i = 0 To p.Length - 1
-                                  cmd.Parameters.AddWithValue("@p" & i, p(i))
-                              Next
-                              Return cmd.ExecuteScalar()
-                          End Using
-                      End Function)
-    End Function
-
     Private Shared ReadOnly Failures As New List(Of Exception)
 
     ''' <summary>

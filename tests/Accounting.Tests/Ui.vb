@@ -61,10 +61,15 @@ Public Module Ui
     ''' <summary>
     ''' Runs the action on the UI thread and rethrows what it throws. An action still running after
     ''' two minutes (a dialog nobody answers) fails the test, and the dialogs then open are closed so
-    ''' that the next test finds the main window alone.
+    ''' that the next test finds the main window alone. Called on the UI thread itself (from inside
+    ''' another Run or a dialog's handler), the action runs there directly.
     ''' </summary>
     Public Sub Run(action As Action)
         EnsureThread()
+        If Not marshal.InvokeRequired Then
+            action()
+            Return
+        End If
         Dim err As Exception = Nothing
         Dim done As New ManualResetEvent(False)
         marshal.BeginInvoke(Sub()
@@ -93,6 +98,20 @@ Public Module Ui
         Run(Sub() r = f())
         Return r
     End Function
+
+    ''' <summary>Runs the action on the UI thread and returns the form of that type it opened.</summary>
+    Public Function Open(Of T As Form)(action As Action) As T
+        Return Run(Function()
+                       Dim before = Application.OpenForms.OfType(Of T)().ToList()
+                       action()
+                       Return Application.OpenForms.OfType(Of T)().Last(Function(x) Not before.Contains(x))
+                   End Function)
+    End Function
+
+    Public Sub Close(f As Form)
+        If f Is Nothing Then Return
+        Run(Sub() If Not f.IsDisposed Then f.Close())
+    End Sub
 
     ''' <summary>
     ''' Once a visible form of type TForm shows (a modal dialog included), runs the action on it
