@@ -18,15 +18,6 @@ Public Class AdminTests
         Return prefix & " " & Guid.NewGuid().ToString("N").Substring(0, 6)
     End Function
 
-    Private Shared Function OpenForm(Of T As Form)() As T
-        Return Ui.Run(Function() Application.OpenForms.OfType(Of T)().FirstOrDefault())
-    End Function
-
-    ''' <summary>The open form of a type, for code already on the UI thread.</summary>
-    Private Shared Function Find(Of T As Form)() As T
-        Return Application.OpenForms.OfType(Of T)().FirstOrDefault()
-    End Function
-
     Private Shared Function NewFolder() As String
         Dim d = Path.Combine(Path.GetTempPath(), "admintest-" & Guid.NewGuid().ToString("N").Substring(0, 8))
         Directory.CreateDirectory(d)
@@ -199,7 +190,7 @@ Public Class AdminTests
         Dim id = CLng(Scalar("select ID from Messages where Description=@p0 and MDate='1399/02/20' and MTime='09:30'", text))
 
         Ui.Run(Sub() ProgramFixture.Main.rmnuMessages.PerformClick())
-        Dim list = OpenForm(Of frmMessages)()
+        Dim list = Opened(Of frmMessages)()
         Dim pick = Sub()
                        For Each r As DataGridViewRow In list.dgv.Rows
                            r.Selected = CLng(r.Cells("ID").Value) = id
@@ -249,7 +240,7 @@ Public Class AdminTests
             Ui.Run(Sub() m.tmr.Interval = 60000)
         End Try
         Ui.Run(Sub() GetType(NotifyIcon).GetMethod("OnBalloonTipClicked", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(m.nfy, {EventArgs.Empty}))
-        Dim list = OpenForm(Of frmMessages)()
+        Dim list = Opened(Of frmMessages)()
         Try
             Assert.Contains(Ui.Run(Function() list.dgv.Rows.Cast(Of DataGridViewRow)().Select(Function(r) CLng(r.Cells("ID").Value)).ToList()), Function(x) ids.Contains(x))
         Finally
@@ -364,7 +355,7 @@ Public Class AdminTests
     ''' <summary>Opens the users list from the ribbon with the given user's row selected.</summary>
     Private Shared Function UsersList(id As Long) As frmUsers
         Ui.Run(Sub() ProgramFixture.Main.rmnuUsers.PerformClick())
-        Dim list = OpenForm(Of frmUsers)()
+        Dim list = Opened(Of frmUsers)()
         Ui.Run(Sub()
                    For Each r As DataGridViewRow In list.dgv.Rows
                        r.Selected = CLng(r.Cells("ID").Value) = id
@@ -472,7 +463,7 @@ Public Class AdminTests
         ChangeUser(name, "pw")
         Try
             Ui.Run(Sub() ProgramFixture.Main.rmnuParts.PerformClick())
-            Assert.Null(OpenForm(Of frmParts)())
+            Assert.Null(Opened(Of frmParts)())
             Assert.Contains("شما مجوز لازم براي دسترسي به اين قسمت را نداريد", Ui.Messages)
         Finally
             ChangeUser("admin", "admin")
@@ -495,7 +486,7 @@ Public Class AdminTests
         ChangeUser(name, "pw")
         Try
             Ui.Run(Sub() ProgramFixture.Main.rmnuParts.PerformClick())
-            Assert.NotNull(OpenForm(Of frmParts)())
+            Assert.NotNull(Opened(Of frmParts)())
         Finally
             Ui.Run(Sub() Application.OpenForms.OfType(Of frmParts)().FirstOrDefault()?.Close())
             ChangeUser("admin", "admin")
@@ -507,7 +498,7 @@ Public Class AdminTests
         Dim name = Unique("کاربر")
         NewUser(name, "pw")
         Ui.Run(Sub() ProgramFixture.Main.rmnuUserLogs.PerformClick())
-        Dim logs = OpenForm(Of frmLogs)()
+        Dim logs = Opened(Of frmLogs)()
         Try
             Ui.Run(Sub()
                        logs.mskFDate.SelectedDate = ""
@@ -523,7 +514,7 @@ Public Class AdminTests
             Assert.Equal({"تاریخ وارد شده صحیح نیست"}, Ui.Messages.ToArray())
             Assert.Equal({"admin|ثبت کاربر " & name}, Ui.Run(Function() logs.dgv.Rows.Cast(Of DataGridViewRow)().Select(Function(r) r.Cells("UName").Value & "|" & r.Cells("Description").Value).ToArray()))
             Ui.Run(Sub() logs.mnuAllRows.PerformClick())
-            Dim report = OpenForm(Of frmCReporting)()
+            Dim report = Opened(Of frmCReporting)()
             Assert.NotNull(report)
             Ui.Run(Sub() report.Close())
         Finally
@@ -554,7 +545,7 @@ Public Class AdminTests
         Assert.Equal(1, CInt(Scalar("select count(*) from Part")))
 
         Ui.Run(Sub() ProgramFixture.Main.rmnuParts.PerformClick())
-        Dim list = OpenForm(Of frmParts)()
+        Dim list = Opened(Of frmParts)()
         Dim pick = Sub()
                        For Each r As DataGridViewRow In list.dgv.Rows
                            r.Selected = CLng(r.Cells("ID").Value) = id
@@ -594,8 +585,8 @@ Public Class AdminTests
         Dim c3 = code()
         Try
             Ui.Run(Sub() ProgramFixture.Main.rmnuTopics.PerformClick())
-            Assert.Contains(l2, Ui.Run(Function() Find(Of frmLevel2)().dgv.Rows.Cast(Of DataGridViewRow)().Select(Function(x) CStr(x.Cells("LgName").Value)).ToList()))
-            Ui.Run(Sub() Find(Of frmLevel2)().btnSubsidiary.PerformClick())
+            Assert.Contains(l2, Ui.Run(Function() Opened(Of frmLevel2)().dgv.Rows.Cast(Of DataGridViewRow)().Select(Function(x) CStr(x.Cells("LgName").Value)).ToList()))
+            Ui.Run(Sub() Opened(Of frmLevel2)().btnSubsidiary.PerformClick())
             Dim a = Unique("معین"), b = Unique("معین")
             Ui.OnShown(Of frmL3Insert)(Sub(f)
                                            f.cboLgName.SelectedValue = l2ID
@@ -604,10 +595,10 @@ Public Class AdminTests
                                            f.txtCode.Text = code() : f.txtSbName.Text = b : f.btnOK.PerformClick()
                                            f.btnClose.PerformClick()
                                        End Sub)
-            Ui.Run(Sub() Find(Of frmLevel3)().btnInsert.PerformClick())
+            Ui.Run(Sub() Opened(Of frmLevel3)().btnInsert.PerformClick())
             Assert.Equal({"کد ' وارد شده تکراری است '"}, Ui.Messages.ToArray())
             Assert.Equal(2, CInt(Scalar("select count(*) from Level3 where L2ID=@p0 and L3Name in (@p1,@p2)", l2ID, a, b)))
-            Dim l3 = Ui.Run(Function() Find(Of frmLevel3)())
+            Dim l3 = Ui.Run(Function() Opened(Of frmLevel3)())
             Ui.OnShown(Of frmL3Insert)(Sub(f)
                                            f.txtSbName.Text = a & " ویرایش"
                                            f.btnOK.PerformClick()
@@ -628,25 +619,25 @@ Public Class AdminTests
                                            f.txtCode.Text = code() : f.txtScName.Text = l4 : f.btnOK.PerformClick()
                                            f.btnClose.PerformClick()
                                        End Sub)
-            Ui.Run(Sub() Find(Of frmLevel4)().btnInsert.PerformClick())
+            Ui.Run(Sub() Opened(Of frmLevel4)().btnInsert.PerformClick())
             Dim l4ID = CLng(Scalar("select ID from Level4 where L4Name=@p0 and L3ID=@p1", l4, l3ID))
-            Ui.Run(Sub() Find(Of frmLevel4)().btnSubsidiary.PerformClick())
+            Ui.Run(Sub() Opened(Of frmLevel4)().btnSubsidiary.PerformClick())
             Ui.OnShown(Of frmL5Insert)(Sub(f)
                                            f.cboL4Name.SelectedValue = l4ID
                                            f.txtCode.Text = code() : f.txtL5Name.Text = l5 : f.btnOK.PerformClick()
                                            f.btnClose.PerformClick()
                                        End Sub)
-            Ui.Run(Sub() Find(Of frmLevel5)().btnInsert.PerformClick())
+            Ui.Run(Sub() Opened(Of frmLevel5)().btnInsert.PerformClick())
             Dim l5ID = CLng(Scalar("select ID from Level5 where L5Name=@p0 and L4ID=@p1", l5, l4ID))
-            Ui.Run(Sub() Find(Of frmLevel5)().btnSubsidiary.PerformClick())
+            Ui.Run(Sub() Opened(Of frmLevel5)().btnSubsidiary.PerformClick())
             Ui.OnShown(Of frmL6Insert)(Sub(f)
                                            f.cboL5Name.SelectedValue = l5ID
                                            f.txtCode.Text = code() : f.txtL6Name.Text = l6 : f.btnOK.PerformClick()
                                            f.btnClose.PerformClick()
                                        End Sub)
-            Ui.Run(Sub() Find(Of frmLevel6)().btnInsert.PerformClick())
+            Ui.Run(Sub() Opened(Of frmLevel6)().btnInsert.PerformClick())
             Assert.Equal(1, CInt(Scalar("select count(*) from Level6 where L6Name=@p0 and L5ID=@p1", l6, l5ID)))
-            Assert.Contains(l6, Ui.Run(Function() Find(Of frmLevel6)().dgv.Rows.Cast(Of DataGridViewRow)().Select(Function(x) CStr(x.Cells(2).Value)).ToList()))
+            Assert.Contains(l6, Ui.Run(Function() Opened(Of frmLevel6)().dgv.Rows.Cast(Of DataGridViewRow)().Select(Function(x) CStr(x.Cells(2).Value)).ToList()))
         Finally
             Ui.Run(Sub()
                        For Each f In Application.OpenForms.Cast(Of Form)().Where(Function(x) TypeOf x Is frmLevel2 OrElse TypeOf x Is frmLevel3 OrElse TypeOf x Is frmLevel4 OrElse TypeOf x Is frmLevel5 OrElse TypeOf x Is frmLevel6).ToArray()
@@ -763,11 +754,11 @@ Public Class AdminTests
         Dim sanads = Function(g As DataGridView) g.Rows.Cast(Of DataGridViewRow)().Select(Function(r) CLng(r.Cells("SanadID").Value)).ToList()
         Try
             Ui.Run(Sub() GetType(frmMain).GetMethod("frmMain_Shown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(m, {m, EventArgs.Empty}))
-            Assert.Contains(pc, Ui.Run(Function() sanads(Find(Of frmPCheque)().dgv)))
-            Dim received = Ui.Run(Function() sanads(Find(Of frmRCheque)().dgv))
+            Assert.Contains(pc, Ui.Run(Function() sanads(Opened(Of frmPCheque)().dgv)))
+            Dim received = Ui.Run(Function() sanads(Opened(Of frmRCheque)().dgv))
             Assert.Contains(rc, received)
             Assert.DoesNotContain(late, received)
-            Assert.Contains(cr, Ui.Run(Function() sanads(Find(Of frmCredits)().dgv)))
+            Assert.Contains(cr, Ui.Run(Function() sanads(Opened(Of frmCredits)().dgv)))
         Finally
             Ui.Run(Sub()
                        For Each f In Application.OpenForms.Cast(Of Form)().Where(Function(x) TypeOf x Is frmPCheque OrElse TypeOf x Is frmRCheque OrElse TypeOf x Is frmCredits).ToArray()
@@ -796,7 +787,7 @@ Public Class AdminTests
             Scalar("insert into Persons(Code,PName,HTel,HAddress,SAddress) values((select isnull(max(Code),0)+1 from Persons),@p0,@p1,N'خیابان یک',N'خیابان دو')", name, phone)
 
             Ui.Run(Sub() ProgramFixture.Main.rmnuCallerIDSettings.PerformClick())
-            Dim f = OpenForm(Of frmCallerIDSettings)()
+            Dim f = Opened(Of frmCallerIDSettings)()
             Try
                 Ui.Run(Sub()
                            f.cmbPortname.SelectedIndex = f.cmbPortname.Items.IndexOf(port)

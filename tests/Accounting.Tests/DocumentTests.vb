@@ -327,9 +327,4 @@ Public Class DocumentTests
         g.Rows(row).Cells(col).Value = value
         GetType(DataGridView).GetMethod("OnCellEndEdit", flags).Invoke(g, {New DataGridViewCellEventArgs(col, row)})
     End Sub
-
-    Private Shared Sub DoubleClick(g As DataGridView, row As Integer)
-        Dim m = GetType(DataGridView).GetMethod("OnCellMouseDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
-        m.Invoke(g, {New DataGridViewCellMouseEventArgs(0, row, 1, 1, New MouseEventArgs(MouseButtons.Left, 2, 1, 1, 0))})
-    End Sub
 End Class

@@ -21,10 +21,6 @@ Public Class ExpenseAssetTests
         Return Ui.Messages.Where(Function(m) Not m.StartsWith("Could not get root for dir")).ToArray()
     End Function
 
-    Private Shared Function OpenForm(Of T As Form)() As T
-        Return Ui.Run(Function() Application.OpenForms.OfType(Of T)().First())
-    End Function
-
     ''' <summary>The rows of the report view a print just opened; the view is closed.</summary>
     Private Shared Function PrintedRows(name As String) As Integer
         Dim view = Application.OpenForms.OfType(Of frmCReporting)().Last()
@@ -90,7 +86,7 @@ Public Class ExpenseAssetTests
         Assert.Equal("درآمد", CStr(Scalar("select Description from HType where HName=@p0", b)))
 
         Ui.Run(Sub() ProgramFixture.Main.rmnuHType.PerformClick())
-        Dim lst = OpenForm(Of frmHType)()
+        Dim lst = Opened(Of frmHType)()
         Ui.OnShown(Of frmHTInsert)(Sub(f)
                                        f.txtHName.Text = a & " شهری"
                                        f.btnOK.PerformClick()
@@ -187,7 +183,7 @@ Public Class ExpenseAssetTests
         Dim id = CLng(Scalar("select ID from Hazineh where Description=@p0", d))
 
         Ui.Run(Sub() ProgramFixture.Main.rmnuHHistory.PerformClick())
-        Dim lst = OpenForm(Of frmHazineh)()
+        Dim lst = Opened(Of frmHazineh)()
         Ui.Run(Sub()
                    lst.btnFilter.PerformClick()
                    lst.cboHName.SelectedValue = ht
@@ -234,7 +230,7 @@ Public Class ExpenseAssetTests
         Scalar("update Sanad set Lock=1 where ID=(select SanadID from Hazineh where Description=@p0)", d)
         Ui.Reset()
         Ui.Run(Sub() ProgramFixture.Main.rmnuHHistory.PerformClick())
-        Dim lst = OpenForm(Of frmHazineh)()
+        Dim lst = Opened(Of frmHazineh)()
         Ui.Run(Sub()
                    lst.btnFilter.PerformClick()
                    lst.cboHName.SelectedValue = ht
@@ -266,7 +262,7 @@ Public Class ExpenseAssetTests
         Assert.Equal("چوبی", CStr(Scalar("select Description from FrType where FrName=@p0", b)))
 
         Ui.Run(Sub() ProgramFixture.Main.rmnuFrType.PerformClick())
-        Dim lst = OpenForm(Of frmFrType)()
+        Dim lst = Opened(Of frmFrType)()
         Dim shown As String = Nothing
         Ui.OnShown(Of frmFTInsert)(Sub(f)
                                        shown = f.txtFrName.Text
@@ -302,7 +298,7 @@ Public Class ExpenseAssetTests
                                    End Sub)
         Ui.Run(Sub() ProgramFixture.Main.rmnuFTInsert.PerformClick())
         Ui.Run(Sub() ProgramFixture.Main.rmnuFrType.PerformClick())
-        Dim lst = OpenForm(Of frmFrType)()
+        Dim lst = Opened(Of frmFrType)()
         Ui.Run(Sub()
                    SelectRow(lst.dgv, "FrName", a)
                    lst.btnDelete.PerformClick()
@@ -372,7 +368,7 @@ Public Class ExpenseAssetTests
         Dim code = EnterAsset(ft, "1", "2000000", "نمایندگی", "وانت " & U())
 
         Ui.Run(Sub() ProgramFixture.Main.rmnuFurniture.PerformClick())
-        Dim lst = OpenForm(Of frmFurniture)()
+        Dim lst = Opened(Of frmFurniture)()
         Ui.Run(Sub()
                    lst.btnFilter.PerformClick()
                    lst.chkFrName.Checked = True
@@ -441,7 +437,7 @@ Public Class ExpenseAssetTests
                    Assert.Equal(1, lst.dgv.RowCount)
                    lst.btnUpdate.PerformClick()
                End Sub)
-        ed = OpenForm(Of frmRental)()
+        ed = Opened(Of frmRental)()
         Ui.Run(Sub()
                    Assert.Equal(o1, ed.txtOwner.Text)
                    ed.txtLodger.Text = "مستاجر ج"
@@ -509,7 +505,7 @@ Public Class ExpenseAssetTests
         Assert.Equal(c1 + 1, CLng(Scalar("select Code from Receipt where SerialNo=@p0", s2)))
 
         Ui.Run(Sub() ProgramFixture.Main.rmnuReceipt.PerformClick())
-        Dim lst = OpenForm(Of frmReceipt)()
+        Dim lst = Opened(Of frmReceipt)()
         Ui.Run(Sub()
                    lst.btnFilter.PerformClick()
                    lst.cboGName.SelectedValue = g

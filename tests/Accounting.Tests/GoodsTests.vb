@@ -36,24 +36,6 @@ Public Class GoodsTests
         Return prefix & Guid.NewGuid().ToString("N").Substring(0, 6)
     End Function
 
-    Private Shared Function Open(Of T As Form)() As T
-        Return Application.OpenForms.OfType(Of T)().First()
-    End Function
-
-    Private Shared Sub CloseAll(Of T As Form)()
-        Ui.Run(Sub()
-                   For Each f In Application.OpenForms.OfType(Of T)().ToArray()
-                       f.Close()
-                   Next
-               End Sub)
-    End Sub
-
-    ''' <summary>A double-click on a grid row, raised the way the grid raises it.</summary>
-    Private Shared Sub DoubleClickRow(g As DataGridView, row As Integer)
-        GetType(DataGridView).GetMethod("OnCellDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).
-            Invoke(g, {New DataGridViewCellEventArgs(1, row)})
-    End Sub
-
     Private Shared Function RowOf(g As DataGridView, column As String, value As String) As DataGridViewRow
         Return g.Rows.Cast(Of DataGridViewRow)().FirstOrDefault(Function(r) CStr(r.Cells(column).Value) = value)
     End Function
@@ -67,7 +49,7 @@ Public Class GoodsTests
     Private Shared Function GoodsList(Optional rial As Boolean = False, Optional temp As Boolean = False,
                                       Optional orderPoint As Boolean = False) As frmGood
         ProgramFixture.Main.rmnuGood.PerformClick()
-        Dim g = Open(Of frmGood)()
+        Dim g = Opened(Of frmGood)()
         g.btnFilter.PerformClick()
         g.chkZero.Checked = True
         g.chkRial.Checked = rial
@@ -213,10 +195,10 @@ Public Class GoodsTests
                    End Sub)
             ' Mono's message box gives its No button the DialogResult Cancel (clicking it returns No).
             Ui.Answers.Enqueue(DialogResult.Cancel)
-            Ui.Run(Sub() Open(Of frmGood)().btnDelete.PerformClick())
+            Ui.Run(Sub() Opened(Of frmGood)().btnDelete.PerformClick())
             declinedStays = CInt(Q("select count(*) from Good where ID=@p0", gone)) = 1
             Ui.Run(Sub()
-                       Dim g = Open(Of frmGood)()
+                       Dim g = Opened(Of frmGood)()
                        g.btnDelete.PerformClick()
                        deletedGone = RowOf(g.dgv, "Gname", goneName) Is Nothing
                    End Sub)
@@ -246,13 +228,13 @@ Public Class GoodsTests
                                            Next
                                            f.btnClose.PerformClick()
                                        End Sub)
-            Ui.Run(Sub() Open(Of frmGGroups)().btnInsert.PerformClick())
+            Ui.Run(Sub() Opened(Of frmGGroups)().btnInsert.PerformClick())
             Ui.OnShown(Of frmGGInsert)(Sub(f)
                                            f.txtGGName.Text = renamed
                                            f.btnOK.PerformClick()
                                        End Sub)
             Ui.Run(Sub()
-                       Dim l = Open(Of frmGGroups)()
+                       Dim l = Opened(Of frmGGroups)()
                        listed = {g1, g2}.Count(Function(n) RowOf(l.dgv, "GGName", n) IsNot Nothing)
                        SelectOnly(l.dgv, RowOf(l.dgv, "GGName", g1))
                        l.btnUpdate.PerformClick()
@@ -274,14 +256,14 @@ Public Class GoodsTests
         Dim name = Uniq("گروه دوم ")
         Try
             Ui.Run(Sub() ProgramFixture.Main.rmnuGGroups2.PerformClick())
-            Assert.True(Ui.Run(Function() Open(Of frmGGroups)().Visible))
+            Assert.True(Ui.Run(Function() Opened(Of frmGGroups)().Visible))
             Ui.OnShown(Of frmGGInsert)(Sub(f)
                                            f.txtGGName.Text = name
                                            f.btnOK.PerformClick()
                                            f.btnClose.PerformClick()
                                        End Sub)
             Ui.Run(Sub() ProgramFixture.Main.rmnuGGInsert2.PerformClick())
-            Assert.NotNull(Ui.Run(Function() RowOf(Open(Of frmGGroups)().dgv, "GGName", name)))
+            Assert.NotNull(Ui.Run(Function() RowOf(Opened(Of frmGGroups)().dgv, "GGName", name)))
         Finally
             CloseAll(Of frmGGroups)()
         End Try
@@ -300,7 +282,7 @@ Public Class GoodsTests
                                            f.btnOK.PerformClick()
                                        End Sub)
             Ui.Run(Sub()
-                       Dim l = Open(Of frmStorage)()
+                       Dim l = Opened(Of frmStorage)()
                        SelectOnly(l.dgv, RowOf(l.dgv, "ID", CStr(sid)))
                        l.btnUpdate.PerformClick()
                        inGrid = CStr(RowOf(l.dgv, "ID", CStr(sid)).Cells("Description").Value)
@@ -310,7 +292,7 @@ Public Class GoodsTests
                                            f.btnOK.PerformClick()
                                            f.btnClose.PerformClick()
                                        End Sub)
-            Ui.Run(Sub() Open(Of frmStorage)().btnInsert.PerformClick())
+            Ui.Run(Sub() Opened(Of frmStorage)().btnInsert.PerformClick())
         Finally
             CloseAll(Of frmStorage)()
         End Try
@@ -342,9 +324,9 @@ Public Class GoodsTests
                                                      Next
                                                      f.btnClose.PerformClick()
                                                  End Sub)
-            Ui.Run(Sub() Open(Of frmGoodBarCodes)().btnInsert.PerformClick())
+            Ui.Run(Sub() Opened(Of frmGoodBarCodes)().btnInsert.PerformClick())
             Ui.Run(Sub()
-                       Dim l = Open(Of frmGoodBarCodes)()
+                       Dim l = Opened(Of frmGoodBarCodes)()
                        shown = l.dgv.RowCount
                        SelectOnly(l.dgv, RowOf(l.dgv, "BarCode", c1))
                        l.btnDelete.PerformClick()
@@ -428,7 +410,7 @@ Public Class GoodsTests
                                                   f.btnOK.PerformClick()
                                                   f.btnCancel.PerformClick()
                                               End Sub)
-                Ui.Run(Sub() Open(Of frmGood)().btnGroupUpdate.PerformClick())
+                Ui.Run(Sub() Opened(Of frmGood)().btnGroupUpdate.PerformClick())
             Next
         Finally
             CloseAll(Of frmGood)()
@@ -449,14 +431,14 @@ Public Class GoodsTests
                        Dim r = RowOf(g.dgv, "Gname", d.VName)
                        SelectOnly(g.dgv, r)
                        DoubleClickRow(g.dgv, r.Index)
-                       Dim h = Open(Of frmGHistory)()
+                       Dim h = Opened(Of frmGHistory)()
                        h.chkTemp.Checked = False
                        h.btnOK.PerformClick()
                        For Each x As DataGridViewRow In h.dgv.Rows
                            rows.Add(x.Cells("Factor").Value & " " & x.Cells("Tedad").Value & " " & x.Cells("Mojoodi").Value)
                        Next
                        h.mnuAllRows.PerformClick()
-                       printed = Open(Of frmCReporting)().dgv.Rows.Count
+                       printed = Opened(Of frmCReporting)().dgv.Rows.Count
                    End Sub)
         Finally
             CloseAll(Of frmCReporting)()
@@ -476,7 +458,7 @@ Public Class GoodsTests
         Try
             Ui.Run(Sub()
                        ProgramFixture.Main.rmnuGHistory.PerformClick()
-                       Dim h = Open(Of frmPropHistory)()
+                       Dim h = Opened(Of frmPropHistory)()
                        h.cboGName.SelectedValue = code
                        h.btnOK.PerformClick()
                        For Each x As DataGridViewRow In h.dgv.Rows
@@ -498,7 +480,7 @@ Public Class GoodsTests
         Try
             Ui.Run(Sub()
                        ProgramFixture.Main.rmnuInActive.PerformClick()
-                       Dim h = Open(Of frmInActive)()
+                       Dim h = Opened(Of frmInActive)()
                        h.chkQuantity.Checked = True
                        h.btnOK.PerformClick()
                        For Each x As DataGridViewRow In h.dgv.Rows
@@ -529,7 +511,7 @@ Public Class GoodsTests
                                                  f.btnOK.PerformClick()
                                                  f.btnCancel.PerformClick()
                                              End Sub)
-            Ui.Run(Sub() Open(Of frmCategory)().btnInsert.PerformClick())
+            Ui.Run(Sub() Opened(Of frmCategory)().btnInsert.PerformClick())
         Finally
             CloseAll(Of frmCategory)()
         End Try
@@ -543,7 +525,7 @@ Public Class GoodsTests
         Try
             Ui.Run(Sub()
                        Forms.frmGoodInvoice.MeIni(button)
-                       Dim l = Open(Of frmGoodInvoice)()
+                       Dim l = Opened(Of frmGoodInvoice)()
                        Dim r = RowOf(l.dgv, "GName", gname)
                        SelectOnly(l.dgv, r)
                        DoubleClickRow(l.dgv, r.Index)
@@ -551,7 +533,7 @@ Public Class GoodsTests
             linked = Q("select GID from GButton where ID=@p0", button)
             Ui.Run(Sub()
                        Forms.frmGoodInvoice.MeIni(button)
-                       Open(Of frmGoodInvoice)().Button1.PerformClick()
+                       Opened(Of frmGoodInvoice)().Button1.PerformClick()
                    End Sub)
             unlinked = Q("select GID from GButton where ID=@p0", button)
         Finally
@@ -674,7 +656,7 @@ Public Class GoodsTests
                                            f.btnClose.PerformClick()
                                        End Sub)
             Ui.Run(Sub()
-                       Dim l = Open(Of frmStorage)()
+                       Dim l = Opened(Of frmStorage)()
                        SelectOnly(l.dgv, RowOf(l.dgv, "ID", CStr(sid)))
                        l.btnUpdate.PerformClick()
                    End Sub)

@@ -182,9 +182,4 @@ Public Class InvoiceListTests
     Private Shared Function Summary(f As frmIVH) As String
         Return String.Join(";", f.dgv.Rows.Cast(Of DataGridViewRow)().Select(Function(r) String.Join("|", r.Cells.Cast(Of DataGridViewCell)().Where(Function(c) c.Visible).Select(Function(c) Convert.ToString(c.FormattedValue)))))
     End Function
-
-    Private Shared Sub DoubleClick(g As DataGridView, row As Integer)
-        Dim m = GetType(DataGridView).GetMethod("OnCellMouseDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
-        m.Invoke(g, {New DataGridViewCellMouseEventArgs(0, row, 1, 1, New MouseEventArgs(MouseButtons.Left, 2, 1, 1, 0))})
-    End Sub
 End Class

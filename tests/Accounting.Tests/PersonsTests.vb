@@ -48,10 +48,6 @@ Public Class PersonsTests
         Return CLng(Scalar("select Code from Persons where PName=@p0", name))
     End Function
 
-    Private Shared Function OpenForm(Of T As Form)() As T
-        Return Application.OpenForms.OfType(Of T)().First()
-    End Function
-
     ''' <summary>
     ''' Receives from (or pays to) a person through the ribbon's receive/pay item; the document that
     ''' follows gets its cash side from the cash box given, or is closed without one.
@@ -128,7 +124,7 @@ Public Class PersonsTests
         ' The quick-access button opens the same list.
         Click(Function(m) m.rbtnPerson)
         Dim names = Ui.Run(Function()
-                               Dim f = OpenForm(Of frmPersons)()
+                               Dim f = Opened(Of frmPersons)()
                                f.cboPName.Text = a
                                f.chkBedBes.Checked = False
                                f.btnOK.PerformClick()
@@ -161,7 +157,7 @@ Public Class PersonsTests
                                 End Sub)
         Dim shown = Ui.Run(Function()
                                ProgramFixture.Main.rmnuPGroups.PerformClick()
-                               Dim f = OpenForm(Of frmPGroups)()
+                               Dim f = Opened(Of frmPGroups)()
                                Dim r = f.dgv.Rows.Cast(Of DataGridViewRow)().Single(Function(x) CStr(x.Cells("PGName").Value) = g)
                                f.dgv.ClearSelection()
                                r.Selected = True
@@ -206,7 +202,7 @@ Public Class PersonsTests
         Dim c = Code(a)
         Dim rows = Ui.Run(Function()
                               ProgramFixture.Main.rmnuPHistory.PerformClick()
-                              Dim f = OpenForm(Of frmPHistory)()
+                              Dim f = Opened(Of frmPHistory)()
                               f.cboPName.SelectedValue = c
                               f.btnOK.Focus()
                               Dim l = f.dgv.Rows.Cast(Of DataGridViewRow)().Select(Function(r) (CStr(r.Cells("Comment").Value), CStr(r.Cells("State").Value), Val(Convert.ToString(r.Cells("MandehP").Value).Replace(",", "")))).ToList()
@@ -227,7 +223,7 @@ Public Class PersonsTests
         Settle(a, "900")
         Settle(a, "300", pay:=True)
         Click(Function(m) m.rmnuEqulize)
-        Dim f = Ui.Run(Function() OpenForm(Of frmEqulize)())
+        Dim f = Ui.Run(Function() Opened(Of frmEqulize)())
         Dim c = Code(a)
         Dim amounts = Ui.Run(Function()
                                  f.cboPName.SelectedValue = c
@@ -291,7 +287,7 @@ Public Class PersonsTests
         ' The capital list shows the cash brought in under the person's name.
         Dim rows = Ui.Run(Function()
                               ProgramFixture.Main.rmnuMoney.PerformClick()
-                              Dim f = OpenForm(Of frmPayments)()
+                              Dim f = Opened(Of frmPayments)()
                               f.btnOK.PerformClick()
                               Dim l = f.dgv.Rows.Cast(Of DataGridViewRow)().Where(Function(r) CLng(r.Cells("SanadID").Value) = sanad).Select(Function(r) (CStr(r.Cells("Amaliat").Value), CDbl(r.Cells("Amount").Value), CStr(r.Cells("PName").Value))).ToList()
                               f.Close()
@@ -330,7 +326,7 @@ Public Class PersonsTests
         Dim left As Integer
         Dim rows = Ui.Run(Function()
                               ProgramFixture.Main.rmnuAssurance.PerformClick()
-                              Dim f = OpenForm(Of frmAssurance)()
+                              Dim f = Opened(Of frmAssurance)()
                               f.btnOK.PerformClick()
                               Dim mine = Function() f.dgv.Rows.Cast(Of DataGridViewRow)().Where(Function(r) CStr(r.Cells("SerialNo").Value) = serial)
                               Dim l = mine().Select(Function(r) (CStr(r.Cells("Amaliat").Value), CStr(r.Cells("PName").Value), CDbl(r.Cells("Amount").Value))).ToList()
@@ -419,13 +415,13 @@ Public Class PersonsTests
         Click(Function(m) m.rmnuPerBed)
         Dim before = mCore.SMSClass.Sent.Count
         Dim state = Ui.Run(Function()
-                               Dim debtors = OpenForm(Of frmPerBed)()
+                               Dim debtors = Opened(Of frmPerBed)()
                                debtors.chkPName.Checked = True
                                debtors.cboPName.SelectedValue = pid
                                debtors.btnOK.PerformClick()
                                ' frmSMS is opened by nothing in the program: it is opened here as its MeIni does.
                                Accounting.My.MyProject.Forms.frmSMS.MeIni()
-                               Dim f = OpenForm(Of frmSMS)()
+                               Dim f = Opened(Of frmSMS)()
                                ' Without a port the modem does not connect and nothing can be sent.
                                f.cboPort.SelectedIndex = -1
                                f.btnConnect.PerformClick()
@@ -519,7 +515,7 @@ Public Class PersonsTests
                               End Sub)
         Dim listed = Ui.Run(Function()
                                 ProgramFixture.Main.rmnuPersons.PerformClick()
-                                Dim f = OpenForm(Of frmPersons)()
+                                Dim f = Opened(Of frmPersons)()
                                 ' The list the import refreshes shows every person, whatever their balance.
                                 f.chkBedBes.Checked = False
                                 f.btnImport.PerformClick()
@@ -546,7 +542,7 @@ Public Class PersonsTests
                                 End Sub)
         Click(Function(m) m.rmnuPGInsert)
         Click(Function(m) m.rmnuPersons)
-        Dim f = Ui.Run(Function() OpenForm(Of frmPersons)())
+        Dim f = Ui.Run(Function() Opened(Of frmPersons)())
         Ui.Run(Sub()
                    f.cboPName.Text = a
                    f.chkBedBes.Checked = False
@@ -621,7 +617,7 @@ Public Class PersonsTests
         Settle(owes, "500", pay:=True)
         Settle(owed, "200")
         Click(Function(m) m.rmnuPersons)
-        Dim f = Ui.Run(Function() OpenForm(Of frmPersons)())
+        Dim f = Ui.Run(Function() Opened(Of frmPersons)())
         Dim List = Function(bed As Boolean, bes As Boolean, zero As Boolean) Ui.Run(Function()
                                                                                        f.btnFilter.PerformClick()
                                                                                        f.cboPName.Text = tag
@@ -657,7 +653,7 @@ Public Class PersonsTests
         Settle(owed, "250")
         Click(Function(m) m.rmnuPersons)
         Dim offered As New List(Of String)
-        Dim f = Ui.Run(Function() OpenForm(Of frmPersons)())
+        Dim f = Ui.Run(Function() Opened(Of frmPersons)())
         For Each c In {Code(owes), Code(owed)}
             OnShown(Of frmEqInsert)(Sub(d)
                                         offered.Add(d.cboPName.Text & ":" & d.txtBedBes.Text & ":" & d.cboAmaliat.Text & ":" & d.txtAmount.Text)
@@ -699,7 +695,7 @@ Public Class PersonsTests
                                  End Sub)
         Dim listed = Ui.Run(Function()
                                 ProgramFixture.Main.rmnuAssurance.PerformClick()
-                                Dim f = OpenForm(Of frmAssurance)()
+                                Dim f = Opened(Of frmAssurance)()
                                 f.btnOK.PerformClick()
                                 f.dgv.ClearSelection()
                                 f.dgv.Rows.Cast(Of DataGridViewRow)().Single(Function(r) CStr(r.Cells("SerialNo").Value) = serial).Selected = True
@@ -738,7 +734,7 @@ Public Class PersonsTests
                               End Sub)
         Ui.Run(Sub()
                    ProgramFixture.Main.rmnuPersons.PerformClick()
-                   Dim f = OpenForm(Of frmPersons)()
+                   Dim f = Opened(Of frmPersons)()
                    f.btnImport.PerformClick()
                    f.Close()
                End Sub)
@@ -775,37 +771,37 @@ Public Class PersonsTests
 
     <Fact>
     Public Sub ListsOpenTheirEntryDialogsFromTheirNewButtons()
-        Dim opened As New List(Of String)
+        Dim titles As New List(Of String)
         OnShown(Of frmPGInsert)(Sub(d)
-                                    opened.Add(d.Text)
+                                    titles.Add(d.Text)
                                     d.btnClose.PerformClick()
                                 End Sub)
         OnShown(Of frmEqInsert)(Sub(d)
-                                    opened.Add(d.Text)
+                                    titles.Add(d.Text)
                                     d.btnClose.PerformClick()
                                 End Sub)
         OnShown(Of frmAsnInsert)(Sub(d)
-                                     opened.Add(d.Text)
+                                     titles.Add(d.Text)
                                      d.btnClose.PerformClick()
                                  End Sub)
         Ui.Run(Sub()
                    ProgramFixture.Main.rmnuPGroups.PerformClick()
-                   Dim g = OpenForm(Of frmPGroups)()
+                   Dim g = Opened(Of frmPGroups)()
                    g.btnInsert.PerformClick()
                    g.Close()
                    ProgramFixture.Main.rmnuEqulize.PerformClick()
-                   Dim e = OpenForm(Of frmEqulize)()
+                   Dim e = Opened(Of frmEqulize)()
                    e.btnCancel.PerformClick()
                    e.btnInsert.PerformClick()
                    e.Close()
                    ProgramFixture.Main.rmnuAssurance.PerformClick()
-                   Dim a = OpenForm(Of frmAssurance)()
+                   Dim a = Opened(Of frmAssurance)()
                    a.btnCancel.PerformClick()
                    a.btnInsert.PerformClick()
                    a.Close()
                End Sub)
         Assert.True(Failures.Count = 0, String.Join(vbLf, Failures))
-        Assert.Equal({"گروه جدید", "دریافت و پرداخت", "چک/سند ضمانتی جدید"}, opened)
+        Assert.Equal({"گروه جدید", "دریافت و پرداخت", "چک/سند ضمانتی جدید"}, titles)
     End Sub
 
     <Fact>
@@ -816,12 +812,12 @@ Public Class PersonsTests
         Dim c = Code(a)
         Dim rows = Ui.Run(Function()
                               ProgramFixture.Main.rmnuPersons.PerformClick()
-                              Dim p = OpenForm(Of frmPersons)()
+                              Dim p = Opened(Of frmPersons)()
                               p.cboPName.SelectedValue = c
                               p.chkBedBes.Checked = False
                               p.btnOK.PerformClick()
                               p.btnPHistory.PerformClick()
-                              Dim f = OpenForm(Of frmPHistory)()
+                              Dim f = Opened(Of frmPHistory)()
                               f.btnOK.Focus()
                               Dim l = f.dgv.Rows.Cast(Of DataGridViewRow)().Select(Function(r) CStr(r.Cells("Comment").Value) & "|" & CStr(r.Cells("MandehP").Value)).ToList()
                               l.Insert(0, f.Text)
@@ -839,7 +835,7 @@ Public Class PersonsTests
         Dim c = Code(a)
         Dim found = Ui.Run(Function()
                                ProgramFixture.Main.rmnuPersons.PerformClick()
-                               Dim f = OpenForm(Of frmPersons)()
+                               Dim f = Opened(Of frmPersons)()
                                f.chkBedBes.Checked = False
                                f.cboPName.Focus()
                                f.cboPName.Text = c.ToString()

@@ -345,8 +345,7 @@ Public Class ReportTests
                        ' A double click opens the part's history, which lists the sale of the good.
                        f.dgv.ClearSelection()
                        f.dgv.Rows(row).Selected = True
-                       GetType(DataGridView).GetMethod("OnCellDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).
-                           Invoke(f.dgv, {New DataGridViewCellEventArgs(0, row)})
+                       DoubleClickRow(f.dgv, row)
                        Dim h = Application.OpenForms.OfType(Of frmBenHistory)().Single()
                        Assert.Equal(part, h.Text)
                        h.btnOK.PerformClick()

@@ -222,18 +222,6 @@ Public Class TreasuryTests
         Next
     End Sub
 
-    Private Shared Function Opened(Of T As Form)() As T
-        Return Ui.Run(Function() Application.OpenForms.OfType(Of T)().FirstOrDefault())
-    End Function
-
-    Private Shared Sub CloseAll(Of T As Form)()
-        Ui.Run(Sub()
-                   For Each f In Application.OpenForms.OfType(Of T)().ToArray()
-                       f.Close()
-                   Next
-               End Sub)
-    End Sub
-
     Private Shared Function GridValues(g As DataGridView, col As String) As List(Of String)
         Return Ui.Run(Function() g.Rows.Cast(Of DataGridViewRow)().Where(Function(r) r.Visible).Select(Function(r) Convert.ToString(r.Cells(col).Value)).ToList())
     End Function

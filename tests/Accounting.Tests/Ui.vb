@@ -108,6 +108,31 @@ Public Module Ui
                    End Function)
     End Function
 
+    Public Sub CloseAll(Of T As Form)()
+        Run(Sub()
+                For Each f In Application.OpenForms.OfType(Of T)().ToArray()
+                    f.Close()
+                Next
+            End Sub)
+    End Sub
+
+    ''' <summary>A double-click on a grid row, raised the way the grid raises it (CellDoubleClick).</summary>
+    Public Sub DoubleClickRow(g As DataGridView, row As Integer)
+        GetType(DataGridView).GetMethod("OnCellDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).
+            Invoke(g, {New DataGridViewCellEventArgs(1, row)})
+    End Sub
+
+    ''' <summary>A mouse double-click on a grid row (CellMouseDoubleClick).</summary>
+    Public Sub DoubleClick(g As DataGridView, row As Integer)
+        Dim m = GetType(DataGridView).GetMethod("OnCellMouseDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        m.Invoke(g, {New DataGridViewCellMouseEventArgs(0, row, 1, 1, New MouseEventArgs(MouseButtons.Left, 2, 1, 1, 0))})
+    End Sub
+
+    ''' <summary>The open form of that type, or Nothing.</summary>
+    Public Function Opened(Of T As Form)() As T
+        Return Run(Function() Application.OpenForms.OfType(Of T)().FirstOrDefault())
+    End Function
+
     Public Sub Close(f As Form)
         If f Is Nothing Then Return
         Run(Sub() If Not f.IsDisposed Then f.Close())
