@@ -35,7 +35,9 @@ Public Class frmCReporting
         Try
             f = New frmCReporting
             f.Fill(ReportName, dt, Parameters, SubTables)
-            f.Show()
+            ' Owned by the main window, which runs as a modal dialog: a window it does not own opens
+            ' below it and can't be brought up.
+            f.Show(frmMain)
             clcCRViewer.Add(f, CStr(clcCRViewer.Count + 1))
             Return True
         Catch ex As Exception
@@ -113,6 +115,15 @@ Public Class frmCReporting
         ' Many columns print better across the page.
         If Tables.Count > 0 AndAlso Tables(0).Columns.Count > 8 Then pd.DefaultPageSettings.Landscape = True
         pd.DocumentName = ReportName
+        ' Mono's preview gives its print button (Tag 0) no action and leaves its own controller on
+        ' the document: the document is printed here, to the printer.
+        For Each tb As ToolBar In ppd.Controls.OfType(Of ToolBar)()
+            AddHandler tb.ButtonClick, Sub(s, a)
+                                           If Not Equals(a.Button.Tag, 0) Then Return
+                                           pd.PrintController = New StandardPrintController
+                                           pd.Print()
+                                       End Sub
+        Next
     End Sub
 
     Private Sub btnPrint_Click(sender As Object, e As EventArgs) Handles btnPrint.Click
@@ -168,6 +179,12 @@ Public Class frmCReporting
     Private Sub pd_PrintPage(sender As Object, e As PrintPageEventArgs) Handles pd.PrintPage
         Dim g As Graphics = e.Graphics
         Dim m As Rectangle = e.MarginBounds
+        ' Sent to the printer (not previewed), Mono places text in points whatever the page unit, so
+        ' the page is drawn in points there; the margins come in hundredths of an inch.
+        If TypeOf pd.PrintController Is StandardPrintController Then
+            g.PageUnit = GraphicsUnit.Point
+            m = New Rectangle(m.X * 72 \ 100, m.Y * 72 \ 100, m.Width * 72 \ 100, m.Height * 72 \ 100)
+        End If
         PageNo += 1
         Using fTitle As New Font("Tahoma", 14, FontStyle.Bold), fText As New Font("Tahoma", 9), fBold As New Font("Tahoma", 9, FontStyle.Bold),
               sfCenter As New StringFormat(StringFormatFlags.DirectionRightToLeft), sfCell As New StringFormat(StringFormatFlags.DirectionRightToLeft Or StringFormatFlags.NoWrap)

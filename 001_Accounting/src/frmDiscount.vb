@@ -9,9 +9,9 @@ Public Class frmDiscount
     Friend Sub MeIni(Optional ByVal Tax As Object = 0.0)
         If CYear = False Then Return
         cboAmaliat.SelectedIndex = 0
-        cboBabat.DataSource = dsAccounting
-        cboBabat.DisplayMember = "Babat.Babat"
-        cboBabat.ValueMember = "Babat.DID"
+        cboBabat.DataSource = dsAccounting.Tables("Babat")
+        cboBabat.DisplayMember = "Babat"
+        cboBabat.ValueMember = "DID"
         cboBabat.SelectedValue = frmDocInsert.cboBabat.SelectedValue
         If Me.Tag = "Update" Then
             ' When editing, inactive persons are also listed, so a saved row's person can still be
@@ -21,18 +21,18 @@ Public Class frmDiscount
             If LoadData("select PName,ID from Persons where Active=1 order by PName", "DiscountP", ds, cnnAccounting, True) = False Then Return
 
         End If
-        cboPName.DataSource = ds
-        cboPName.DisplayMember = "DiscountP.PName"
-        cboPName.ValueMember = "DiscountP.ID"
+        cboPName.DataSource = ds.Tables("DiscountP")
+        cboPName.DisplayMember = "PName"
+        cboPName.ValueMember = "ID"
         cboPName.SelectedIndex = -1
         If frmDocInsert.cboPName.SelectedValue > 0 Then cboPName.SelectedValue = frmDocInsert.cboPName.SelectedValue
         ' The person can only be changed when Babat is -50.
         If cboBabat.SelectedValue <> -50 Then cboPName.Enabled = False
 
         If LoadData("select PtName,ID from Part order by PtName", "DiscountPt", ds, cnnAccounting, True) = False Then Return
-        cboPart.DataSource = ds
-        cboPart.DisplayMember = "DiscountPt.PtName"
-        cboPart.ValueMember = "DiscountPt.ID"
+        cboPart.DataSource = ds.Tables("DiscountPt")
+        cboPart.DisplayMember = "PtName"
+        cboPart.ValueMember = "ID"
 
         mskIDate.SelectedDate = frmDocInsert.mskIDate.SelectedDate
         txtSanadID.Text = frmDocInsert.txtSanadID.Text

@@ -194,7 +194,8 @@ Public Class frmDocsM
     End Sub
 
     Private Sub btnInsert_Click(sender As Object, e As EventArgs) Handles btnInsert.Click
-        frmMain.mnuSndInsert.PerformClick()
+        ' The licence enables the ribbon's item only (frmMain_Shown); the classic one stays off.
+        If frmMain.rmnuSndInsert.Enabled Then frmMain.rmnuSndInsert.PerformClick()
     End Sub
 
 End Class

@@ -11,6 +11,8 @@ Imports System.Data.SqlClient
 ''' </summary>
 Public Class frmEqInsert
     Dim ds As New DataSet
+    ' An edit's amount as stored before it: the voucher of an edit opens with the change.
+    Dim OldAmount As Double
 
     Friend Sub MeIni(ByVal PCode As Long)
         If Not CYear Then Exit Sub
@@ -33,6 +35,7 @@ Public Class frmEqInsert
                 ' payment.
                 If Val(.Cells("Amount").Value.ToString.Replace(",", "")) < 0 Then cboAmaliat.SelectedIndex = 1
                 txtAmount.Text = Math.Abs(Val(.Cells("Amount").Value.ToString.Replace(",", "")))
+                OldAmount = -Val(.Cells("Amount").Value.ToString.Replace(",", ""))
                 txtDescription.Text = .Cells("Description").Value.ToString
                 Dim r As DataRow() = ds.Tables("PName").Select("ID=" & Val(.Cells("PID").Value.ToString))
                 If r.Length > 0 Then cboPName.SelectedValue = r(0)("Code")
@@ -110,8 +113,8 @@ Public Class frmEqInsert
         End If
         ShowInList(PID, Amount)
         ' The cash, cheque or bank side. A new document starts with the person's amount as its
-        ' remainder.
-        frmDocInsert.MeIni(Me, Val(txtSanadID.Text), mskIDate.SelectedDate, CULng(PCode), cboPName.Text, Description, IIf(Me.Tag = "Update", "Update", "Insert"), -5, IIf(Me.Tag = "Update", 0, Amount))
+        ' remainder, an edited one with the change, as its saved rows are already counted.
+        frmDocInsert.MeIni(Me, Val(txtSanadID.Text), mskIDate.SelectedDate, CULng(PCode), cboPName.Text, Description, IIf(Me.Tag = "Update", "Update", "Insert"), -5, IIf(Me.Tag = "Update", Amount - OldAmount, Amount))
         Me.Close()
     End Sub
 

@@ -15,6 +15,8 @@ Public Class frmFrInsert
     Dim InDoc As Boolean
     ' The asset's state is not edited here; an edit writes back the value it had.
     Dim AssetDisposed As Boolean = False
+    ' An edit's amount as stored before it: the voucher of an edit opens with the change.
+    Dim OldAmount As Double
 
     Friend Sub MeIni(ByVal InDoc As Boolean)
         If Not CYear Then Exit Sub
@@ -79,6 +81,7 @@ Public Class frmFrInsert
         txtCode.Text = r("Code").ToString
         txtQuantity.Text = Val(r("Quantity").ToString)
         txtAmount.Text = Val(r("Amount").ToString)
+        OldAmount = Val(r("Amount").ToString)
         If Val(r("PID").ToString) > 0 AndAlso ds.Tables("PName").Rows.Find(r("PID")) IsNot Nothing Then
             cboPName.SelectedValue = r("PID")
         Else
@@ -176,10 +179,10 @@ Public Class frmFrInsert
         ShowInList(Code, Quantity, Amount, PID)
 
         ' The payment side of the document. A new document starts with the whole amount as its
-        ' remainder.
+        ' remainder, an edited one with the change, as its saved rows are already counted.
         Dim PCode As ULong = 0
         If PID > 0 Then PCode = CULng(ds.Tables("PName").Rows.Find(PID)("Code"))
-        frmDocInsert.MeIni(Me, Val(txtSanadID.Text), mskIDate.SelectedDate, PCode, cboPName.Text.Trim, Description, IIf(Me.Tag = "Update", "Update", "Insert"), -7, IIf(Me.Tag = "Update", 0, Amount))
+        frmDocInsert.MeIni(Me, Val(txtSanadID.Text), mskIDate.SelectedDate, PCode, cboPName.Text.Trim, Description, IIf(Me.Tag = "Update", "Update", "Insert"), -7, IIf(Me.Tag = "Update", Amount - OldAmount, Amount))
         Me.Close()
     End Sub
 

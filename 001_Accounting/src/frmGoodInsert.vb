@@ -178,7 +178,7 @@ Public Class frmGoodInsert
         Dim g As DataGridView = DirectCast(frmOwner, frmGood).dgv
         If g Is Nothing OrElse g.IsDisposed OrElse g.Columns.Count = 0 Then Exit Sub
         Dim v As New Dictionary(Of String, Object)
-        v("Code") = Code : v("SpecialCode") = txtSpecialCode.Text.Trim : v("GName") = txtGName.Text.Trim
+        v("Code") = Code : v("SpecialCode") = txtSpecialCode.Text.Trim : v("Gname") = txtGName.Text.Trim
         v("ExpireWarn") = CInt(nudExpireWarn.Value) : v("RUnit") = txtRUnit.Text.Trim : v("WUnit") = txtWUnit.Text.Trim : v("Ratio") = Num(txtRatio)
         v("Fi") = Num(txtFi) : v("Fi1") = Num(txtFi1) : v("Fi2") = Num(txtFi2) : v("Fi3") = Num(txtFi3) : v("Fi4") = Num(txtFi4) : v("Fi5") = Num(txtFi5)
         v("MinFee") = Num(txtMinFee) : v("MaxFee") = Num(txtMaxFee) : v("Description") = txtDescription.Text.Trim

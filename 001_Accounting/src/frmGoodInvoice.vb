@@ -38,7 +38,8 @@ Public Class frmGoodInvoice
         dgv.Font = New Font(Font.Name, 10, FontStyle.Regular)
 
         setdgv()
-        Show()
+        ' Owned by the main window, as the report view is, or it opens below it.
+        Show(frmMain)
     End Sub
 
     Private Sub setdgv()

@@ -14,6 +14,8 @@ Imports System.Data.SqlClient
 Public Class frmHInsert
     Dim ds As New DataSet
     Dim InDoc As Boolean
+    ' An edit's amount as stored before it: the voucher of an edit opens with the change.
+    Dim OldAmount As Double
 
     Friend Sub MeIni(ByVal InDoc As Boolean)
         If Not CYear Then Exit Sub
@@ -73,6 +75,7 @@ Public Class frmHInsert
                 mskIDate.SelectedDate = r("IDate").ToString
                 If Val(r("Amount").ToString) < 0 Then cboAmaliat.SelectedIndex = 1
                 txtAmount.Text = Math.Abs(Val(r("Amount").ToString))
+                OldAmount = Val(r("Amount").ToString)
                 cboHName.SelectedValue = r("HTID")
                 cboPtName.SelectedValue = r("PtID")
                 If Val(r("PID").ToString) > 0 AndAlso ds.Tables("PName").Rows.Find(r("PID")) IsNot Nothing Then
@@ -165,11 +168,11 @@ Public Class frmHInsert
         ShowInList(Amount)
 
         ' The payment side of the document. A new document starts with the whole amount as its
-        ' remainder.
+        ' remainder, an edited one with the change, as its saved rows are already counted.
         Dim PCode As ULong = 0
         If PID > 0 Then PCode = CULng(ds.Tables("PName").Rows.Find(PID)("Code"))
         ' Babat 3 is the "expense/income" entry that every positive DID reads as.
-        frmDocInsert.MeIni(Me, Val(txtSanadID.Text), mskIDate.SelectedDate, PCode, cboPName.Text.Trim, Description, IIf(Me.Tag = "Update", "Update", "Insert"), 3, IIf(Me.Tag = "Update", 0, Amount))
+        frmDocInsert.MeIni(Me, Val(txtSanadID.Text), mskIDate.SelectedDate, PCode, cboPName.Text.Trim, Description, IIf(Me.Tag = "Update", "Update", "Insert"), 3, IIf(Me.Tag = "Update", Amount - OldAmount, Amount))
         Me.Close()
     End Sub
 

@@ -114,6 +114,11 @@ Partial Public Class frmInVoiceFF
         lblPName.Tag = String.Empty : If PID = 0 Then lblPName.Tag = cboPName.Text.Trim
         Dim SanadID As Long = Val(txtSanadID.Text)
         If Me.Tag = "Update" Then
+            ' The lines pass the limits stpIVHistory will check before the old ones go, so a refused
+            ' save leaves the invoice as it was.
+            For Each r As DataGridViewRow In dgv.Rows
+                If r.Visible AndAlso Not IVHistoryLimits(r.Cells("SID").Value, r.Cells("PtID").Value) Then Exit Sub
+            Next
             If stpD(Enums.TriAction.Update, mskIDate.SelectedDate, PID, cboPName.Text.Trim, txtDescription.Text.Trim, 0, -1, SanadID, False) < 1 Then Exit Sub
             ' The document's invoices and lines are written again from the grid.
             For Each q In {"delete from SHistory where IVHID in (select ID from IVHistory where IVID in (select ID from InVoice where SanadID=@SanadID))",
@@ -177,7 +182,9 @@ Partial Public Class frmInVoiceFF
             End If
             If RowID < 1 Then Exit Sub
         End If
-        If Settle AndAlso sender Is btnPayment Then frmDocInsert.MeIni(Me, SanadID, mskIDate.SelectedDate, CULng(Val(cboPName.SelectedValue)), cboPName.Text.Trim, txtDescription.Text.Trim, IIf(Me.Tag = "Update", "Update", "Insert"), pnlTop.Tag, IIf(Me.Tag = "Update", 0, PayAmount), Val(txtWTax.Text.Replace(",", "")))
+        ' The voucher's remainder is settled to 0 by rows of the settlement's sign, so it opens
+        ' with the amount against that sign; an edit's with the change, its saved rows counted.
+        If Settle AndAlso sender Is btnPayment Then frmDocInsert.MeIni(Me, SanadID, mskIDate.SelectedDate, CULng(Val(cboPName.SelectedValue)), cboPName.Text.Trim, txtDescription.Text.Trim, IIf(Me.Tag = "Update", "Update", "Insert"), pnlTop.Tag, IIf(Me.Tag = "Update", (OldPayAmount - PayAmount) * PaySign, -PayAmount), Val(txtWTax.Text.Replace(",", "")))
         ' SMS to the person (SendSms checks licence position 14), then the print and the reset.
         If PID > 0 Then SendSms(cboPName.Text.Trim, PID, mskIDate.SelectedDate, txtCode.Text, txtPureSum.Text)
         Dim pr As DataRow = Nothing
@@ -488,7 +495,8 @@ Partial Public Class frmInVoiceFF
         'SName
         cboSName.Text = dgv.SelectedRows(0).Cells("SName").Value.ToString
         'PtName
-        cboPtName.SelectedValue = dgv.SelectedRows(0).Cells("PtID").Value
+        ' The list's IDs are Int64 and Mono matches SelectedValue by type.
+        cboPtName.SelectedValue = CLng(dgv.SelectedRows(0).Cells("PtID").Value)
         'Amount
         txtAmount.Text = dgv.SelectedRows(0).Cells("Amount").Value
         'GDescription

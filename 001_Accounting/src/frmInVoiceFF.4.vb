@@ -288,6 +288,7 @@ Partial Public Class frmInVoiceFF
             End Using
             If IsNothing(Amount) OrElse IsDBNull(Amount) Then Amount = 0
             txtDiscountAmount.Text = Amount
+            OldPayAmount = Val(txtSum.Text.Replace(",", "")) - Val(txtDiscountAmount.Text.Replace(",", ""))
             ' The loop left the last line's good, price and quantity in the entry fields. They are
             ' cleared so that the next line starts blank.
             cboGName.SelectedIndex = -1

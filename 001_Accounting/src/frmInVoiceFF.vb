@@ -166,6 +166,8 @@ Partial Public Class frmInVoiceFF
     ''' Nothing until a table is assigned, so reading its Rows before that throws.
     ''' </summary>
     Dim dtOpticalProps As DataTable
+    ' An edited invoice's amount to settle as loaded: the voucher of an edit opens with the change.
+    Dim OldPayAmount As Double
     ''' <summary>
     ''' Kept as Object so it can hold whatever the combo box reports for its value or text without a
     ''' cast at the time it is stored. Code that reads it back must convert the value and allow for

@@ -356,7 +356,9 @@ Partial Public Class frmInVoiceFF2
             End If
             If RowID < 1 Then Exit Sub
         End If
-        If Settle AndAlso sender Is btnPayment Then frmDocInsert.MeIni(Me, SanadID, mskIDate.SelectedDate, CULng(Val(cboPName.SelectedValue)), cboPName.Text.Trim, txtDescription.Text.Trim, IIf(Me.Tag = "Update", "Update", "Insert"), pnlTop.Tag, IIf(Me.Tag = "Update", 0, PayAmount), Val(txtWTax.Text.Replace(",", "")))
+        ' The voucher's remainder is settled to 0 by rows of the settlement's sign, so it opens
+        ' with the amount against that sign; an edit's with the change, its saved rows counted.
+        If Settle AndAlso sender Is btnPayment Then frmDocInsert.MeIni(Me, SanadID, mskIDate.SelectedDate, CULng(Val(cboPName.SelectedValue)), cboPName.Text.Trim, txtDescription.Text.Trim, IIf(Me.Tag = "Update", "Update", "Insert"), pnlTop.Tag, IIf(Me.Tag = "Update", (OldPayAmount - PayAmount) * PaySign, -PayAmount), Val(txtWTax.Text.Replace(",", "")))
         ' SMS to the person (SendSms checks licence position 14), then the print and the reset.
         If PID > 0 Then SendSms(cboPName.Text.Trim, PID, mskIDate.SelectedDate, txtCode.Text, txtPureSum.Text)
         Dim pr As DataRow = Nothing

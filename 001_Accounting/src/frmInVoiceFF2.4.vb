@@ -292,6 +292,7 @@ Partial Public Class frmInVoiceFF2
             ' The sum is DBNull when the document has no Discount rows, so it shows as 0.
             If IsNothing(DisAmount) OrElse IsDBNull(DisAmount) Then DisAmount = 0
             txtDiscountAmount.Text = DisAmount
+            OldPayAmount = Val(txtSum.Text.Replace(",", "")) - Val(txtDiscountAmount.Text.Replace(",", ""))
             ' The entry line is cleared afterwards so the last loaded line's goods, price and
             ' quantity do not carry over into a new entry.
             cboGName.SelectedIndex = -1

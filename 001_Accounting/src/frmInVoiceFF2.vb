@@ -101,4 +101,6 @@ Partial Public Class frmInVoiceFF2
     ''' throws NullReferenceException.
     ''' </summary>
     Dim dtOpticalProps As DataTable
+    ' An edited invoice's amount to settle as loaded: the voucher of an edit opens with the change.
+    Dim OldPayAmount As Double
 End Class

@@ -877,8 +877,9 @@ Partial Public Class frmMain
         frmCover.MeIni()
     End Sub
     Private Sub mnuCallerIDSettings_Click(ByVal sender As Object, ByVal e As EventArgs) Handles rmnuCallerIDSettings.Click, mnuCallerIDSettings.Click
-        ' frmCallerIDSettings makes itself an MDI child in New; it has no MeIni.
-        If Not frmCallerIDSettings.Created Then frmCallerIDSettings.Show()
+        ' frmCallerIDSettings makes itself an MDI child in New; it has no MeIni. Cancel and Connect
+        ' only hide it, so it is shown each time.
+        frmCallerIDSettings.Show()
         frmCallerIDSettings.BringToFront()
     End Sub
 #End Region

@@ -177,6 +177,6 @@ Public Class frmMessages
         ' A result below 1 keeps the grid row and writes no log entry.
         If stpMessages(cnnAccounting, Enums.TriAction.Delete, " ", " ", " ", , MsgID) < 1 Then Exit Sub
         dgv.Rows.Remove(dgv.SelectedRows(0))
-        InsertToLog("حذف پیام با آی دی " + MsgID, 19)
+        InsertToLog("حذف پیام با آی دی " & MsgID, 19)
     End Sub
 End Class

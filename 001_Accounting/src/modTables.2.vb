@@ -162,6 +162,43 @@ Partial Module modTables
     End Function
 
     ''' <summary>
+    ''' The warehouse and department limits an invoice line must pass to be written; says why not
+    ''' when it fails.
+    ''' </summary>
+    Friend Function IVHistoryLimits(ByVal SID As Long, ByVal PtID As Long) As Boolean
+        ' Padding to 20 characters keeps Substring from throwing on a short strV, and missing
+        ' positions read as "0". Unless the flag at index 2 is 1, only the Storage row with
+        ' the lowest ID is accepted.
+        If strV.PadRight(20, "0").Substring(2, 1) <> 1 Then
+            Using cmd As New SqlClient.SqlCommand
+                cmd.CommandText = "select min(ID) from Storage"
+                cmd.Connection = cnnAccounting
+                ' An SID of 0 skips the warehouse test. With an empty Storage table, min
+                ' returns null and reads as 0, so any SID above 0 is refused.
+                If SID > 0 AndAlso Val(cmd.ExecuteScalar.ToString) <> SID Then
+                    MsgBox("امكان وارد نمودن اطلاعات در اين انبار وجود ندارد", MsgBoxStyle.Critical, "حسابداری فارس")
+                    Return False
+                End If
+            End Using
+        End If
+
+        ' Unless the flag at index 3 is 1, only the Part row with the lowest ID is accepted.
+        If strV.PadRight(20, "0").Substring(3, 1) <> 1 Then
+            Using cmd As New SqlClient.SqlCommand
+                cmd.CommandText = "select min(ID) from Part"
+                cmd.Connection = cnnAccounting
+                ' Unlike the warehouse test, PtID is always compared, so 0 is refused unless
+                ' the Part table is empty and min reads as 0.
+                If Val(cmd.ExecuteScalar.ToString) <> PtID Then
+                    MsgBox("امكان وارد نمودن اطلاعات در اين بخش وجود ندارد", MsgBoxStyle.Critical, "حسابداری فارس")
+                    Return False
+                End If
+            End Using
+        End If
+        Return True
+    End Function
+
+    ''' <summary>
     ''' Inserts, updates or deletes an invoice line. Inserts and updates must first pass the
     ''' warehouse and department limits. The return values match stpInVoice.
     ''' </summary>
@@ -194,39 +231,7 @@ Partial Module modTables
         If CYear = False And Action = Enums.TriAction.Insert Then Return 1
         If CYear = False And Action <> Enums.TriAction.Insert Then Return ID
 
-        If Action <> Enums.TriAction.Delete Then
-            ' Padding to 20 characters keeps Substring from throwing on a short strV, and missing
-            ' positions read as "0". Unless the flag at index 2 is 1, only the Storage row with
-            ' the lowest ID is accepted.
-            If strV.PadRight(20, "0").Substring(2, 1) <> 1 Then
-                Using cmd As New SqlClient.SqlCommand
-                    cmd.CommandText = "select min(ID) from Storage"
-                    cmd.Connection = cnnAccounting
-                    ' An SID of 0 skips the warehouse test. With an empty Storage table, min
-                    ' returns null and reads as 0, so any SID above 0 is refused.
-                    If SID > 0 AndAlso Val(cmd.ExecuteScalar.ToString) <> SID Then
-                        MsgBox("امكان وارد نمودن اطلاعات در اين انبار وجود ندارد", MsgBoxStyle.Critical, "حسابداری فارس")
-                        Return Nothing
-                    End If
-                End Using
-            End If
-        End If
-
-        If Action <> Enums.TriAction.Delete Then
-            ' Unless the flag at index 3 is 1, only the Part row with the lowest ID is accepted.
-            If strV.PadRight(20, "0").Substring(3, 1) <> 1 Then
-                Using cmd As New SqlClient.SqlCommand
-                    cmd.CommandText = "select min(ID) from Part"
-                    cmd.Connection = cnnAccounting
-                    ' Unlike the warehouse test, PtID is always compared, so 0 is refused unless
-                    ' the Part table is empty and min reads as 0.
-                    If Val(cmd.ExecuteScalar.ToString) <> PtID Then
-                        MsgBox("امكان وارد نمودن اطلاعات در اين بخش وجود ندارد", MsgBoxStyle.Critical, "حسابداری فارس")
-                        Return Nothing
-                    End If
-                End Using
-            End If
-        End If
+        If Action <> Enums.TriAction.Delete AndAlso Not IVHistoryLimits(SID, PtID) Then Return Nothing
 
         If Action = Enums.TriAction.Update Then
             Using cmd As New SqlClient.SqlCommand

@@ -211,11 +211,14 @@ Public Class AdminTests
                                        End Sub)
             Ui.Run(Sub() list.btnUpdate.PerformClick())
             Assert.Equal(1, CInt(Scalar("select count(*) from Messages where ID=@p0 and MDate='1399/02/20' and MTime='10:45' and Description=@p1", id, text & " ویرایش")))
+            ' Loaded again, the row holds its ID as the number read (the edit left it as text).
             Ui.Run(Sub()
+                       list.btnRefresh.PerformClick()
                        pick()
                        list.btnDelete.PerformClick()
                    End Sub)
             Assert.Equal(0, CInt(Scalar("select count(*) from Messages where ID=@p0", id)))
+            Assert.Equal(1, CInt(Scalar("select count(*) from UsersLog where Description=@p0 and Status=19", "حذف پیام با آی دی " & id)))
             Assert.DoesNotContain(Ui.Run(Function() list.dgv.Rows.Cast(Of DataGridViewRow)().Select(Function(r) CLng(r.Cells("ID").Value)).ToList()), Function(x) x = id)
         Finally
             Ui.Run(Sub() list.Close())
@@ -577,9 +580,8 @@ Public Class AdminTests
     Public Sub J24_ChartOfAccountsGrowsLevelByLevel()
         Dim r As New Random()
         Dim code = Function() CStr(r.Next(100000, 999999))
-        Dim l2 = Unique("کل")
-        ' frmLevel2 adds no headings (its buttons are off), so the heading is made here.
-        Scalar("insert into Level2(Code,L2Name,Description,L1ID) values(@p0,@p1,'',(select min(ID) from Level1))", code(), l2)
+        ' frmLevel2 adds no headings (its buttons are off): the accounts go under a seeded one.
+        Dim l2 = "صندوق"
         Dim l2ID = CLng(Scalar("select ID from Level2 where L2Name=@p0", l2))
         Dim names As New List(Of String)
         Dim c3 = code()
@@ -813,6 +815,41 @@ Public Class AdminTests
             End Try
         Finally
             ' A TERM lets socat take its links out of /dev again.
+            If Not socat.HasExited Then Process.Start("kill", CStr(socat.Id)).WaitForExit()
+            socat.WaitForExit(5000)
+            File.Delete(port)
+            File.Delete(device)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' J18: Cancel and a successful Connect hide the caller-ID window; its ribbon item shows it
+    ''' again each time, and its Disconnect then closes the port and the window.
+    ''' </summary>
+    <PtyFact>
+    Public Sub J18_CallerIDWindowComesBackAfterCancelAndConnect()
+        Dim port = "/dev/ttyUSB" & New Random().Next(10000, 99999), device = port & "d"
+        Dim socat = Process.Start(New ProcessStartInfo("socat", $"pty,raw,echo=0,link={port} pty,raw,echo=0,link={device}") With {.UseShellExecute = False})
+        Dim shown = Function() Ui.Run(Function()
+                                          ProgramFixture.Main.rmnuCallerIDSettings.PerformClick()
+                                          Return Application.OpenForms.OfType(Of frmCallerIDSettings)().Single(Function(x) x.Visible)
+                                      End Function)
+        Try
+            ProgramFixture.Wait(Function() File.Exists(port) AndAlso File.Exists(device), 10)
+            Dim f = shown()
+            Ui.Run(Sub() f.btnCancel.PerformClick())
+            Assert.Same(f, shown())
+            Ui.Run(Sub()
+                       f.cmbPortname.SelectedIndex = f.cmbPortname.Items.IndexOf(port)
+                       f.btnOpenPort.PerformClick()
+                   End Sub)
+            Assert.Contains("اتصال با موفقیت انجام شد", Ui.Messages)
+            Assert.Same(f, shown())
+            Ui.Run(Sub() f.btnClosePort.PerformClick())
+            Assert.False(Ui.Run(Function() f.Serial.IsOpen))
+            Assert.True(Ui.Run(Function() f.IsDisposed))
+        Finally
+            CloseAll(Of frmCallerIDSettings)()
             If Not socat.HasExited Then Process.Start("kill", CStr(socat.Id)).WaitForExit()
             socat.WaitForExit(5000)
             File.Delete(port)

@@ -170,6 +170,37 @@ Public Class DocumentTests
     End Sub
 
     <Fact>
+    Public Sub J83_ListsNewOpensWhatTheRibbonsItemOpensOnlyWhereTheLicenceTurnsItOn()
+        Dim m = Open(Of frmDocsM)(Sub() ProgramFixture.Main.rmnuDocs.PerformClick())
+        Dim seen As String = Nothing
+        Try
+            ' The demo leaves the ribbon's item off: New opens nothing.
+            Ui.Run(Sub()
+                       m.btnOK.PerformClick()
+                       m.btnInsert.PerformClick()
+                   End Sub)
+            Assert.Null(Opened(Of frmDocInsert)())
+            ' With the item on, as licence digit 8 turns it on, New opens a new miscellaneous document.
+            Ui.OnShown(Of frmDocInsert)(Sub(d) Guard(d, Sub()
+                                                            seen = $"{d.Tag} {d.cboBabat.SelectedValue}"
+                                                            d.DialogResult = DialogResult.Cancel
+                                                        End Sub))
+            Ui.Run(Sub()
+                       ProgramFixture.Main.rmnuSndInsert.Enabled = True
+                       Try
+                           m.btnInsert.PerformClick()
+                       Finally
+                           ProgramFixture.Main.rmnuSndInsert.Enabled = False
+                       End Try
+                   End Sub)
+            Check()
+            Assert.Equal("Insert -50", seen)
+        Finally
+            Close(m)
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub J89_J90_PersonLedgerAndStatementShowThePersonsVoucher()
         Dim p = NewPerson("J89"), q = NewPerson("J89")
         SavedVoucher(p, 3300, q)

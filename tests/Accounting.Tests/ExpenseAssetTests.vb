@@ -52,8 +52,8 @@ Public Class ExpenseAssetTests
         Return CLng(Scalar("select ID from FrType where FrName=@p0", name))
     End Function
 
-    ''' <summary>An expense (or income) entered from the ribbon; the voucher's payment side is left empty.</summary>
-    Private Shared Sub EnterHazineh(htid As Long, income As Boolean, amount As String, person As String, desc As String)
+    ''' <summary>An expense (or income) entered from the ribbon; the voucher's payment side is left empty unless given.</summary>
+    Private Shared Sub EnterHazineh(htid As Long, income As Boolean, amount As String, person As String, desc As String, Optional voucher As Action(Of frmDocInsert) = Nothing)
         Dim part = FirstPart()
         Ui.OnShown(Of frmHInsert)(Sub(f)
                                       f.cboHName.SelectedValue = htid
@@ -64,7 +64,7 @@ Public Class ExpenseAssetTests
                                       f.txtDescription.Text = desc
                                       f.btnOK.PerformClick()
                                   End Sub)
-        Ui.OnShown(Of frmDocInsert)(Sub(f) f.btnClose.PerformClick())
+        Ui.OnShown(Of frmDocInsert)(If(voucher, Sub(f) f.btnClose.PerformClick()))
         Ui.Run(Sub() ProgramFixture.Main.rmnuHInsert.PerformClick())
     End Sub
 
@@ -220,6 +220,49 @@ Public Class ExpenseAssetTests
                    lst.Close()
                End Sub)
         Assert.Equal(0, CInt(Scalar("select count(ID) from Sanad where ID=@p0", sanad)))
+        ' Its expense row and journal rows go with it.
+        Assert.Equal(0, CInt(Scalar("select (select count(ID) from Hazineh where SanadID=@p0)+(select count(ID) from SHistory where SanadID=@p0)", sanad)))
+    End Sub
+
+    ''' <summary>
+    ''' Issue 24: an expense raised from the list's Edit opens its voucher with the change still to
+    ''' pay; paying it settles the voucher and the document's rows follow.
+    ''' </summary>
+    <Fact>
+    Public Sub J74_EditedExpenseOpensItsVoucherWithTheChange()
+        Dim ht = NewHType("اجاره " & U()), d = "اجاره مغازه " & U()
+        Dim cash = Ui.Run(Function() stpCash(Enums.TriAction.Insert, 0, "صندوق " & U(), "", 0, False))
+        EnterHazineh(ht, False, "1200000", "موجر", d, Sub(v)
+                                                          TreasuryTests.CashRow(v, cash, True, 1200000)
+                                                          v.btnOK.PerformClick()
+                                                      End Sub)
+        Dim id = CLng(Scalar("select ID from Hazineh where Description=@p0", d))
+        Ui.Run(Sub() ProgramFixture.Main.rmnuHHistory.PerformClick())
+        Dim lst = Opened(Of frmHazineh)()
+        Dim shown As String = Nothing
+        Ui.OnShown(Of frmHInsert)(Sub(f)
+                                      f.txtAmount.Text = "1300000"
+                                      f.btnOK.PerformClick()
+                                  End Sub)
+        Ui.OnShown(Of frmDocInsert)(Sub(v)
+                                        shown = v.txtMandeh.Text
+                                        TreasuryTests.CashRow(v, cash, True, 100000)
+                                        shown &= "|" & v.txtMandeh.Text
+                                        v.btnOK.PerformClick()
+                                    End Sub)
+        Ui.Run(Sub()
+                   lst.btnFilter.PerformClick()
+                   lst.cboHName.SelectedValue = ht
+                   lst.btnOK.PerformClick()
+                   SelectRow(lst.dgv, "ID", id)
+                   lst.btnUpdate.PerformClick()
+                   lst.Close()
+               End Sub)
+        Assert.Equal("100,000|0", shown)
+        Dim sanad = CLng(Scalar("select SanadID from Hazineh where ID=@p0", id))
+        Assert.Equal(1300000.0, CDbl(Scalar("select Amount from Hazineh where ID=@p0", id)))
+        Assert.Equal(-1300000.0, CDbl(Scalar("select sum(Amount) from CHistory where SanadID=@p0", sanad)))
+        Assert.Empty(Said())
     End Sub
 
     <Fact>
@@ -290,7 +333,7 @@ Public Class ExpenseAssetTests
     Public Sub J78_AssetTypeRefusesRepeatedNameAndKeepsTypeInUse()
         Dim a = "رایانه " & U()
         Dim ft = NewFrType(a)
-        Scalar("insert into Furniture(SanadID,PID,PName,Amount,Disposed,Description,FTID,Code,Quantity) values(0,0,'',1,0,'',@p0,0,1)", ft)
+        Scalar("insert into Sanad(DID) values(-7); insert into Furniture(SanadID,PID,PName,Amount,Disposed,Description,FTID,Code,Quantity) values(SCOPE_IDENTITY(),0,'',1,0,'',@p0,0,1)", ft)
         Ui.OnShown(Of frmFTInsert)(Sub(f)
                                        f.txtFrName.Text = a
                                        f.btnOK.PerformClick()
@@ -344,7 +387,7 @@ Public Class ExpenseAssetTests
     <Fact>
     Public Sub J76_AssetRefusedWithRepeatedCodeOrNoAmount()
         Dim ft = NewFrType("کولر " & U())
-        Scalar("insert into Furniture(SanadID,PID,PName,Amount,Disposed,Description,FTID,Code,Quantity) values(0,0,'',1,0,'',@p0,(select isnull(max(Code),0)+1 from Furniture),1)", ft)
+        Scalar("insert into Sanad(DID) values(-7); insert into Furniture(SanadID,PID,PName,Amount,Disposed,Description,FTID,Code,Quantity) values(SCOPE_IDENTITY(),0,'',1,0,'',@p0,(select isnull(max(Code),0)+1 from Furniture),1)", ft)
         Dim used = CLng(Scalar("select max(Code) from Furniture"))
         Dim before = CLng(Scalar("select count(ID) from Sanad"))
         Ui.OnShown(Of frmFrInsert)(Sub(f)
@@ -403,6 +446,8 @@ Public Class ExpenseAssetTests
                    lst.Close()
                End Sub)
         Assert.Equal(0, CInt(Scalar("select count(ID) from Sanad where ID=@p0", sanad)))
+        ' Its asset row goes with it, so its type is free to be deleted.
+        Assert.Equal(0, CInt(Scalar("select (select count(ID) from Furniture where SanadID=@p0)+(select count(ID) from SHistory where SanadID=@p0)", sanad)))
     End Sub
 
     ' ---- J79 -------------------------------------------------------------------------------------

@@ -214,6 +214,57 @@ Public Class GoodsTests
         Assert.Equal(0, CInt(Q("select count(*) from Good where ID=@p0", gone)))
     End Sub
 
+    ''' <summary>J37: a good an invoice line uses is not deleted: the database refuses it (547) and the program says so.</summary>
+    <Fact>
+    Public Sub J37_GoodAnInvoiceUsesIsNotDeleted()
+        Dim name = Uniq("خریده ")
+        Dim used = NewGood(name, "100", True)
+        AddInvoice(-1, True, New Object() {used, 1, 100, ""})
+        Dim stays As Boolean
+        Try
+            Ui.Run(Sub()
+                       Dim g = GoodsList()
+                       SelectOnly(g.dgv, RowOf(g.dgv, "Gname", name))
+                       g.btnDelete.PerformClick()
+                       stays = RowOf(g.dgv, "Gname", name) IsNot Nothing
+                   End Sub)
+        Finally
+            CloseAll(Of frmGood)()
+        End Try
+        Assert.True(stays, "the good stays in the list")
+        Assert.StartsWith("خطایی در روند ثبت اطلاعات به وجود آمده است" & vbCrLf & "امکان حذف وجود ندارد" & vbCrLf & "The DELETE statement conflicted with the REFERENCE constraint", Ui.Messages.Last())
+        Assert.Equal(1, CInt(Q("select count(*) from Good where ID=@p0", used)))
+    End Sub
+
+    ''' <summary>J36, J37: a good made with the list's New shows its name in the list and is deleted from it.</summary>
+    <Fact>
+    Public Sub J36_J37_GoodAddedFromTheListShowsItsNameAndIsDeleted()
+        EnsurePart()
+        Dim name = Uniq("کالا L ")
+        Dim shown As Object = Nothing, gone As Boolean
+        Try
+            Ui.OnShown(Of frmGoodInsert)(Sub(f)
+                                             f.txtGName.Text = name
+                                             f.txtFi1.Text = "1500"
+                                             f.btnOK.PerformClick()
+                                             f.btnClose.PerformClick()
+                                         End Sub)
+            Ui.Run(Sub()
+                       Dim g = GoodsList()
+                       g.btnInsert.PerformClick()
+                       shown = g.dgv.SelectedRows(0).Cells("Gname").Value
+                       g.btnDelete.PerformClick()
+                       gone = RowOf(g.dgv, "Gname", name) Is Nothing
+                   End Sub)
+        Finally
+            CloseAll(Of frmGood)()
+        End Try
+        Assert.Equal(name, shown)
+        Assert.True(gone, "deleted good left the list")
+        Assert.Equal(0, CInt(Q("select count(*) from Good where GName=@p0", name)))
+        Assert.Equal(1, CInt(Q("select count(*) from UsersLog where Description=@p0", "حذف کالای " & name)))
+    End Sub
+
     ''' <summary>J38: goods groups from the ribbon: two added, a repeated name refused, one renamed.</summary>
     <Fact>
     Public Sub J38_GoodsGroupsAddRefuseRepeatAndRename()

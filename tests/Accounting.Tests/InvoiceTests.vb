@@ -321,6 +321,103 @@ Public Class InvoiceTests
         End Try
     End Sub
 
+    ''' <summary>
+    ''' J58 (issues 24, 25): with a department in use, a purchase reopened from the purchase lines
+    ''' window has G1 raised from 3 to 4 and is saved with F12: it keeps its two lines in their
+    ''' department, and its voucher opens with the change to pay, which the cash paid settles.
+    ''' </summary>
+    <Fact>
+    Public Sub J58_EditedPurchaseKeepsItsLinesAndItsVoucherOpensWithTheChange()
+        Dim w = World.Make("J58E")
+        Dim part = PurchaseInADepartment(w)
+        Dim list As frmIVHistory = Nothing, g As frmInVoiceFF = Nothing
+        Try
+            g = Reopen(w, list)
+            Dim shown As String = Nothing
+            Ui.OnShown(Of frmDocInsert)(Sub(d)
+                                            shown = d.txtMandeh.Text
+                                            TreasuryTests.CashRow(d, w.CID, True, 1000)
+                                            shown &= "|" & d.txtMandeh.Text
+                                            d.btnOK.PerformClick()
+                                        End Sub)
+            Ui.Run(Sub()
+                       g.dgv.ClearSelection() : g.dgv.Rows(0).Selected = True
+                       g.mnuUpdateRow.PerformClick()
+                       g.txtTedad.Text = "4"
+                       g.btnOK.Focus()
+                       Press(g, Keys.F12)
+                   End Sub)
+            Assert.Equal("1,000|0", shown)
+            Assert.Equal($"{w.G1}|{part}|4;{w.G2}|{part}|2", Rows("select h.GID,h.PtID,h.Tedad from Sanad s join InVoice i on i.SanadID=s.ID join IVHistory h on h.IVID=i.ID where s.PID=@p0 order by h.ID", w.PID))
+            Assert.Equal(-8000.0, CDbl(Scalar("select sum(c.Amount) from CHistory c join Sanad s on s.ID=c.SanadID where s.PID=@p0", w.PID)))
+        Finally
+            Close(g)
+            Close(list)
+            Scalar("delete from Part")
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' J58 (issue 25): an edit whose line the save refuses (the demo keeps to the first department)
+    ''' leaves the invoice with its old lines.
+    ''' </summary>
+    <Fact>
+    Public Sub J58_RefusedEditLeavesTheInvoiceAsItWas()
+        Dim w = World.Make("J58R")
+        PurchaseInADepartment(w)
+        ' A second department, written past the demo's one.
+        Scalar("insert into Part(Code,PtName,Description) values(2,@p0,'')", "بخش دو")
+        Dim other = CLng(Scalar("select max(ID) from Part"))
+        Dim list As frmIVHistory = Nothing, g As frmInVoiceFF = Nothing
+        Try
+            g = Reopen(w, list)
+            Ui.Run(Sub()
+                       g.dgv.ClearSelection() : g.dgv.Rows(1).Selected = True
+                       g.mnuUpdateRow.PerformClick()
+                       g.cboPtName.SelectedValue = other
+                       g.btnOK.Focus()
+                       Press(g, Keys.F12)
+                   End Sub)
+            Assert.Contains("امكان وارد نمودن اطلاعات در اين بخش وجود ندارد", Ui.Messages)
+            Assert.Equal($"{w.G1}|{w.SID}|3|1000;{w.G2}|{w.SID}|2|2000", Lines(w.PID))
+        Finally
+            Close(g)
+            Close(list)
+            Scalar("delete from Part")
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' J59 (issue 24): a sale settled with F12 opens its voucher with the amount to receive, which
+    ''' the customer's cash brings to 0.
+    ''' </summary>
+    <Fact>
+    Public Sub J59_SaleSettledWithF12IsReceivedToZero()
+        Dim w = World.Make("F12")
+        Dim f = Open(Of frmInVoiceFF)(Sub() ProgramFixture.Main.rmnuOutFact.PerformClick())
+        Dim shown As String = Nothing
+        Try
+            Ui.OnShown(Of frmDocInsert)(Sub(d)
+                                            shown = d.txtMandeh.Text
+                                            TreasuryTests.CashRow(d, w.CID, False, 4000)
+                                            shown &= "|" & d.txtMandeh.Text
+                                            TreasuryTests.CashRow(d, w.CID, False, 5500)
+                                            shown &= "|" & d.txtMandeh.Text
+                                            d.btnOK.PerformClick()
+                                        End Sub)
+            Ui.Run(Sub()
+                       Pick(f, w.PCode)
+                       AddLine(f, w.G1Code, 3)
+                       AddLine(f, w.G2Code, 2)
+                       Press(f, Keys.F12)
+                   End Sub)
+            Assert.Equal("-9,500|-5,500|0", shown)
+            Assert.Equal(9500.0, CDbl(Scalar("select sum(c.Amount) from CHistory c join Sanad s on s.ID=c.SanadID where s.PID=@p0", w.PID)))
+        Finally
+            Close(f)
+        End Try
+    End Sub
+
     <Fact>
     Public Sub J59_CardTerminalSettlesOnlyWhenItAnswersPaid()
         Dim w = World.Make("J59")
@@ -414,6 +511,40 @@ Public Class InvoiceTests
     End Sub
 
     ' ---------- helpers ----------
+
+    ''' <summary>
+    ''' A department with both goods in it (the other tests' goods have none, so a test that makes
+    ''' it removes it again), and a purchase of 3 × G1 and 2 × G2 paid from the cash box. Returns the
+    ''' department.
+    ''' </summary>
+    Private Shared Function PurchaseInADepartment(w As World) As Long
+        Scalar("insert into Part(Code,PtName,Description) values(1,@p0,'')", "بخش " & w.PName)
+        Dim part = CLng(Scalar("select min(ID) from Part"))
+        Scalar("update Good set PtID=@p0 where ID=@p1 or ID=@p2", part, w.G1, w.G2)
+        Dim f = Open(Of frmInVoiceFF)(Sub() ProgramFixture.Main.rmnuInFact.PerformClick())
+        Ui.Run(Sub()
+                   Pick(f, w.PCode)
+                   AddLine(f, w.G1Code, 3)
+                   AddLine(f, w.G2Code, 2)
+                   f.cboCName.SelectedValue = w.CID
+                   f.btnCash.PerformClick()
+               End Sub)
+        Close(f)
+        Return part
+    End Function
+
+    ''' <summary>The person's invoice reopened for edit from the purchase lines window (rmnuIn, double click).</summary>
+    Private Shared Function Reopen(w As World, ByRef list As frmIVHistory) As frmInVoiceFF
+        Dim ivid = CLng(Scalar("select i.ID from InVoice i join Sanad s on s.ID=i.SanadID where s.PID=@p0", w.PID))
+        Dim l = Open(Of frmIVHistory)(Sub() ProgramFixture.Main.rmnuIn.PerformClick())
+        list = l
+        Return Open(Of frmInVoiceFF)(Sub()
+                                         l.btnOK.PerformClick()
+                                         Dim row = l.dgv.Rows.Cast(Of DataGridViewRow)().First(Function(r) CLng(r.Cells("IVID").Value) = ivid)
+                                         l.dgv.ClearSelection() : row.Selected = True
+                                         DoubleClick(l.dgv, row.Index)
+                                     End Sub)
+    End Function
 
     ''' <summary>The rows one test makes: a warehouse, a cash box, a person and two goods.</summary>
 

@@ -31,4 +31,64 @@ Public Class PrintTests
         Assert.Equal(rows, shown)
         Assert.True(pages >= 1)
     End Sub
+
+    ''' <summary>
+    ''' The report view comes up in front: its window is the top of openbox's stacking order and is
+    ''' transient for the main window's, which keeps it above the main window while that runs as a
+    ''' modal dialog (as the program's start shows it).
+    ''' </summary>
+    <Fact>
+    Public Sub UserLogPrintComesUpInFront()
+        Dim view = Open(Of frmCReporting)(Sub()
+                                               ProgramFixture.Main.rmnuUserLogs.PerformClick()
+                                               Dim logs = Application.OpenForms.OfType(Of frmLogs)().Single()
+                                               logs.btnOK.PerformClick()
+                                               logs.mnuAllRows.PerformClick()
+                                               logs.Close()
+                                           End Sub)
+        Try
+            Dim title = Ui.Run(Function() view.Text)
+            ' _NET_CLIENT_LIST_STACKING lists the windows bottom to top.
+            Dim top = Function() X("xprop", "-root _NET_CLIENT_LIST_STACKING").Split(" "c).Last()
+            ProgramFixture.Wait(Function() X("xdotool", "getwindowname " & top()) = title, 10)
+            Dim owner = X("xprop", "-id " & top() & " WM_TRANSIENT_FOR").Split(" "c).Last()
+            Assert.Equal(Ui.Run(Function() ProgramFixture.Main.Text), X("xdotool", "getwindowname " & owner))
+        Finally
+            Close(view)
+        End Try
+    End Sub
+
+    ''' <summary>The preview's print button sends the report to the default printer (CUPS's PDF printer here).</summary>
+    <Fact>
+    Public Sub PreviewsPrintButtonSendsTheReportToThePrinter()
+        Dim jobs = Function() X("lpstat", "-W all -o").Split({vbLf}, StringSplitOptions.RemoveEmptyEntries).Length
+        Dim before = jobs()
+        Dim view = Open(Of frmCReporting)(Sub()
+                                               ProgramFixture.Main.rmnuUserLogs.PerformClick()
+                                               Dim logs = Application.OpenForms.OfType(Of frmLogs)().Single()
+                                               logs.btnOK.PerformClick()
+                                               logs.mnuAllRows.PerformClick()
+                                               logs.Close()
+                                           End Sub)
+        Try
+            Ui.OnShown(Of PrintPreviewDialog)(Sub(p)
+                                                  Dim tb = p.Controls.OfType(Of ToolBar)().Single()
+                                                  GetType(ToolBar).GetMethod("OnButtonClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).
+                                                      Invoke(tb, {New ToolBarButtonClickEventArgs(tb.Buttons(0))})
+                                                  p.Close()
+                                              End Sub)
+            Ui.Run(Sub() view.btnPrint.PerformClick())
+            ProgramFixture.Wait(Function() jobs() > before, 30)
+        Finally
+            Close(view)
+        End Try
+    End Sub
+
+    Private Shared Function X(tool As String, args As String) As String
+        Using p = Process.Start(New ProcessStartInfo(tool, args) With {.UseShellExecute = False, .RedirectStandardOutput = True})
+            Dim s = p.StandardOutput.ReadToEnd()
+            p.WaitForExit()
+            Return s.Trim()
+        End Using
+    End Function
 End Class

@@ -225,6 +225,40 @@ Public Class ReportTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub J92_DiscountRowOfASettlementsVoucherIsListed()
+        Dim u = Guid.NewGuid().ToString("N").Substring(0, 6)
+        Dim pid = Ui.Run(Function() NewPerson("تخفیف گیرنده " & u, 0, ""))
+        Dim rows As String = Nothing
+        ' A receipt of 500 from the person, settled wholly by a discount row (the dialog offers the remainder).
+        Ui.OnShown(Of frmDocInsert)(Sub(x)
+                                        Ui.OnShown(Of frmDiscount)(Sub(c) c.btnOK.PerformClick())
+                                        x.mnuDiscount.PerformClick()
+                                        rows = $"{x.dgv.Rows.Count} {x.txtMandeh.Text}"
+                                        x.btnOK.PerformClick()
+                                    End Sub)
+        Ui.OnShown(Of frmEqInsert)(Sub(f)
+                                       f.cboPName.SelectedValue = CLng(Scalar("select Code from Persons where ID=@p0", pid))
+                                       f.cboAmaliat.SelectedIndex = 0
+                                       f.txtAmount.Text = "500"
+                                       f.btnOK.PerformClick()
+                                   End Sub)
+        Ui.Run(Sub() ProgramFixture.Main.rmnuEqInsert.PerformClick())
+        Assert.Equal("1 0", rows)
+        Dim l = Open(Of frmDiscounts)(Sub() ProgramFixture.Main.rmnuDiscounts.PerformClick())
+        Try
+            Ui.Run(Sub()
+                       l.chkPName.Checked = True
+                       l.cboPName.SelectedValue = pid
+                       l.btnOK.PerformClick()
+                       Assert.Equal(500.0, Num(l.txtTotal.Text))
+                       Assert.Equal({"دریافت تخفیف"}, Column(l.dgv, "Amaliat"))
+                   End Sub)
+        Finally
+            Close(l)
+        End Try
+    End Sub
+
     ' ---- J93 -------------------------------------------------------------------------------------
 
     <Fact>

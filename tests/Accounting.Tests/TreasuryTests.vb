@@ -179,7 +179,7 @@ Public Class TreasuryTests
     End Function
 
     ''' <summary>A voucher's cash row (pay out of or take into the box), through its row box.</summary>
-    Private Shared Sub CashRow(d As frmDocInsert, cash As Long, pay As Boolean, amount As Double)
+    Friend Shared Sub CashRow(d As frmDocInsert, cash As Long, pay As Boolean, amount As Double)
         AnswerBox(d.mnuCHInsert.Text, Sub(b) FillRowBox(b, cash, pay, amount))
         d.mnuCHInsert.PerformClick()
     End Sub
@@ -273,6 +273,35 @@ Public Class TreasuryTests
             Assert.Contains(n2 & " ب", GridValues(list.dgv, "CName"))
             Assert.DoesNotContain(n2, GridValues(list.dgv, "CName"))
         Finally
+            CloseAll(Of frmCash)()
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' J30, J64: a payment deleted from the receipts/payments list takes its credit, cash and journal
+    ''' rows with its document, so the cash boxes list counts only the receipt left.
+    ''' </summary>
+    <Fact>
+    Public Sub DeletedPaymentLeavesNoRowsAndTheCashBoxDropsIt()
+        Dim person = NewPerson(), cash = NewCash()
+        Settle(person, False, 2500000, Sub(d) CashRow(d, cash, False, 2500000))
+        Dim paid = Settle(person, True, 500000, Sub(d) CashRow(d, cash, True, 500000))
+        Click(ProgramFixture.Main.rmnuEqulize)
+        Dim list = Opened(Of frmEqulize)()
+        Try
+            Ui.Run(Sub()
+                       list.cboPName.SelectedValue = person
+                       list.btnOK.PerformClick()
+                   End Sub)
+            SelectRow(list.dgv, "SanadID", paid.ToString())
+            Click(list.btnDelete)
+            Assert.Equal(0, CInt(Scalar("select (select count(*) from Credit where SanadID=@p0)+(select count(*) from CHistory where SanadID=@p0)+(select count(*) from SHistory where SanadID=@p0)", paid)))
+            Click(ProgramFixture.Main.rmnuCashs)
+            Dim boxes = Opened(Of frmCash)()
+            SelectRow(boxes.dgv, "ID", cash.ToString())
+            Assert.Equal(2500000.0, Ui.Run(Function() CDbl(boxes.dgv.SelectedRows(0).Cells("Amount").Value)))
+        Finally
+            CloseAll(Of frmEqulize)()
             CloseAll(Of frmCash)()
         End Try
     End Sub
@@ -679,6 +708,42 @@ Public Class TreasuryTests
             CloseAll(Of frmRCheque)()
             CloseAll(Of frmPCheque)()
             DropBank(bank, made)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' J30 (issue 24): a receipt raised from the receipts list's Edit opens its voucher with the
+    ''' change as the remainder; the cash received for it settles the voucher and the rows follow.
+    ''' </summary>
+    <Fact>
+    Public Sub EditedReceiptOpensItsVoucherWithTheChange()
+        Dim person = NewPerson(), cash = NewCash()
+        Dim sanad = Settle(person, False, 2000000, Sub(d) CashRow(d, cash, False, 2000000))
+        Click(ProgramFixture.Main.rmnuEqulize)
+        Dim list = Opened(Of frmEqulize)()
+        Try
+            Ui.Run(Sub()
+                       list.cboPName.SelectedValue = person
+                       list.btnOK.PerformClick()
+                   End Sub)
+            SelectRow(list.dgv, "SanadID", sanad.ToString())
+            Dim shown As String = Nothing
+            Answer(Of frmEqInsert)(Sub(f)
+                                       f.txtAmount.Text = "2500000"
+                                       f.btnOK.PerformClick()
+                                   End Sub)
+            Answer(Of frmDocInsert)(Sub(d)
+                                        shown = d.txtMandeh.Text
+                                        CashRow(d, cash, False, 500000)
+                                        shown &= "|" & d.txtMandeh.Text
+                                        d.btnOK.PerformClick()
+                                    End Sub)
+            Click(list.btnUpdate)
+            Assert.Equal("-500,000|0", shown)
+            Assert.Equal("-2500000", CStr(Scalar("select Amount from Credit where SanadID=@p0", sanad)))
+            Assert.Equal(2500000.0, CDbl(Scalar("select sum(Amount) from CHistory where SanadID=@p0", sanad)))
+        Finally
+            CloseAll(Of frmEqulize)()
         End Try
     End Sub
 End Class

@@ -1,7 +1,8 @@
 -- Accounting database schema (SQL Server dialect).
 -- Tables, views and procedures that the program's SQL (001_Accounting, 003_Settings) reads and
 -- writes, plus the rows a first start needs. Dates are Persian 'yyyy/MM/dd' text, times 'HH:mm:ss'
--- text. Amounts are float. A link column holding 0 means "no link".
+-- text. Amounts are float. A link column holding 0 means "no link"; one declared as FOREIGN KEY
+-- always holds a row, and a document's rows go with its Sanad row (ON DELETE CASCADE).
 -- Made into Data\Accounting.mdf through the SQL Server stand-in (stubs/SqlServer, --make mode).
 
 ------------------------------------------------------------------------------------------------
@@ -32,7 +33,8 @@ CREATE TABLE SHistory (
     RCID bigint NOT NULL DEFAULT 0,
     ORCID bigint NOT NULL DEFAULT 0,
     DcID bigint NOT NULL DEFAULT 0,
-    CrID bigint NOT NULL DEFAULT 0
+    CrID bigint NOT NULL DEFAULT 0,
+    FOREIGN KEY (SanadID) REFERENCES Sanad (ID) ON DELETE CASCADE
 )
 GO
 CREATE TABLE Babat (
@@ -56,7 +58,8 @@ CREATE TABLE InVoice (
     PDName nvarchar(255) NULL,
     bnf bit NOT NULL DEFAULT 1,
     Lock bit NOT NULL DEFAULT 0,
-    Price2 nvarchar(100) NULL
+    Price2 nvarchar(100) NULL,
+    FOREIGN KEY (SanadID) REFERENCES Sanad (ID) ON DELETE CASCADE
 )
 GO
 CREATE TABLE IVHistory (
@@ -82,7 +85,8 @@ CREATE TABLE IVHistory (
     Rial bit NOT NULL DEFAULT 0,
     MtPercent float NOT NULL DEFAULT 0,
     BaseQuantity float NULL,
-    Oft float NULL
+    Oft float NULL,
+    FOREIGN KEY (IVID) REFERENCES InVoice (ID) ON DELETE CASCADE
 )
 GO
 CREATE TABLE Credit (
@@ -92,7 +96,8 @@ CREATE TABLE Credit (
     Amount float NOT NULL DEFAULT 0,
     RDate nvarchar(10) NULL,
     Description nvarchar(max) NULL,
-    Active bit NOT NULL DEFAULT 0
+    Active bit NOT NULL DEFAULT 0,
+    FOREIGN KEY (SanadID) REFERENCES Sanad (ID) ON DELETE CASCADE
 )
 GO
 CREATE TABLE Discount (
@@ -103,7 +108,8 @@ CREATE TABLE Discount (
     Amount float NOT NULL DEFAULT 0,
     DPercent float NOT NULL DEFAULT 0,
     Description nvarchar(max) NULL,
-    PtID bigint NOT NULL DEFAULT 0
+    PtID bigint NOT NULL DEFAULT 0,
+    FOREIGN KEY (SanadID) REFERENCES Sanad (ID) ON DELETE CASCADE
 )
 GO
 CREATE TABLE Hazineh (
@@ -114,7 +120,8 @@ CREATE TABLE Hazineh (
     Amount float NOT NULL DEFAULT 0,
     PtID bigint NOT NULL DEFAULT 0,
     Description nvarchar(max) NULL,
-    HTID bigint NOT NULL DEFAULT 0
+    HTID bigint NOT NULL DEFAULT 0,
+    FOREIGN KEY (SanadID) REFERENCES Sanad (ID) ON DELETE CASCADE
 )
 GO
 CREATE TABLE Money (
@@ -122,7 +129,8 @@ CREATE TABLE Money (
     SanadID bigint NOT NULL DEFAULT 0,
     PID bigint NOT NULL DEFAULT 0,
     Amount float NOT NULL DEFAULT 0,
-    Description nvarchar(max) NULL
+    Description nvarchar(max) NULL,
+    FOREIGN KEY (SanadID) REFERENCES Sanad (ID) ON DELETE CASCADE
 )
 GO
 CREATE TABLE Furniture (
@@ -135,7 +143,8 @@ CREATE TABLE Furniture (
     Description nvarchar(max) NULL,
     FTID bigint NOT NULL DEFAULT 0,
     Code bigint NOT NULL DEFAULT 0,
-    Quantity float NOT NULL DEFAULT 0
+    Quantity float NOT NULL DEFAULT 0,
+    FOREIGN KEY (SanadID) REFERENCES Sanad (ID) ON DELETE CASCADE
 )
 GO
 CREATE TABLE CHistory (
@@ -146,7 +155,8 @@ CREATE TABLE CHistory (
     PName nvarchar(255) NULL,
     Amount float NOT NULL DEFAULT 0,
     SerialNo nvarchar(100) NULL,
-    Description nvarchar(max) NULL
+    Description nvarchar(max) NULL,
+    FOREIGN KEY (SanadID) REFERENCES Sanad (ID) ON DELETE CASCADE
 )
 GO
 CREATE TABLE BHistory (
@@ -167,7 +177,8 @@ CREATE TABLE BHistory (
     OriginalChequeID bigint NULL,
     -- received cheque passed into the bank by this row, and the bank row it relates to (0 = none)
     RCID bigint NOT NULL DEFAULT 0,
-    BBID bigint NOT NULL DEFAULT 0
+    BBID bigint NOT NULL DEFAULT 0,
+    FOREIGN KEY (SanadID) REFERENCES Sanad (ID) ON DELETE CASCADE
 )
 GO
 CREATE TABLE OBHistory (
@@ -175,7 +186,8 @@ CREATE TABLE OBHistory (
     SanadID bigint NOT NULL DEFAULT 0,
     BHID bigint NOT NULL DEFAULT 0,
     Amount float NOT NULL DEFAULT 0,
-    Description nvarchar(max) NULL
+    Description nvarchar(max) NULL,
+    FOREIGN KEY (SanadID) REFERENCES Sanad (ID) ON DELETE CASCADE
 )
 GO
 CREATE TABLE RCheque (
@@ -192,7 +204,8 @@ CREATE TABLE RCheque (
     State int NOT NULL DEFAULT 0,
     Description nvarchar(max) NULL,
     BID bigint NOT NULL DEFAULT -1,
-    OriginalChequeID bigint NOT NULL DEFAULT -1
+    OriginalChequeID bigint NOT NULL DEFAULT -1,
+    FOREIGN KEY (SanadID) REFERENCES Sanad (ID) ON DELETE CASCADE
 )
 GO
 CREATE TABLE ORCheque (
@@ -202,7 +215,8 @@ CREATE TABLE ORCheque (
     PName nvarchar(255) NULL,
     Amount float NOT NULL DEFAULT 0,
     Description nvarchar(max) NULL,
-    RCID bigint NOT NULL DEFAULT 0
+    RCID bigint NOT NULL DEFAULT 0,
+    FOREIGN KEY (SanadID) REFERENCES Sanad (ID) ON DELETE CASCADE
 )
 GO
 
@@ -451,6 +465,11 @@ CREATE TABLE Props (
     Prop6 nvarchar(255) NULL,
     IVHID bigint NOT NULL DEFAULT 0
 )
+GO
+-- A good that invoice lines use and a cash box that cash rows use are not deleted (error 547).
+ALTER TABLE IVHistory ADD FOREIGN KEY (GID) REFERENCES Good (ID)
+GO
+ALTER TABLE CHistory ADD FOREIGN KEY (CID) REFERENCES Cash (ID)
 GO
 
 ------------------------------------------------------------------------------------------------
@@ -987,6 +1006,23 @@ INSERT INTO Level1 (Code, L1Name, Description) VALUES (N'2', N'بدهی ها', N
 INSERT INTO Level1 (Code, L1Name, Description) VALUES (N'3', N'سرمایه', N'');
 INSERT INTO Level1 (Code, L1Name, Description) VALUES (N'4', N'درآمدها', N'');
 INSERT INTO Level1 (Code, L1Name, Description) VALUES (N'5', N'هزینه ها', N'');
+
+-- Ledger accounts (Level2) under each group; L1ID is the group's ID above (1 to 5). frmLevel2 lists
+-- them and adds none; frmL3Insert offers them as the headings of level 3.
+INSERT INTO Level2 (Code, L2Name, Description, L1ID) VALUES (N'11', N'صندوق', N'', 1);
+INSERT INTO Level2 (Code, L2Name, Description, L1ID) VALUES (N'12', N'بانک', N'', 1);
+INSERT INTO Level2 (Code, L2Name, Description, L1ID) VALUES (N'13', N'اسناد دریافتنی', N'', 1);
+INSERT INTO Level2 (Code, L2Name, Description, L1ID) VALUES (N'14', N'حساب های دریافتنی', N'', 1);
+INSERT INTO Level2 (Code, L2Name, Description, L1ID) VALUES (N'15', N'موجودی کالا', N'', 1);
+INSERT INTO Level2 (Code, L2Name, Description, L1ID) VALUES (N'16', N'اموال', N'', 1);
+INSERT INTO Level2 (Code, L2Name, Description, L1ID) VALUES (N'21', N'اسناد پرداختنی', N'', 2);
+INSERT INTO Level2 (Code, L2Name, Description, L1ID) VALUES (N'22', N'حساب های پرداختنی', N'', 2);
+INSERT INTO Level2 (Code, L2Name, Description, L1ID) VALUES (N'31', N'سرمایه', N'', 3);
+INSERT INTO Level2 (Code, L2Name, Description, L1ID) VALUES (N'32', N'سود و زیان انباشته', N'', 3);
+INSERT INTO Level2 (Code, L2Name, Description, L1ID) VALUES (N'41', N'فروش', N'', 4);
+INSERT INTO Level2 (Code, L2Name, Description, L1ID) VALUES (N'42', N'سایر درآمدها', N'', 4);
+INSERT INTO Level2 (Code, L2Name, Description, L1ID) VALUES (N'51', N'بهای تمام شده کالای فروش رفته', N'', 5);
+INSERT INTO Level2 (Code, L2Name, Description, L1ID) VALUES (N'52', N'هزینه های عمومی و اداری', N'', 5);
 GO
 
 -- Permission tree read by frmRestriction (RLevel = parent ID, '0' = top). 4000, 9000/90001/90002,
