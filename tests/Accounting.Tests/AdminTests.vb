@@ -780,11 +780,9 @@ Public Class AdminTests
     ''' </summary>
     <PtyFact>
     Public Sub J18_CallShowsTheCallersCard()
-        Dim n = New Random().Next(10000, 99999)
-        Dim port = "/dev/ttyUSB" & n, device = "/dev/ttyUSB" & n & "d"
-        Dim socat = Process.Start(New ProcessStartInfo("socat", $"pty,raw,echo=0,link={port} pty,raw,echo=0,link={device}") With {.UseShellExecute = False})
+        Dim port As String = Nothing, device As String = Nothing
+        Dim socat = Pty(port, device)
         Try
-            ProgramFixture.Wait(Function() File.Exists(port) AndAlso File.Exists(device), 10)
             Dim name = Unique("تماس گیرنده"), phone = "021" & New Random().Next(1000000, 9999999)
             Scalar("insert into Persons(Code,PName,HTel,HAddress,SAddress) values((select isnull(max(Code),0)+1 from Persons),@p0,@p1,N'خیابان یک',N'خیابان دو')", name, phone)
 
@@ -814,11 +812,7 @@ Public Class AdminTests
                 Ui.Run(Sub() f.Close())
             End Try
         Finally
-            ' A TERM lets socat take its links out of /dev again.
-            If Not socat.HasExited Then Process.Start("kill", CStr(socat.Id)).WaitForExit()
-            socat.WaitForExit(5000)
-            File.Delete(port)
-            File.Delete(device)
+            EndPty(socat, port, device)
         End Try
     End Sub
 
@@ -828,14 +822,13 @@ Public Class AdminTests
     ''' </summary>
     <PtyFact>
     Public Sub J18_CallerIDWindowComesBackAfterCancelAndConnect()
-        Dim port = "/dev/ttyUSB" & New Random().Next(10000, 99999), device = port & "d"
-        Dim socat = Process.Start(New ProcessStartInfo("socat", $"pty,raw,echo=0,link={port} pty,raw,echo=0,link={device}") With {.UseShellExecute = False})
+        Dim port As String = Nothing, device As String = Nothing
+        Dim socat = Pty(port, device)
         Dim shown = Function() Ui.Run(Function()
                                           ProgramFixture.Main.rmnuCallerIDSettings.PerformClick()
                                           Return Application.OpenForms.OfType(Of frmCallerIDSettings)().Single(Function(x) x.Visible)
                                       End Function)
         Try
-            ProgramFixture.Wait(Function() File.Exists(port) AndAlso File.Exists(device), 10)
             Dim f = shown()
             Ui.Run(Sub() f.btnCancel.PerformClick())
             Assert.Same(f, shown())
@@ -850,11 +843,29 @@ Public Class AdminTests
             Assert.True(Ui.Run(Function() f.IsDisposed))
         Finally
             CloseAll(Of frmCallerIDSettings)()
-            If Not socat.HasExited Then Process.Start("kill", CStr(socat.Id)).WaitForExit()
-            socat.WaitForExit(5000)
-            File.Delete(port)
-            File.Delete(device)
+            EndPty(socat, port, device)
         End Try
+    End Sub
+
+    ''' <summary>
+    ''' A socat pseudo-terminal pair linked into /dev (where Mono lists ports): the program opens
+    ''' port, the test writes the device's side into device.
+    ''' </summary>
+    Private Shared Function Pty(ByRef port As String, ByRef device As String) As Process
+        port = "/dev/ttyUSB" & New Random().Next(10000, 99999)
+        device = port & "d"
+        Dim socat = Process.Start(New ProcessStartInfo("socat", $"pty,raw,echo=0,link={port} pty,raw,echo=0,link={device}") With {.UseShellExecute = False})
+        Dim p = port, d = device
+        ProgramFixture.Wait(Function() File.Exists(p) AndAlso File.Exists(d), 10)
+        Return socat
+    End Function
+
+    Private Shared Sub EndPty(socat As Process, port As String, device As String)
+        ' A TERM lets socat take its links out of /dev again.
+        If Not socat.HasExited Then Process.Start("kill", CStr(socat.Id)).WaitForExit()
+        socat.WaitForExit(5000)
+        File.Delete(port)
+        File.Delete(device)
     End Sub
 
     ''' <summary>Runs only where socat exists and the test run has stubs/SerialPty's library preloaded.</summary>

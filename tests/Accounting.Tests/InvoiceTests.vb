@@ -340,13 +340,7 @@ Public Class InvoiceTests
                                             shown &= "|" & d.txtMandeh.Text
                                             d.btnOK.PerformClick()
                                         End Sub)
-            Ui.Run(Sub()
-                       g.dgv.ClearSelection() : g.dgv.Rows(0).Selected = True
-                       g.mnuUpdateRow.PerformClick()
-                       g.txtTedad.Text = "4"
-                       g.btnOK.Focus()
-                       Press(g, Keys.F12)
-                   End Sub)
+            SaveEditedLine(g, 0, Sub() g.txtTedad.Text = "4")
             Assert.Equal("1,000|0", shown)
             Assert.Equal($"{w.G1}|{part}|4;{w.G2}|{part}|2", Rows("select h.GID,h.PtID,h.Tedad from Sanad s join InVoice i on i.SanadID=s.ID join IVHistory h on h.IVID=i.ID where s.PID=@p0 order by h.ID", w.PID))
             Assert.Equal(-8000.0, CDbl(Scalar("select sum(c.Amount) from CHistory c join Sanad s on s.ID=c.SanadID where s.PID=@p0", w.PID)))
@@ -371,13 +365,7 @@ Public Class InvoiceTests
         Dim list As frmIVHistory = Nothing, g As frmInVoiceFF = Nothing
         Try
             g = Reopen(w, list)
-            Ui.Run(Sub()
-                       g.dgv.ClearSelection() : g.dgv.Rows(1).Selected = True
-                       g.mnuUpdateRow.PerformClick()
-                       g.cboPtName.SelectedValue = other
-                       g.btnOK.Focus()
-                       Press(g, Keys.F12)
-                   End Sub)
+            SaveEditedLine(g, 1, Sub() g.cboPtName.SelectedValue = other)
             Assert.Contains("امكان وارد نمودن اطلاعات در اين بخش وجود ندارد", Ui.Messages)
             Assert.Equal($"{w.G1}|{w.SID}|3|1000;{w.G2}|{w.SID}|2|2000", Lines(w.PID))
         Finally
@@ -532,6 +520,17 @@ Public Class InvoiceTests
         Close(f)
         Return part
     End Function
+
+    ''' <summary>The invoice's line taken back for edit, changed, put back and the invoice saved with F12.</summary>
+    Private Shared Sub SaveEditedLine(g As frmInVoiceFF, row As Integer, change As Action)
+        Ui.Run(Sub()
+                   g.dgv.ClearSelection() : g.dgv.Rows(row).Selected = True
+                   g.mnuUpdateRow.PerformClick()
+                   change()
+                   g.btnOK.Focus()
+                   Press(g, Keys.F12)
+               End Sub)
+    End Sub
 
     ''' <summary>The person's invoice reopened for edit from the purchase lines window (rmnuIn, double click).</summary>
     Private Shared Function Reopen(w As World, ByRef list As frmIVHistory) As frmInVoiceFF

@@ -39,13 +39,7 @@ Public Class PrintTests
     ''' </summary>
     <Fact>
     Public Sub UserLogPrintComesUpInFront()
-        Dim view = Open(Of frmCReporting)(Sub()
-                                               ProgramFixture.Main.rmnuUserLogs.PerformClick()
-                                               Dim logs = Application.OpenForms.OfType(Of frmLogs)().Single()
-                                               logs.btnOK.PerformClick()
-                                               logs.mnuAllRows.PerformClick()
-                                               logs.Close()
-                                           End Sub)
+        Dim view = UserLogView()
         Try
             Dim title = Ui.Run(Function() view.Text)
             ' _NET_CLIENT_LIST_STACKING lists the windows bottom to top.
@@ -63,13 +57,7 @@ Public Class PrintTests
     Public Sub PreviewsPrintButtonSendsTheReportToThePrinter()
         Dim jobs = Function() X("lpstat", "-W all -o").Split({vbLf}, StringSplitOptions.RemoveEmptyEntries).Length
         Dim before = jobs()
-        Dim view = Open(Of frmCReporting)(Sub()
-                                               ProgramFixture.Main.rmnuUserLogs.PerformClick()
-                                               Dim logs = Application.OpenForms.OfType(Of frmLogs)().Single()
-                                               logs.btnOK.PerformClick()
-                                               logs.mnuAllRows.PerformClick()
-                                               logs.Close()
-                                           End Sub)
+        Dim view = UserLogView()
         Try
             Ui.OnShown(Of PrintPreviewDialog)(Sub(p)
                                                   Dim tb = p.Controls.OfType(Of ToolBar)().Single()
@@ -83,6 +71,17 @@ Public Class PrintTests
             Close(view)
         End Try
     End Sub
+
+    ''' <summary>The report view of the user log's print (all rows), from the ribbon.</summary>
+    Private Shared Function UserLogView() As frmCReporting
+        Return Open(Of frmCReporting)(Sub()
+                                           ProgramFixture.Main.rmnuUserLogs.PerformClick()
+                                           Dim logs = Application.OpenForms.OfType(Of frmLogs)().Single()
+                                           logs.btnOK.PerformClick()
+                                           logs.mnuAllRows.PerformClick()
+                                           logs.Close()
+                                       End Sub)
+    End Function
 
     Private Shared Function X(tool As String, args As String) As String
         Using p = Process.Start(New ProcessStartInfo(tool, args) With {.UseShellExecute = False, .RedirectStandardOutput = True})

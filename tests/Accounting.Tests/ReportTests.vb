@@ -107,9 +107,12 @@ Public Class ReportTests
         Return New DAPerson().Insert(p).Value
     End Function
 
-    ''' <summary>Pays to (or receives from) a person through the ribbon's settle item; the cash side is left empty.</summary>
-    Private Shared Sub Settle(pid As Long, amount As String, pay As Boolean)
-        Ui.OnShown(Of frmDocInsert)(Sub(x) x.Close())
+    ''' <summary>
+    ''' Pays to (or receives from) a person through the ribbon's settle item; the voucher is given to
+    ''' the action, or with none its cash side is left empty.
+    ''' </summary>
+    Private Shared Sub Settle(pid As Long, amount As String, pay As Boolean, Optional voucher As Action(Of frmDocInsert) = Nothing)
+        Ui.OnShown(Of frmDocInsert)(If(voucher, Sub(x) x.Close()))
         Ui.OnShown(Of frmEqInsert)(Sub(f)
                                        f.cboPName.SelectedValue = CLng(Scalar("select Code from Persons where ID=@p0", pid))
                                        f.cboAmaliat.SelectedIndex = If(pay, 1, 0)
@@ -231,19 +234,12 @@ Public Class ReportTests
         Dim pid = Ui.Run(Function() NewPerson("تخفیف گیرنده " & u, 0, ""))
         Dim rows As String = Nothing
         ' A receipt of 500 from the person, settled wholly by a discount row (the dialog offers the remainder).
-        Ui.OnShown(Of frmDocInsert)(Sub(x)
-                                        Ui.OnShown(Of frmDiscount)(Sub(c) c.btnOK.PerformClick())
-                                        x.mnuDiscount.PerformClick()
-                                        rows = $"{x.dgv.Rows.Count} {x.txtMandeh.Text}"
-                                        x.btnOK.PerformClick()
-                                    End Sub)
-        Ui.OnShown(Of frmEqInsert)(Sub(f)
-                                       f.cboPName.SelectedValue = CLng(Scalar("select Code from Persons where ID=@p0", pid))
-                                       f.cboAmaliat.SelectedIndex = 0
-                                       f.txtAmount.Text = "500"
-                                       f.btnOK.PerformClick()
-                                   End Sub)
-        Ui.Run(Sub() ProgramFixture.Main.rmnuEqInsert.PerformClick())
+        Settle(pid, "500", False, Sub(x)
+                                      Ui.OnShown(Of frmDiscount)(Sub(c) c.btnOK.PerformClick())
+                                      x.mnuDiscount.PerformClick()
+                                      rows = $"{x.dgv.Rows.Count} {x.txtMandeh.Text}"
+                                      x.btnOK.PerformClick()
+                                  End Sub)
         Assert.Equal("1 0", rows)
         Dim l = Open(Of frmDiscounts)(Sub() ProgramFixture.Main.rmnuDiscounts.PerformClick())
         Try

@@ -178,6 +178,17 @@ Public Class TreasuryTests
         Return sanad
     End Function
 
+    ''' <summary>The receipts and payments list from the ribbon, showing the person's.</summary>
+    Private Shared Function ReceiptsOf(person As Long) As frmEqulize
+        Click(ProgramFixture.Main.rmnuEqulize)
+        Dim list = Opened(Of frmEqulize)()
+        Ui.Run(Sub()
+                   list.cboPName.SelectedValue = person
+                   list.btnOK.PerformClick()
+               End Sub)
+        Return list
+    End Function
+
     ''' <summary>A voucher's cash row (pay out of or take into the box), through its row box.</summary>
     Friend Shared Sub CashRow(d As frmDocInsert, cash As Long, pay As Boolean, amount As Double)
         AnswerBox(d.mnuCHInsert.Text, Sub(b) FillRowBox(b, cash, pay, amount))
@@ -286,13 +297,8 @@ Public Class TreasuryTests
         Dim person = NewPerson(), cash = NewCash()
         Settle(person, False, 2500000, Sub(d) CashRow(d, cash, False, 2500000))
         Dim paid = Settle(person, True, 500000, Sub(d) CashRow(d, cash, True, 500000))
-        Click(ProgramFixture.Main.rmnuEqulize)
-        Dim list = Opened(Of frmEqulize)()
+        Dim list = ReceiptsOf(person)
         Try
-            Ui.Run(Sub()
-                       list.cboPName.SelectedValue = person
-                       list.btnOK.PerformClick()
-                   End Sub)
             SelectRow(list.dgv, "SanadID", paid.ToString())
             Click(list.btnDelete)
             Assert.Equal(0, CInt(Scalar("select (select count(*) from Credit where SanadID=@p0)+(select count(*) from CHistory where SanadID=@p0)+(select count(*) from SHistory where SanadID=@p0)", paid)))
@@ -719,13 +725,8 @@ Public Class TreasuryTests
     Public Sub EditedReceiptOpensItsVoucherWithTheChange()
         Dim person = NewPerson(), cash = NewCash()
         Dim sanad = Settle(person, False, 2000000, Sub(d) CashRow(d, cash, False, 2000000))
-        Click(ProgramFixture.Main.rmnuEqulize)
-        Dim list = Opened(Of frmEqulize)()
+        Dim list = ReceiptsOf(person)
         Try
-            Ui.Run(Sub()
-                       list.cboPName.SelectedValue = person
-                       list.btnOK.PerformClick()
-                   End Sub)
             SelectRow(list.dgv, "SanadID", sanad.ToString())
             Dim shown As String = Nothing
             Answer(Of frmEqInsert)(Sub(f)
