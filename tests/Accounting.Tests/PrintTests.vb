@@ -8,17 +8,21 @@ Public Class PrintTests
         Ui.Reset()
     End Sub
 
+    ''' <summary>The print holds each row of the log, its time as hh:mm (the log keeps hh:mm:ss text).</summary>
     <Fact>
-    Public Sub UserLogPrintShowsRowsAndPages()
+    Public Sub UserLogPrintShowsRowsTimesAndPages()
         Dim rows, shown, pages As Integer
+        Dim times, printed As String()
         Ui.Run(Sub()
                    ProgramFixture.Main.rmnuUserLogs.PerformClick()
                    Dim logs = Application.OpenForms.OfType(Of frmLogs)().Single()
                    logs.btnOK.PerformClick()
                    rows = logs.dgv.Rows.Count
+                   times = logs.dgv.Rows.Cast(Of DataGridViewRow)().Select(Function(r) CStr(r.Cells("ITime").Value).Substring(0, 5)).ToArray()
                    logs.mnuAllRows.PerformClick()
                    Dim view = Application.OpenForms.OfType(Of frmCReporting)().Last()
                    shown = view.dgv.Rows.Count
+                   printed = view.dgv.Rows.Cast(Of DataGridViewRow)().Select(Function(r) CStr(r.Cells("ITime").Value)).ToArray()
                    ' The same PrintPage the preview draws, counted page by page.
                    Dim pc As New PreviewPrintController()
                    view.pd.PrintController = pc
@@ -29,6 +33,7 @@ Public Class PrintTests
                End Sub)
         Assert.True(rows > 0)
         Assert.Equal(rows, shown)
+        Assert.Equal(times, printed)
         Assert.True(pages >= 1)
     End Sub
 
