@@ -87,6 +87,8 @@ Public Class FilterableComboBox
         ' Enter tries each lookup in turn: value for numeric text, then SpecialCode, then barcode.
         ' A later step runs only while SelectedValue is still Nothing.
         If e.KeyCode = Windows.Forms.Keys.Enter Then
+            ' The Enter's key press would clear the selection in Mono's combo, so it is dropped.
+            e.SuppressKeyPress = True
             If Not String.IsNullOrWhiteSpace(cboFilter.Text) Then
                 cboFilter.Text = cboFilter.Text.Trim
                 Dim SelText As Object = cboFilter.Text

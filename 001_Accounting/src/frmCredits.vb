@@ -351,6 +351,8 @@ Public Class frmCredits
     End Sub
     Private Sub cboPName_KeyDown(sender As Object, e As KeyEventArgs) Handles cboPName.KeyDown
         If e.KeyCode = Keys.Enter Then
+            ' The Enter's key press would clear the selection in Mono's combo, so it is dropped.
+            e.SuppressKeyPress = True
             If Not String.IsNullOrWhiteSpace(sender.Text) Then
                 sender.Text = sender.Text.Trim
                 If sender.SelectedValue Is Nothing AndAlso IsNumeric(sender.Text) Then

@@ -245,6 +245,8 @@ Public Class frmEqulize
 
 	Private Sub cboPName_KeyDown(sender As Object, e As KeyEventArgs) Handles cboPName.KeyDown
 		If e.KeyCode <> Keys.Enter Then Exit Sub
+		' The Enter's key press would clear the selection in Mono's combo, so it is dropped.
+		e.SuppressKeyPress = True
 		If Not String.IsNullOrWhiteSpace(sender.Text) Then
 			sender.Text = sender.Text.Trim
 			' Numeric text is looked up as a Code against the full person list. If no person has

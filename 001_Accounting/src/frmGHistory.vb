@@ -543,6 +543,8 @@ Public Class frmGHistory
         ' Enter resolves the typed text in order: as a Code if numeric, then as a SpecialCode,
         ' then through the BarCode table.
         If e.KeyCode = Keys.Enter Then
+            ' The Enter's key press would clear the selection in Mono's combo, so it is dropped.
+            e.SuppressKeyPress = True
             If Not String.IsNullOrWhiteSpace(cboGName.Text) Then
                 cboGName.Text = cboGName.Text.Trim
                 Dim V = cboGName.Text

@@ -64,6 +64,8 @@ Partial Public Class frmGood
     End Sub
     Private Sub cboGName_KeyDown(sender As Object, e As KeyEventArgs) Handles cboGName.KeyDown
         If e.KeyCode = Keys.Enter Then
+            ' The Enter's key press would clear the selection in Mono's combo, so it is dropped.
+            e.SuppressKeyPress = True
             If Not String.IsNullOrWhiteSpace(cboGName.Text) Then
                 cboGName.Text = cboGName.Text.Trim
                 Dim txt = cboGName.Text

@@ -400,6 +400,8 @@ Public Class frmHazineh
 
     Private Sub cboPName_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles cboPName.KeyDown
         If e.KeyCode = Keys.Enter Then
+            ' The Enter's key press would clear the selection in Mono's combo, so it is dropped.
+            e.SuppressKeyPress = True
             If Not String.IsNullOrWhiteSpace(sender.Text) Then
                 sender.Text = sender.Text.Trim
                 ' Numeric text on Enter is treated as a person Code. The full table is rebound

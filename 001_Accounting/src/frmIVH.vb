@@ -667,6 +667,8 @@ Public Class frmIVH
 
     Private Sub cboGName_KeyDown(sender As Object, e As KeyEventArgs) Handles cboGName.KeyDown
         If Not e.KeyCode = Keys.Enter Then Return
+        ' The Enter's key press would clear the selection in Mono's combo, so it is dropped.
+        e.SuppressKeyPress = True
 
         If Not String.IsNullOrWhiteSpace(cboGName.Text) Then
             cboGName.Text = cboGName.Text.Trim()
@@ -730,6 +732,8 @@ Public Class frmIVH
 
     Private Sub cboPName_KeyDown(sender As Object, e As KeyEventArgs) Handles cboPName.KeyDown
         If Not e.KeyCode = Keys.Enter Then Return
+        ' The Enter's key press would clear the selection in Mono's combo, so it is dropped.
+        e.SuppressKeyPress = True
 
         If Not String.IsNullOrWhiteSpace(sender.Text) Then
             sender.Text = sender.Text.Trim()

@@ -121,6 +121,8 @@ Partial Public Class frmIVHistory
         ' SpecialCode, then as a barcode. Each later step runs only if no item has been selected
         ' yet.
         If e.KeyCode <> Keys.Enter Then Return
+        ' The Enter's key press would clear the selection in Mono's combo, so it is dropped.
+        e.SuppressKeyPress = True
         If Not String.IsNullOrWhiteSpace(cboGName.Text) Then
             cboGName.Text = cboGName.Text.Trim
             ' The trimmed text is kept here before any rebinding, which may replace what the combo

@@ -132,6 +132,8 @@ Partial Public Class frmIVHistory
     End Sub
     Private Sub cboPName_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles cboPName.KeyDown
         If e.KeyCode <> Keys.Enter Then Exit Sub
+        ' The Enter's key press would clear the selection in Mono's combo, so it is dropped.
+        e.SuppressKeyPress = True
         If Not String.IsNullOrWhiteSpace(sender.Text) Then
             sender.Text = sender.Text.Trim
             ' Digits that match no name are read as a person Code. The full table is bound again

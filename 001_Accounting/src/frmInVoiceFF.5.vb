@@ -199,6 +199,8 @@ Partial Public Class frmInVoiceFF
             cboPName.SelectAll()
         End If
         If e.KeyCode = Keys.Enter Then
+            ' The Enter's key press would clear the selection in Mono's combo, so it is dropped.
+            e.SuppressKeyPress = True
             Me.cboPName.Text = Me.cboPName.Text.Trim
             ' Numeric text is treated as a party code. The full InFactP table is bound first so
             ' the lookup can find any party, and an unknown code stays as typed.

@@ -206,6 +206,8 @@ Partial Public Class frmInVoiceFF2
             cboPName.SelectAll()
         End If
         If e.KeyCode <> Keys.Enter Then Exit Sub
+        ' The Enter's key press would clear the selection in Mono's combo, so it is dropped.
+        e.SuppressKeyPress = True
         cboPName.Text = cboPName.Text.Trim
         ' Digits typed without a match are treated as a person code. The combo is rebound to the
         ' full table first so that any code can match. An unknown code leaves the typed text in

@@ -86,6 +86,8 @@ Partial Public Class frmInVoiceFF2
             cboGName.SelectAll()
         End If
         If e.KeyCode <> Keys.Enter Then Exit Sub
+        ' The Enter's key press would clear the selection in Mono's combo, so it is dropped.
+        e.SuppressKeyPress = True
         If Not String.IsNullOrWhiteSpace(cboGName.Text) Then
             lblTedad.Tag = Nothing
             cboGName.Text = cboGName.Text.Trim

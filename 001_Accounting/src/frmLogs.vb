@@ -222,6 +222,8 @@ Public Class frmLogs
 
     Private Sub cboPName_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles cboPName.KeyDown
         If e.KeyCode <> Keys.Enter Then Exit Sub
+        ' The Enter's key press would clear the selection in Mono's combo, so it is dropped.
+        e.SuppressKeyPress = True
         If Not String.IsNullOrWhiteSpace(sender.Text) Then
             sender.Text = sender.Text.Trim
             If sender.SelectedValue Is Nothing AndAlso IsNumeric(sender.Text) Then

@@ -151,6 +151,8 @@ Public Class frmOpticalProps
 
     Private Sub cboPName_KeyDown(sender As Object, e As KeyEventArgs) Handles cboPName.KeyDown
         If e.KeyCode = Keys.Enter Then
+            ' The Enter's key press would clear the selection in Mono's combo, so it is dropped.
+            e.SuppressKeyPress = True
             If Not String.IsNullOrWhiteSpace(sender.Text) Then
                 sender.Text = sender.Text.Trim
                 ' Numeric text with no match is treated as a Code. The full list is rebound first

@@ -550,6 +550,8 @@ Public Class frmPDetails
         If e.KeyCode <> Keys.Enter Then
             Exit Sub
         End If
+        ' The Enter's key press would clear the selection in Mono's combo, so it is dropped.
+        e.SuppressKeyPress = True
         If Not String.IsNullOrWhiteSpace(sender.Text) Then
             cboPName.Text = cboPName.Text.Trim
             If cboPName.SelectedValue Is Nothing AndAlso IsNumeric(cboPName.Text) Then

@@ -79,6 +79,8 @@ Public Class frmPHistory
 
     Private Sub cboPName_KeyDown(sender As Object, e As KeyEventArgs) Handles cboPName.KeyDown
         If e.KeyCode = Keys.Enter Then
+            ' The Enter's key press would clear the selection in Mono's combo, so it is dropped.
+            e.SuppressKeyPress = True
             cboPName.Text = cboPName.Text.Trim
 
             ' A number typed with no matching name is taken as a person Code. The full list is

@@ -696,6 +696,8 @@ Friend Class frmPersons
 
     Private Sub cboPName_KeyDown(sender As Object, e As KeyEventArgs) Handles cboPName.KeyDown
         If Not e.KeyCode = Keys.Enter Then Exit Sub
+        ' The Enter's key press would clear the selection in Mono's combo, so it is dropped.
+        e.SuppressKeyPress = True
         If Not String.IsNullOrWhiteSpace(sender.Text) Then
             cboPName.Text = cboPName.Text.Trim
             ' Numeric text with no match is treated as a person code.

@@ -519,6 +519,8 @@ Public Class frmPropHistory
     ''' </summary>
     Private Sub cboGName_KeyDown(sender As Object, e As KeyEventArgs) Handles cboGName.KeyDown
         If e.KeyCode <> Keys.Enter Then Exit Sub
+        ' The Enter's key press would clear the selection in Mono's combo, so it is dropped.
+        e.SuppressKeyPress = True
         Dim ActV As Object, strFilter As String
         If Not String.IsNullOrWhiteSpace(cboGName.Text) Then
             cboGName.Text = cboGName.Text.Trim()

@@ -552,6 +552,8 @@ Public Class frmRCheque
     End Sub
     Private Sub cboPName_KeyDown(sender As Object, e As KeyEventArgs) Handles cboPName.KeyDown
         If e.KeyCode = Keys.Enter Then
+            ' The Enter's key press would clear the selection in Mono's combo, so it is dropped.
+            e.SuppressKeyPress = True
             If Not String.IsNullOrWhiteSpace(sender.Text) Then
                 cboPName.Text = cboPName.Text.Trim
                 ' A numeric entry is taken as a person Code. The full list is restored first, so a

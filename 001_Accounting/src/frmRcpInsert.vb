@@ -135,6 +135,8 @@ Public Class frmRcpInsert
     End Sub
     Private Sub cboGName_KeyDown(sender As Object, e As KeyEventArgs) Handles cboGName.KeyDown
         If e.KeyCode <> Keys.Enter Then Exit Sub
+        ' The Enter's key press would clear the selection in Mono's combo, so it is dropped.
+        e.SuppressKeyPress = True
         If Not String.IsNullOrWhiteSpace(cboGName.Text) Then
             cboGName.Text = cboGName.Text.Trim
             Dim txt = cboGName.Text
@@ -390,6 +392,8 @@ Public Class frmRcpInsert
     End Sub
     Private Sub cboPName_KeyDown(sender As Object, e As KeyEventArgs) Handles cboPName.KeyDown
         If e.KeyCode <> Keys.Enter Then Exit Sub
+        ' The Enter's key press would clear the selection in Mono's combo, so it is dropped.
+        e.SuppressKeyPress = True
         If Not String.IsNullOrWhiteSpace(sender.Text) Then
             cboPName.Text = cboPName.Text.Trim
             If cboPName.SelectedValue Is Nothing AndAlso IsNumeric(cboPName.Text) Then

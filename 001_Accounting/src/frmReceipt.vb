@@ -351,6 +351,8 @@ Public Class frmReceipt
 
     Private Sub cboGName_KeyDown(sender As Object, e As KeyEventArgs) Handles cboGName.KeyDown
         If e.KeyCode = Keys.Enter Then
+            ' The Enter's key press would clear the selection in Mono's combo, so it is dropped.
+            e.SuppressKeyPress = True
             If Not String.IsNullOrWhiteSpace(cboGName.Text) Then
                 cboGName.Text = cboGName.Text.Trim
                 Dim CVal As Object = cboGName.Text
@@ -421,6 +423,8 @@ Public Class frmReceipt
     End Sub
     Private Sub cboPName_KeyDown(sender As Object, e As KeyEventArgs) Handles cboPName.KeyDown
         If e.KeyCode = Keys.Enter Then
+            ' The Enter's key press would clear the selection in Mono's combo, so it is dropped.
+            e.SuppressKeyPress = True
             If Not String.IsNullOrWhiteSpace(sender.Text) Then
                 cboPName.Text = cboPName.Text.Trim
                 If (cboPName.SelectedValue Is Nothing) AndAlso IsNumeric(cboPName.Text) Then

@@ -481,6 +481,31 @@ Public Class InvoiceTests
         End Try
     End Sub
 
+    ''' <summary>
+    ''' Issue 29: codes typed with real keys (as a user or a barcode scanner types them) and Enter
+    ''' choose the person and the good, whose line then settles on credit to that person.
+    ''' </summary>
+    <Fact>
+    Public Sub CodesTypedWithRealKeysChooseThePersonAndTheGood()
+        Dim w = World.Make("KEY")
+        Dim f = Open(Of frmInVoiceFF)(Sub() ProgramFixture.Main.rmnuOutFact.PerformClick())
+        Try
+            TypeCode(f.cboPName, w.PCode)
+            TypeCode(f.cboGName, w.G2Code)
+            Ui.OnShown(Of frmRDate)(Sub(d) d.btnOK.PerformClick())
+            Ui.Run(Sub()
+                       f.txtTedad.Focus()
+                       f.txtTedad.Text = "2"
+                       f.btnOK.Focus()
+                       f.btnCredit.PerformClick()
+                   End Sub)
+            Assert.Equal($"{w.G2}|{w.SID}|-2|2500", Lines(w.PID))
+            Assert.Equal("5000", Rows("select c.Amount from Credit c join Sanad s on s.ID=c.SanadID where s.PID=@p0", w.PID))
+        Finally
+            Close(f)
+        End Try
+    End Sub
+
     <Fact>
     Public Sub ClosingWithUnsavedLinesAsksFirstAndSavesNothing()
         Dim w = World.Make("CLS")
@@ -574,6 +599,14 @@ Public Class InvoiceTests
 
     Private Shared Sub Press(c As Control, key As Keys)
         GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {New KeyEventArgs(key)})
+    End Sub
+
+    ''' <summary>Types the code into the box with real key events and Enter, which moves the focus on.</summary>
+    Private Shared Sub TypeCode(box As ComboBox, code As Long)
+        Ui.Run(Sub() box.Focus())
+        X("xdotool", "type --delay 100 " & code)
+        X("xdotool", "key Return")
+        ProgramFixture.Wait(Function() Ui.Run(Function() Not box.Focused))
     End Sub
 
     ''' <summary>Chooses the person as a user does: the name box, then on to the next field.</summary>

@@ -87,12 +87,4 @@ Public Class PrintTests
                                            logs.Close()
                                        End Sub)
     End Function
-
-    Private Shared Function X(tool As String, args As String) As String
-        Using p = Process.Start(New ProcessStartInfo(tool, args) With {.UseShellExecute = False, .RedirectStandardOutput = True})
-            Dim s = p.StandardOutput.ReadToEnd()
-            p.WaitForExit()
-            Return s.Trim()
-        End Using
-    End Function
 End Class

@@ -151,6 +151,15 @@ Public Module Ui
                                          End Function))
     End Sub
 
+    ''' <summary>Runs a tool of this machine (xdotool, xprop, lpstat) and returns what it printed, trimmed.</summary>
+    Public Function X(tool As String, args As String) As String
+        Using p = Process.Start(New ProcessStartInfo(tool, args) With {.UseShellExecute = False, .RedirectStandardOutput = True})
+            Dim s = p.StandardOutput.ReadToEnd()
+            p.WaitForExit()
+            Return s.Trim()
+        End Using
+    End Function
+
     ''' <summary>Forgets the message boxes seen and the answers and waiters not used.</summary>
     Public Sub Reset()
         EnsureThread()
