@@ -330,25 +330,19 @@ Public Class InvoiceTests
     Public Sub J58_EditedPurchaseKeepsItsLinesAndItsVoucherOpensWithTheChange()
         Dim w = World.Make("J58E")
         Dim part = PurchaseInADepartment(w)
-        Dim list As frmIVHistory = Nothing, g As frmInVoiceFF = Nothing
-        Try
-            g = Reopen(w, list)
-            Dim shown As String = Nothing
-            Ui.OnShown(Of frmDocInsert)(Sub(d)
-                                            shown = d.txtMandeh.Text
-                                            TreasuryTests.CashRow(d, w.CID, True, 1000)
-                                            shown &= "|" & d.txtMandeh.Text
-                                            d.btnOK.PerformClick()
-                                        End Sub)
-            SaveEditedLine(g, 0, Sub() g.txtTedad.Text = "4")
-            Assert.Equal("1,000|0", shown)
-            Assert.Equal($"{w.G1}|{part}|4;{w.G2}|{part}|2", Rows("select h.GID,h.PtID,h.Tedad from Sanad s join InVoice i on i.SanadID=s.ID join IVHistory h on h.IVID=i.ID where s.PID=@p0 order by h.ID", w.PID))
-            Assert.Equal(-8000.0, CDbl(Scalar("select sum(c.Amount) from CHistory c join Sanad s on s.ID=c.SanadID where s.PID=@p0", w.PID)))
-        Finally
-            Close(g)
-            Close(list)
-            Scalar("delete from Part")
-        End Try
+        EditReopened(w, Sub(g)
+                            Dim shown As String = Nothing
+                            Ui.OnShown(Of frmDocInsert)(Sub(d)
+                                                            shown = d.txtMandeh.Text
+                                                            TreasuryTests.CashRow(d, w.CID, True, 1000)
+                                                            shown &= "|" & d.txtMandeh.Text
+                                                            d.btnOK.PerformClick()
+                                                        End Sub)
+                            SaveEditedLine(g, 0, Sub() g.txtTedad.Text = "4")
+                            Assert.Equal("1,000|0", shown)
+                            Assert.Equal($"{w.G1}|{part}|4;{w.G2}|{part}|2", Rows("select h.GID,h.PtID,h.Tedad from Sanad s join InVoice i on i.SanadID=s.ID join IVHistory h on h.IVID=i.ID where s.PID=@p0 order by h.ID", w.PID))
+                            Assert.Equal(-8000.0, CDbl(Scalar("select sum(c.Amount) from CHistory c join Sanad s on s.ID=c.SanadID where s.PID=@p0", w.PID)))
+                        End Sub)
     End Sub
 
     ''' <summary>
@@ -362,17 +356,11 @@ Public Class InvoiceTests
         ' A second department, written past the demo's one.
         Scalar("insert into Part(Code,PtName,Description) values(2,@p0,'')", "بخش دو")
         Dim other = CLng(Scalar("select max(ID) from Part"))
-        Dim list As frmIVHistory = Nothing, g As frmInVoiceFF = Nothing
-        Try
-            g = Reopen(w, list)
-            SaveEditedLine(g, 1, Sub() g.cboPtName.SelectedValue = other)
-            Assert.Contains("امكان وارد نمودن اطلاعات در اين بخش وجود ندارد", Ui.Messages)
-            Assert.Equal($"{w.G1}|{w.SID}|3|1000;{w.G2}|{w.SID}|2|2000", Lines(w.PID))
-        Finally
-            Close(g)
-            Close(list)
-            Scalar("delete from Part")
-        End Try
+        EditReopened(w, Sub(g)
+                            SaveEditedLine(g, 1, Sub() g.cboPtName.SelectedValue = other)
+                            Assert.Contains("امكان وارد نمودن اطلاعات در اين بخش وجود ندارد", Ui.Messages)
+                            Assert.Equal($"{w.G1}|{w.SID}|3|1000;{w.G2}|{w.SID}|2|2000", Lines(w.PID))
+                        End Sub)
     End Sub
 
     ''' <summary>
@@ -557,18 +545,28 @@ Public Class InvoiceTests
                End Sub)
     End Sub
 
-    ''' <summary>The person's invoice reopened for edit from the purchase lines window (rmnuIn, double click).</summary>
-    Private Shared Function Reopen(w As World, ByRef list As frmIVHistory) As frmInVoiceFF
+    ''' <summary>
+    ''' The person's invoice reopened for edit from the purchase lines window (rmnuIn, double click)
+    ''' and handed to edit; then both windows close and the department PurchaseInADepartment made goes.
+    ''' </summary>
+    Private Shared Sub EditReopened(w As World, edit As Action(Of frmInVoiceFF))
         Dim ivid = CLng(Scalar("select i.ID from InVoice i join Sanad s on s.ID=i.SanadID where s.PID=@p0", w.PID))
-        Dim l = Open(Of frmIVHistory)(Sub() ProgramFixture.Main.rmnuIn.PerformClick())
-        list = l
-        Return Open(Of frmInVoiceFF)(Sub()
-                                         l.btnOK.PerformClick()
-                                         Dim row = l.dgv.Rows.Cast(Of DataGridViewRow)().First(Function(r) CLng(r.Cells("IVID").Value) = ivid)
-                                         l.dgv.ClearSelection() : row.Selected = True
-                                         DoubleClick(l.dgv, row.Index)
-                                     End Sub)
-    End Function
+        Dim l As frmIVHistory = Nothing, g As frmInVoiceFF = Nothing
+        Try
+            l = Open(Of frmIVHistory)(Sub() ProgramFixture.Main.rmnuIn.PerformClick())
+            g = Open(Of frmInVoiceFF)(Sub()
+                                          l.btnOK.PerformClick()
+                                          Dim row = l.dgv.Rows.Cast(Of DataGridViewRow)().First(Function(r) CLng(r.Cells("IVID").Value) = ivid)
+                                          l.dgv.ClearSelection() : row.Selected = True
+                                          DoubleClick(l.dgv, row.Index)
+                                      End Sub)
+            edit(g)
+        Finally
+            Close(g)
+            Close(l)
+            Scalar("delete from Part")
+        End Try
+    End Sub
 
     ''' <summary>The rows one test makes: a warehouse, a cash box, a person and two goods.</summary>
 
