@@ -96,7 +96,7 @@ Public Class FilterableComboBox
                     ' The full table is bound again first, because the filtered view may not hold
                     ' the row with that value.
                     If cboFilter.DataSource IsNot DataSource Then RefreshDataSource(cboFilter, DataSource, cboFilter.DisplayMember, cboFilter.ValueMember, True)
-                    cboFilter.SelectedValue = SelText
+                    If Long.TryParse(SelText, Nothing) Then cboFilter.SelectedValue = CLng(SelText)
                 End If
                 If IsNothing(sender.SelectedValue) Then
                     Dim filterStr As String = String.Format("SpecialCode = '{0}'", SelText)

@@ -180,7 +180,7 @@ Partial Public Class frmInVoiceFF2
         ' The total discount is the per-unit cut times the quantity, e.g. (1000 - 900) × 5 = 500.
         Dim dblDiscount As Object = (dblAmount - NewFiName) * lmTedad
         Dim dblTax As Double = NewFiName
-        If cboGName.SelectedValue Is Nothing Then cboGName.SelectedValue = txtGCode.Text
+        If cboGName.SelectedValue Is Nothing Then cboGName.SelectedValue = CLng(Val(txtGCode.Text))
         If chkTaxCalc.Checked AndAlso (ds.Tables("GName").Rows.Find(cboGName.SelectedValue)).Field(Of Boolean)("Tax") Then
             ' Tax uses the registry rate, e.g. 900 at 9 gives 981; items without the Tax flag keep
             ' the net price.

@@ -166,7 +166,7 @@ Public Class frmBCPrint
     Private Sub cboGName_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles cboGName.KeyPress
         ' Pressing Enter on numeric text selects the item whose Code matches, since Code is the
         ' ValueMember.
-        If Asc(e.KeyChar) = 13 AndAlso Val(cboGName.Text.Trim) > 0 Then cboGName.SelectedValue = Val(cboGName.Text.Trim)
+        If Asc(e.KeyChar) = 13 AndAlso Val(cboGName.Text.Trim) > 0 Then cboGName.SelectedValue = CLng(Val(cboGName.Text.Trim))
         FocusNextControl(sender.Parent, sender, e)
     End Sub
 

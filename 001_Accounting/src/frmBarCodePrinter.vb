@@ -60,7 +60,7 @@ Public Class frmBarCodePrinter
 
 
     Private Sub cboGName_KeyPress(sender As Object, e As KeyPressEventArgs)
-        If Asc(e.KeyChar) = 13 AndAlso Val(cboGName.Text.Trim) > 0 Then cboGName.SelectedValue = Val(cboGName.Text.Trim)
+        If Asc(e.KeyChar) = 13 AndAlso Val(cboGName.Text.Trim) > 0 Then cboGName.SelectedValue = CLng(Val(cboGName.Text.Trim))
 
         FocusNextControl(sender.Parent, sender, e)
     End Sub
@@ -369,7 +369,7 @@ Public Class frmBarCodePrinter
                 ' The combo is rebound to the full table first, because a filtered view may not
                 ' contain the code being selected.
                 If cboGName.DataSource IsNot ds.Tables("GName") Then RefreshDataSource(cboGName, ds.Tables("GName"), "GName", "Code", True)
-                cboGName.SelectedValue = T
+                If Long.TryParse(T, Nothing) Then cboGName.SelectedValue = CLng(T)
             End If
             'END Check Code
             'Check Special Code

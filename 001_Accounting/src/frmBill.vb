@@ -444,7 +444,7 @@ Public Class frmBill
             ' Typing a positive number and pressing Enter selects the good whose Code equals that
             ' number.
             If Val(cboGName.Text.Trim) > 0 Then
-                cboGName.SelectedValue = Val(cboGName.Text.Trim)
+                cboGName.SelectedValue = CLng(Val(cboGName.Text.Trim))
             End If
         End If
         FocusNextControl(sender.Parent, sender, e)

@@ -337,7 +337,7 @@ Public Class frmCredit
                     If cboPName.DataSource IsNot ds.Tables("PName") Then
                         RefreshDataSource(cboPName, ds.Tables("PName"), cboPName.DisplayMember, cboPName.ValueMember)
                     End If
-                    cboPName.SelectedValue = comboVal
+                    If Long.TryParse(comboVal, Nothing) Then cboPName.SelectedValue = CLng(comboVal)
                     If cboPName.SelectedValue Is Nothing Then cboPName.Text = comboVal
                 End If
             End If

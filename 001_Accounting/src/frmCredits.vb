@@ -363,7 +363,7 @@ Public Class frmCredits
                     If Not cboPName.DataSource Is ds.Tables("PName") Then
                         RefreshDataSource(cboPName, ds.Tables("PName"), cboPName.DisplayMember, cboPName.ValueMember)
                     End If
-                    cboPName.SelectedValue = txt
+                    If Long.TryParse(txt, Nothing) Then cboPName.SelectedValue = CLng(txt)
                     If cboPName.SelectedValue Is Nothing Then cboPName.Text = txt
                 End If
             End If

@@ -552,7 +552,7 @@ Public Class frmGHistory
                     ' The data source may be a filtered DataView from cboGName_TextUpdate. The
                     ' full table is rebound first so the value can be found.
                     If Not cboGName.DataSource Is ds.Tables("GName") Then RefreshDataSource(cboGName, ds.Tables("GName"), "GName", "Code")
-                    cboGName.SelectedValue = V
+                    If Long.TryParse(V, Nothing) Then cboGName.SelectedValue = CLng(V)
                 End If
 
                 If IsNothing(cboGName.SelectedValue) Then

@@ -75,7 +75,7 @@ Partial Public Class frmGood
                     If cboGName.DataSource IsNot ds.Tables("GName") Then
                         RefreshDataSource(cboGName, ds.Tables("GName"), "GName", "Code", True)
                     End If
-                    cboGName.SelectedValue = txt
+                    If Long.TryParse(txt, Nothing) Then cboGName.SelectedValue = CLng(txt)
 
                 End If
                 If IsNothing(cboGName.SelectedValue) Then

@@ -412,7 +412,7 @@ Public Class frmHazineh
                     If cboPName.DataSource IsNot ds.Tables("PName") Then
                         RefreshDataSource(cboPName, ds.Tables("PName"), cboPName.DisplayMember, cboPName.ValueMember, True)
                     End If
-                    cboPName.SelectedValue = ct
+                    If Long.TryParse(ct, Nothing) Then cboPName.SelectedValue = CLng(ct)
 
                     If cboPName.SelectedValue Is Nothing Then
                         cboPName.Text = ct

@@ -677,7 +677,7 @@ Public Class frmIVH
 
             If cboGName.SelectedValue Is Nothing AndAlso IsNumeric(cboGName.Text) Then
                 If cboGName.DataSource IsNot ds.Tables("GName") Then RefreshDataSource(cboGName, ds.Tables("GName"), "GName", "Code")
-                cboGName.SelectedValue = sID
+                If Long.TryParse(sID, Nothing) Then cboGName.SelectedValue = CLng(sID)
             End If
 
             If IsNothing(cboGName.SelectedValue) Then
@@ -741,7 +741,7 @@ Public Class frmIVH
             If sender.SelectedValue Is Nothing AndAlso IsNumeric(sender.Text) Then
                 Dim sID As Object = sender.Text
                 If cboPName.DataSource IsNot ds.Tables("PName") Then RefreshDataSource(cboPName, ds.Tables("PName"), "PName", "Code")
-                cboPName.SelectedValue = sID
+                If Long.TryParse(sID, Nothing) Then cboPName.SelectedValue = CLng(sID)
                 If sender.SelectedValue Is Nothing Then sender.Text = sID
             End If
         End If

@@ -116,20 +116,20 @@ Partial Public Class frmIVHistory
         cboGName.Tag = GetRegistryValue("Settings", frmSettings.cboGoodFilter.Name, String.Empty)
         If Not FillcboGName(cboGName.Tag) Then Exit Sub
         ' Zero for any ID parameter leaves the combo with no preset selection.
-        If GCode > 0 Then cboGName.SelectedValue = GCode
+        If GCode > 0 Then cboGName.SelectedValue = CLng(GCode)
 
         cboPName.Tag = GetRegistryValue("Settings", frmSettings.cboPersonFilter.Name, String.Empty)
         If Not FillcboPName(cboPName.Tag) Then Exit Sub
         cboPName.Text = PNameTxt
 
         If Not FillcboGGName() Then Exit Sub
-        If GGID > 0 Then cboGGName.SelectedValue = GGID
+        If GGID > 0 Then cboGGName.SelectedValue = CLng(GGID)
 
         If Not FillcboPGName() Then Exit Sub
-        If PGID > 0 Then cboPGName.SelectedValue = PGID
+        If PGID > 0 Then cboPGName.SelectedValue = CLng(PGID)
 
         If Not FillcboPtName() Then Exit Sub
-        If PtID > 0 Then cboPtName.SelectedValue = PtID
+        If PtID > 0 Then cboPtName.SelectedValue = CLng(PtID)
 
 
         If Not FillcboMtID(String.Empty) Then Exit Sub
@@ -138,7 +138,7 @@ Partial Public Class frmIVHistory
         If Not FillcboUser(String.Empty) Then Exit Sub
         ' Without a UserID, SelectedValue is cleared with DBNull rather than left on the first
         ' user.
-        If UserID > 0 Then cboUser.SelectedValue = UserID Else cboUser.SelectedValue = DBNull.Value
+        If UserID > 0 Then cboUser.SelectedValue = CLng(UserID) Else cboUser.SelectedValue = DBNull.Value
 
         ' Each property's distinct non-empty values get their own table in ds. The DisplayMember
         ' "Prop1.Prop1" is table.column within that DataSet.

@@ -131,7 +131,7 @@ Partial Public Class frmIVHistory
             If cboGName.SelectedValue Is Nothing AndAlso IsNumeric(cboGName.Text) Then
                 If Not cboGName.DataSource Is ds.Tables("GName") Then _
                                 RefreshDataSource(cboGName, ds.Tables("GName"), "GName", "Code", True)
-                cboGName.SelectedValue = slct
+                If Long.TryParse(slct, Nothing) Then cboGName.SelectedValue = CLng(slct)
             End If
             If IsNothing(cboGName.SelectedValue) Then
                 ' Single quotes are doubled for the DataTable filter syntax, so O'Neil becomes

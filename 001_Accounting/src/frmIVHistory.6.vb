@@ -143,7 +143,7 @@ Partial Public Class frmIVHistory
                 If cboPName.DataSource IsNot ds.Tables("PName") Then
                     RefreshDataSource(cboPName, ds.Tables("PName"), "PName", "Code", True)
                 End If
-                cboPName.SelectedValue = s
+                If Long.TryParse(s, Nothing) Then cboPName.SelectedValue = CLng(s)
                 ' With no matching Code, the typed digits are put back rather than lost.
                 If cboPName.SelectedValue Is Nothing Then
                     cboPName.Text = s

@@ -269,7 +269,7 @@ Partial Public Class frmInVoiceFF
                 dgvRowAdd(dgv.RowCount, dr("GCode"), IIf(IsDBNull(dr("SpecialCode")), String.Empty, dr("SpecialCode")), dr("GName"), dr("GID"), IIf(IsDBNull(dr("GGName")), String.Empty, dr("GGName")),
                           dr("Ratio"), dr("BaseQuantity"), dr("Oft"), dr("RUnit"), dr("WUnit"), dr("FiNP"), dr("DiscountedFi"), dr("Fi"), WDiscount, WData, WHDiscount, WFiName, IIf(IsDBNull(dr("SName")), String.Empty, dr("SName")), dr("SID"),
                           IIf(IsDBNull(dr("PtName")), String.Empty, dr("PtName")), dr("PtID"), dr("Prop1"), dr("Prop2"), dr("Prop3"), dr("Prop4"), dr("Prop5"), dr("Prop6"), dr("HMtPercent"), dr("IVHDescription"), WHPureSum, dr("IVHID"), IIf(IsDBNull(dr("FiMain")), dr("Fi"), dr("FiMain")), dr("Currency"), IIf(IsDBNull(dr("Currency_id")), -1, dr("Currency_id")), "")
-                cboMtID.SelectedValue = Val(dr("MtID"))
+                cboMtID.SelectedValue = CLng(Val(dr("MtID")))
                 rdbTemporary.Checked = Not dr("Lock")
                 If dr("Price2") <> "" Then
                     txtPrice2.Text = dr("Price2")

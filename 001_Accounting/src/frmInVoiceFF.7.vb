@@ -243,7 +243,7 @@ Partial Public Class frmInVoiceFF
         ' Tax is the discounted unit price plus the "txtTax" rate when the product is taxable,
         ' with a default rate of 0. For example, 900 at 9% gives 981 and Tax2 = 81 * q.
         Dim Tax As Double = Discount
-        If cboGName.SelectedValue Is Nothing Then cboGName.SelectedValue = txtGCode.Text
+        If cboGName.SelectedValue Is Nothing Then cboGName.SelectedValue = CLng(Val(txtGCode.Text))
         If chkTaxCalc.Checked AndAlso ds.Tables("GName").Rows.Find(cboGName.SelectedValue).Field(Of Boolean)("Tax") Then
             Tax = Discount * ((100 + GetRegistryValue("Settings", "txtTax", 0)) / 100)
         End If

@@ -121,7 +121,7 @@ Partial Public Class frmInVoiceFF2
             ' Buttons with no product assigned yet have empty text and do nothing on a left click.
             If sender.Text.ToString <> "" Then
                 cboGName.Text = ""
-                cboGName.SelectedValue = sender.Tag.ToString
+                cboGName.SelectedValue = CLng(sender.Tag)
                 cboGName_Leave(sender, e)
                 btnOK_Enter(sender, e)
             End If

@@ -275,7 +275,7 @@ Partial Public Class frmInVoiceFF2
                       r!BaseQuantity,
                       r!Oft,
                       r!RUnit, r!WUnit, r!FiNP, r!DiscountedFi, r!Fi, w, dis, DisPerKg, F, IIf(IsDBNull(r!SName), String.Empty, r!SName), r!SID, r!PtName, r!PtID, r!Prop1, r!Prop2, r!Prop3, r!Prop4, r!Prop5, r!Prop6, CDbl(r!HMtPercent), r!IVHDescription, Price, r!IVHID, IIf(IsDBNull(r!FiMain), r!Fi, r!FiMain), r!Currency, IIf(IsDBNull(r!Currency_id), -1, r!Currency_id), "")
-                cboMtID.SelectedValue = Val(r!MtID)
+                cboMtID.SelectedValue = CLng(Val(r!MtID))
                 rdbTemporary.Checked = Not r!Lock
                 If r!Price2 <> "" Then
                     txtPrice2.Text = CStr(r!Price2)

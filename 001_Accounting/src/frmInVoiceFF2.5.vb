@@ -213,7 +213,7 @@ Partial Public Class frmInVoiceFF2
         ' full table first so that any code can match. An unknown code leaves the typed text in
         ' place.
         If cboPName.SelectedValue Is Nothing AndAlso IsNumeric(cboPName.Text) Then
-            Dim txt As Object = cboPName.Text
+            Dim txt As Object = cboPName.Text : If Long.TryParse(txt, Nothing) Then txt = CLng(txt)
             If Not cboPName.DataSource Is ds.Tables("InFactP") Then
                 IxneVio.RefreshDataSource(cboPName, ds.Tables("InFactP"), "PName", "Code", True)
             End If

@@ -99,7 +99,7 @@ Partial Public Class frmInVoiceFF2
                 If cboGName.DataSource IsNot ds.Tables("GName") Then
                     RefreshDataSource(cboGName, ds.Tables("GName"), "GName", "Code", True)
                 End If
-                cboGName.SelectedValue = j
+                If Long.TryParse(j, Nothing) Then cboGName.SelectedValue = CLng(j)
             End If
             If IsNothing(cboGName.SelectedValue) Then
                 ' Single quotes are doubled so the text stays one literal in the DataTable.Select

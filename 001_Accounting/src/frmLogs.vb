@@ -233,7 +233,7 @@ Public Class frmLogs
                 If cboPName.DataSource IsNot ds.Tables("PName") Then
                     RefreshDataSource(cboPName, ds.Tables("PName"), cboPName.DisplayMember, cboPName.ValueMember, True)
                 End If
-                cboPName.SelectedValue = oldVal
+                If Long.TryParse(oldVal, Nothing) Then cboPName.SelectedValue = CLng(oldVal)
                 If cboPName.SelectedValue Is Nothing Then cboPName.Text = oldVal
             End If
         End If

@@ -561,7 +561,7 @@ Public Class frmPDetails
                 If cboPName.DataSource IsNot ds.Tables("PName") Then
                     RefreshDataSource(cboPName, ds.Tables("PName"), "PName", "Code", True)
                 End If
-                cboPName.SelectedValue = PCode
+                If Long.TryParse(PCode, Nothing) Then cboPName.SelectedValue = CLng(PCode)
                 If cboPName.SelectedValue Is Nothing Then
                     cboPName.Text = PCode
                 End If

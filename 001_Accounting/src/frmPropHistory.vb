@@ -531,7 +531,7 @@ Public Class frmPropHistory
                 If Not cboGName.DataSource Is ds.Tables("GName") Then
                     IxneVio.RefreshDataSource(cboGName, ds.Tables("GName"), "GName", "Code", True)
                 End If
-                cboGName.SelectedValue = ActV
+                If Long.TryParse(ActV, Nothing) Then cboGName.SelectedValue = CLng(ActV)
             End If
 
             If IsNothing(cboGName.SelectedValue) Then

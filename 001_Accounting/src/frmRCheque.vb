@@ -563,7 +563,7 @@ Public Class frmRCheque
                     Dim txt = cboPName.Text
                     If cboPName.DataSource IsNot ds.Tables("PName") Then _
                     RefreshDataSource(cboPName, ds.Tables("PName"), "PName", "Code", True)
-                    cboPName.SelectedValue = txt
+                    If Long.TryParse(txt, Nothing) Then cboPName.SelectedValue = CLng(txt)
                     If cboPName.SelectedValue Is Nothing Then cboPName.Text = txt
                 End If
             End If

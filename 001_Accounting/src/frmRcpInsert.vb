@@ -147,7 +147,7 @@ Public Class frmRcpInsert
                 If cboGName.DataSource IsNot ds.Tables("GName") Then
                     RefreshDataSource(cboGName, ds.Tables("GName"), "GName", "Code", True)
                 End If
-                cboGName.SelectedValue = txt
+                If Long.TryParse(txt, Nothing) Then cboGName.SelectedValue = CLng(txt)
             End If
 
             ' If no Code matched, the text is tried as a SpecialCode.
@@ -401,7 +401,7 @@ Public Class frmRcpInsert
                 If cboPName.DataSource IsNot ds.Tables("PName") Then
                     RefreshDataSource(cboPName, ds.Tables("PName"), "PName", "Code", True)
                 End If
-                cboPName.SelectedValue = txt
+                If Long.TryParse(txt, Nothing) Then cboPName.SelectedValue = CLng(txt)
                 ' An unmatched number stays as typed, so it is saved as a free-text name.
                 If cboPName.SelectedValue Is Nothing Then cboPName.Text = txt
             End If

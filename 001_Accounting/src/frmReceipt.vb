@@ -363,7 +363,7 @@ Public Class frmReceipt
                 ' match.
                 If (cboGName.SelectedValue Is Nothing) AndAlso IsNumeric(cboGName.Text) Then
                     If cboGName.DataSource IsNot ds.Tables("GName") Then RefreshDataSource(cboGName, ds.Tables("GName"), "GName", "Code", True)
-                    cboGName.SelectedValue = CVal
+                    If Long.TryParse(CVal, Nothing) Then cboGName.SelectedValue = CLng(CVal)
                 End If
 
                 If IsNothing(cboGName.SelectedValue) Then
@@ -430,7 +430,7 @@ Public Class frmReceipt
                 If (cboPName.SelectedValue Is Nothing) AndAlso IsNumeric(cboPName.Text) Then
                     Dim CVal As Object = cboPName.Text
                     If cboPName.DataSource IsNot ds.Tables("PName") Then RefreshDataSource(cboPName, ds.Tables("PName"), "PName", "Code", True)
-                    cboPName.SelectedValue = CVal
+                    If Long.TryParse(CVal, Nothing) Then cboPName.SelectedValue = CLng(CVal)
                     ' When the number is not a known code, it goes back into the text, so the
                     ' filter falls back to a name substring match.
                     If cboPName.SelectedValue Is Nothing Then cboPName.Text = CVal

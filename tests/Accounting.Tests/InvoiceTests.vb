@@ -90,12 +90,13 @@ Public Class InvoiceTests
         Dim w = World.Make("J50")
         Dim f = Open(Of frmInVoiceFF2)(Sub() ProgramFixture.Main.rmnuInvoiceQ.PerformClick())
         Try
+            Assert.Equal("فاکتور فروش سریع", Ui.Run(Function() f.Text))
+            ' The person and the good are chosen by their codes typed with real keys and Enter.
+            TypeCode(f.cboPName, w.PCode)
+            TypeCode(f.cboGName, w.G2Code)
+            Assert.Equal(w.G2Code, Ui.Run(Function() f.cboGName.SelectedValue))
             Ui.Run(Sub()
-                       Assert.Equal("فاکتور فروش سریع", f.Text)
-                       Pick2(f, w.PCode)
                        ' Entering lines here is licence-gated (strV position 20): the demo refuses it.
-                       f.cboGName.Focus()
-                       f.cboGName.SelectedValue = w.G2Code
                        f.txtTedad.Focus()
                        f.btnOK.Focus()
                        Assert.Equal(0, f.dgv.Rows.Count)
@@ -494,6 +495,43 @@ Public Class InvoiceTests
         End Try
     End Sub
 
+    ''' <summary>
+    ''' Issue 32: a good chosen in a sales invoice and its purchases button (F3) open the purchases
+    ''' window on that good alone, with its purchase listed.
+    ''' </summary>
+    <Fact>
+    Public Sub GoodsPurchaseHistoryFromTheInvoiceListsThatGoodOnly()
+        Dim w = World.Make("HIS")
+        Dim f = Open(Of frmInVoiceFF)(Sub() ProgramFixture.Main.rmnuInFact.PerformClick())
+        Try
+            Ui.Run(Sub()
+                       Pick(f, w.PCode)
+                       AddLine(f, w.G1Code, 3)
+                       AddLine(f, w.G2Code, 2)
+                       f.cboCName.SelectedValue = w.CID
+                       f.btnCash.PerformClick()
+                   End Sub)
+        Finally
+            Close(f)
+        End Try
+        Dim ivid = CLng(Scalar("select i.ID from InVoice i join Sanad s on s.ID=i.SanadID where s.PID=@p0", w.PID))
+        Dim s As frmInVoiceFF = Nothing, h As frmIVHistory = Nothing
+        Try
+            s = Open(Of frmInVoiceFF)(Sub() ProgramFixture.Main.rmnuOutFact.PerformClick())
+            h = Open(Of frmIVHistory)(Sub()
+                                          s.cboGName.Focus()
+                                          s.cboGName.SelectedValue = w.G2Code
+                                          s.btnIn.PerformClick()
+                                      End Sub)
+            Dim rows = Ui.Run(Function() h.dgv.Rows.Cast(Of DataGridViewRow)().Select(Function(r) (Code:=CLng(r.Cells("GCode").Value), IVID:=CLng(r.Cells("IVID").Value))).ToList())
+            Assert.Equal({w.G2Code}, rows.Select(Function(r) r.Code).Distinct())
+            Assert.Contains(ivid, rows.Select(Function(r) r.IVID))
+        Finally
+            Close(h)
+            Close(s)
+        End Try
+    End Sub
+
     <Fact>
     Public Sub ClosingWithUnsavedLinesAsksFirstAndSavesNothing()
         Dim w = World.Make("CLS")
@@ -621,12 +659,6 @@ Public Class InvoiceTests
         f.txtTedad.Focus()
         f.txtTedad.Text = qty.ToString
         f.btnOK.Focus()
-    End Sub
-
-    Private Shared Sub Pick2(f As frmInVoiceFF2, code As Long)
-        f.cboPName.Focus()
-        f.cboPName.SelectedValue = code
-        f.cboGName.Focus()
     End Sub
 
     Private Shared Sub AddLine2(f As frmInVoiceFF2, code As Long, qty As Double)
