@@ -274,18 +274,7 @@ Public Class InvoiceTests
     <Fact>
     Public Sub J58_InvoiceReopenedFromTheListIsEditedAndSavedAgain()
         Dim w = World.Make("J58")
-        Dim f = Open(Of frmInVoiceFF)(Sub() ProgramFixture.Main.rmnuInFact.PerformClick())
-        Try
-            Ui.Run(Sub()
-                       Pick(f, w.PCode)
-                       AddLine(f, w.G1Code, 1)
-                       AddLine(f, w.G2Code, 1)
-                       f.cboCName.SelectedValue = w.CID
-                       f.btnCash.PerformClick()
-                   End Sub)
-        Finally
-            Close(f)
-        End Try
+        PaidPurchase(w, 1, 1)
         Dim ids = Ui.Run(Function() Rows("select i.ID,i.SanadID from InVoice i join Sanad s on s.ID=i.SanadID where s.PID=@p0", w.PID)).Split("|"c)
         ' The invoice lists open a row as frmIVHistory's double click does (InvoiceListTests goes
         ' through the lists themselves).
@@ -502,18 +491,7 @@ Public Class InvoiceTests
     <Fact>
     Public Sub GoodsPurchaseHistoryFromTheInvoiceListsThatGoodOnly()
         Dim w = World.Make("HIS")
-        Dim f = Open(Of frmInVoiceFF)(Sub() ProgramFixture.Main.rmnuInFact.PerformClick())
-        Try
-            Ui.Run(Sub()
-                       Pick(f, w.PCode)
-                       AddLine(f, w.G1Code, 3)
-                       AddLine(f, w.G2Code, 2)
-                       f.cboCName.SelectedValue = w.CID
-                       f.btnCash.PerformClick()
-                   End Sub)
-        Finally
-            Close(f)
-        End Try
+        PaidPurchase(w, 3, 2)
         Dim ivid = CLng(Scalar("select i.ID from InVoice i join Sanad s on s.ID=i.SanadID where s.PID=@p0", w.PID))
         Dim s As frmInVoiceFF = Nothing, h As frmIVHistory = Nothing
         Try
@@ -560,17 +538,25 @@ Public Class InvoiceTests
         Scalar("insert into Part(Code,PtName,Description) values(1,@p0,'')", "بخش " & w.PName)
         Dim part = CLng(Scalar("select min(ID) from Part"))
         Scalar("update Good set PtID=@p0 where ID=@p1 or ID=@p2", part, w.G1, w.G2)
-        Dim f = Open(Of frmInVoiceFF)(Sub() ProgramFixture.Main.rmnuInFact.PerformClick())
-        Ui.Run(Sub()
-                   Pick(f, w.PCode)
-                   AddLine(f, w.G1Code, 3)
-                   AddLine(f, w.G2Code, 2)
-                   f.cboCName.SelectedValue = w.CID
-                   f.btnCash.PerformClick()
-               End Sub)
-        Close(f)
+        PaidPurchase(w, 3, 2)
         Return part
     End Function
+
+    ''' <summary>A purchase of G1 and G2 entered from the ribbon as a user does and paid from the cash box.</summary>
+    Private Shared Sub PaidPurchase(w As World, q1 As Double, q2 As Double)
+        Dim f = Open(Of frmInVoiceFF)(Sub() ProgramFixture.Main.rmnuInFact.PerformClick())
+        Try
+            Ui.Run(Sub()
+                       Pick(f, w.PCode)
+                       AddLine(f, w.G1Code, q1)
+                       AddLine(f, w.G2Code, q2)
+                       f.cboCName.SelectedValue = w.CID
+                       f.btnCash.PerformClick()
+                   End Sub)
+        Finally
+            Close(f)
+        End Try
+    End Sub
 
     ''' <summary>The invoice's line taken back for edit, changed, put back and the invoice saved with F12.</summary>
     Private Shared Sub SaveEditedLine(g As frmInVoiceFF, row As Integer, change As Action)
