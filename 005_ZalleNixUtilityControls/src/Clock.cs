@@ -162,7 +162,7 @@ namespace ZalleNix.Utility.Controls
 
         /// <summary>
         /// The background bitmap is rebuilt only here, on resize or palette change. The timer only
-        /// invalidates, so each tick just redraws the hands in OnPaint.
+        /// invalidates, so each tick draws the stored bitmap and the hands in OnPaint.
         /// </summary>
         public override void Refresh()
         {
@@ -254,6 +254,9 @@ namespace ZalleNix.Utility.Controls
         {
             // Each paint reads the clock afresh, so timer drift does not build up in the display.
             DateTime time = DateTime.Now;
+
+            if (_bmp != null)
+                e.Graphics.DrawImage(_bmp, new Point(0, 0));
 
             // get clock hands' angles
             float frac = time.Minute / 60f;
