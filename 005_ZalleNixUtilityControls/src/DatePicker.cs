@@ -139,6 +139,11 @@ namespace ZalleNix.Utility.Controls
                 }
                 else if (bool.Parse(elem.Value))
                 {                    
+                    if (elem1 == null)
+                    {
+                        config.AppSettings.Settings.Add("CalendarType", Calendar.Solar.ToString());
+                        elem1 = config.AppSettings.Settings["CalendarType"];
+                    }
                     string current = elem1.Value;
                     elem1.Value = value;                    
                     config.Save(ConfigurationSaveMode.Modified);
@@ -527,7 +532,7 @@ namespace ZalleNix.Utility.Controls
                     Date = "0000/00/00".Split('/');
                 else
                     if (CalendarType == Calendar.Gregorian)
-                        Date = value.ToString("yyyy/MM/dd").Split('/');
+                        Date = value.ToString("yyyy/MM/dd", CultureInfo.InvariantCulture).Split('/');
                     else
                         Date = ZalleNix.Utility.PersianDate.GetShortPersianDate(value).Split('/');
 
@@ -566,7 +571,7 @@ namespace ZalleNix.Utility.Controls
         {
             get
             {
-                return CalendarType == Calendar.Gregorian ? DateTime.ToString("yyyy/MM/dd") : PersianDate;
+                return CalendarType == Calendar.Gregorian ? DateTime.ToString("yyyy/MM/dd", CultureInfo.InvariantCulture) : PersianDate;
             }
             set
             {
@@ -883,7 +888,7 @@ namespace ZalleNix.Utility.Controls
                     else
                         if (month > 12)
                             month = 12;
-                    if (day > 28)
+                    if (year != 0 && day > 28)
                     {
                         MaxDayOfMonth = GetMaxDayOfMonth(year, month);
                         if (day > MaxDayOfMonth)
@@ -894,7 +899,7 @@ namespace ZalleNix.Utility.Controls
                     day += x;
                     if (day < 1)
                         day = 1;
-                    if (day > 28)
+                    if (year != 0 && day > 28)
                     {
                         MaxDayOfMonth = GetMaxDayOfMonth(year, month);
                         if (day > MaxDayOfMonth)

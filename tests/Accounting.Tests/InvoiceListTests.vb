@@ -31,6 +31,9 @@ Public Class InvoiceListTests
                                    Assert.Equal("لیست پیش فاکتور فروش", f.Text)
                                    Dim good = f.mskFDate.SelectedDate
                                    f.mskFDate.DateTime = Date.MinValue
+                                   ' Up on a day past 28 of month 12 while the year is still empty.
+                                   f.mskFDate.Month = 12 : f.mskFDate.Day = 30
+                                   GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f.mskFDate.Controls.Find("txtDay", True)(0), {New KeyEventArgs(Keys.Up)})
                                    f.btnOK.PerformClick()
                                    Dim refused = f.gbxFilter.Visible
                                    f.mskFDate.SelectedDate = good
