@@ -126,7 +126,9 @@ namespace ZalleNix.Utility.Controls
 				  base.Text = "0";
              if (this.InputMaskType == MaskType.CurrencyMask && !string.IsNullOrEmpty(base.Text))
              {
-                  double num = Convert.ToDouble(base.Text);
+                  double num;
+                  if (!double.TryParse(base.Text, out num))
+                       return;
                   // The "#,###" format prints zero as an empty string, so an amount of 0 becomes
                   // "" and MandatoryNumber may then put "0" back.
                   this.Text = num.ToString("#,###");
