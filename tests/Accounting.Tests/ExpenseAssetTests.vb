@@ -225,7 +225,7 @@ Public Class ExpenseAssetTests
     End Sub
 
     ''' <summary>
-    ''' Issue 24: an expense raised from the list's Edit opens its voucher with the change still to
+    ''' An expense raised from the list's Edit opens its voucher with the change still to
     ''' pay; paying it settles the voucher and the document's rows follow.
     ''' </summary>
     <Fact>

@@ -312,7 +312,7 @@ Public Class InvoiceTests
     End Sub
 
     ''' <summary>
-    ''' J58 (issues 24, 25): with a department in use, a purchase reopened from the purchase lines
+    ''' J58: with a department in use, a purchase reopened from the purchase lines
     ''' window has G1 raised from 3 to 4 and is saved with F12: it keeps its two lines in their
     ''' department, and its voucher opens with the change to pay, which the cash paid settles.
     ''' </summary>
@@ -336,7 +336,7 @@ Public Class InvoiceTests
     End Sub
 
     ''' <summary>
-    ''' J58 (issue 25): an edit whose line the save refuses (the demo keeps to the first department)
+    ''' J58: an edit whose line the save refuses (the demo keeps to the first department)
     ''' leaves the invoice with its old lines.
     ''' </summary>
     <Fact>
@@ -354,7 +354,7 @@ Public Class InvoiceTests
     End Sub
 
     ''' <summary>
-    ''' J59 (issue 24): a sale settled with F12 opens its voucher with the amount to receive, which
+    ''' J59: a sale settled with F12 opens its voucher with the amount to receive, which
     ''' the customer's cash brings to 0.
     ''' </summary>
     <Fact>
@@ -460,7 +460,7 @@ Public Class InvoiceTests
     End Sub
 
     ''' <summary>
-    ''' Issue 29: codes typed with real keys (as a user or a barcode scanner types them) and Enter
+    ''' Codes typed with real keys (as a user or a barcode scanner types them) and Enter
     ''' choose the person and the good, whose line then settles on credit to that person.
     ''' </summary>
     <Fact>
@@ -485,7 +485,7 @@ Public Class InvoiceTests
     End Sub
 
     ''' <summary>
-    ''' Issue 32: a good chosen in a sales invoice and its purchases button (F3) open the purchases
+    ''' A good chosen in a sales invoice and its purchases button (F3) open the purchases
     ''' window on that good alone, with its purchase listed.
     ''' </summary>
     <Fact>

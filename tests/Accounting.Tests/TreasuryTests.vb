@@ -718,7 +718,7 @@ Public Class TreasuryTests
     End Sub
 
     ''' <summary>
-    ''' J30 (issue 24): a receipt raised from the receipts list's Edit opens its voucher with the
+    ''' J30: a receipt raised from the receipts list's Edit opens its voucher with the
     ''' change as the remainder; the cash received for it settles the voucher and the rows follow.
     ''' </summary>
     <Fact>
