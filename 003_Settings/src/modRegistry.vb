@@ -17,28 +17,28 @@ Module modRegistry
 
     ' If registry value is unavailable then return default value
     Friend Function GetRegistryValue(ByVal KeyName As String, ByVal ValueName As String, Optional ByVal DefaultValue As Object = "") As Object
-        Dim Valfrom100ReValue As Object = Nothing
+        Dim retVal As Object = Nothing
         Try
             ' If a read throws, the caller gets this empty string, not DefaultValue.
-            Valfrom100ReValue = ""
+            retVal = ""
 
-            Valfrom100ReValue = My.Computer.Registry.GetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Daltanor\" & Application.StartupPath.Replace("/", "\") & "\" & KeyName, ValueName, DefaultValue)
-            If Valfrom100ReValue Is Nothing Then
+            retVal = My.Computer.Registry.GetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Daltanor\" & Application.StartupPath.Replace("/", "\") & "\" & KeyName, ValueName, DefaultValue)
+            If retVal Is Nothing Then
                 ' GetValue returns Nothing only when the key is missing, and DefaultValue when the
                 ' key exists but the value does not, so the 32-bit view is tried only if the key
                 ' itself is missing.
-                Valfrom100ReValue = My.Computer.Registry.GetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Wow6432Node\Daltanor\" & Application.StartupPath.Replace("/", "\") & "\" & KeyName, ValueName, DefaultValue)
+                retVal = My.Computer.Registry.GetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Wow6432Node\Daltanor\" & Application.StartupPath.Replace("/", "\") & "\" & KeyName, ValueName, DefaultValue)
             End If
             My.Computer.Registry.LocalMachine.Close()
 
-            If Valfrom100ReValue Is Nothing Then
-                Valfrom100ReValue = DefaultValue
+            If retVal Is Nothing Then
+                retVal = DefaultValue
             End If
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Information, "")
         End Try
 
-         Return Valfrom100ReValue
+         Return retVal
     End Function
 
 
