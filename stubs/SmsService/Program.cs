@@ -1,5 +1,5 @@
 // Stand-in for the SMS web service (the SOAP service "smsserver" behind the program's SydevioSms proxy,
-// 001_Accounting/src/SydevioSms/Reference.vb), which frmSydevioSms calls to send text messages and read credit.
+// Accounting/src/SydevioSms/Reference.vb), which frmSydevioSms calls to send text messages and read credit.
 // A small HTTP server on this machine that answers the proxy's three operations (SOAPAction SendSMS, GetCredit,
 // GetStatus; RPC style, wrapper namespace "188.0.240.110"):
 //   SendSMS   keeps the message as one JSON line in <data>/sent.jsonl and answers its id; each message uses up

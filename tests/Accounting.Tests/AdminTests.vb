@@ -655,7 +655,7 @@ Public Class AdminTests
     <Fact>
     Public Sub J05_AttachSavesTheConnectionAndDetachRemovesTheDatabase()
         Dim mdf = Path.Combine(NewFolder(), "Other.mdf")
-        Dim make = Process.Start(New ProcessStartInfo("dotnet", $"""{Path.Combine(ProgramFixture.Repo, "stubs", "SqlServer", "bin", "Debug", "net10.0", "SqlServer.dll")}"" --make ""{Path.Combine(ProgramFixture.Repo, "001_Accounting", "src", "Data", "Accounting.sql")}"" ""{mdf}""") With {.UseShellExecute = False})
+        Dim make = Process.Start(New ProcessStartInfo("dotnet", $"""{Path.Combine(ProgramFixture.Repo, "stubs", "SqlServer", "bin", "Debug", "net10.0", "SqlServer.dll")}"" --make ""{Path.Combine(ProgramFixture.Repo, "Accounting", "src", "Data", "Accounting.sql")}"" ""{mdf}""") With {.UseShellExecute = False})
         make.WaitForExit()
         Dim catalog = "Att" & Guid.NewGuid().ToString("N").Substring(0, 6)
         Dim server = "127.0.0.1," & Port

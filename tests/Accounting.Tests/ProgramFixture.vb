@@ -24,7 +24,7 @@ Public Class ProgramFixture
         Directory.CreateDirectory(DataDir)
         Port = FreePort()
         Dim mdf = Path.Combine(DataDir, "Accounting.mdf")
-        RunStandIn($"--make ""{Path.Combine(Repo, "001_Accounting", "src", "Data", "Accounting.sql")}"" ""{mdf}""", True)
+        RunStandIn($"--make ""{Path.Combine(Repo, "Accounting", "src", "Data", "Accounting.sql")}"" ""{mdf}""", True)
         server = RunStandIn($"--port {Port} --data ""{DataDir}""", False)
         WaitForPort(Port)
         SetConnectionStrings($"Data Source=127.0.0.1,{Port};AttachDbFilename={mdf};Initial Catalog=Accounting;User ID=sa;Password=x")

@@ -22,7 +22,7 @@ Public Class SettingsFixture
         Dim dll = Path.Combine(d.FullName, "stubs", "SqlServer", "bin", "Debug", "net10.0", "SqlServer.dll")
         Dim data = Path.Combine(Path.GetTempPath(), "settingstest-" & Guid.NewGuid().ToString("N"))
         Mdf = Path.Combine(data, "files", "Accounting.mdf")
-        Process.Start(New ProcessStartInfo("dotnet", $"""{dll}"" --make ""{Path.Combine(d.FullName, "001_Accounting", "src", "Data", "Accounting.sql")}"" ""{Mdf}""") With {.UseShellExecute = False}).WaitForExit()
+        Process.Start(New ProcessStartInfo("dotnet", $"""{dll}"" --make ""{Path.Combine(d.FullName, "Accounting", "src", "Data", "Accounting.sql")}"" ""{Mdf}""") With {.UseShellExecute = False}).WaitForExit()
         Dim l As New TcpListener(IPAddress.Loopback, 0)
         l.Start()
         Port = CType(l.LocalEndpoint, IPEndPoint).Port

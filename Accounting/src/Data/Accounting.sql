@@ -1,5 +1,5 @@
 -- Accounting database schema (SQL Server dialect).
--- Tables, views and procedures that the program's SQL (001_Accounting, 003_Settings) reads and
+-- Tables, views and procedures that the program's SQL (Accounting, Settings) reads and
 -- writes, plus the rows a first start needs. Dates are Persian 'yyyy/MM/dd' text, times 'HH:mm:ss'
 -- text. Amounts are float. A link column holding 0 means "no link"; one declared as FOREIGN KEY
 -- always holds a row, and a document's rows go with its Sanad row (ON DELETE CASCADE).
