@@ -34,7 +34,7 @@ namespace DbcocxLib
                 0x15
             });
             this.m_ConnectionPointContainer.FindConnectionPoint(ref id_GUID_EVENT, out pCP);
-            this.m_ConnectionPoint = (IConnectionPoint)pCP;
+            this.m_ConnectionPoint = pCP;
             this.m_aEventSinkHelpers = new ArrayList();
         }
 
