@@ -98,12 +98,12 @@ Partial Public Class frmInVoiceFF
     End Sub
 
     Private Sub rdbPermanent_CheckedChanged(sender As Object, e As System.EventArgs) Handles rdbPermanent.CheckedChanged
-        pnlBottom.PaletteMode = 3
+        pnlBottom.PaletteMode = ZalleNix.Utility.Controls.PaletteStyle.PaletteColor.Teal
         pnlBottom.ForeColor = Color.Black
     End Sub
 
     Private Sub rdbTemporary_CheckedChanged(sender As Object, e As System.EventArgs) Handles rdbTemporary.CheckedChanged
-        pnlBottom.PaletteMode = 10
+        pnlBottom.PaletteMode = ZalleNix.Utility.Controls.PaletteStyle.PaletteColor.Black
         pnlBottom.ForeColor = Color.White
 
     End Sub
