@@ -31,9 +31,9 @@ Public Class frmCallerIDSettings
         Do While AllThread
             ' Reads only when at least two bytes are waiting.
             If Serial.BytesToRead > 1 Then
-                Dim bytImagen As Short = Serial.BytesToRead
+                Dim intBytes As Short = Serial.BytesToRead
                 Dim buffer As Byte()
-                ReDim buffer(bytImagen - 1)
+                ReDim buffer(intBytes - 1)
                 Serial.Read(buffer, 0, buffer.Length)
                 str = str & System.Text.Encoding.ASCII.GetString(buffer)
                 ' A message counts as complete only when "@" appears after the first character;
