@@ -105,7 +105,7 @@ Public Class frmGGroups
             txtGroupName.Focus()
             Exit Sub
         End If
-        Dim xxx As Integer
+        Dim RowIndex As Integer
         Try
             If Me.gbxGGroups.Tag = "Insert" Then
                 cmd = New SqlCommand("insert into GGroups(GGName) values(@GroupName)", cnnAccounting)
@@ -113,7 +113,7 @@ Public Class frmGGroups
             Else 'Update
                 ' The row index is kept before the grid changes, because the row is replaced
                 ' below.
-                xxx = dgv.SelectedRows(0).Index
+                RowIndex = dgv.SelectedRows(0).Index
                 cmd = New SqlCommand("update GGroups set GGName=@GroupName where ID=@ID", cnnAccounting)
                 cmd.Parameters.AddWithValue("@GroupName", txtGroupName.Text.Trim)
                 cmd.Parameters.AddWithValue("@ID", dgv.SelectedRows(0).Cells("ID").Value)
@@ -138,13 +138,13 @@ Public Class frmGGroups
             txtGroupName.Clear()
             txtGroupName.Focus()
         Else 'Update
-            ' Adding at xxx + 1 and then removing xxx leaves the new row at the old position. For
+            ' Adding at RowIndex + 1 and then removing RowIndex leaves the new row at the old position. For
             ' example, editing index 2 adds a row numbered 3 at index 3, and removing index 2
             ' moves it to 2.
-            dgv.Rows.Insert(xxx + 1, xxx + 1, txtGroupName.Text.Trim, dgv.SelectedRows(0).Cells("ID").Value)
-            dgv.Rows.RemoveAt(xxx)
+            dgv.Rows.Insert(RowIndex + 1, RowIndex + 1, txtGroupName.Text.Trim, dgv.SelectedRows(0).Cells("ID").Value)
+            dgv.Rows.RemoveAt(RowIndex)
 
-            SelRow(Me.dgv, xxx)
+            SelRow(Me.dgv, RowIndex)
             btnCancel.PerformClick()
         End If
 
@@ -177,9 +177,9 @@ Public Class frmGGroups
             Exit Sub
         End If
 
-        Dim xxx As Integer
+        Dim RowIndex As Integer
         Try
-            xxx = dgv.SelectedRows(0).Index
+            RowIndex = dgv.SelectedRows(0).Index
             cmd = New SqlCommand("delete  from GGroups where ID=@ID", cnnAccounting)
             cmd.Parameters.AddWithValue("@ID", dgv.SelectedRows(0).Cells("ID").Value)
             cmd.Transaction = cnnAccounting.BeginTransaction
@@ -210,9 +210,9 @@ Public Class frmGGroups
             Exit Sub
         End Try
 
-        dgv.Rows.RemoveAt(xxx)
+        dgv.Rows.RemoveAt(RowIndex)
         Radif(Me.dgv, False)
-        SelRow(Me.dgv, xxx - 1)
+        SelRow(Me.dgv, RowIndex - 1)
         cmd.Dispose()
     End Sub
 #End Region
