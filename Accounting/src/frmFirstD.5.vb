@@ -7,12 +7,12 @@ Partial Public Class frmFirstD
         ' txtBed is cleared first because its own text serves as the running total. Every TextBox
         ' in gbxBed, whatever its role, is added to that total.
         txtBed.Clear()
-        For Each ctrI As Object In gbxBed.Controls
+        For Each ctl As Object In gbxBed.Controls
 
-            If TypeOf ctrI Is TextBox Then
+            If TypeOf ctl Is TextBox Then
                 ' Commas are removed before Val because Val stops at the first comma. For example,
                 ' "1,200" would read as 1, but "1200" reads as 1200.
-                txtBed.Text = Val(txtBed.Text.Replace(",", "")) + Val(ctrI.Text.Replace(",", ""))
+                txtBed.Text = Val(txtBed.Text.Replace(",", "")) + Val(ctl.Text.Replace(",", ""))
             End If
 
         Next
@@ -21,10 +21,10 @@ Partial Public Class frmFirstD
         FormatCur(sender, False, True)
 
         txtBed.Clear()
-        For Each ctrI As Object In gbxBed.Controls
+        For Each ctl As Object In gbxBed.Controls
 
-            If TypeOf ctrI Is TextBox Then
-                txtBed.Text = Val(txtBed.Text.Replace(",", "")) + Val(ctrI.Text.Replace(",", ""))
+            If TypeOf ctl Is TextBox Then
+                txtBed.Text = Val(txtBed.Text.Replace(",", "")) + Val(ctl.Text.Replace(",", ""))
             End If
 
         Next
@@ -38,9 +38,9 @@ Partial Public Class frmFirstD
         FormatCur(sender, False, False)
 
         txtBed.Clear()
-        For Each ctrI As Object In gbxBed.Controls
-            If TypeOf ctrI Is TextBox Then
-                txtBed.Text = Val(txtBed.Text.Replace(",", "")) + Val(ctrI.Text.Replace(",", ""))
+        For Each ctl As Object In gbxBed.Controls
+            If TypeOf ctl Is TextBox Then
+                txtBed.Text = Val(txtBed.Text.Replace(",", "")) + Val(ctl.Text.Replace(",", ""))
             End If
         Next
     End Sub
@@ -59,10 +59,10 @@ Partial Public Class frmFirstD
         ' This recomputes the credit total from every TextBox in gbxBes, so the result is the same
         ' whichever field changed.
         txtBes.Clear()
-        For Each ctrI As Object In gbxBes.Controls
+        For Each ctl As Object In gbxBes.Controls
 
-            If TypeOf ctrI Is TextBox Then
-                txtBes.Text = Val(txtBes.Text.Replace(",", "")) + Val(ctrI.Text.Replace(",", ""))
+            If TypeOf ctl Is TextBox Then
+                txtBes.Text = Val(txtBes.Text.Replace(",", "")) + Val(ctl.Text.Replace(",", ""))
             End If
         Next
     End Sub
@@ -71,9 +71,9 @@ Partial Public Class frmFirstD
         FormatCur(sender, False, True)
 
         txtBes.Clear()
-        For Each ctrI As Object In gbxBes.Controls
-            If TypeOf ctrI Is TextBox Then
-                txtBes.Text = Val(txtBes.Text.Replace(",", "")) + Val(ctrI.Text.Replace(",", ""))
+        For Each ctl As Object In gbxBes.Controls
+            If TypeOf ctl Is TextBox Then
+                txtBes.Text = Val(txtBes.Text.Replace(",", "")) + Val(ctl.Text.Replace(",", ""))
             End If
         Next
     End Sub
@@ -82,9 +82,9 @@ Partial Public Class frmFirstD
         FormatCur(sender, False, False)
 
         txtBes.Clear()
-        For Each ctrI As Object In gbxBes.Controls
-            If TypeOf ctrI Is TextBox Then
-                txtBes.Text = Val(txtBes.Text.Replace(",", "")) + Val(ctrI.Text.Replace(",", ""))
+        For Each ctl As Object In gbxBes.Controls
+            If TypeOf ctl Is TextBox Then
+                txtBes.Text = Val(txtBes.Text.Replace(",", "")) + Val(ctl.Text.Replace(",", ""))
             End If
         Next
     End Sub
