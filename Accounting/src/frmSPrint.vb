@@ -96,8 +96,8 @@ Public Class frmSPrint
         btnRefresh_Click(sender, New EventArgs())
     End Sub
     Private Sub btnRefresh_Click(sender As Object, e As EventArgs) Handles btnRefresh.Click
-        Dim DCID As String = ""
-        Dim DC As String = ""
+        Dim Sharh As String = ""
+        Dim Babat As String = ""
         Dim Person As String = ""
         Dim bed As Double = 0
         Dim bes As Double = 0
@@ -109,9 +109,9 @@ Public Class frmSPrint
         txtBed.Clear()
         txtBes.Clear()
         For Each rw As DataRow In ds.Tables("SHistory").Rows
-            DCID = ""
+            Sharh = ""
             Person = ""
-            DC = ""
+            Babat = ""
             ' Positive amounts go to debit and everything else to credit. Math.Round rounds halves
             ' to even: -1500.5 gives bes 1500, and 2.5 gives 2.
             If rw("Amount") > 0 Then
@@ -122,53 +122,53 @@ Public Class frmSPrint
                 bed = 0
             End If
             ' Rows are checked in table order. The loop stops at the first row that either matches
-            ' DID or meets a positive DID. A DID of zero or below with no match leaves DC empty.
+            ' DID or meets a positive DID. A DID of zero or below with no match leaves Babat empty.
             For Each rwD As DataRow In dsAccounting.Tables("Babat").Rows
                 If rw("DID") = rwD("DID") Then
-                    DC = rwD("Babat")
+                    Babat = rwD("Babat")
                     Exit For
                 ElseIf rw("DID") > 0 Then
-                    DC = "هزینه/درآمد"
+                    Babat = "هزینه/درآمد"
                     Exit For
                 End If
             Next
-            ' These checks run in sequence, and each matching one overwrites DCID. The last match
+            ' These checks run in sequence, and each matching one overwrites Sharh. The last match
             ' wins, so reordering the blocks changes the text shown.
-            If Not rw("CHID") Is DBNull.Value Then DCID = "صندوق " & rw("CName")
+            If Not rw("CHID") Is DBNull.Value Then Sharh = "صندوق " & rw("CName")
             If Not rw("OBHID") Is DBNull.Value Then
                 cmd = New SqlClient.SqlCommand("select SerialNo,BName from BHistory inner join Bank on BHistory.BID=Bank.ID where BHistory.ID=@ID", cnnAccounting)
                 cmd.Parameters.AddWithValue("@ID", rw("BBHID"))
                 Dim dr As SqlClient.SqlDataReader = cmd.ExecuteReader
                 dr.Read()
-                DCID = "اسناد پرداختی پاس شدن چک شماره " & dr("SerialNo") & " بانک " & dr("BName")
+                Sharh = "اسناد پرداختی پاس شدن چک شماره " & dr("SerialNo") & " بانک " & dr("BName")
                 dr.Close()
                 cmd.Dispose()
             End If
             If Not rw("BHID") Is DBNull.Value Then
                 If rw("Amount") < 0 Then
                     If rw("DID") = -9 Then
-                        DCID = " بانک " & rw("BName")
+                        Sharh = " بانک " & rw("BName")
                     Else
-                        DCID = "اسناد پرداختی چک شماره " & rw("SerialNo") & " بانک " & rw("BName")
+                        Sharh = "اسناد پرداختی چک شماره " & rw("SerialNo") & " بانک " & rw("BName")
                     End If
                 Else
                     If rw("DID") = -9 Then
-                        DCID = "بانک- " & rw("BName")
+                        Sharh = "بانک- " & rw("BName")
                     Else
-                        DCID = "بانک " & rw("BName") & " فیش واریز به حساب شماره " & rw("SerialNo")
+                        Sharh = "بانک " & rw("BName") & " فیش واریز به حساب شماره " & rw("SerialNo")
                     End If
                 End If
             End If
-            If Not rw("RRCID") Is DBNull.Value Then DCID = "اسناد دریافتی چک شماره " & rw("RCSerialNo") & " بانک " & rw("RCBName")
+            If Not rw("RRCID") Is DBNull.Value Then Sharh = "اسناد دریافتی چک شماره " & rw("RCSerialNo") & " بانک " & rw("RCBName")
             If Not rw("ORCID") Is DBNull.Value Then
                 cmd = New SqlClient.SqlCommand("select SerialNo,BName,RDate from RCheque where ID=@ID", cnnAccounting)
                 cmd.Parameters.AddWithValue("@ID", rw("RCID"))
                 Dim dr As SqlClient.SqlDataReader = cmd.ExecuteReader
                 dr.Read()
                 If rw("DID") = -9 Then
-                    DCID = "اسناد دریافتی- پاس شدن چک شماره " & dr("SerialNo") & " بانک " & dr("BName")
+                    Sharh = "اسناد دریافتی- پاس شدن چک شماره " & dr("SerialNo") & " بانک " & dr("BName")
                 Else
-                    DCID = "اسناد دریافتی خرج چک شماره " & dr("SerialNo") & " بانک " & dr("BName")
+                    Sharh = "اسناد دریافتی خرج چک شماره " & dr("SerialNo") & " بانک " & dr("BName")
                 End If
                 dr.Close()
             End If
@@ -178,12 +178,12 @@ Public Class frmSPrint
                 Person = cmd.ExecuteScalar
                 cmd.Dispose()
                 If rw("DID") = -5 Then
-                    DCID = "جاری اشخاص دریافت و پرداخت " & Person
+                    Sharh = "جاری اشخاص دریافت و پرداخت " & Person
                 Else
-                    DCID = "جاری اشخاص " & Person
+                    Sharh = "جاری اشخاص " & Person
                 End If
             End If
-            If Not rw("DcID") Is DBNull.Value Then DCID = "تخفیف"
+            If Not rw("DcID") Is DBNull.Value Then Sharh = "تخفیف"
             If Not rw("IVID") Is DBNull.Value Then
                 cmd = New SqlClient.SqlCommand("select PName from Persons where ID in(select PID from InVoice where ID=@ID)", cnnAccounting)
                 cmd.Parameters.AddWithValue("@ID", rw("IVID"))
@@ -195,32 +195,32 @@ Public Class frmSPrint
                 Else
                     FrV = " به "
                 End If
-                Dim Qty As String = DC & " "
+                Dim Qty As String = Babat & " "
                 ' The quantity is shown without its sign. Direction comes from FrV, which depends
                 ' on the sign of Amount.
-                DCID = Qty & Math.Abs(rw("Tedad")) & " " & rw("RUnit") & " " & rw("GName") & FrV & rw("PName") & Person & " (فاکتور " & rw("Code") & ")"
+                Sharh = Qty & Math.Abs(rw("Tedad")) & " " & rw("RUnit") & " " & rw("GName") & FrV & rw("PName") & Person & " (فاکتور " & rw("Code") & ")"
             End If
             If Not rw("HID") Is DBNull.Value Then
                 cmd = New SqlClient.SqlCommand("select PName from Persons where ID in(select PID from Hazineh where ID=@ID)", cnnAccounting)
                 cmd.Parameters.AddWithValue("@ID", rw("HID"))
                 Person = cmd.ExecuteScalar
                 cmd.Dispose()
-                DCID = "هزینه " & rw("HName") & " " & rw("PName") & Person
+                Sharh = "هزینه " & rw("HName") & " " & rw("PName") & Person
             End If
             If Not rw("MID") Is DBNull.Value Then
                 cmd = New SqlClient.SqlCommand("select PName from Persons where ID in(select PID from Money where ID=@ID)", cnnAccounting)
                 cmd.Parameters.AddWithValue("@ID", rw("MID"))
                 Person = cmd.ExecuteScalar
                 cmd.Dispose()
-                DCID = "سرمایه " & Person
+                Sharh = "سرمایه " & Person
             End If
-            If Not rw("FrID") Is DBNull.Value Then DCID = "اموال " & rw.Item("FrName")
-            If rw("DID") = -100 Then DCID = "سند افتتاحیه "
+            If Not rw("FrID") Is DBNull.Value Then Sharh = "اموال " & rw.Item("FrName")
+            If rw("DID") = -100 Then Sharh = "سند افتتاحیه "
             ' The values must follow the designer's column order. RowCount + 1 gives a 1-based row
             ' number. Each Add raises RowsAdded, which updates the totals.
             ' Rows go in with Insert at the end rather than Add: Mono raises RowsAdded before Add has set
             ' the values, and the RowsAdded handlers read them.
-            dgv.Rows.Insert(dgv.RowCount, dgv.RowCount + 1, Math.Round(rw("Amount")), rw("SanadID").ToString, rw("IDate"), DCID, bed, bes, "", 0, 0, rw("Description").ToString)
+            dgv.Rows.Insert(dgv.RowCount, dgv.RowCount + 1, Math.Round(rw("Amount")), rw("SanadID").ToString, rw("IDate"), Sharh, bed, bes, "", 0, 0, rw("Description").ToString)
         Next
         InsertToLog("مشاهده ی گزارش " + Text + " " + dgv.Tag, 23)
         dgv.ClearSelection()
