@@ -218,12 +218,12 @@ Partial Public Class frmDocInsert
             If LoadData("select * from Hazineh inner join Sanad on Hazineh.SanadID=Sanad.ID where SanadID=" & sanadKey, "Payment", ds, cnnAccounting, True) = False Then
                 Exit Function
             End If
-            Dim hazBalance As Object = Nothing
+            Dim SkipHID As Object = Nothing
             ' While frmHInsert is open, the row whose ID matches its txtID is skipped. The capital
             ' and asset loops below apply the same rule with their own entry forms.
-            If frmHInsert.Created Then hazBalance = frmHInsert.txtID.Text
+            If frmHInsert.Created Then SkipHID = frmHInsert.txtID.Text
             For Each R As DataRow In ds.Tables("Payment").Rows
-                If hazBalance IsNot Nothing AndAlso R("ID") = hazBalance Then Continue For
+                If SkipHID IsNot Nothing AndAlso R("ID") = SkipHID Then Continue For
                 Dim Amaliaat As Object = "پرداخت"
                 Dim AmaliaatTarafeHesab As Object = Nothing
                 Using cmd As New SqlCommand
@@ -253,10 +253,10 @@ Partial Public Class frmDocInsert
             If LoadData("select * from Money where SanadID=" & sanadKey, "Payment", ds, cnnAccounting, True) = False Then
                 Exit Function
             End If
-            Dim moneyBalance As Object = Nothing
-            If frmMInsert.Created Then moneyBalance = frmMInsert.txtID.Text
+            Dim SkipMID As Object = Nothing
+            If frmMInsert.Created Then SkipMID = frmMInsert.txtID.Text
             For Each R As DataRow In ds.Tables("Payment").Rows
-                If moneyBalance IsNot Nothing AndAlso R("ID") = moneyBalance Then Continue For
+                If SkipMID IsNot Nothing AndAlso R("ID") = SkipMID Then Continue For
                 Dim Amaliaat As Object = "پرداخت"
                 Dim AmaliaatTarafeHesab As Object = "سرمایه"
 
@@ -269,10 +269,10 @@ Partial Public Class frmDocInsert
             If LoadData("select * from Furniture inner join Sanad on Furniture.SanadID=Sanad.ID where SanadID=" & sanadKey, "Payment", ds, cnnAccounting, True) = False Then
                 Exit Function
             End If
-            Dim furnitureBalance As Object = Nothing
-            If frmFrInsert.Created Then furnitureBalance = frmFrInsert.txtID.Text
+            Dim SkipFrID As Object = Nothing
+            If frmFrInsert.Created Then SkipFrID = frmFrInsert.txtID.Text
             For Each R As DataRow In ds.Tables("Payment").Rows
-                If furnitureBalance IsNot Nothing AndAlso R("ID") = furnitureBalance Then Continue For
+                If SkipFrID IsNot Nothing AndAlso R("ID") = SkipFrID Then Continue For
                 Dim Amaliaat As Object = "دریافت"
                 Dim AmaliaatTarafeHesab As Object = "اموال"
                 ' Asset rows always get the receipt label, whatever the sign.
@@ -294,11 +294,11 @@ Partial Public Class frmDocInsert
     Friend Sub dgvRowAdd(ByVal RowIndex As Integer, ByVal Amount As Double, ByVal Amaliaat As String, ByVal PType As String, ByVal PID As Long, ByVal PName As String, Optional ByVal CID As Object = Nothing, Optional ByVal CHID As Object = Nothing, Optional ByVal SerialNo As String = Nothing, Optional ByVal RDate As String = Nothing, Optional ByVal BID As Object = Nothing, Optional ByVal BHID As Object = Nothing, Optional ByVal BName As String = Nothing, Optional ByVal AccountNo As String = Nothing, Optional ByVal AccountOwner As String = Nothing, Optional ByVal State As UInt16 = 0, Optional ByVal RCID As Object = Nothing, Optional ByVal ORCID As Object = Nothing, Optional ByVal OriginalChequeID As Object = Nothing, Optional ByVal DcID As Object = Nothing, Optional ByVal PtID As Object = Nothing, Optional ByVal CrID As Object = Nothing, Optional ByVal Comment As String = Nothing, Optional ByVal HTID As Object = Nothing, Optional ByVal HID As Object = Nothing, Optional ByVal FTID As Object = Nothing, Optional ByVal FrID As Object = Nothing, Optional ByVal MID As Object = Nothing, Optional ByVal Description As String = Nothing, Optional ByVal RState As String = "")
         ' The signed amount splits into two non-negative columns. For example, -1500 gives 0 and
         ' 1500, 2000 gives 2000 and 0, and zero fills neither.
-        Dim dt As Object = IIf(Amount < 0, 0, Amount)
-        Dim kar As Object = IIf(Amount < 0, Math.Abs(Amount), 0)
+        Dim BedPart As Object = IIf(Amount < 0, 0, Amount)
+        Dim BesPart As Object = IIf(Amount < 0, Math.Abs(Amount), 0)
         ' Values are positional and must match the grid's column order. The first cell is the
         ' 1-based row number.
-        dgv.Rows.Insert(RowIndex, RowIndex + 1, dt, kar, Amount _
+        dgv.Rows.Insert(RowIndex, RowIndex + 1, BedPart, BesPart, Amount _
                       , PType, PID, PName, CID, CHID _
                       , SerialNo, RDate, BID, BHID, BName _
                       , AccountNo, AccountOwner, State, RCID, ORCID _
