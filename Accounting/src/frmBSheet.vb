@@ -75,7 +75,7 @@ Public Class frmBSheet
     End Sub
 
     Private Sub btnRefresh_Click(sender As Object, e As EventArgs) Handles btnRefresh.Click
-        Dim BronSum As Double, BedehSum As Double
+        Dim BedehkaranSum As Double, BestankaranSum As Double
 
         MouseWait()
         dgv.Rows.Clear()
@@ -93,9 +93,9 @@ Public Class frmBSheet
             ' A positive balance per person adds to debtors. Zero or negative adds to creditors,
             ' where zero changes nothing. The scalar query runs again for each use.
             If Val(cmd(1).ExecuteScalar().ToString()) > 0 Then
-                BronSum += Val(cmd(1).ExecuteScalar().ToString())
+                BedehkaranSum += Val(cmd(1).ExecuteScalar().ToString())
             Else
-                BedehSum += Val(cmd(1).ExecuteScalar().ToString())
+                BestankaranSum += Val(cmd(1).ExecuteScalar().ToString())
             End If
             cmd(1).Dispose()
         Next
@@ -235,16 +235,16 @@ Public Class frmBSheet
 
         cmd(7) = New SqlClient.SqlCommand("select sum(Amount) from Furniture where (Disposed=0 or Disposed is null)", cnnAccounting)
 
-        dgv.Rows.Add("حساب صندوقها", Val(cmd(0).ExecuteScalar().ToString()), "حساب بستانکاران", Math.Abs(BedehSum))
+        dgv.Rows.Add("حساب صندوقها", Val(cmd(0).ExecuteScalar().ToString()), "حساب بستانکاران", Math.Abs(BestankaranSum))
         dgv.Rows.Add("حساب بانکها", Val(cmd(2).ExecuteScalar().ToString()), "اسناد پرداختنی", Math.Abs(Val(cmd(3).ExecuteScalar().ToString)))
 
-        dgv.Rows.Add("حساب بدهکاران", Math.Abs(BronSum), "", "")
+        dgv.Rows.Add("حساب بدهکاران", Math.Abs(BedehkaranSum), "", "")
 
         dgv.Rows.Add("اسناد دریافتنی", Val(cmd(4).ExecuteScalar().ToString()), "", "")
         dgv.Rows.Add("موجودی کالا", Jam, "", "")
 
         dgv.Rows.Add("اموال", Val(cmd(7).ExecuteScalar().ToString()), "", "")
-        dgv.Rows.Add("جمع دارایی", Jam + Val(cmd(7).ExecuteScalar().ToString()) + Val(cmd(4).ExecuteScalar().ToString()) + Math.Abs(BronSum) + Val(cmd(2).ExecuteScalar().ToString()) + Val(cmd(0).ExecuteScalar().ToString()), "جمع بدهی", Math.Abs(BedehSum) + Math.Abs(Val(cmd(3).ExecuteScalar().ToString)))
+        dgv.Rows.Add("جمع دارایی", Jam + Val(cmd(7).ExecuteScalar().ToString()) + Val(cmd(4).ExecuteScalar().ToString()) + Math.Abs(BedehkaranSum) + Val(cmd(2).ExecuteScalar().ToString()) + Val(cmd(0).ExecuteScalar().ToString()), "جمع بدهی", Math.Abs(BestankaranSum) + Math.Abs(Val(cmd(3).ExecuteScalar().ToString)))
         ' Row indices are fixed: 0 is the heading, 1 to 6 are the items, 7 is the totals, 9 is the
         ' capital heading, 12 is capital at the report date, and 13 is the grand total. Adding or
         ' removing a row shifts every style set here.
@@ -263,7 +263,7 @@ Public Class frmBSheet
         dgv.Rows(12).Cells(2).Style.BackColor = Color.LightBlue
         dgv.Rows(12).Cells(3).Style.BackColor = Color.LightBlue
 
-        dgv.Rows.Add("", "", "جمع بدهی و سرمایه", Val(cmd(6).ExecuteScalar().ToString()) * -1 + Val(frmBenefit.txtSum.Text.Replace(",", "")) + Math.Abs(BedehSum) + Math.Abs(Val(cmd(3).ExecuteScalar().ToString)))
+        dgv.Rows.Add("", "", "جمع بدهی و سرمایه", Val(cmd(6).ExecuteScalar().ToString()) * -1 + Val(frmBenefit.txtSum.Text.Replace(",", "")) + Math.Abs(BestankaranSum) + Math.Abs(Val(cmd(3).ExecuteScalar().ToString)))
         dgv.Rows(13).Cells(2).Style.BackColor = Color.LightGreen
         dgv.Rows(13).Cells(3).Style.BackColor = Color.LightGreen
         modTables.InsertToLog("مشاهده ی گزارش  ترازنامه " & dgv.Tag, logDocuments.Taraz)
