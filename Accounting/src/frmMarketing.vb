@@ -170,7 +170,7 @@ Public Class frmMarketing
             ' below zero would leave sales unmatched, so the user is warned first.
             cmd = New SqlCommand("SELECT COUNT(GID) FROM IVHistory inner join InVoice on IVHistory.IVID=InVoice.ID where Main=1 and SID>0 GROUP BY GID HAVING(Round(SUM(Tedad), 0, 1) < 0)", cnnAccounting)
             If cmd.ExecuteScalar > 0 Then MsgBox("موجودي بعضي از كالاها منفي مي باشد" & vbCrLf & "ممكن است سود و زيان درست محاسبه نشود", MsgBoxStyle.MsgBoxRight Or MsgBoxStyle.Critical, "حسابداری فارس")
-            Dim frGID As Int64 = 0, frAmn1 As String = "", frAmn2 As String = "", frAmn3 As String = "", frAmn4 As String = "", frAmn5 As String = "", frAmn6 As String = ""
+            Dim PrevGID As Int64 = 0, PrevProp1 As String = "", PrevProp2 As String = "", PrevProp3 As String = "", PrevProp4 As String = "", PrevProp5 As String = "", PrevProp6 As String = ""
             txtSum.Clear()
             For Each drMar As DataGridViewRow In dgv.Rows
                 ' The sales-based amounts from the first pass are zeroed so that profit can be
@@ -178,7 +178,7 @@ Public Class frmMarketing
                 drMar.Cells("AmPercent").Value = 0
             Next
             If Not LoadData("select * from Custom", "Custom", ds, cnnAccounting, True) Then Exit Sub
-            frGID = 0 : frAmn1 = "" : frAmn2 = "" : frAmn3 = "" : frAmn4 = "" : frAmn5 = "" : frAmn6 = ""
+            PrevGID = 0 : PrevProp1 = "" : PrevProp2 = "" : PrevProp3 = "" : PrevProp4 = "" : PrevProp5 = "" : PrevProp6 = ""
             ' This local SQL hides the form's SQL field, so the report query built by btnOK is
             ' kept for the next refresh.
             Dim SQL As String = "select * from vewBenefit where (DID = - 2 OR DID = - 22) AND SID>0"
@@ -193,7 +193,7 @@ Public Class frmMarketing
             SQL += "IDate"
             If Not LoadData(SQL, "Sold", ds, cnnAccounting, True) Then Exit Sub
             For Each drSold As DataRow In ds.Tables("Sold").Rows
-                If frGID <> drSold.Item("GID") OrElse ds.Tables("Custom").Rows(0).Item("Key1") OrElse ds.Tables("Custom").Rows(0).Item("Key2") OrElse ds.Tables("Custom").Rows(0).Item("Key3") OrElse ds.Tables("Custom").Rows(0).Item("Key4") OrElse ds.Tables("Custom").Rows(0).Item("Key5") OrElse ds.Tables("Custom").Rows(0).Item("Key6") Then
+                If PrevGID <> drSold.Item("GID") OrElse ds.Tables("Custom").Rows(0).Item("Key1") OrElse ds.Tables("Custom").Rows(0).Item("Key2") OrElse ds.Tables("Custom").Rows(0).Item("Key3") OrElse ds.Tables("Custom").Rows(0).Item("Key4") OrElse ds.Tables("Custom").Rows(0).Item("Key5") OrElse ds.Tables("Custom").Rows(0).Item("Key6") Then
                     SQL = "select * from vewBenefit where (DID = - 1 OR DID = - 11) AND GID=" & drSold.Item("GID").ToString
                     For i As Integer = 1 To 6
                         If ds.Tables("Custom").Rows(0).Item("Key" & i) Then SQL += " and Prop" & i & "='" & drSold.Item("Prop" & i).ToString.Replace("'", "''") & "'"
@@ -206,7 +206,7 @@ Public Class frmMarketing
                     ' Bought rows are reloaded only when the good or a keyed property changes.
                     ' Quantities consumed by earlier sold rows of the same lot therefore carry
                     ' over to the next sold row.
-                    If frGID <> drSold.Item("GID") OrElse (ds.Tables("Custom").Rows(0).Item("Key1") AndAlso frAmn1 <> drSold.Item("Prop1").ToString) OrElse (ds.Tables("Custom").Rows(0).Item("Key2") AndAlso frAmn2 <> drSold.Item("Prop2").ToString) OrElse (ds.Tables("Custom").Rows(0).Item("Key3") AndAlso frAmn3 <> drSold.Item("Prop3").ToString) OrElse (ds.Tables("Custom").Rows(0).Item("Key4") AndAlso frAmn4 <> drSold.Item("Prop4").ToString) OrElse (ds.Tables("Custom").Rows(0).Item("Key5") AndAlso frAmn5 <> drSold.Item("Prop5").ToString) OrElse (ds.Tables("Custom").Rows(0).Item("Key6") AndAlso frAmn6 <> drSold.Item("Prop6").ToString) Then
+                    If PrevGID <> drSold.Item("GID") OrElse (ds.Tables("Custom").Rows(0).Item("Key1") AndAlso PrevProp1 <> drSold.Item("Prop1").ToString) OrElse (ds.Tables("Custom").Rows(0).Item("Key2") AndAlso PrevProp2 <> drSold.Item("Prop2").ToString) OrElse (ds.Tables("Custom").Rows(0).Item("Key3") AndAlso PrevProp3 <> drSold.Item("Prop3").ToString) OrElse (ds.Tables("Custom").Rows(0).Item("Key4") AndAlso PrevProp4 <> drSold.Item("Prop4").ToString) OrElse (ds.Tables("Custom").Rows(0).Item("Key5") AndAlso PrevProp5 <> drSold.Item("Prop5").ToString) OrElse (ds.Tables("Custom").Rows(0).Item("Key6") AndAlso PrevProp6 <> drSold.Item("Prop6").ToString) Then
                         If Not LoadData(SQL, "Bought", ds, cnnAccounting, True) Then Exit Sub
                     End If
                 End If
@@ -239,13 +239,13 @@ Public Class frmMarketing
                 Next
                 ' The current lot is remembered so the next sold row can tell whether the
                 ' purchases must be reloaded.
-                frGID = drSold.Item("GID")
-                frAmn1 = drSold.Item("Prop1")
-                frAmn2 = drSold.Item("Prop2")
-                frAmn3 = drSold.Item("Prop3")
-                frAmn4 = drSold.Item("Prop4")
-                frAmn5 = drSold.Item("Prop5")
-                frAmn6 = drSold.Item("Prop6")
+                PrevGID = drSold.Item("GID")
+                PrevProp1 = drSold.Item("Prop1")
+                PrevProp2 = drSold.Item("Prop2")
+                PrevProp3 = drSold.Item("Prop3")
+                PrevProp4 = drSold.Item("Prop4")
+                PrevProp5 = drSold.Item("Prop5")
+                PrevProp6 = drSold.Item("Prop6")
             Next
             For Each drMar As DataGridViewRow In dgv.Rows
                 ' Lines without an SID are not matched by date. Their summed Amount counts
