@@ -254,8 +254,8 @@ Partial Public Class frmInVoiceFF
                 ' Tedad can be negative, so only its magnitude is used. For example, (1000 − 900)
                 ' × 3 = 300.
                 Dim WDiscount = (dr("FiNP") - dr("DiscountedFi")) * Math.Abs(dr("Tedad"))
-                Dim WHDiscount As Double = 0
-                If dr("Fi") <> dr("DiscountedFi") Then WHDiscount = (dr("Fi") - dr("DiscountedFi")) * Math.Abs(dr("Tedad"))
+                Dim TaxAmount As Double = 0
+                If dr("Fi") <> dr("DiscountedFi") Then TaxAmount = (dr("Fi") - dr("DiscountedFi")) * Math.Abs(dr("Tedad"))
 
                 Dim WWFi = WFiCalc(dr("Tedad"), dr("Ratio"), dr("RUnit"), dr("WUnit"), dr("FiNP"))
                 Dim WWDiscountedFi = WFiCalc(dr("Tedad"), dr("Ratio"), dr("RUnit"), dr("WUnit"), dr("DiscountedFi"))
@@ -267,7 +267,7 @@ Partial Public Class frmInVoiceFF
                 ' DBNull values are replaced with an empty string, or with -1 for Currency_id.
                 ' FiMain falls back to Fi when it is null.
                 dgvRowAdd(dgv.RowCount, dr("GCode"), IIf(IsDBNull(dr("SpecialCode")), String.Empty, dr("SpecialCode")), dr("GName"), dr("GID"), IIf(IsDBNull(dr("GGName")), String.Empty, dr("GGName")),
-                          dr("Ratio"), dr("BaseQuantity"), dr("Oft"), dr("RUnit"), dr("WUnit"), dr("FiNP"), dr("DiscountedFi"), dr("Fi"), WDiscount, WData, WHDiscount, WFiName, IIf(IsDBNull(dr("SName")), String.Empty, dr("SName")), dr("SID"),
+                          dr("Ratio"), dr("BaseQuantity"), dr("Oft"), dr("RUnit"), dr("WUnit"), dr("FiNP"), dr("DiscountedFi"), dr("Fi"), WDiscount, WData, TaxAmount, WFiName, IIf(IsDBNull(dr("SName")), String.Empty, dr("SName")), dr("SID"),
                           IIf(IsDBNull(dr("PtName")), String.Empty, dr("PtName")), dr("PtID"), dr("Prop1"), dr("Prop2"), dr("Prop3"), dr("Prop4"), dr("Prop5"), dr("Prop6"), dr("HMtPercent"), dr("IVHDescription"), WHPureSum, dr("IVHID"), IIf(IsDBNull(dr("FiMain")), dr("Fi"), dr("FiMain")), dr("Currency"), IIf(IsDBNull(dr("Currency_id")), -1, dr("Currency_id")), "")
                 cboMtID.SelectedValue = CLng(Val(dr("MtID")))
                 rdbTemporary.Checked = Not dr("Lock")

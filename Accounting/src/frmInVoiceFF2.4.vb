@@ -255,11 +255,11 @@ Partial Public Class frmInVoiceFF2
                 End If
                 ' This is the whole line's discount: 100 per unit times 5 units gives 500.
                 Dim w = Abs(r!FiNP - r!DiscountedFi) * Abs(r!Tedad)
-                Dim DisPerKg As Double = 0
+                Dim TaxAmount As Double = 0
                 ' This compares against Fi, not FiNP, so it stays zero whenever the final price
                 ' equals the discounted one.
                 If r!Fi <> r!DiscountedFi Then
-                    DisPerKg = Abs(r!Fi - r!DiscountedFi) * Abs(r!Tedad)
+                    TaxAmount = Abs(r!Fi - r!DiscountedFi) * Abs(r!Tedad)
                 End If
                 Dim Wfi As String = WFiCalc(r!Tedad, r!Ratio, r!RUnit, r!WUnit, r!FiNP)
                 Dim WfiInv As String = WFiCalc(r!Tedad, r!Ratio, r!RUnit, r!WUnit, r!DiscountedFi)
@@ -274,7 +274,7 @@ Partial Public Class frmInVoiceFF2
                       r!Ratio,
                       r!BaseQuantity,
                       r!Oft,
-                      r!RUnit, r!WUnit, r!FiNP, r!DiscountedFi, r!Fi, w, dis, DisPerKg, F, IIf(IsDBNull(r!SName), String.Empty, r!SName), r!SID, r!PtName, r!PtID, r!Prop1, r!Prop2, r!Prop3, r!Prop4, r!Prop5, r!Prop6, CDbl(r!HMtPercent), r!IVHDescription, Price, r!IVHID, IIf(IsDBNull(r!FiMain), r!Fi, r!FiMain), r!Currency, IIf(IsDBNull(r!Currency_id), -1, r!Currency_id), "")
+                      r!RUnit, r!WUnit, r!FiNP, r!DiscountedFi, r!Fi, w, dis, TaxAmount, F, IIf(IsDBNull(r!SName), String.Empty, r!SName), r!SID, r!PtName, r!PtID, r!Prop1, r!Prop2, r!Prop3, r!Prop4, r!Prop5, r!Prop6, CDbl(r!HMtPercent), r!IVHDescription, Price, r!IVHID, IIf(IsDBNull(r!FiMain), r!Fi, r!FiMain), r!Currency, IIf(IsDBNull(r!Currency_id), -1, r!Currency_id), "")
                 cboMtID.SelectedValue = CLng(Val(r!MtID))
                 rdbTemporary.Checked = Not r!Lock
                 If r!Price2 <> "" Then
