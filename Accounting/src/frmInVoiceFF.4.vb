@@ -240,16 +240,16 @@ Partial Public Class frmInVoiceFF
                 ' If the text matches no item, the name is left empty.
                 Dim WFiName As String = "فی فروش" & (cboFi.SelectedIndex + 1)
                 If cboFi.SelectedIndex < 0 Then WFiName = String.Empty
-                Dim WDiscountedFi As Double = dr("FiNP")
-                Dim WData As String = ""
+                Dim DiscountValue As Double = dr("FiNP")
+                Dim DiscountText As String = ""
                 ' With FiNP 1000 and DiscountedFi 900, a Rial discount shows "100 ريال". A percent
                 ' discount shows 100 × (100 / 1000) = "10 %".
                 If dr("Rial") Then
-                    WDiscountedFi = Math.Abs(dr("FiNP") - dr("DiscountedFi"))
-                    WData = WDiscountedFi & " ريال"
+                    DiscountValue = Math.Abs(dr("FiNP") - dr("DiscountedFi"))
+                    DiscountText = DiscountValue & " ريال"
                 Else
-                    WDiscountedFi = Math.Abs(dr("FiNP") - dr("DiscountedFi")) * (100 / dr("FiNP"))
-                    WData = WDiscountedFi & " %"
+                    DiscountValue = Math.Abs(dr("FiNP") - dr("DiscountedFi")) * (100 / dr("FiNP"))
+                    DiscountText = DiscountValue & " %"
                 End If
                 ' Tedad can be negative, so only its magnitude is used. For example, (1000 − 900)
                 ' × 3 = 300.
@@ -267,7 +267,7 @@ Partial Public Class frmInVoiceFF
                 ' DBNull values are replaced with an empty string, or with -1 for Currency_id.
                 ' FiMain falls back to Fi when it is null.
                 dgvRowAdd(dgv.RowCount, dr("GCode"), IIf(IsDBNull(dr("SpecialCode")), String.Empty, dr("SpecialCode")), dr("GName"), dr("GID"), IIf(IsDBNull(dr("GGName")), String.Empty, dr("GGName")),
-                          dr("Ratio"), dr("BaseQuantity"), dr("Oft"), dr("RUnit"), dr("WUnit"), dr("FiNP"), dr("DiscountedFi"), dr("Fi"), WDiscount, WData, TaxAmount, WFiName, IIf(IsDBNull(dr("SName")), String.Empty, dr("SName")), dr("SID"),
+                          dr("Ratio"), dr("BaseQuantity"), dr("Oft"), dr("RUnit"), dr("WUnit"), dr("FiNP"), dr("DiscountedFi"), dr("Fi"), WDiscount, DiscountText, TaxAmount, WFiName, IIf(IsDBNull(dr("SName")), String.Empty, dr("SName")), dr("SID"),
                           IIf(IsDBNull(dr("PtName")), String.Empty, dr("PtName")), dr("PtID"), dr("Prop1"), dr("Prop2"), dr("Prop3"), dr("Prop4"), dr("Prop5"), dr("Prop6"), dr("HMtPercent"), dr("IVHDescription"), WHPureSum, dr("IVHID"), IIf(IsDBNull(dr("FiMain")), dr("Fi"), dr("FiMain")), dr("Currency"), IIf(IsDBNull(dr("Currency_id")), -1, dr("Currency_id")), "")
                 cboMtID.SelectedValue = CLng(Val(dr("MtID")))
                 rdbTemporary.Checked = Not dr("Lock")

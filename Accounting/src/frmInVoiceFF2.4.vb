@@ -242,16 +242,16 @@ Partial Public Class frmInVoiceFF2
                 ' selected in cboFi the name stays empty.
                 Dim F As String = "فی فروش" & cboFi.SelectedIndex + 1
                 If cboFi.SelectedIndex < 0 Then F = String.Empty
-                Dim fkr As Double = r!FiNP
-                Dim dis As String = ""
+                Dim DiscountValue As Double = r!FiNP
+                Dim DiscountText As String = ""
                 ' With FiNP 1000 and DiscountedFi 900, the text is "100 ريال" for a rial discount
                 ' and "10 %" otherwise.
                 If r!Rial Then
-                    fkr = Abs(r!FiNP - r!DiscountedFi)
-                    dis = fkr & " ريال"
+                    DiscountValue = Abs(r!FiNP - r!DiscountedFi)
+                    DiscountText = DiscountValue & " ريال"
                 Else
-                    fkr = Abs(r!FiNP - r!DiscountedFi) * (100 / r!FiNP)
-                    dis = fkr & " %"
+                    DiscountValue = Abs(r!FiNP - r!DiscountedFi) * (100 / r!FiNP)
+                    DiscountText = DiscountValue & " %"
                 End If
                 ' This is the whole line's discount: 100 per unit times 5 units gives 500.
                 Dim w = Abs(r!FiNP - r!DiscountedFi) * Abs(r!Tedad)
@@ -274,7 +274,7 @@ Partial Public Class frmInVoiceFF2
                       r!Ratio,
                       r!BaseQuantity,
                       r!Oft,
-                      r!RUnit, r!WUnit, r!FiNP, r!DiscountedFi, r!Fi, w, dis, TaxAmount, F, IIf(IsDBNull(r!SName), String.Empty, r!SName), r!SID, r!PtName, r!PtID, r!Prop1, r!Prop2, r!Prop3, r!Prop4, r!Prop5, r!Prop6, CDbl(r!HMtPercent), r!IVHDescription, Price, r!IVHID, IIf(IsDBNull(r!FiMain), r!Fi, r!FiMain), r!Currency, IIf(IsDBNull(r!Currency_id), -1, r!Currency_id), "")
+                      r!RUnit, r!WUnit, r!FiNP, r!DiscountedFi, r!Fi, w, DiscountText, TaxAmount, F, IIf(IsDBNull(r!SName), String.Empty, r!SName), r!SID, r!PtName, r!PtID, r!Prop1, r!Prop2, r!Prop3, r!Prop4, r!Prop5, r!Prop6, CDbl(r!HMtPercent), r!IVHDescription, Price, r!IVHID, IIf(IsDBNull(r!FiMain), r!Fi, r!FiMain), r!Currency, IIf(IsDBNull(r!Currency_id), -1, r!Currency_id), "")
                 cboMtID.SelectedValue = CLng(Val(r!MtID))
                 rdbTemporary.Checked = Not r!Lock
                 If r!Price2 <> "" Then
