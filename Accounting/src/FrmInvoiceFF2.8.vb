@@ -198,7 +198,7 @@ Partial Public Class frmInVoiceFF2
         ' A new entry merges with an existing row only when chkSimilar is off, there is no Oft,
         ' and the goods, taxed price, store, price type, description, percent and every visible
         ' property all match.
-        Dim IsSimilar As Integer = -1
+        Dim SimilarRowIndex As Integer = -1
         For Each R As DataGridViewRow In dgv.Rows
             If chkSimilar.Checked Then Exit For
             If Val(txtOft.Text.Replace(",", "")) > 0 Then Exit For
@@ -214,7 +214,7 @@ Partial Public Class frmInVoiceFF2
                 (Not pnlProp5.Visible OrElse pnlProp5.Visible AndAlso R.Cells("Prop5").Value = cboProp5.Text.Trim) AndAlso
                 (Not pnlProp6.Visible OrElse pnlProp6.Visible AndAlso R.Cells("Prop6").Value = cboProp6.Text.Trim)) Then
 
-                IsSimilar = R.Index
+                SimilarRowIndex = R.Index
                 Exit For
             End If
         Next
@@ -230,28 +230,28 @@ Partial Public Class frmInVoiceFF2
             dgvRowAdd(RowIndex + 1, cboGName.SelectedValue, txtGID.Tag.ToString, cboGName.Text, txtGID.Text, txtGGName.Text, dblRatio, lmTedad, lmOft, RUnit, WUnit, dblAmount, NewFiName, dblTax, dblDiscount, strDis, dblTaxValue, lclsPrice, cboSName.Text, CInt(Val(cboSName.SelectedValue)), cboPtName.Text, cboPtName.SelectedValue, cboProp1.Text.Trim, cboProp2.Text.Trim, mskExpireDate.SelectedDate, cboProp4.Text.Trim, cboProp5.Text.Trim, cboProp6.Text.Trim, nudMtPercent.Value, txtGSDescription.Text.Trim, txtAmount.Text, 0, Fi, strNewPrice, Convert.ToInt32(Currencyid), "Insert")
             dgv.Rows.RemoveAt(RowIndex)
         Else
-            If IsSimilar = -1 Then
+            If SimilarRowIndex = -1 Then
                 dgvRowAdd(dgv.RowCount, cboGName.SelectedValue, txtGID.Tag.ToString, cboGName.Text.Trim, txtGID.Text, txtGGName.Text, dblRatio, lmTedad, lmOft, RUnit, WUnit, dblAmount, NewFiName, dblTax, dblDiscount, strDis, dblTaxValue, lclsPrice, cboSName.Text, CInt(Val(cboSName.SelectedValue)), cboPtName.Text, cboPtName.SelectedValue, cboProp1.Text.Trim, cboProp2.Text.Trim, mskExpireDate.SelectedDate, cboProp4.Text.Trim, cboProp5.Text.Trim, cboProp6.Text.Trim, nudMtPercent.Value, txtGSDescription.Text, txtAmount.Text, 0, Fi, strNewPrice, Convert.ToInt32(Currencyid), "Insert")
             Else
-                dgv.Rows(IsSimilar).Cells("BaseQuantity").Value += lmTedad
-                dgv.Rows(IsSimilar).Cells("WBaseQuantity").Value = WTedadCalc(Math.Abs(dgv.Rows(IsSimilar).Cells("BaseQuantity").Value), dblRatio, ds.Tables("GName").Rows.Find(cboGName.SelectedValue)("RUnit"), ds.Tables("GName").Rows.Find(cboGName.SelectedValue)("WUnit"))
+                dgv.Rows(SimilarRowIndex).Cells("BaseQuantity").Value += lmTedad
+                dgv.Rows(SimilarRowIndex).Cells("WBaseQuantity").Value = WTedadCalc(Math.Abs(dgv.Rows(SimilarRowIndex).Cells("BaseQuantity").Value), dblRatio, ds.Tables("GName").Rows.Find(cboGName.SelectedValue)("RUnit"), ds.Tables("GName").Rows.Find(cboGName.SelectedValue)("WUnit"))
                 ' Adds the charged quantity with the entry's sign, e.g. -10 with 2 Oft adds -8.
-                dgv.Rows(IsSimilar).Cells("Quantity").Value += ((Math.Abs(lmTedad) - lmOft) * (lmTedad / Math.Abs(lmTedad)))
-                Dim lTedad As Object = Math.Abs(dgv.Rows(IsSimilar).Cells("Quantity").Value)
-                dgv.Rows(IsSimilar).Cells("Tedad").Value = lTedad
-                Dim wTedad As Object = WTedadCalc(Math.Abs(dgv.Rows(IsSimilar).Cells("Quantity").Value), dblRatio, ds.Tables("GName").Rows.Find(cboGName.SelectedValue)("RUnit"), ds.Tables("GName").Rows.Find(cboGName.SelectedValue)("WUnit"))
-                dgv.Rows(IsSimilar).Cells("WQuantity").Value = Math.Abs(lTedad) & " " & RUnit & " (" & wTedad & ")"
-                dgv.Rows(IsSimilar).Cells("Oft").Value += lmOft
-                dgv.Rows(IsSimilar).Cells("WOft").Value = WTedadCalc(Math.Abs(dgv.Rows(IsSimilar).Cells("Oft").Value), dblRatio, ds.Tables("GName").Rows.Find(cboGName.SelectedValue)("RUnit"), ds.Tables("GName").Rows.Find(cboGName.SelectedValue)("WUnit"))
-                dgv.Rows(IsSimilar).Cells("Amount").Value += (dblTax * (Math.Abs(lmTedad) - lmOft))
-                dgv.Rows(IsSimilar).Cells("Discount").Value += dblDiscount
-                dgv.Rows(IsSimilar).Cells("Tax").Value += dblTaxValue
+                dgv.Rows(SimilarRowIndex).Cells("Quantity").Value += ((Math.Abs(lmTedad) - lmOft) * (lmTedad / Math.Abs(lmTedad)))
+                Dim lTedad As Object = Math.Abs(dgv.Rows(SimilarRowIndex).Cells("Quantity").Value)
+                dgv.Rows(SimilarRowIndex).Cells("Tedad").Value = lTedad
+                Dim wTedad As Object = WTedadCalc(Math.Abs(dgv.Rows(SimilarRowIndex).Cells("Quantity").Value), dblRatio, ds.Tables("GName").Rows.Find(cboGName.SelectedValue)("RUnit"), ds.Tables("GName").Rows.Find(cboGName.SelectedValue)("WUnit"))
+                dgv.Rows(SimilarRowIndex).Cells("WQuantity").Value = Math.Abs(lTedad) & " " & RUnit & " (" & wTedad & ")"
+                dgv.Rows(SimilarRowIndex).Cells("Oft").Value += lmOft
+                dgv.Rows(SimilarRowIndex).Cells("WOft").Value = WTedadCalc(Math.Abs(dgv.Rows(SimilarRowIndex).Cells("Oft").Value), dblRatio, ds.Tables("GName").Rows.Find(cboGName.SelectedValue)("RUnit"), ds.Tables("GName").Rows.Find(cboGName.SelectedValue)("WUnit"))
+                dgv.Rows(SimilarRowIndex).Cells("Amount").Value += (dblTax * (Math.Abs(lmTedad) - lmOft))
+                dgv.Rows(SimilarRowIndex).Cells("Discount").Value += dblDiscount
+                dgv.Rows(SimilarRowIndex).Cells("Tax").Value += dblTaxValue
                 ' The handler is invoked directly so whatever it refreshes also runs after a
                 ' merge, where no row is removed.
                 dgv_RowsRemoved(dgv, New DataGridViewRowsRemovedEventArgs(0, 1))
                 dgv.ClearSelection()
-                dgv.Rows(IsSimilar).Selected = True
-                dgv.FirstDisplayedScrollingRowIndex = IsSimilar
+                dgv.Rows(SimilarRowIndex).Selected = True
+                dgv.FirstDisplayedScrollingRowIndex = SimilarRowIndex
             End If
         End If
 
