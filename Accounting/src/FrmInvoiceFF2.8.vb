@@ -282,11 +282,11 @@ Partial Public Class frmInVoiceFF2
                 Cmd.Parameters.AddWithValue("@Prop4", cboProp4.Text.Trim)
                 Cmd.Parameters.AddWithValue("@Prop5", cboProp5.Text.Trim)
                 Cmd.Parameters.AddWithValue("@Prop6", cboProp6.Text.Trim)
-                Dim lAvaibelGood As Object = Cmd.ExecuteScalar
-                If IsNothing(lAvaibelGood) OrElse IsDBNull(lAvaibelGood) Then lAvaibelGood = 0
+                Dim StockQty As Object = Cmd.ExecuteScalar
+                If IsNothing(StockQty) OrElse IsDBNull(StockQty) Then StockQty = 0
                 ' Warns when stock up to the invoice date is below the order point; the line has
                 ' already been added.
-                If OrderPoint > lAvaibelGood Then
+                If OrderPoint > StockQty Then
                     MsgBox("موجودي اين كالا رو به اتمام است", MsgBoxStyle.Information, "حسابداری نمونه")
                 End If
             End Using
