@@ -141,23 +141,23 @@ Partial Public Class frmInVoiceFF2
         ' The price class name uses the 1-based index; it is empty when no price item is selected.
         Dim lclsPrice As String = "فی فروش" & cboFi.SelectedIndex + 1
         If cboFi.SelectedIndex < 0 Then lclsPrice = String.Empty
-        Dim strNewPrice As Double = 0
+        Dim CurrencyRate As Double = 0
         Dim Currencyid As String = "-1"
         If Chkcurrency.Checked Then
             Currencyid = CmbCurrency.SelectedValue.ToString
             If CmbCurrency.DisplayMember = "Title" Then
                 Cmd = New SqlCommand("select Price from Currency where ID=@ID", cnnAccounting)
                 Cmd.Parameters.AddWithValue("@ID", Currencyid)
-                Dim Pricee As Object = Cmd.ExecuteScalar
-                If Not IsNothing(Pricee) Then strNewPrice = Convert.ToDouble(Pricee)
+                Dim price As Object = Cmd.ExecuteScalar
+                If Not IsNothing(price) Then CurrencyRate = Convert.ToDouble(price)
             End If
         End If
         Dim Fi As Double = Val(cboFi.Text.Replace(",", ""))
 
         Dim dblAmount As Double = Val(cboFi.Text.Replace(",", ""))
         ' A currency rate converts the price, e.g. 5 at a rate of 50000 gives 250000.
-        If strNewPrice > 0 Then
-            dblAmount = strNewPrice * dblAmount
+        If CurrencyRate > 0 Then
+            dblAmount = CurrencyRate * dblAmount
         End If
         ' The price becomes per base unit, e.g. 1200 per unit of 12 gives 100.
         If cboUnit.SelectedIndex = 1 Then
@@ -227,11 +227,11 @@ Partial Public Class frmInVoiceFF2
             Dim Submitkind As String = "Insert"
             Dim IVHID As UInteger = 0
             If Me.Tag = "Update" AndAlso dgv.Rows(RowIndex).Cells("RState").Value = Nothing Then Submitkind = "Update" : IVHID = Val(txtIVHID.Text)
-            dgvRowAdd(RowIndex + 1, cboGName.SelectedValue, txtGID.Tag.ToString, cboGName.Text, txtGID.Text, txtGGName.Text, dblRatio, lmTedad, lmOft, RUnit, WUnit, dblAmount, NewFiName, dblTax, dblDiscount, strDis, dblTaxValue, lclsPrice, cboSName.Text, CInt(Val(cboSName.SelectedValue)), cboPtName.Text, cboPtName.SelectedValue, cboProp1.Text.Trim, cboProp2.Text.Trim, mskExpireDate.SelectedDate, cboProp4.Text.Trim, cboProp5.Text.Trim, cboProp6.Text.Trim, nudMtPercent.Value, txtGSDescription.Text.Trim, txtAmount.Text, 0, Fi, strNewPrice, Convert.ToInt32(Currencyid), "Insert")
+            dgvRowAdd(RowIndex + 1, cboGName.SelectedValue, txtGID.Tag.ToString, cboGName.Text, txtGID.Text, txtGGName.Text, dblRatio, lmTedad, lmOft, RUnit, WUnit, dblAmount, NewFiName, dblTax, dblDiscount, strDis, dblTaxValue, lclsPrice, cboSName.Text, CInt(Val(cboSName.SelectedValue)), cboPtName.Text, cboPtName.SelectedValue, cboProp1.Text.Trim, cboProp2.Text.Trim, mskExpireDate.SelectedDate, cboProp4.Text.Trim, cboProp5.Text.Trim, cboProp6.Text.Trim, nudMtPercent.Value, txtGSDescription.Text.Trim, txtAmount.Text, 0, Fi, CurrencyRate, Convert.ToInt32(Currencyid), "Insert")
             dgv.Rows.RemoveAt(RowIndex)
         Else
             If SimilarRowIndex = -1 Then
-                dgvRowAdd(dgv.RowCount, cboGName.SelectedValue, txtGID.Tag.ToString, cboGName.Text.Trim, txtGID.Text, txtGGName.Text, dblRatio, lmTedad, lmOft, RUnit, WUnit, dblAmount, NewFiName, dblTax, dblDiscount, strDis, dblTaxValue, lclsPrice, cboSName.Text, CInt(Val(cboSName.SelectedValue)), cboPtName.Text, cboPtName.SelectedValue, cboProp1.Text.Trim, cboProp2.Text.Trim, mskExpireDate.SelectedDate, cboProp4.Text.Trim, cboProp5.Text.Trim, cboProp6.Text.Trim, nudMtPercent.Value, txtGSDescription.Text, txtAmount.Text, 0, Fi, strNewPrice, Convert.ToInt32(Currencyid), "Insert")
+                dgvRowAdd(dgv.RowCount, cboGName.SelectedValue, txtGID.Tag.ToString, cboGName.Text.Trim, txtGID.Text, txtGGName.Text, dblRatio, lmTedad, lmOft, RUnit, WUnit, dblAmount, NewFiName, dblTax, dblDiscount, strDis, dblTaxValue, lclsPrice, cboSName.Text, CInt(Val(cboSName.SelectedValue)), cboPtName.Text, cboPtName.SelectedValue, cboProp1.Text.Trim, cboProp2.Text.Trim, mskExpireDate.SelectedDate, cboProp4.Text.Trim, cboProp5.Text.Trim, cboProp6.Text.Trim, nudMtPercent.Value, txtGSDescription.Text, txtAmount.Text, 0, Fi, CurrencyRate, Convert.ToInt32(Currencyid), "Insert")
             Else
                 dgv.Rows(SimilarRowIndex).Cells("BaseQuantity").Value += lmTedad
                 dgv.Rows(SimilarRowIndex).Cells("WBaseQuantity").Value = WTedadCalc(Math.Abs(dgv.Rows(SimilarRowIndex).Cells("BaseQuantity").Value), dblRatio, ds.Tables("GName").Rows.Find(cboGName.SelectedValue)("RUnit"), ds.Tables("GName").Rows.Find(cboGName.SelectedValue)("WUnit"))
