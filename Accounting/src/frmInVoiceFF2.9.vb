@@ -354,25 +354,25 @@ Partial Public Class frmInVoiceFF2
         ' With no cboPName selection, the last price is searched across all parties.
         If cboPName.SelectedValue IsNot Nothing Then PIDTemp = ds.Tables("InFactP").Rows.Find(cboPName.SelectedValue)("ID")
 
-        Dim Ltempfi As Object = Nothing
-        Using cmdltempfi As New SqlCommand
+        Dim LastFee As Object = Nothing
+        Using cmdLastFee As New SqlCommand
             ' Finds the newest price for the good, ordered by document date, then invoice ID, then
             ' line ID. DID is filtered only for Tag values -2, -11, -1 and -22.
-            cmdltempfi.CommandText = String.Format("SELECT TOP (1) IVHistory.Fi FROM InVoice INNER JOIN IVHistory ON InVoice.ID = IVHistory.IVID INNER JOIN Sanad ON InVoice.SanadID = Sanad.ID WHERE (IVHistory.GID = {0})", txtGID.Text)
-            If PIDTemp IsNot Nothing Then cmdltempfi.CommandText &= String.Format(" AND (InVoice.PID = {0})", PIDTemp)
+            cmdLastFee.CommandText = String.Format("SELECT TOP (1) IVHistory.Fi FROM InVoice INNER JOIN IVHistory ON InVoice.ID = IVHistory.IVID INNER JOIN Sanad ON InVoice.SanadID = Sanad.ID WHERE (IVHistory.GID = {0})", txtGID.Text)
+            If PIDTemp IsNot Nothing Then cmdLastFee.CommandText &= String.Format(" AND (InVoice.PID = {0})", PIDTemp)
             If pnlTop.Tag = -2 OrElse pnlTop.Tag = -11 Then
-                cmdltempfi.CommandText &= " AND (InVoice.DID = -2)"
+                cmdLastFee.CommandText &= " AND (InVoice.DID = -2)"
             ElseIf pnlTop.Tag = -1 OrElse pnlTop.Tag = -22 Then
-                cmdltempfi.CommandText &= " AND (InVoice.DID = -1)"
+                cmdLastFee.CommandText &= " AND (InVoice.DID = -1)"
             End If
-            cmdltempfi.CommandText &= " ORDER BY Sanad.IDate DESC, InVoice.ID DESC, IVHistory.ID DESC"
-            cmdltempfi.Connection = cnnAccounting
-            Ltempfi = cmdltempfi.ExecuteScalar
+            cmdLastFee.CommandText &= " ORDER BY Sanad.IDate DESC, InVoice.ID DESC, IVHistory.ID DESC"
+            cmdLastFee.Connection = cnnAccounting
+            LastFee = cmdLastFee.ExecuteScalar
         End Using
-        If IsNothing(Ltempfi) OrElse IsDBNull(Ltempfi) Then Ltempfi = 0
+        If IsNothing(LastFee) OrElse IsDBNull(LastFee) Then LastFee = 0
         ' No history shows 0. The format groups thousands and keeps up to four decimals, so
         ' 1234567.5 shows as "1,234,567.5".
-        txtLastFee.Text = Format(Ltempfi, "###,0.####")
+        txtLastFee.Text = Format(LastFee, "###,0.####")
 
     End Sub
 
