@@ -223,14 +223,14 @@ Partial Public Class frmInVoiceFF2
         ' A single price from the Fi column is used unless chkBnf is checked and pnlTop.Tag is not
         ' -1; Tag -22 always uses it. Otherwise Fi1 is listed, and Fi2 to Fi5 only with right 405.
         If Not (chkBnf.Checked AndAlso pnlTop.Tag <> -1) OrElse pnlTop.Tag = -22 Then
-            Dim ROIsLoad As Boolean = False
+            Dim IsDropDownList As Boolean = False
             ' A DropDownList ignores Text that is not in its items, so the style is switched to
             ' DropDown while the price is set, then restored.
-            If cboFi.DropDownStyle = ComboBoxStyle.DropDownList Then ROIsLoad = True
-            If ROIsLoad Then cboFi.DropDownStyle = ComboBoxStyle.DropDown
+            If cboFi.DropDownStyle = ComboBoxStyle.DropDownList Then IsDropDownList = True
+            If IsDropDownList Then cboFi.DropDownStyle = ComboBoxStyle.DropDown
             cboFi.Text = ds.Tables("GName").Rows.Find(cboGName.SelectedValue).Item("Fi")
             ds.Tables("Fi").Rows.Add(0, cboFi.Text)
-            If ROIsLoad Then cboFi.DropDownStyle = ComboBoxStyle.DropDownList
+            If IsDropDownList Then cboFi.DropDownStyle = ComboBoxStyle.DropDownList
         Else
             Dim sFi As Object = String.Empty
             sFi = ds.Tables("GName").Rows.Find(cboGName.SelectedValue)("Fi1").ToString
