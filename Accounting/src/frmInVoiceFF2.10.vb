@@ -499,8 +499,8 @@ Partial Public Class frmInVoiceFF2
                 Exit Sub
             End If
             Dim PersonName As Object = cboPName.Text
-            Dim P_id As Object = cboPName.SelectedValue
-            Dim frm As frmOpticalProps = frmOpticalProps.Create(PersonName, P_id)
+            Dim PCode As Object = cboPName.SelectedValue
+            Dim frm As frmOpticalProps = frmOpticalProps.Create(PersonName, PCode)
             frm.Show()
             frm.BringToFront()
             frm.btnOK.Focus()
@@ -511,9 +511,9 @@ Partial Public Class frmInVoiceFF2
                 MsgBox("هیچ شخصی انتخاب نشده است", MsgBoxStyle.Critical + MsgBoxStyle.MsgBoxRight, "حسابداری فارس")
                 cboPName.Focus()
             Else
-                Dim P_id As Object = cboPName.SelectedValue
+                Dim PCode As Object = cboPName.SelectedValue
                 Dim Pdetail As New frmPDetails
-                Pdetail.MeIni(P_id)
+                Pdetail.MeIni(PCode)
             End If
         End If
 
