@@ -190,13 +190,13 @@ Partial Public Class frmInVoiceFF2
 
         If Not RCheck(CurrentUser_Value, 200001, True) Then Exit Sub
 
-        Dim frmIVH As New frmIVHistory
+        Dim ivh As New frmIVHistory
 
-        frmMain.clcIVHistory.Add(frmIVH, -1)
-        frmIVH.Tag = -1
+        frmMain.clcIVHistory.Add(ivh, -1)
+        ivh.Tag = -1
         ' The range starts at the Solar Hijri date 1380/01/01 and ends at today's Persian date.
-        frmIVH.MeIni("1380/01/01", PersianDate.NowDate, True, True, CULng(cboGName.SelectedValue), 0, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, 0, 0, 0)
-        frmIVH.btnOK.PerformClick()
+        ivh.MeIni("1380/01/01", PersianDate.NowDate, True, True, CULng(cboGName.SelectedValue), 0, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, 0, 0, 0)
+        ivh.btnOK.PerformClick()
 
     End Sub
 
@@ -212,12 +212,12 @@ Partial Public Class frmInVoiceFF2
             cboPName.Focus()
         Else
 
-            Dim FrmIVH As New frmIVHistory
+            Dim ivh As New frmIVHistory
 
-            frmMain.clcIVHistory.Add(FrmIVH, -2)
-            FrmIVH.Tag = -2
-            FrmIVH.MeIni("1380/01/01", PersianDate.NowDate, True, True, CULng(cboGName.SelectedValue), 0, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, cboPName.Text.Trim, 0, 0, 0)
-            FrmIVH.btnOK.PerformClick()
+            frmMain.clcIVHistory.Add(ivh, -2)
+            ivh.Tag = -2
+            ivh.MeIni("1380/01/01", PersianDate.NowDate, True, True, CULng(cboGName.SelectedValue), 0, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, cboPName.Text.Trim, 0, 0, 0)
+            ivh.btnOK.PerformClick()
 
         End If
     End Sub
