@@ -19,7 +19,7 @@ Partial Public Class frmInVoiceFF
     ''' branches are checked in a fixed order: PName, Fee, IDate, Code, Description. Reordering them
     ''' changes which field wins when several are enabled.
     ''' </summary>
-    Private Sub TabControl()
+    Private Sub FocusFirstField()
         ' Substring(3) drops the three-letter control prefix, so "cboPName" reads the value
         ' "PName" and "mskIDate" reads "IDate". Renaming a control therefore changes which
         ' registry value is looked up, and any previously saved choice for it stops being read.

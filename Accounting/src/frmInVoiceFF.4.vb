@@ -376,7 +376,7 @@ Partial Public Class frmInVoiceFF
         ' visible.
         Me.Show()
         cboPName.Focus()
-        TabControl()
+        FocusFirstField()
         ' The registry key is the control name without its three-letter prefix, so cboPName
         ' becomes "PName". A missing key defaults to True and keeps the tab stop.
         If Not CBool(GetRegistryValue("Settings\IV", cboPName.Name.Substring(3), True)) Then cboPName.TabStop = False

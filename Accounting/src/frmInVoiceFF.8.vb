@@ -313,7 +313,7 @@ Partial Public Class frmInVoiceFF
             ' Loads the next code for the new invoice before focus returns to the party box.
             Me.txtCode.Text = GetLastCode(False)
             cboPName.Focus()
-            TabControl()
+            FocusFirstField()
         End If
 
         ' Runs after the form reset, so the viewer ends up in front but no longer stays above

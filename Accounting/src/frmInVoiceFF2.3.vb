@@ -8,7 +8,7 @@ Partial Public Class frmInVoiceFF2
     ''' Moves focus to the first entry field enabled under Settings\IV, checked in a fixed order:
     ''' PName, Fee, IDate, Code, then Description; cboGName when none of them is on.
     ''' </summary>
-    Private Sub TabControl()
+    Private Sub FocusFirstField()
 
         ' Substring(3) drops the three-letter control prefix (cbo, msk, txt), so cboPName reads
         ' the setting "PName". Renaming a control changes the key it reads, and a name shorter

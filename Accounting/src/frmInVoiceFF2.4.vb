@@ -374,7 +374,7 @@ Partial Public Class frmInVoiceFF2
         ' not yet visible.
         MyBase.Show()
         cboPName.Focus()
-        TabControl()
+        FocusFirstField()
         ' Substring(3) drops the three-letter prefix, so cboPName is stored under "PName". A
         ' missing value keeps the tab stop.
         If GetRegistryValue("Settings\IV", cboPName.Name.Substring(3), True) = False Then cboPName.TabStop = False

@@ -174,7 +174,7 @@ Partial Public Class frmInVoiceFF2
             cboDriver.Text = ""
             txtCode.Text = GetLastCode(False)
             cboPName.Focus()
-            TabControl()
+            FocusFirstField()
         End If
 
         ' TopMost is released after the reset so the viewer stays in front but is not pinned above
