@@ -173,7 +173,7 @@ Partial Public Class frmInVoiceFF
         FocusNextControl(sender.Parent, sender, e)
     End Sub
 
-#Region "Markorr"
+#Region "Marketer"
     Private Sub cboMtID_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles cboMtID.KeyDown, nudMtPercent.KeyDown
         FocusNextControl(sender.Parent, sender, e)
     End Sub
