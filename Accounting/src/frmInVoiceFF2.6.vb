@@ -23,7 +23,7 @@ Partial Public Class frmInVoiceFF2
             IxneVio.PrintTable(ds, "inv", "SpecialCode|String", "GName|String", "Code|Int64", "GGName|String", "Prop1|String", "Prop2|String", "Prop3|String", "Prop4|String", "Prop5|String", "Prop6|String", "Description|String", "Tedad|String", "WTedad|String", "RUnit|String", "BaseFi|String", "Discount|String", "DiscountedFi|String", "GheymatKol|String", "Tax|String", "Fi|String", "WFiNP|String", "Amount|String", "SName|String", "WFi|String")
 
             For Each r As DataGridViewRow In dgv.Rows
-#Region "Comment"
+#Region "Rows to print"
 
                 ' When only selected rows are to be printed, unselected rows are skipped. Hidden
                 ' rows are never printed.
@@ -40,7 +40,7 @@ Partial Public Class frmInVoiceFF2
                 ds.Tables("inv").Rows.Add(r.Cells("SpecialCode").Value, r.Cells("GName").Value, r.Cells("Code").Value, r.Cells("GGName").Value, r.Cells("Prop1").Value, r.Cells("Prop2").Value, r.Cells("Prop3").Value, r.Cells("Prop4").Value, r.Cells("Prop5").Value, r.Cells("Prop6").Value, r.Cells("Description").Value, Format(Math.Abs(r.Cells("Quantity").Value), "###,0.####"), r.Cells("WQuantity").Value, r.Cells("RUnit").Value, Format(Val(r.Cells("BaseFi").Value.ToString.Replace(",", "")), "###,0.####"), r.Cells("WDiscount").Value, Format(Val(r.Cells("DiscountedFi").Value.ToString.Replace(",", "")), "###,0.####"), Format(Val(r.Cells("GheymatKol").Value.ToString.Replace(",", "")), "###,0.####"), Format(Val(r.Cells("Tax").Value.ToString.Replace(",", "")), "###,0.####"), Format(Val(r.Cells("Fi").Value.ToString.Replace(",", "")), "###,0.####"), r.Cells("WFi").Value, Format(Val(r.Cells("Amount").Value.ToString.Replace(",", "")), "###,0.####"), r.Cells("SName").Value.ToString, sWFi)
 #End Region
             Next
-#Region "Comment"
+#Region "Balances, payment and report"
             Dim PayAddToPrint As Double = Val(txtSum.Text.Replace(",", ""))
 
             Dim sum As Double = Val(txtWTax.Text.Replace(",", ""))
