@@ -86,10 +86,10 @@ Public Class frmAssurance
     End If
     SelRow(dgv, e.RowIndex)
   End Sub
-  Private Sub dgvFiches_RowsRemoved(sender As Object, e As DataGridViewRowsRemovedEventArgs) Handles dgv.RowsRemoved
+  Private Sub dgv_RowsRemoved(sender As Object, e As DataGridViewRowsRemovedEventArgs) Handles dgv.RowsRemoved
     Radif(dgv, False)
   End Sub
-  Private Sub dgvFiches_Sorted(sender As Object, e As EventArgs) Handles dgv.Sorted
+  Private Sub dgv_Sorted(sender As Object, e As EventArgs) Handles dgv.Sorted
     Radif(dgv, False)
   End Sub
   Private Sub btnSearch_Click(sender As Object, e As EventArgs) Handles btnSearch.Click
@@ -173,7 +173,7 @@ Public Class frmAssurance
     frmCReporting.Reporting(dataSource & "\Reports", "asn", ds.Tables("asn"), "IDate=" & frmMain.lblNow.Text & "&Filter=" & dgv.Tag & "&Sum=" & txtSum.Text)
     InsertToLog("چاپ " & Text & " " & dgv.Tag, 16)
   End Sub
-  Private Sub chkGName_CheckedChanged(sender As Object, e As EventArgs) Handles chkPName.CheckedChanged
+  Private Sub chkPName_CheckedChanged(sender As Object, e As EventArgs) Handles chkPName.CheckedChanged
     ' Relies on naming: the "chk" prefix is replaced by "cbo", so "chkPName" enables "cboPName".
     ' Renaming either control breaks this.
     gbxFilter.Controls.Item("cbo" & sender.Name.Substring(3)).Enabled = sender.Checked
@@ -181,10 +181,10 @@ Public Class frmAssurance
   Private Sub mskFDate_KeyPress(sender As Object, e As KeyPressEventArgs) Handles mskFDate.KeyPress, mskTDate.KeyPress
     FocusNextControl(sender.Parent(), sender, e)
   End Sub
-  Private Sub chkGName_KeyPress(sender As Object, e As KeyPressEventArgs) Handles chkPName.KeyPress
+  Private Sub chkPName_KeyPress(sender As Object, e As KeyPressEventArgs) Handles chkPName.KeyPress
     FocusNextControl(sender.Parent(), sender, e)
   End Sub
-  Private Sub cboGName_KeyPress(sender As Object, e As KeyPressEventArgs) Handles cboPName.KeyPress
+  Private Sub cboPName_KeyPress(sender As Object, e As KeyPressEventArgs) Handles cboPName.KeyPress
     FocusNextControl(sender.Parent(), sender, e)
   End Sub
   Private Sub cboDate_KeyPress(sender As Object, e As KeyPressEventArgs) Handles cboDate.KeyPress
