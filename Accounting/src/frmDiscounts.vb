@@ -114,7 +114,7 @@ Public Class frmDiscounts
         gbxFilter.Visible = True
     End Sub
 
-    Private Sub chkGName_CheckedChanged(sender As Object, e As EventArgs) Handles chkBabat.CheckedChanged
+    Private Sub chkBabat_CheckedChanged(sender As Object, e As EventArgs) Handles chkBabat.CheckedChanged
         cboBabat.Enabled = sender.Checked
     End Sub
 
@@ -295,7 +295,7 @@ Public Class frmDiscounts
         FocusNextControl(sender.Parent, sender, e)
     End Sub
 
-    Private Sub cboFactot_KeyPress(sender As Object, e As KeyPressEventArgs) Handles cboBabat.KeyPress
+    Private Sub cboBabat_KeyPress(sender As Object, e As KeyPressEventArgs) Handles cboBabat.KeyPress
         FocusNextControl(sender.Parent, sender, e)
     End Sub
 
@@ -321,7 +321,7 @@ Public Class frmDiscounts
         FocusNextControl(sender.Parent, sender, e)
     End Sub
 
-    Private Sub chkGName_KeyPress(sender As Object, e As KeyPressEventArgs) Handles chkBabat.KeyPress
+    Private Sub chkBabat_KeyPress(sender As Object, e As KeyPressEventArgs) Handles chkBabat.KeyPress
         FocusNextControl(sender.Parent, sender, e)
     End Sub
 
@@ -329,7 +329,7 @@ Public Class frmDiscounts
         FocusNextControl(sender.Parent, sender, e)
     End Sub
 
-    Private Sub chkPtName_KeyPress(sender As Object, e As KeyPressEventArgs) Handles chkDoc.KeyPress
+    Private Sub chkDoc_KeyPress(sender As Object, e As KeyPressEventArgs) Handles chkDoc.KeyPress
         FocusNextControl(sender.Parent, sender, e)
     End Sub
 
