@@ -64,7 +64,7 @@ Public Class frmFTInsert
     Private Sub txtDescription_GotFocus(sender As Object, e As System.EventArgs) Handles txtDescription.GotFocus
         Sel(sender)
     End Sub
-    Private Sub txtHName_GotFocus(sender As Object, e As System.EventArgs) Handles txtFrName.GotFocus
+    Private Sub txtFrName_GotFocus(sender As Object, e As System.EventArgs) Handles txtFrName.GotFocus
         Sel(sender)
     End Sub
     Private Sub txtCode_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs)
@@ -74,7 +74,7 @@ Public Class frmFTInsert
     Private Sub txtDescription_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs) Handles txtDescription.KeyPress
         FocusNextControl(sender.Parent, sender, e)
     End Sub
-    Private Sub txtHName_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs) Handles txtFrName.KeyPress
+    Private Sub txtFrName_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs) Handles txtFrName.KeyPress
         FocusNextControl(sender.Parent, sender, e)
     End Sub
 End Class
