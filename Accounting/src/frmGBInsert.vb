@@ -13,7 +13,7 @@ Public Class frmGBInsert
 #End Region
     
 #Region "InsertOK"
-    Private Sub btnInsertOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOK.Click
+    Private Sub btnOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOK.Click
         ' Tag holds the GID set by frmGBars, and CType throws if it is not numeric. A returned ID
         ' below 1 means the insert failed, and the entry stays in the box.
         Dim BID As Long = stpBarCode(TriAction.Insert, txtBarCode.Text.Trim, CType(Me.Tag, Long), 0)
@@ -39,10 +39,10 @@ Public Class frmGBInsert
     Private Sub txtDescription_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs)
         Sel(sender)
     End Sub
-    Private Sub txtSName_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtBarCode.GotFocus
+    Private Sub txtBarCode_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtBarCode.GotFocus
         Sel(sender)
     End Sub
-    Private Sub txtSName_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtBarCode.KeyPress
+    Private Sub txtBarCode_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtBarCode.KeyPress
         FocusNextControl(sender.Parent, sender, e)
     End Sub
     Private Sub txtDescription_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
