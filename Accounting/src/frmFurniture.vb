@@ -83,7 +83,7 @@ Public Class frmFurniture
         Me.Close()
     End Sub
 
-    Private Sub frmHazineh_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
+    Private Sub frmFurniture_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
         FormSettings(Me, True, 0)
         GridSettings(dgv, True)
     End Sub
@@ -273,7 +273,7 @@ Public Class frmFurniture
 
     End Sub
 
-    Private Sub chkHName_CheckedChanged(sender As Object, e As EventArgs) Handles chkFrName.CheckedChanged
+    Private Sub chkFrName_CheckedChanged(sender As Object, e As EventArgs) Handles chkFrName.CheckedChanged
 
         cboFrName.Enabled = sender.Checked
 
