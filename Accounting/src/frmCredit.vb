@@ -300,7 +300,7 @@ Public Class frmCredit
     ''' Keeps the last typed person text so it can be put back after the drop-down closes.
     ''' </summary>
     Private ComboTxt = String.Empty
-    Private Sub cboGName_DropDownClosed(sender As Object, e As EventArgs) Handles cboPName.DropDownClosed
+    Private Sub cboPName_DropDownClosed(sender As Object, e As EventArgs) Handles cboPName.DropDownClosed
         ' Numeric text is left for the Code lookup that Enter does.
         If IsNumeric(ComboTxt) Then Exit Sub
         If sender.SelectedItem Is Nothing Then
@@ -308,7 +308,7 @@ Public Class frmCredit
             sender.Text = ComboTxt
         End If
     End Sub
-    Private Sub cboGName_KeyUp(sender As Object, e As KeyEventArgs) Handles cboPName.KeyUp
+    Private Sub cboPName_KeyUp(sender As Object, e As KeyEventArgs) Handles cboPName.KeyUp
         ComboTxt = sender.Text.Trim
     End Sub
     Private Sub cboPName_Enter(sender As Object, e As EventArgs) Handles cboPName.Enter
