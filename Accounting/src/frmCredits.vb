@@ -60,7 +60,7 @@ Public Class frmCredits
         FormatCur(sender)
     End Sub
 
-    Private Sub dgvGHistory_ColumnHeaderMouseClick(sender As Object, e As DataGridViewCellMouseEventArgs) Handles dgv.ColumnHeaderMouseClick
+    Private Sub dgv_ColumnHeaderMouseClick(sender As Object, e As DataGridViewCellMouseEventArgs) Handles dgv.ColumnHeaderMouseClick
         Radif(sender)
     End Sub
 
@@ -328,14 +328,14 @@ Public Class frmCredits
     ''' puts that text back instead of blanking the box. Numeric text is left for the code lookup on
     ''' Enter.
     ''' </summary>
-    Private Sub cboGName_DropDownClosed(sender As Object, e As EventArgs) Handles cboPName.DropDownClosed
+    Private Sub cboPName_DropDownClosed(sender As Object, e As EventArgs) Handles cboPName.DropDownClosed
         If IsNumeric(ComboTxt) Then Exit Sub
         If sender.SelectedItem Is Nothing Then
             sender.SelectedIndex = -1 : sender.Text = ComboTxt
         End If
     End Sub
 
-    Private Sub cboGName_KeyUp(sender As Object, e As KeyEventArgs) Handles cboPName.KeyUp
+    Private Sub cboPName_KeyUp(sender As Object, e As KeyEventArgs) Handles cboPName.KeyUp
         ComboTxt = sender.Text.Trim
     End Sub
 
