@@ -223,7 +223,7 @@ Public Class frmBill
         End If
     End Sub
 
-    Private Sub dgvGHistory_ColumnHeaderMouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellMouseEventArgs) Handles dgv.ColumnHeaderMouseClick
+    Private Sub dgv_ColumnHeaderMouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellMouseEventArgs) Handles dgv.ColumnHeaderMouseClick
         Radif(sender, False)
     End Sub
 
@@ -472,7 +472,7 @@ Public Class frmBill
             End If
         End If
     End Sub
-    Private Sub cboPtName_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles cboGGName.KeyPress
+    Private Sub cboGGName_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles cboGGName.KeyPress
         FocusNextControl(sender.Parent, sender, e)
     End Sub
     Private Sub chkGName_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles chkGName.KeyPress
@@ -487,7 +487,7 @@ Public Class frmBill
     Private Sub chkPName_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
         FocusNextControl(sender.Parent, sender, e)
     End Sub
-    Private Sub chkPtName_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles chkGGName.KeyPress
+    Private Sub chkGGName_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles chkGGName.KeyPress
         FocusNextControl(sender.Parent, sender, e)
     End Sub
 
