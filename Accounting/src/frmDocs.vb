@@ -47,7 +47,7 @@ Public Class frmDocs
         Close()
     End Sub
 
-    Private Sub frmHazineh_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
+    Private Sub frmDocs_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
         FormSettings(Me, True, 0)
         GridSettings(dgv, True)
     End Sub
