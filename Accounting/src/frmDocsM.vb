@@ -57,7 +57,7 @@ Public Class frmDocsM
         Me.Close()
     End Sub
 
-    Private Sub frmHazineh_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+    Private Sub frmDocsM_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         FormSettings(Me, True, 0)
         GridSettings(dgv, True)
     End Sub
