@@ -54,7 +54,7 @@ Public Class frmHType
 
     End Sub
 
-    Private Sub frmHazineh_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles MyBase.FormClosed
+    Private Sub frmHType_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles MyBase.FormClosed
 
         FormSettings(Me, True, 0)
         GridSettings(dgv, True)
