@@ -23,7 +23,7 @@ Public Class frmGBars
 #End Region
 
 #Region "Me"
-    Private Sub frmStorage_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+    Private Sub frmGBars_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         ' These are the counterparts of the restore calls in MeIni; the form and grid layout are
         ' saved here on close.
         FormSettings(Me, True)
@@ -34,7 +34,7 @@ Public Class frmGBars
 #End Region
 
 #Region "dgv"
-    Private Sub dgvStorage_ColumnHeaderMouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellMouseEventArgs) Handles dgv.ColumnHeaderMouseClick
+    Private Sub dgv_ColumnHeaderMouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellMouseEventArgs) Handles dgv.ColumnHeaderMouseClick
         Radif(sender)
     End Sub
 #End Region
