@@ -19,13 +19,13 @@ Public Class frmGoodBarCodes
         dgv.Font = New Font(Font.Name, 10, System.Drawing.FontStyle.Regular)
     End Sub
 
-    Private Sub frmStorage_FormClosed(sender As Object, e As FormClosedEventArgs) Handles MyBase.FormClosed
+    Private Sub frmGoodBarCodes_FormClosed(sender As Object, e As FormClosedEventArgs) Handles MyBase.FormClosed
         FormSettings(Me, True, 0)
         GridSettings(dgv, True)
         ds.Dispose()
     End Sub
 
-    Private Sub dgvStorage_ColumnHeaderMouseClick(sender As Object, e As DataGridViewCellMouseEventArgs) Handles dgv.ColumnHeaderMouseClick
+    Private Sub dgv_ColumnHeaderMouseClick(sender As Object, e As DataGridViewCellMouseEventArgs) Handles dgv.ColumnHeaderMouseClick
         Radif(sender, False)
     End Sub
 
