@@ -62,14 +62,14 @@ Public Class frmGoodInvoice
         MouseUnWait()
     End Sub
 
-    Private Sub frmGood_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
+    Private Sub frmGoodInvoice_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
         FormSettings(Me, True, 0)
         GridSettings(dgv, True)
 
         ds.Dispose()
     End Sub
 
-    Private Sub dgvGood_CellDoubleClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgv.CellDoubleClick
+    Private Sub dgv_CellDoubleClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgv.CellDoubleClick
         If dgv.SelectedRows.Count < 1 Then Exit Sub
         ' Rows whose name is blank cannot be assigned.
         If String.IsNullOrWhiteSpace(dgv.SelectedRows(0).Cells("Gname").Value.ToString) Then Exit Sub
@@ -81,7 +81,7 @@ Public Class frmGoodInvoice
         Close()
     End Sub
 
-    Private Sub dgvGood_ColumnHeaderMouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellMouseEventArgs) Handles dgv.ColumnHeaderMouseClick
+    Private Sub dgv_ColumnHeaderMouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellMouseEventArgs) Handles dgv.ColumnHeaderMouseClick
         ' Radif renumbers the row-number column when a header is clicked.
         Radif(sender, False)
     End Sub
