@@ -150,7 +150,7 @@ Public Class frmBarCodePrinter
 #End Region
     End Sub
 
-    Private Sub frmBCPrint_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
+    Private Sub frmBarCodePrinter_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
         ' Settings are saved here with True, matching the False load in MeIni.
         FormSettings(Me, True, 0)
         GridSettings(dgv, True)
@@ -184,7 +184,7 @@ Public Class frmBarCodePrinter
     Private Sub cboFi_KeyPress(sender As Object, e As KeyPressEventArgs) Handles cboFi.KeyPress
         FocusNextControl(sender.Parent, sender, e)
     End Sub
-    Private Sub txtRFiForoosh_TextChanged(sender As Object, e As EventArgs) Handles cboFi.TextChanged
+    Private Sub cboFi_TextChanged(sender As Object, e As EventArgs) Handles cboFi.TextChanged
         FormatCur(sender, False, False)
     End Sub
     Private Sub btnPrint_Click(sender As Object, e As EventArgs) Handles btnPrint.Click
@@ -240,7 +240,7 @@ Public Class frmBarCodePrinter
 
     End Sub
 
-    Private Sub dgvBCPrint_RowsAdded(sender As Object, e As DataGridViewRowsAddedEventArgs) Handles dgv.RowsAdded
+    Private Sub dgv_RowsAdded(sender As Object, e As DataGridViewRowsAddedEventArgs) Handles dgv.RowsAdded
         SelRow(sender, e.RowIndex)
     End Sub
 
