@@ -34,21 +34,21 @@ Public Class frmCategory
         Me.Show()
     End Sub
 
-    Private Sub frmGCategory_FormClosed(sender As Object, e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+    Private Sub frmCategory_FormClosed(sender As Object, e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         FormSettings(Me, True, 0)
         GridSettings(Me.dgv, True)
         dsGCategory.Dispose()
     End Sub
 
-    Private Sub dgvGCategory_ColumnHeaderMouseClick(sender As System.Object, e As System.Windows.Forms.DataGridViewCellMouseEventArgs) Handles dgv.ColumnHeaderMouseClick
+    Private Sub dgv_ColumnHeaderMouseClick(sender As System.Object, e As System.Windows.Forms.DataGridViewCellMouseEventArgs) Handles dgv.ColumnHeaderMouseClick
         Radif(CType(sender, DataGridView), False)
     End Sub
 
-    Private Sub btnCancel_Click(sender As System.Object, e As System.EventArgs) Handles btnClose.Click
+    Private Sub btnClose_Click(sender As System.Object, e As System.EventArgs) Handles btnClose.Click
         Me.Close()
     End Sub
 
-    Private Sub frmGCategory_Resize(sender As Object, e As System.EventArgs) Handles Me.Resize
+    Private Sub frmCategory_Resize(sender As Object, e As System.EventArgs) Handles Me.Resize
         ' The grid is docked to the top with a fixed height, so it is resized to stop just above
         ' the bottom panel.
         dgv.Height = pnlBottom.Top - 1
