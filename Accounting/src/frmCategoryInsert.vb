@@ -114,7 +114,7 @@ Public Class frmCategoryInsert
         FocusNextControl(sender.Parent, sender, e)
     End Sub
 
-    Private Sub frmCInsert_FormClosed(ByVal sender As Object, ByVal e As FormClosedEventArgs) Handles _
+    Private Sub frmCategoryInsert_FormClosed(ByVal sender As Object, ByVal e As FormClosedEventArgs) Handles _
         Me.FormClosed
         FormSettings(Me, True, 0)
     End Sub
