@@ -68,7 +68,7 @@ Public Class frmBenHistory
         Center(gbxFilter, Me)
     End Sub
 
-    Dim strFDate As String, strTDate As String, lngPtName As Long
+    Dim strFDate As String, strTDate As String, lngPtID As Long
     Private cmd As SqlClient.SqlCommand
     Dim ds As New DataSet
     Private Sub btnOK_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnOK.Click
@@ -83,7 +83,7 @@ Public Class frmBenHistory
         If Not CheckDate(mskTDate) Then Exit Sub
         strFDate = mskFDate.SelectedDate
         strTDate = mskTDate.SelectedDate
-        lngPtName = Val(cboPtName.SelectedValue)
+        lngPtID = Val(cboPtName.SelectedValue)
 
         txtSum.Text = 0
         dgv.Rows.Clear()
@@ -127,11 +127,11 @@ Public Class frmBenHistory
                     ' The reload happens only when the GID or a keyed Prop differs from the
                     ' previous sale row. Reloading resets every lot to its full stored Tedad, so
                     ' it must not happen inside one group.
-                    Dim REC As Boolean = MGID <> rowS("GID") OrElse ds.Tables("Custom").Rows(0).Item("Key1") AndAlso Mstr1 <> rowS("Prop1").ToString() OrElse
+                    Dim ReloadBought As Boolean = MGID <> rowS("GID") OrElse ds.Tables("Custom").Rows(0).Item("Key1") AndAlso Mstr1 <> rowS("Prop1").ToString() OrElse
                             ds.Tables("Custom").Rows(0).Item("Key2") AndAlso Mstr2 <> rowS("Prop2").ToString() OrElse ds.Tables("Custom").Rows(0).Item("Key3") AndAlso
                             Mstr3 <> rowS("Prop3").ToString() OrElse ds.Tables("Custom").Rows(0).Item("Key4") AndAlso Mstr4 <> rowS("Prop4").ToString() OrElse
                             ds.Tables("Custom").Rows(0).Item("Key5") AndAlso Mstr5 <> rowS("Prop5").ToString() OrElse ds.Tables("Custom").Rows(0).Item("Key6") AndAlso Mstr6 <> rowS("Prop6").ToString()
-                    If REC Then
+                    If ReloadBought Then
                         If Not LoadData(sql, "Bought", ds, cnnAccounting, True) Then Exit Sub
                     End If
                 End If
@@ -156,7 +156,7 @@ Public Class frmBenHistory
                             ' profit only accumulates in MSum. For example, a sale of 10 at Fi 120
                             ' against a lot of 4 at 100 adds 80, and 6 remain for the next lot.
                             If ((Not chkPtName.Checked AndAlso rowS("PtID") = rowPt("ID")) OrElse
-                                (chkPtName.Checked AndAlso rowS("PtID") = lngPtName AndAlso rowPt("ID") = lngPtName)) AndAlso
+                                (chkPtName.Checked AndAlso rowS("PtID") = lngPtID AndAlso rowPt("ID") = lngPtID)) AndAlso
                                 (rowS("IDate") >= strFDate AndAlso rowS("IDate") <= strTDate) Then _
                                 MSum += Math.Round((rowS("Fi") - RealFi) * rowB("Tedad"))
                             rowS("Tedad") -= rowB("Tedad")
@@ -166,7 +166,7 @@ Public Class frmBenHistory
                             ' with the profit summed across all lots used. Exit For then stops, so
                             ' a later lot is not touched by this sale.
                             If ((Not chkPtName.Checked AndAlso rowS("PtID") = rowPt("ID")) OrElse
-                            (chkPtName.Checked AndAlso rowS("PtID") = lngPtName AndAlso rowPt("ID") = lngPtName)) AndAlso
+                            (chkPtName.Checked AndAlso rowS("PtID") = lngPtID AndAlso rowPt("ID") = lngPtID)) AndAlso
                             (rowS("IDate") >= strFDate AndAlso rowS("IDate") <= strTDate) Then
                                 MSum += Math.Round((rowS("Fi") - RealFi) * rowS("Tedad"))
                                 Dim State As Object = "برگشت از خريد "
@@ -204,7 +204,7 @@ Public Class frmBenHistory
             For Each rowS As DataRow In ds.Tables("Sold").Rows
                 ' When one department is chosen, other departments add no rows. The query still
                 ' runs for each of them.
-                If chkPtName.Checked AndAlso rowPt("ID") <> lngPtName Then Exit For
+                If chkPtName.Checked AndAlso rowPt("ID") <> lngPtID Then Exit For
                 If rowS("DID") = -2 Then
                     dgv.Rows.Insert(dgv.RowCount, dgv.RowCount + 1, "فروش " & rowS("GName"), rowPt("PtName"), rowS("IDate"), rowS("SanadID"), Math.Round(rowS("Amount")), rowS("PName") & rowS("PPName"), rowS("Description"), 0)
                 Else
@@ -214,7 +214,7 @@ Public Class frmBenHistory
             '------  خريد کل بدون فاکتور خريد
             If Not LoadData("select * from vewBenefit where (DID = - 1 OR DID = - 11) AND (SID=0 OR SID is null) AND Bnf=1 and PtID=" & rowPt("ID").ToString & " and IDate>='" & strFDate & "' and IDate<='" & strTDate & "'", "Bought", ds, cnnAccounting, True) Then Exit Sub
             For Each rowB As DataRow In ds.Tables("Bought").Rows()
-                If chkPtName.Checked AndAlso rowPt("ID") <> lngPtName Then Exit For
+                If chkPtName.Checked AndAlso rowPt("ID") <> lngPtID Then Exit For
                 If rowB("DID") = -1 Then
                     dgv.Rows.Insert(dgv.RowCount, dgv.RowCount + 1, "خرید " & rowB("GName"), rowPt("PtName"), rowB("IDate"), rowB("SanadID"), Math.Round(rowB("Amount") * -1), rowB("PName") & rowB("PPName"), rowB("Description"), 0)
                 Else
@@ -224,13 +224,13 @@ Public Class frmBenHistory
             '---------------------------------------------------------------------
             If Not LoadData("select * from vewBenHazineh where PtID=" & rowPt("ID").ToString & " and IDate>='" & strFDate & "' and IDate<='" & strTDate & "'", "Hazineh", ds, cnnAccounting, True) Then Exit Sub
             For Each rowH As DataRow In ds.Tables("Hazineh").Rows
-                If chkPtName.Checked AndAlso rowPt("ID") <> lngPtName Then Exit For
+                If chkPtName.Checked AndAlso rowPt("ID") <> lngPtID Then Exit For
                 dgv.Rows.Insert(dgv.RowCount, dgv.RowCount + 1, "هزینه " & rowH("HName"), rowPt("PtName"), rowH("IDate"), rowH("SanadID"), Math.Round(rowH("Amount") * -1), rowH("PName") & rowH("PPName"), rowH("Description"), 0)
             Next
             '---------------------------------------------------------------------
             If Not LoadData("select * from vewBenDiscount where PtID=" & rowPt("ID").ToString & " and IDate>='" & strFDate & "' and IDate<='" & strTDate & "'", "Discount", ds, cnnAccounting, True) Then Exit Sub
             For Each rowD As DataRow In ds.Tables("Discount").Rows
-                If chkPtName.Checked AndAlso rowPt("ID") <> lngPtName Then Exit For
+                If chkPtName.Checked AndAlso rowPt("ID") <> lngPtID Then Exit For
                 dgv.Rows.Insert(dgv.RowCount, dgv.RowCount + 1, "تخفیف", rowPt("PtName"), rowD("IDate"), rowD("SanadID"), Math.Round(rowD("Amount") * -1), rowD("PName") & rowD("PPName"), rowD("Description"), 0)
             Next
         Next
@@ -245,7 +245,7 @@ Public Class frmBenHistory
         MouseUnWait()
     End Sub
 
-    Private Sub chkPName_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkPtName.CheckedChanged
+    Private Sub chkPtName_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkPtName.CheckedChanged
         cboPtName.Enabled = sender.Checked
         ' Checked gives Not True, which is 0, selecting the first item. Unchecked gives Not False,
         ' which is -1, clearing the selection.
