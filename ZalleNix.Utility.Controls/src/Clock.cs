@@ -167,11 +167,6 @@ namespace ZalleNix.Utility.Controls
         public override void Refresh()
         {
             Draw_bmp();
-            if (_bmp != null && Width > 0 && Height > 0)
-            {
-                using (Graphics g = CreateGraphics())
-                    g.DrawImage(_bmp, new Point(0, 0));
-            }
             base.Refresh();
         }
 
