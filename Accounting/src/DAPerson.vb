@@ -38,13 +38,17 @@ Public Class DAPerson
     Public Function Insert(ByRef Person As BOPerson) As Long?
         ' Numeric fields go into the SQL text, and text fields go in as parameters. A VB True is
         ' -1, so -CInt gives 1 for True and 0 for False.
-        cmdText = String.Format("insert into Persons(Code,Caption,PName,HTel,STel,MTel,Fax,HAddress,SAddress,Credit,Description,PGID,MtPercent,FiCode,Active,BirthDate,NickName,CompanyName,BusinessTitle,EconomicCode,PostalCode,NationalCode,AccountNo,ShabaNo,ATMCardNo,DiscountPercent,IsDriver)values({0},@Caption,@PName,@HTel,@STel,@MTel,@Fax,@HAddress,@SAddress,{1},@Description,{2},{3},{4},{5},@BirthDate,@NickName,@CompanyName,@BusinessTitle,@EconomicCode,@PostalCode,@NationalCode,@AccountNo,@ShabaNo,@ATMCardNo,{6},{7})", Person.Code.ToString, Person.Credit.ToString, Person.PGID.ToString, Person.MtPercent.ToString, Person.FiCode.ToString, (-CInt(Person.Active)).ToString, Person.DiscountPercent, -CInt(Person.IsDriver))
+        cmdText = String.Format("insert into Persons(Code,Caption,PName,HTel,STel,MTel,Fax,HAddress,SAddress,Credit,Description,PGID,MtPercent,FiCode,Active,BirthDate,NickName,CompanyName,BusinessTitle,EconomicCode,PostalCode,NationalCode,AccountNo,ShabaNo,ATMCardNo,DiscountPercent,IsDriver)values({0},@Caption,@PName,@HTel,@STel,@MTel,@Fax,@HAddress,@SAddress,{1},@Description,{2},{3},{4},{5},@BirthDate,@NickName,@CompanyName,@BusinessTitle,@EconomicCode,@PostalCode,@NationalCode,@AccountNo,@ShabaNo,@ATMCardNo,{6},{7});select SCOPE_IDENTITY()", Person.Code.ToString, Person.Credit.ToString(System.Globalization.CultureInfo.InvariantCulture), Person.PGID.ToString, Person.MtPercent.ToString(System.Globalization.CultureInfo.InvariantCulture), Person.FiCode.ToString, (-CInt(Person.Active)).ToString, Person.DiscountPercent.ToString(System.Globalization.CultureInfo.InvariantCulture), -CInt(Person.IsDriver))
         Using myCmd As New SqlClient.SqlCommand
             myCmd.CommandText = cmdText
             myCmd.Connection = cnnAccounting
             AddTextParameters(myCmd, Person)
             Try
-                myCmd.ExecuteNonQuery()
+                ' The insert's own batch returns the ID of the row just inserted. An empty result
+                ' becomes 0.
+                Dim IDNumber = myCmd.ExecuteScalar
+                If IsNothing(IDNumber) OrElse IsDBNull(IDNumber) Then IDNumber = 0
+                Person.ID = IDNumber
             Catch myex As SqlClient.SqlException
                 MsgBox("خطایی در روند ثبت اطلاعات به وجود آمده است" & vbCrLf & _
                               "اطلاعات ثبت نشد" & vbCrLf & myex.Message, MsgBoxStyle.Critical, myex.Number)
@@ -53,27 +57,11 @@ Public Class DAPerson
                 Exit Function
             End Try
         End Using
-        Using Mycmd As New SqlClient.SqlCommand
-            ' The highest ID in the table is taken as the ID of the row just inserted.
-            Mycmd.CommandText = "select max(ID) from Persons"
-            Mycmd.Connection = cnnAccounting
-            Try
-                Dim IDNumber = Mycmd.ExecuteScalar
-                ' An empty result becomes 0.
-                If IsNothing(IDNumber) OrElse IsDBNull(IDNumber) Then IDNumber = 0
-                Person.ID = IDNumber
-            Catch myex As SqlClient.SqlException
-                ' The row is already inserted at this point, but the caller still gets Nothing and
-                ' no message is shown.
-                Insert = Nothing
-                Exit Function
-            End Try
-        End Using
         Insert = Person.ID
     End Function
 
     Public Function Update(ByRef Person As BOPerson) As Boolean
-        cmdText = String.Format("update Persons set Code={0},Caption=@Caption,PName=@PName,HTel=@HTel,STel=@STel,MTel=@MTel,Fax=@Fax,HAddress=@HAddress,SAddress=@SAddress,Credit={1},Description=@Description,PGID={2},MtPercent={3},FiCode={4},Active={5},BirthDate=@BirthDate,NickName=@NickName,CompanyName=@CompanyName,BusinessTitle=@BusinessTitle,EconomicCode=@EconomicCode,PostalCode=@PostalCode,NationalCode=@NationalCode,AccountNo=@AccountNo,ShabaNo=@ShabaNo,ATMCardNo=@ATMCardNo,DiscountPercent={6},ISDriver={7} where ID={8}", Person.Code.ToString, Person.Credit.ToString, Person.PGID.ToString, Person.MtPercent.ToString, Person.FiCode.ToString, (-CInt(Person.Active)).ToString, Person.DiscountPercent, -CInt(Person.IsDriver), Person.ID)
+        cmdText = String.Format("update Persons set Code={0},Caption=@Caption,PName=@PName,HTel=@HTel,STel=@STel,MTel=@MTel,Fax=@Fax,HAddress=@HAddress,SAddress=@SAddress,Credit={1},Description=@Description,PGID={2},MtPercent={3},FiCode={4},Active={5},BirthDate=@BirthDate,NickName=@NickName,CompanyName=@CompanyName,BusinessTitle=@BusinessTitle,EconomicCode=@EconomicCode,PostalCode=@PostalCode,NationalCode=@NationalCode,AccountNo=@AccountNo,ShabaNo=@ShabaNo,ATMCardNo=@ATMCardNo,DiscountPercent={6},ISDriver={7} where ID={8}", Person.Code.ToString, Person.Credit.ToString(System.Globalization.CultureInfo.InvariantCulture), Person.PGID.ToString, Person.MtPercent.ToString(System.Globalization.CultureInfo.InvariantCulture), Person.FiCode.ToString, (-CInt(Person.Active)).ToString, Person.DiscountPercent.ToString(System.Globalization.CultureInfo.InvariantCulture), -CInt(Person.IsDriver), Person.ID)
         Using myCmd As New SqlClient.SqlCommand
             myCmd.CommandText = cmdText
             myCmd.Connection = cnnAccounting
