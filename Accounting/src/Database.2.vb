@@ -107,9 +107,11 @@ Partial Module Database
             Dim RunStep = ""
 
             Try
-                ' A result of 0 means the update still has to run. A Nothing result also compares
-                ' equal to 0.
-                If ExecuteScalar(checkQuery) = 0 Then
+                ' A result of 0 means the update still has to run. A Nothing result means the
+                ' check could not be read, so no update is run.
+                Dim checkResult = ExecuteScalar(checkQuery)
+                If checkResult Is Nothing Then Return False
+                If checkResult = 0 Then
                     If Not updateWithoutAsk Then
                         ' vbDefaultButton2 makes No the default answer, and vbMsgBoxRight right-aligns
                         ' the Persian text.
@@ -152,7 +154,8 @@ Partial Module Database
                                      Replace(versionNo, "'", "''"),
                                      My.Application.Info.Version,
                                      Replace(versionDesc, "'", "''"))
-                        ExecuteNonQuery(Query)
+                        Dim logRes = ExecuteNonQuery(Query)
+                        If logRes = -100 OrElse logRes = 0 Then Return False
 
                         MsgBox($"بروز رسانی ساختار نرم افزار [{versionDesc}] با موفقیت انجام شد",
                vbInformation,
