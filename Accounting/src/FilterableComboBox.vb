@@ -99,7 +99,7 @@ Public Class FilterableComboBox
                     If Long.TryParse(SelText, Nothing) Then cboFilter.SelectedValue = CLng(SelText)
                 End If
                 If IsNothing(sender.SelectedValue) Then
-                    Dim filterStr As String = String.Format("SpecialCode = '{0}'", SelText)
+                    Dim filterStr As String = String.Format("SpecialCode = '{0}'", CStr(SelText).Replace("'", "''"))
                     ' DataTable.Select throws if the table has no SpecialCode column.
                     Dim results As DataRow() = DataSource.Select(filterStr)
                     If results.Length > 0 Then
@@ -138,7 +138,7 @@ Public Class FilterableComboBox
         Dim txt As Object = cboFilter.Text
         If Not String.IsNullOrWhiteSpace(txt) Then
             Dim DV As New DataView(DataSource)
-            DV.RowFilter = String.Format("{1} LIKE '%{0}%'", txt, cboFilter.DisplayMember)
+            DV.RowFilter = String.Format("{1} LIKE '%{0}%'", EscapeLike(txt), cboFilter.DisplayMember)
             ' When no row contains the text, the full list is shown instead of an empty one.
             If DV.Count > 0 Then
                 RefreshDataSource(cboFilter, DV, cboFilter.DisplayMember, cboFilter.ValueMember, True)

@@ -118,6 +118,24 @@ Module IxneVio
         Cursor.Current = Cursors.Default
     End Sub
     ''' <summary>
+    ''' Makes typed text safe inside a RowFilter LIKE '%...%' literal: ' is doubled, and [, ], * and %
+    ''' are put in brackets so they match themselves. Example: O'Neil [a*b] gives O''Neil [[]a[*]b[]].
+    ''' </summary>
+    Friend Function EscapeLike(Text As String) As String
+        Dim sb As New System.Text.StringBuilder
+        For Each c As Char In Text
+            Select Case c
+                Case "["c, "]"c, "*"c, "%"c
+                    sb.Append("[").Append(c).Append("]")
+                Case "'"c
+                    sb.Append("''")
+                Case Else
+                    sb.Append(c)
+            End Select
+        Next
+        Return sb.ToString
+    End Function
+    ''' <summary>
     ''' Only the Created test uses senderParent; the width comes from sender.Parent. The / result is
     ''' rounded on assignment, so 101 and 50 give 25.5, which becomes 26. The current Left is
     ''' returned even when nothing is moved.
