@@ -34,7 +34,6 @@ Public Class frmAssurance
     Dim m As FontStyle = FontStyle.Regular
     If GetRegistryValue("Settings", "FontStyle", 0) = 1 Then m = FontStyle.Bold
     dgv.Font = New Font(Font.Name, GetRegistryValue("Settings", "FontSize", Font.Size), m)
-    dgv.Font = New Font(Font.Name, 10, FontStyle.Regular)
     Show()
   End Sub
   Private Sub frmAssurance_FormClosed(sender As Object, e As Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
