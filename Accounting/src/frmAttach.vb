@@ -44,15 +44,18 @@ Public Class frmAttach
         dTable.Columns.Add("Display", GetType(String))
         dTable.Columns.Add("Value", GetType(String))
         For Each row As DataRow In dTable.Rows
-            Dim h As IPHostEntry = Dns.GetHostEntry(row("ServerName").ToString)
             Dim ipAddr As String = ""
             ' Only the first IPv4 address is shown; if a host has none, the prefix is "()".
-            For Each iP As IPAddress In h.AddressList
-                If iP.AddressFamily = Sockets.AddressFamily.InterNetwork Then
-                    ipAddr = iP.ToString
-                    Exit For
-                End If
-            Next
+            Try
+                Dim h As IPHostEntry = Dns.GetHostEntry(row("ServerName").ToString)
+                For Each iP As IPAddress In h.AddressList
+                    If iP.AddressFamily = Sockets.AddressFamily.InterNetwork Then
+                        ipAddr = iP.ToString
+                        Exit For
+                    End If
+                Next
+            Catch ex As Sockets.SocketException
+            End Try
             ' Named instances must be addressed as Server\Instance; default instances use the
             ' server name alone.
             If row("InstanceName").ToString <> "" Then
@@ -141,7 +144,8 @@ Public Class frmAttach
     End Sub
 
     Private Sub btnDettach_Click(sender As System.Object, e As System.EventArgs) Handles btnDettach.Click
-        cnn = New SqlConnection("Data Source=" + cboInstances.Text.Trim + ";Initial Catalog=master;Integrated Security=True")
+        Dim serverName As String = If(cboInstances.SelectedValue IsNot Nothing, cboInstances.SelectedValue.ToString, cboInstances.Text.Trim)
+        cnn = New SqlConnection("Data Source=" + serverName + ";Initial Catalog=master;Integrated Security=True")
         Try
             cnn.Open()
             cmd = New SqlCommand("sp_detach_db", cnn)
@@ -162,6 +166,8 @@ Public Class frmAttach
                 MsgBox("دوره وجود ندارد", MsgBoxStyle.Information, "")
                 Exit Sub
             Else
+                If cmd IsNot Nothing Then cmd.Dispose()
+                cnn.Close()
                 MsgBox("امکان جداکردن فایل حاوی اطلاعات وجود ندارد" + vbNewLine + ex.Message, MsgBoxStyle.Critical, "Detach " & ex.Number)
                 Exit Sub
             End If
@@ -239,7 +245,7 @@ Public Class frmAttach
         If sender.Visible Then
             ' Hiding cuts the client height to the panel's top, e.g. 218 becomes 118 when the
             ' constructor hides it.
-            Me.ClientSize = New Size(Me.ClientSize.Width, Me.ClientSize.Height + gbxProps.Bottom)
+            Me.ClientSize = New Size(Me.ClientSize.Width, gbxProps.Bottom)
         ElseIf gbxProps.Top > btnClose.Bottom Then
             ' Mono also raises VisibleChanged when the constructor hides the box inside the hidden
             ' form; the form is cut already then and the box lies over the buttons.
