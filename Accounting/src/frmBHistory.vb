@@ -29,7 +29,6 @@ Public Class frmBHistory
         If GetRegistryValue("Settings", "FontStyle", 0) = 1 Then style = FontStyle.Bold
         dgv.Font = New Font(Font.Name, GetRegistryValue("Settings", "FontSize", Font.Size), style)
 
-        dgv.Font = New Font(Font.Name, 10, FontStyle.Regular)
         Me.Show()
     End Sub
 
