@@ -68,6 +68,12 @@ Public Class frmBInsert
             ' An empty port is saved as "0" so the CInt conversion below has a number to read.
             txtPort.Text = "0"
         End If
+        Dim port As Integer
+        If Not Integer.TryParse(txtPort.Text.Trim, port) Then
+            MsgBox("پورت وارد شده معتبر نیست", MsgBoxStyle.MsgBoxRight + MsgBoxStyle.Critical, "حسابداری فارس")
+            txtPort.Focus()
+            Return
+        End If
         If Tag = "Update" Then
             act = Enums.TriAction.Update
             ' A result below 1 means the update failed, and the dialog stays open with its input.
