@@ -26,7 +26,6 @@ Public Class frmBSheet
         dgv.Font = New Font(Font.Name, GetRegistryValue("Settings", "FontSize", Font.Size), mfont)
 
 
-        dgv.Font = New Font(Font.Name, 10, FontStyle.Regular)
         Show()
     End Sub
 
@@ -65,13 +64,13 @@ Public Class frmBSheet
 
     Private Sub btnOK_Click(sender As Object, e As EventArgs) Handles btnOK.Click
         If Not modDate.CheckDate(mskDate) Then Exit Sub
+        ' dgv.Tag holds the accepted report date. It is used in the print parameter and the log
+        ' text.
+        dgv.Tag = mskDate.SelectedDate
         btnRefresh_Click(sender, New EventArgs)
         ' Refresh ends by pressing Cancel, which disables Refresh. So it is enabled again only
         ' after the refresh call.
         btnRefresh.Enabled = True
-        ' dgv.Tag holds the accepted report date. It is used in the print parameter and the log
-        ' text.
-        dgv.Tag = mskDate.SelectedDate
     End Sub
 
     Private Sub btnRefresh_Click(sender As Object, e As EventArgs) Handles btnRefresh.Click
