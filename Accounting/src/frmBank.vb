@@ -43,7 +43,6 @@ Public Class frmBank
         End If
 
         dgv.Font = New Font(Me.Font.Name, GetRegistryValue("Settings", "FontSize", Me.Font.Size), a)
-        dgv.Font = New Font(Me.Font.Name, 10, FontStyle.Regular)
 
         Me.Show()
     End Sub
