@@ -22,6 +22,7 @@ Public Class frmBarCode
 
         ' Source and destination rectangles match, so the strip is copied unscaled.
         grBarCode.DrawImage(Dbcocx.picture, recBarcode, recBarcode, GraphicsUnit.Pixel)
+        grBarCode.Dispose()
 
         pbxBarCode.Image = bmpBarCode
         pbxBarCode.Image.Save(Application.StartupPath & "\BC.jpg", Imaging.ImageFormat.Jpeg)
