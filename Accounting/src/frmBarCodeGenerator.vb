@@ -11,6 +11,7 @@ Public Class frmBarCodeGenerator
         Dim GraphicsPicture As New Bitmap(Me.Dbcocx.picture.Size.Width, CInt(Me.Dbcocx.picture.Size.Height * 0.18))
         Dim Drawing As Graphics = Graphics.FromImage(GraphicsPicture)
         Drawing.DrawImage(Me.Dbcocx.picture, PictureRect, PictureRect, GraphicsUnit.Pixel)
+        Drawing.Dispose()
         Me.pbxBarCode.Image = GraphicsPicture
         Me.pbxBarCode.Image.Save(Path.Combine(Application.StartupPath, "BC.jpg"), ImageFormat.Jpeg)
 
