@@ -71,10 +71,14 @@ Public Class frmBarCodePrinter
     End Sub
 
     Private Sub cboGName_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cboGName.SelectedIndexChanged
-        ' Errors in any step are skipped and the next line still runs. A failing lookup can
-        ' therefore leave values from the previously selected good in the fields.
+        ' Errors in any step are skipped and the next line still runs. The fields are emptied
+        ' first, so a failing lookup leaves them blank rather than holding the previous good's values.
         On Error Resume Next
         If cboGName.ValueMember = String.Empty OrElse cboGName.SelectedValue Is Nothing Then Exit Sub
+        txtGID.Text = "0" : txtDiscountfi.Text = "" : cboFi.Items.Clear() : cboFi.Text = ""
+        For a = 1 To 6
+            If ds.Tables.Contains("Prop" & a) Then ds.Tables("Prop" & a).Clear()
+        Next
         Using cmd As New SqlCommand
             cmd.CommandText = "select ID from Good where Code=@Code"
             cmd.Parameters.AddWithValue("@Code", cboGName.SelectedValue)
@@ -311,7 +315,7 @@ Public Class frmBarCodePrinter
         If Not String.IsNullOrWhiteSpace(S) Then
 
             Dim dv As New DataView(ds.Tables("GName"))
-            dv.RowFilter = String.Format("GName LIKE '%{0}%'", S)
+            dv.RowFilter = String.Format("GName LIKE '%{0}%'", EscapeLike(S))
             If dv.Count > 0 Then
                 RefreshDataSource(cboGName, dv, "GName", "Code", True)
             ElseIf cboGName.DataSource IsNot ds.Tables("GName") Then
@@ -374,7 +378,7 @@ Public Class frmBarCodePrinter
             'END Check Code
             'Check Special Code
             If IsNothing(cboGName.SelectedValue) Then
-                Dim Cr = $"SpecialCode = '{T}'"
+                Dim Cr = "SpecialCode = '" & T.Replace("'", "''") & "'"
                 Dim r() As DataRow
                 r = ds.Tables("GName").Select(Cr)
                 If r.Length > 0 Then
@@ -457,7 +461,7 @@ Public Class frmBarCodePrinter
 
     Private Sub dgv_CellEndEdit(sender As Object, e As DataGridViewCellEventArgs) Handles dgv.CellEndEdit
         ' Edited counts and prices are reduced to numbers, and text that does not parse becomes 0.
-        If e.ColumnIndex = dgv.Columns("Tedad").Index OrElse e.ColumnIndex = dgv.Columns("RFiForoosh").Index Then dgv.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = Val(dgv.Rows(e.RowIndex).Cells(e.ColumnIndex).Value)
+        If e.ColumnIndex = dgv.Columns("Tedad").Index OrElse e.ColumnIndex = dgv.Columns("RFiForoosh").Index Then dgv.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = Val(Convert.ToString(dgv.Rows(e.RowIndex).Cells(e.ColumnIndex).Value).Replace(",", ""))
     End Sub
 
     Private Sub txtDiscountfi_TextChanged(sender As Object, e As EventArgs) Handles txtDiscountfi.TextChanged
