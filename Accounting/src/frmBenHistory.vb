@@ -21,7 +21,6 @@ Public Class frmBenHistory
         If GetRegistryValue("Settings", "FontStyle", 0) = 1 Then sty = FontStyle.Bold
         dgv.Font = New Font(Me.Font.Name, CSng(GetRegistryValue("Settings", "FontSize", Me.Font.Size)), sty)
         '----------
-        dgv.Font = New Font(Me.Font.Name, 10, FontStyle.Regular)
         Me.Show()
     End Sub
 
@@ -186,6 +185,7 @@ Public Class frmBenHistory
             sql = "select * from vewBenefit where (DID = - 11) AND SID>0 AND Bnf=1 AND IDate>='" & mskFDate.SelectedDate & "' AND IDate<='" & mskTDate.SelectedDate & "' AND " & "PtID=" & rowPt("ID")
             If Not LoadData(sql, "Returned", ds, cnnAccounting, True) Then Exit Sub
             For Each rowR As DataRow In ds.Tables("Returned").Rows
+                If chkPtName.Checked AndAlso rowPt("ID") <> lngPtID Then Exit For
                 Dim RealFi = rowR("Fi")
                 Using cmd As New SqlClient.SqlCommand
                     cmd.CommandText = String.Format("select Fi from vewIVHistory where GID={0} and DID=-1 order by IDate desc,IVHID desc", rowR("GID"))
