@@ -131,12 +131,12 @@ Public Class frmBenefit
             ' Remembers this sale's lot so the next sale can tell whether the Bought table still
             ' applies.
             QID = sold("GID")
-            Prop1 = sold("Prop1")
-            Prop2 = sold("Prop2")
-            Prop3 = sold("Prop3")
-            Prop4 = sold("Prop4")
-            Prop5 = sold("Prop5")
-            Prop6 = sold("Prop6")
+            Prop1 = sold("Prop1").ToString
+            Prop2 = sold("Prop2").ToString
+            Prop3 = sold("Prop3").ToString
+            Prop4 = sold("Prop4").ToString
+            Prop5 = sold("Prop5").ToString
+            Prop6 = sold("Prop6").ToString
         Next sold
 
         ' A return in the range adds (latest DID=-1 price minus return price) times quantity. It
@@ -201,7 +201,6 @@ Public Class frmBenefit
             Dim FStyle As FontStyle = FontStyle.Regular
             If GetRegistryValue("Settings", "FontStyle", 0) = 1 Then FStyle = FontStyle.Bold
             dgv.Font = New System.Drawing.Font(Me.Font.Name, GetRegistryValue("Settings", "FontSize", Me.Font.Size), FStyle)
-            dgv.Font = New Font(Me.Font.Name, 10, FontStyle.Regular)
             Me.Show()
         End If
 
