@@ -185,8 +185,6 @@ Public Class frmBill
         Dim tFontStyle As FontStyle = FontStyle.Regular
         If GetRegistryValue("Settings", "FontStyle", 0) = 1 Then tFontStyle = FontStyle.Bold
         dgv.Font = New Font(Me.Font.Name, GetRegistryValue("Settings", "FontSize", Me.Font.Size), tFontStyle)
-
-        dgv.Font = New Font(Me.Font.Name, 10, FontStyle.Regular)
         Me.Show()
     End Sub
 
@@ -338,9 +336,9 @@ Public Class frmBill
         rTedad = Val(cmd(4).ExecuteScalar.ToString)
         If rTedad > 0 Then
             If LoadData("select * from Custom", "Custom", ds, cnnAccounting, True) = False Then Exit Sub
-            ' Prices the closing quantity from the person's newest purchase and return rows. A
-            ' quantity of zero or less leaves the value at 0.
-            SQL = "select Tedad,Fi from vewIVHistory where SID>0 and Main=1 and ((DID=-1 or DID=-22) and PID=" & Val(cboPName.SelectedValue.ToString) & ")"
+            ' Prices the closing quantity from the person's newest purchase and return rows up to
+            ' the statement's date. A quantity of zero or less leaves the value at 0.
+            SQL = "select Tedad,Fi,IDate from vewIVHistory where SID>0 and Main=1 and ((DID=-1 or DID=-22) and PID=" & Val(cboPName.SelectedValue.ToString) & ")"
             If chkGName.Checked = True Then SQL &= " and GID=" & Val(txtGID.Text.Trim)
             If chkGGName.Checked = True Then SQL &= " and GGID=" & Val(cboGGName.SelectedValue.ToString)
             SQL &= " and GID in(select GID from vewIVHistory where (DID=-1 or DID=-22) and PID=" & Val(cboPName.SelectedValue.ToString) & ") order by "
@@ -353,6 +351,7 @@ Public Class frmBill
             ' against rows 10 at 200 then 8 at 150 gives 2000 + 5 * 150 = 2750. Each step is
             ' rounded separately.
             For Each row As DataRow In ds.Tables("Rial").Rows
+                If row("IDate") > mskFDate.SelectedDate Then Continue For
                 If row("Tedad") >= rTedad Then
                     dblTotal += Math.Round(rTedad * row("Fi"))
                     Exit For
