@@ -5,6 +5,7 @@ Imports System.Threading
 Public Class frmCallerIDSettings
     Dim AllThread As Boolean = False
     Dim PortName As String
+    Dim ReceiveThread As Thread
 
     Sub New()
         InitializeComponent()
@@ -29,8 +30,8 @@ Public Class frmCallerIDSettings
         Dim str As String = ""
         Dim j As Short = 0
         Do While AllThread
-            ' Reads only when at least two bytes are waiting.
-            If Serial.BytesToRead > 1 Then
+            ' Reads whenever at least one byte is waiting.
+            If Serial.BytesToRead > 0 Then
                 Dim intBytes As Short = Serial.BytesToRead
                 Dim buffer As Byte()
                 ReDim buffer(intBytes - 1)
@@ -83,11 +84,15 @@ Public Class frmCallerIDSettings
             MsgBox("اتصال با موفقیت انجام شد", MsgBoxStyle.Information, "حسابداری فارس")
             Me.Hide()
             Dim thread1 As Thread = New Thread(New ThreadStart(AddressOf onReceive))
+            ReceiveThread = thread1
             thread1.Start()
             NIcon.Visible = True
         Catch ex As UnauthorizedAccessException
             MessageBox.Show("پورت انتخاب شده توسط برنامه دیگری اشغال است" & vbNewLine & _
             "لطفا پورت را آزاد کرده و مجددا سعی کنید", "حسابداری فارس", MessageBoxButtons.OK, _
+            MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, False)
+        Catch ex As Exception When TypeOf ex Is ArgumentException OrElse TypeOf ex Is IO.IOException
+            MessageBox.Show(ex.Message, "حسابداری فارس", MessageBoxButtons.OK, _
             MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign, False)
         End Try
     End Sub
@@ -100,6 +105,7 @@ Public Class frmCallerIDSettings
         ' Clearing this ends the receive loop; Cancel only hides the form, so the loop and port
         ' stay active.
         AllThread = False
+        If ReceiveThread IsNot Nothing Then ReceiveThread.Join()
         NIcon.Visible = False
         If Serial.IsOpen Then Serial.Close()
     End Sub
