@@ -35,8 +35,6 @@ Public Class frmCash
         If GetRegistryValue("Settings", "FontStyle", 0) = 1 Then fs = FontStyle.Bold
         dgv.Font = New Font(Me.Font.Name, GetRegistryValue("Settings", "FontSize", Me.Font.Size), fs)
 
-        dgv.Font = New Font(Me.Font.Name, 10, FontStyle.Regular)
-
         Me.Show()
     End Sub
 
