@@ -30,7 +30,6 @@ Public Class frmCategory
         Dim fs As FontStyle = FontStyle.Regular
         If GetRegistryValue("Settings", "FontStyle", 0) = CFontStyle.BOLD Then fs = FontStyle.Bold
         dgv.Font = New Font(Me.Font.Name, CSng(GetRegistryValue("Settings", "FontSize", Me.Font.Size)), fs)
-        dgv.Font = New Font(Me.Font.Name, 10, FontStyle.Regular)
         Me.Show()
     End Sub
 
@@ -88,12 +87,12 @@ Public Class frmCategory
             cmdGCategory.Transaction = cnnAccounting.BeginTransaction
             cmdGCategory.ExecuteNonQuery()
             If MsgBox(("در صورت حذف امکان بازیابی وجود ندارد" & vbCrLf & "آیا مطمئن به حذف دسته بندی زیر هستید؟" & vbCrLf) + dgv.SelectedRows(0).Cells("CName").Value, CType(MsgBoxStyle.YesNo Or MsgBoxStyle.Critical Or MsgBoxStyle.DefaultButton2 Or MsgBoxStyle.MsgBoxRight, MsgBoxStyle), "حسابداری نمونه") = MsgBoxResult.Yes Then
-                cmdGCategory.Transaction.Commit()
-                ' Buttons with this CID are deleted only after the category delete is committed,
-                ' in a second, separate transaction.
+                Dim tr As SqlTransaction = cmdGCategory.Transaction
+                ' Buttons with this CID are deleted in the same transaction as the category,
+                ' and both are committed together.
                 cmdGCategory = New SqlCommand("delete  from GButton where CID=@CID", cnnAccounting)
                 cmdGCategory.Parameters.AddWithValue("@CID", dgv.SelectedRows(0).Cells("ID").Value.ToString)
-                cmdGCategory.Transaction = cnnAccounting.BeginTransaction
+                cmdGCategory.Transaction = tr
                 cmdGCategory.ExecuteNonQuery()
                 cmdGCategory.Transaction.Commit()
             Else
@@ -102,12 +101,12 @@ Public Class frmCategory
                 Exit Sub
             End If
         Catch ex As Exception
-            cmdGCategory.Transaction.Rollback()
+            If cmdGCategory IsNot Nothing AndAlso cmdGCategory.Transaction IsNot Nothing Then cmdGCategory.Transaction.Rollback()
             MsgBox("خطایی در روند کار برنامه به وجود آمده است" & vbCrLf & "ردیف انتخاب شده حذف نگردید" & vbCrLf & ex.Message, MsgBoxStyle.Critical, Err.Number)
             cmdGCategory.Dispose()
             Exit Sub
         End Try
-        ' Reached only after both commits; the No and error paths exit first, leaving the grid
+        ' Reached only after the commit; the No and error paths exit first, leaving the grid
         ' unchanged.
         dgv.Rows.RemoveAt(i)
         Radif(dgv, False)
