@@ -186,7 +186,7 @@ Public Class frmCredit
                                      cboAmaliat.Text,
                                      Me.Text,
                                      PID,
-                                     cboPName.Tag, , , ,
+                                     String.Empty, , , ,
                                      mskRDate.SelectedDate, , , , , ,
                                      Math.Abs(Val(chkRDate.Checked)), , , , , , txtCrID.Text, "", , , , , , txtDescription.Text.Trim, "New")
                     frmDocInsert.dgv.Rows(cNum + 1).Selected = True
@@ -196,7 +196,7 @@ Public Class frmCredit
                                      cboAmaliat.Text,
                                      Me.Text,
                                      PID,
-                                     cboPName.Tag, , , ,
+                                     String.Empty, , , ,
                                      mskRDate.SelectedDate, , , , , ,
                                      Math.Abs(Val(chkRDate.Checked)), , , , , , txtCrID.Text, "", , , , , , txtDescription.Text.Trim, frmDocInsert.dgv.Rows(cNum).Cells("RState").Value)
                     frmDocInsert.dgv.Rows.RemoveAt(cNum)
@@ -211,7 +211,7 @@ Public Class frmCredit
                                      txtSanadID.Text,
                                      mskIDate.SelectedDate,
                                      mskRDate.SelectedDate,
-                                     txtAmount.Text.Trim,
+                                     txtAmount.Tag,
                                      cboPName.Text,
                                      cboBabat.Text,
                                      txtDescription.Text.Trim,
@@ -230,7 +230,7 @@ Public Class frmCredit
                                        cboAmaliat.Text,
                                        Me.Text,
                                        PID,
-                                       cboPName.Tag, , , ,
+                                       String.Empty, , , ,
                                        mskRDate.SelectedDate, , , , , ,
                                        Val(chkRDate.Checked) * -1, , , , , , txtCrID.Text, , , , , , , txtDescription.Text.Trim, "Delete")
             Else
@@ -257,7 +257,7 @@ Public Class frmCredit
                                        cboAmaliat.Text,
                                        Me.Text,
                                        PID,
-                                       cboPName.Tag, , , ,
+                                       String.Empty, , , ,
                                        dt, , , , , ,
                                        Val(chkRDate.Checked) * -1, , , , , , txtCrID.Text, , , , , , , desc, "Delete")
                 Next
@@ -354,7 +354,7 @@ Public Class frmCredit
         Dim cboPName_Text As Object = cboPName.Text
         If Not String.IsNullOrWhiteSpace(cboPName_Text) Then
             Dim dv As New DataView(ds.Tables("PName"))
-            dv.RowFilter = String.Format("{1} LIKE '%{0}%'", cboPName_Text.ToString.Replace("'", "''"), cboPName.DisplayMember)
+            dv.RowFilter = String.Format("{1} LIKE '%{0}%'", EscapeLike(cboPName_Text), cboPName.DisplayMember)
             If dv.Count > 0 Then
                 RefreshDataSource(cboPName, dv, cboPName.DisplayMember, cboPName.ValueMember)
             Else
