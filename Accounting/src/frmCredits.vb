@@ -22,6 +22,7 @@ Public Class frmCredits
         If Not FillcboPName(cboPName.Tag) Then Exit Sub
 
         cboPName.DropDownWidth = lblPName.Right - cboPName.Left
+        RemoveHandler cboPName.TextUpdate, AddressOf cboPName_TextUpdate
         If Not String.IsNullOrWhiteSpace(cboPName.Tag) Then AddHandler cboPName.TextUpdate, AddressOf cboPName_TextUpdate
 
         cboBabat.DataSource = dsAccounting.Tables("Babat")
@@ -40,8 +41,6 @@ Public Class frmCredits
         ' The fifteenth character of strV enables SMS. Padding with "0" means a shorter string
         ' leaves the button disabled instead of throwing.
         If strV.PadRight(20, "0").Substring(14, 1) Then btnSendSms.Enabled = True
-
-        dgv.Font = New Font(Font.Name, 10, FontStyle.Regular)
 
         Me.Show()
     End Sub
@@ -381,7 +380,7 @@ Public Class frmCredits
         Dim txt = cboPName.Text
         If Not String.IsNullOrWhiteSpace(txt) Then
             Dim dv As New DataView(ds.Tables("PName"))
-            dv.RowFilter = String.Format("{1} LIKE '%{0}%'", txt.ToString.Replace("'", "''"), cboPName.DisplayMember)
+            dv.RowFilter = String.Format("{1} LIKE '%{0}%'", EscapeLike(txt), cboPName.DisplayMember)
             If dv.Count > 0 Then
                 RefreshDataSource(cboPName, dv, cboPName.DisplayMember, cboPName.ValueMember)
             ElseIf Not cboPName.DataSource Is ds.Tables("PName") Then
