@@ -182,6 +182,8 @@ Public Class frmDiscount
             nudDiscount.Value = Val(txtAmount.Text.Replace(",", "")) / txtAmount.Tag * 100
         Catch ex As OverflowException
             nudDiscount.Value = 0
+        Catch ex As ArgumentOutOfRangeException
+            nudDiscount.Value = 100
         End Try
     End Sub
 
