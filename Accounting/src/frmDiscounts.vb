@@ -21,7 +21,7 @@ Public Class frmDiscounts
         cboPName.ValueMember = "ID"
 
         If Not LoadData("select Babat,DID from Babat order by Babat", "Babat", ds, cnnAccounting, True) Then Exit Sub
-        cboBabat.DataSource = dsAccounting.Tables("Babat")
+        cboBabat.DataSource = ds.Tables("Babat")
         cboBabat.DisplayMember = "Babat"
         cboBabat.ValueMember = "DID"
 
@@ -44,7 +44,7 @@ Public Class frmDiscounts
         mskTDate.SelectedDate = frmMain.lblNow.Text
 
         ' The filter box opens first. The toolbar stays disabled until it is hidden.
-        SQL = "SELECT * from Discount"
+        SQL = "SELECT Sanad.IDate,Sanad.DID,Discount.* from Sanad inner join Discount on Sanad.ID=Discount.SanadID"
         gbxFilter.Visible = True
 
         ' The drop-down list is widened to span from the combo's left edge to the check box's
