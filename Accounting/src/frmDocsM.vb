@@ -39,7 +39,6 @@ Public Class frmDocsM
         End If
 
         dgv.Font = New System.Drawing.Font(Me.Font.Name, GetRegistryValue("Settings", "FontSize", Me.Font.Size), Fst)
-        dgv.Font = New System.Drawing.Font(Me.Font.Name, 10, FontStyle.Regular)
 
         Me.Show()
     End Sub
