@@ -25,7 +25,6 @@ Public Class frmEqulize
 
 		' Live name filtering is attached only when a person-filter setting is stored.
 		If Not String.IsNullOrWhiteSpace(cboPName.Tag) Then AddHandler cboPName.TextUpdate, AddressOf cboPName_TextUpdate
-		dgv.Font = New Font(Font.Name, 10, FontStyle.Regular)
 		Show()
 	End Sub
 
@@ -85,7 +84,8 @@ Public Class frmEqulize
 		InsertToLog("حذف دریافت و پرداخت به شماره سند " & res.ToString, 15)
 		' Removes the voucher's other lines first. The selected row is removed only at the end
 		' because each comparison reads its SanadID.
-		For Each row As DataGridViewRow In dgv.Rows
+		For i As Integer = dgv.Rows.Count - 1 To 0 Step -1
+			Dim row As DataGridViewRow = dgv.Rows(i)
 			If Not row.Selected Then
 				If row.Cells("SanadID").Value = dgv.SelectedRows(0).Cells("SanadID").Value Then dgv.Rows.Remove(row)
 			End If
@@ -269,7 +269,7 @@ Public Class frmEqulize
 			Dim dv As New DataView(ds.Tables("PName"))
 			' Narrows the list to names containing the typed text. When nothing matches, the full
 			' list is restored instead.
-			dv.RowFilter = String.Format("{1} LIKE '%{0}%'", t.Replace("'", "''"), cboPName.DisplayMember)
+			dv.RowFilter = String.Format("{1} LIKE '%{0}%'", EscapeLike(t), cboPName.DisplayMember)
 			If dv.Count > 0 Then
 				RefreshDataSource(cboPName, dv, cboPName.DisplayMember, cboPName.ValueMember, True)
 			ElseIf cboPName.DataSource IsNot ds.Tables("PName") Then
