@@ -239,10 +239,15 @@ Partial Public Class frmFirstD
                         ' as -1250. The returned ID is written into PCID for the SHistory link
                         ' below.
                         r.Cells("PCID").Value = stpBHistory(Enums.TriAction.Insert, txtSanadID.Text, Val(r.Cells("PCPID").Value), r.Cells("PCPName").Tag, r.Cells("PCSerialNo").Value, Val(r.Cells("PCAmount").Value.ToString().Replace(",", "")) * (-1), r.Cells("PCRDate").Value, TriState.False, 0, 0, r.Cells("PCComment").Value, r.Cells("PCDescription").Value, Val(r.Cells("FKBID").Value), " ", -1, 0, True, -1)
-                        If r.Cells("PCID").Value < 1 Then e.Cancel = True
+                        If r.Cells("PCID").Value < 1 Then
+                            e.Cancel = True
                         ' Links the new cheque to this voucher through its BHID position. A
                         ' failure keeps the form open.
-                        If stpSHistory(cnnAccounting, Enums.TriAction.Insert, txtSanadID.Text, 0, 0, 0, 0, 0, r.Cells("PCID").Value, 0, 0, 0, 0, 0, 0, True, TriState.False) < 1 Then e.Cancel = True
+                        ElseIf stpSHistory(cnnAccounting, Enums.TriAction.Insert, txtSanadID.Text, 0, 0, 0, 0, 0, r.Cells("PCID").Value, 0, 0, 0, 0, 0, 0, True, TriState.False) < 1 Then
+                            e.Cancel = True
+                        Else
+                            r.Cells("RState").Value = "Update"
+                        End If
 
                     End If
 
@@ -277,9 +282,14 @@ Partial Public Class frmFirstD
                     If r.Cells("RRState").Value = "Insert" Then
 
                         ' Received cheques keep a positive amount, unlike paid ones.
-                        r.Cells("RCID").Value = stpRCheque(Enums.TriAction.Insert, txtSanadID.Text, Val(r.Cells("RCPID").Value), r.Cells("RCPName").Tag, r.Cells("RCSerialNo").Value, Val(r.Cells("RCAmount").Value.ToString().Replace(",", "")), r.Cells("RCRDate").Value, r.Cells("RCBName").Value, r.Cells("RCAccountNo").Value, r.Cells("RCAccountOwner").Value, 0, r.Cells("RCDescription").Value.ToString, -1, -1, 0, True)
-                        If r.Cells("RCID").Value < 1 Then e.Cancel = True
-                        If stpSHistory(cnnAccounting, Enums.TriAction.Insert, txtSanadID.Text, 0, 0, 0, 0, 0, 0, 0, r.Cells("RCID").Value, 0, 0, 0, 0, True, TriState.False) < 1 Then e.Cancel = True
+                        r.Cells("RCID").Value = stpRCheque(Enums.TriAction.Insert, txtSanadID.Text, Val(r.Cells("RCPID").Value), r.Cells("RCPName").Tag, r.Cells("RCSerialNo").Value, Val(Convert.ToString(r.Cells("RCAmount").Value).Replace(",", "")), r.Cells("RCRDate").Value, r.Cells("RCBName").Value, r.Cells("RCAccountNo").Value, r.Cells("RCAccountOwner").Value, 0, Convert.ToString(r.Cells("RCDescription").Value), -1, -1, 0, True)
+                        If r.Cells("RCID").Value < 1 Then
+                            e.Cancel = True
+                        ElseIf stpSHistory(cnnAccounting, Enums.TriAction.Insert, txtSanadID.Text, 0, 0, 0, 0, 0, 0, 0, r.Cells("RCID").Value, 0, 0, 0, 0, True, TriState.False) < 1 Then
+                            e.Cancel = True
+                        Else
+                            r.Cells("RRState").Value = "Update"
+                        End If
 
                     End If
 
@@ -296,7 +306,7 @@ Partial Public Class frmFirstD
 
                     If r.Cells("RRState").Value = "Update" Then
 
-                        If stpRCheque(Enums.TriAction.Update, txtSanadID.Text, Val(r.Cells("RCPID").Value), r.Cells("RCPName").Tag, r.Cells("RCSerialNo").Value, Val(r.Cells("RCAmount").Value.ToString().Replace(",", "")), r.Cells("RCRDate").Value, r.Cells("RCBName").Value, r.Cells("RCAccountNo").Value, r.Cells("RCAccountOwner").Value, -1, r.Cells("RCDescription").Value.ToString, -1, -1, r.Cells("RCID").Value, True) < 1 Then e.Cancel = True
+                        If stpRCheque(Enums.TriAction.Update, txtSanadID.Text, Val(r.Cells("RCPID").Value), r.Cells("RCPName").Tag, r.Cells("RCSerialNo").Value, Val(Convert.ToString(r.Cells("RCAmount").Value).Replace(",", "")), r.Cells("RCRDate").Value, r.Cells("RCBName").Value, r.Cells("RCAccountNo").Value, r.Cells("RCAccountOwner").Value, -1, Convert.ToString(r.Cells("RCDescription").Value), -1, -1, r.Cells("RCID").Value, True) < 1 Then e.Cancel = True
                     End If
 
                 Next
