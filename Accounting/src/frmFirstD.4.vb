@@ -91,12 +91,16 @@ Partial Public Class frmFirstD
             If dgvRCheque.SelectedRows.Count < 1 Then Exit Sub
             cmd = New SqlCommand("select count(ID) from RCheque where ID=@ID", cnnAccounting)
             cmd.Parameters.AddWithValue("@ID", dgvRCheque.SelectedRows(0).Cells("RCID").Value.ToString)
-            ' AndAlso skips the lookup for unsaved rows (RCID 0 or below), which can always be
-            ' edited.
-            If Val(dgvRCheque.SelectedRows(0).Cells("RCID").Value.ToString) > 0 AndAlso Val(cmd.ExecuteScalar.ToString) < 1 Then
-                MsgBox("امکان اصلاح این ردیف وجود ندارد" + ControlChars.CrLf + "این ردیف توسط کاربر دیگری حذف شده است", MsgBoxStyle.Critical + MsgBoxStyle.Question + MsgBoxStyle.MsgBoxRight, "حسابداری فارس")
-                Exit Sub
-            End If
+            Try
+                ' AndAlso skips the lookup for unsaved rows (RCID 0 or below), which can always be
+                ' edited.
+                If Val(dgvRCheque.SelectedRows(0).Cells("RCID").Value.ToString) > 0 AndAlso Val(cmd.ExecuteScalar.ToString) < 1 Then
+                    MsgBox("امکان اصلاح این ردیف وجود ندارد" + ControlChars.CrLf + "این ردیف توسط کاربر دیگری حذف شده است", MsgBoxStyle.Critical + MsgBoxStyle.Question + MsgBoxStyle.MsgBoxRight, "حسابداری فارس")
+                    Exit Sub
+                End If
+            Finally
+                cmd.Dispose()
+            End Try
             frmRCInsert.Tag = "Update"
             frmRCInsert.MeIni(False)
         End If
