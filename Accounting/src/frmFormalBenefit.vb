@@ -235,10 +235,10 @@ Public Class frmFormalBenefit
         Dim objKhK = Math.Abs(intV - intD)
         dgv.Rows.Add(dgv.RowCount + 1, "كسر مي شود:خريد خدمات", Nothing, objKhK)
 
-        Dim objSK = Math.Abs(objFKh - objKhK)
+        Dim objSK = objFKh - objKhK
         dgv.Rows.Add(dgv.RowCount + 1, "سود خدمات", Nothing, Nothing, objSK)
 
-        Dim objSVK = Math.Abs(objSVV + objSK)
+        Dim objSVK = objSVV + objSK
         dgv.Rows.Add(dgv.RowCount + 1, "سود ناويژه", Nothing, Nothing, objSVK)
 
         Using cmmd As New SqlCommand
@@ -286,9 +286,9 @@ Public Class frmFormalBenefit
         If IsNothing(intD) OrElse IsDBNull(intD) Then intD = 0
         dgv.Rows.Add(dgv.RowCount + 1, "تخفيف ها", Nothing, Nothing, Math.Abs(intD))
 
-        ' Net profit is the absolute value of gross profit minus expenses, commission and
-        ' discounts. For example, |900 - (300 + 50 + 100)| = 450.
-        dgv.Rows.Add(dgv.RowCount + 1, "سود ويژه دوره", Nothing, Nothing, Math.Abs(objSVK - (objMaA + intD)))
+        ' Net profit is gross profit minus expenses, commission and
+        ' discounts. For example, 900 - (300 + 50 + 100) = 450.
+        dgv.Rows.Add(dgv.RowCount + 1, "سود ويژه دوره", Nothing, Nothing, objSVK - (objMaA + intD))
 
         InsertToLog("مشاهده ی گزارش " & Me.Text & " " & dgv.Tag, 23)
         ' Hides the filter box and disables btnRefresh.
@@ -391,9 +391,9 @@ Public Class frmFormalBenefit
                                 End If
                             End If
                         Next
-                        ' Only what is left of a lot dated on or before IDate is valued, at that
-                        ' lot's own Fi.
-                        If dtrB("IDate") <= IDate AndAlso dtrB("Tedad") > 0 Then dblMojoodi += dtrB("Fi") * dtrB("Tedad")
+                        ' Only what is left of a lot dated on or before IDate (strictly before
+                        ' when bolFrom is True) is valued, at that lot's own Fi.
+                        If If(bolFrom, dtrB("IDate") < IDate, dtrB("IDate") <= IDate) AndAlso dtrB("Tedad") > 0 Then dblMojoodi += dtrB("Fi") * dtrB("Tedad")
                         intStartID = dtrB("GID")
                         ' These values are kept to detect a group change on the next lot.
                         k1 = dtrB("Prop1")
