@@ -69,8 +69,6 @@ Public Class frmFurniture
 
         dgv.Font = New Font(Me.Font.Name, GetRegistryValue("Settings", "FontSize", Me.Font.Size), FStyle)
 
-        dgv.Font = New Font(Me.Font.Name, 10, FontStyle.Regular)
-
         Me.Show()
 
     End Sub
@@ -175,7 +173,7 @@ Public Class frmFurniture
 
         If Val(cmd.ExecuteScalar.ToString) < 1 Then
             MsgBox("امکان اصلاح این ردیف وجود ندارد" & vbCrLf & _
-                "این ردیف توسط کاربر دیگری حذف شده است", vbCritical + vbMsgBoxRight + vbQuestion, "حسابداری فارس")
+                "این ردیف توسط کاربر دیگری حذف شده است", vbCritical + vbMsgBoxRight, "حسابداری فارس")
             Exit Sub
         End If
 
