@@ -52,6 +52,7 @@ Public Class frmGHistory
             dgv.Columns("Prop" & Counter).Tag = ds.Tables("Custom").Rows(0).Item("Key" & Counter)
             dgv.Columns("Prop" & Counter).HeaderText = ds.Tables("Custom").Rows(0).Item("Prop" & Counter)
         Next Counter
+        i = 0
 
         ' The digit at index 6 of strV, padded with zeros, decides how many property panels and
         ' grid columns show. Panels fill the right slot, then the left slot of the same row.
@@ -180,9 +181,9 @@ Public Class frmGHistory
         dgv.Font = New System.Drawing.Font(Me.Font.Name, GetRegistryValue("Settings", "FontSize", Me.Font.Size), FontStyle)
 
         ' Typing filters the list only when the goods filter setting is not blank.
+        RemoveHandler cboGName.TextUpdate, AddressOf cboGName_TextUpdate
         If Not String.IsNullOrWhiteSpace(cboGName.Tag) Then AddHandler cboGName.TextUpdate, AddressOf cboGName_TextUpdate
 
-        dgv.Font = New System.Drawing.Font(Me.Font.Name, 10, System.Drawing.FontStyle.Regular)
         MyBase.Show()
 
     End Sub
@@ -594,7 +595,7 @@ Public Class frmGHistory
         ' A non-Bnf row with positive quantity is not opened.
         If Not dgv.SelectedRows(0).Cells("bnf").Value AndAlso dgv.SelectedRows(0).Cells("Tedad").Value > 0 Then Exit Sub
 
-        If IVCollection.Contains(dgv.SelectedRows(0).Cells("DID").Value) Then
+        If IVCollection.Contains(dgv.SelectedRows(0).Cells("DID").Value.ToString.Replace("P", "")) Then
             Dim cnt As Integer = IVCollection.Count
             For i As Integer = 1 To cnt
                 ' Only invoice forms marked with pnlBottom.Tag = 1, as set below, are matched by
@@ -657,7 +658,7 @@ Public Class frmGHistory
             Dim DV As DataView = New DataView(ds.Tables("GName"))
             ' The substring match uses LIKE, with quotes doubled for the filter expression. When
             ' nothing matches, the full list stays.
-            DV.RowFilter = String.Format("GName LIKE '%{0}%'", V.Replace("'", "''"))
+            DV.RowFilter = String.Format("GName LIKE '%{0}%'", EscapeLike(V))
             If DV.Count > 0 Then
                 RefreshDataSource(cboGName, DV, "GName", "Code")
             Else
