@@ -74,10 +74,9 @@ Partial Public Class frmGood
         ' If no value is stored, chkZero starts checked and the other two start unchecked.
         chkZero.Checked = GetRegistryValue(Me.Name, chkZero.Name, True)
 
-        Dim fs As FontStyle = FontStyle.Bold
+        Dim fs As FontStyle = FontStyle.Regular
         If GetRegistryValue("Settings", "FontStyle", 0) = 1 Then fs = FontStyle.Bold
         dgv.Font = New Font(Me.Font.Name, GetRegistryValue("Settings", "FontSize", Me.Font.Size), fs)
-        dgv.Font = New Font(Me.Font.Name, 10, FontStyle.Regular)
 
         ' The TextUpdate handler is attached only when a saved filter exists.
         If Not String.IsNullOrWhiteSpace(cboGName.Tag) Then AddHandler cboGName.TextUpdate, AddressOf cboGName_TextUpdate
@@ -143,7 +142,7 @@ Partial Public Class frmGood
     Private Sub btnQuantity_Click(sender As Object, e As EventArgs) Handles btnQuantity.Click
         If dgv.SelectedRows.Count < 1 Then Exit Sub
         ' Rows with no storage name are skipped, and no stock query is run for them.
-        If String.IsNullOrWhiteSpace(dgv.SelectedRows(0).Cells("SName").Value) Then Exit Sub
+        If String.IsNullOrWhiteSpace(Convert.ToString(dgv.SelectedRows(0).Cells("SName").Value)) Then Exit Sub
 
         Dim q As Double
         Using cmd As New SqlClient.SqlCommand
