@@ -67,7 +67,7 @@ Partial Public Class frmGood
     cboGName.Enabled = sender.Checked
     ' Not on a Boolean gives 0 for checked and -1 for unchecked, so checking selects the first
     ' item and unchecking clears the selection.
-    cboGName.SelectedIndex = Not sender.Checked
+    If cboGName.Items.Count > 0 Then cboGName.SelectedIndex = Not sender.Checked
   End Sub
 
   Private Sub chkPtName_CheckedChanged(sender As Object, e As EventArgs)
@@ -130,7 +130,7 @@ Partial Public Class frmGood
         SQL &= String.Format(" Good.Description Not LIKE N'%{0}%' AND", txtDescription.Text.Trim.Replace("'", "''"))
       End If
     End If
-    If Not IsDBNull(cboPtName.SelectedValue) Then SQL &= String.Format(" Good.PtID={0} AND", cboPtName.SelectedValue)
+    If Not IsNothing(cboPtName.SelectedValue) AndAlso Not IsDBNull(cboPtName.SelectedValue) Then SQL &= String.Format(" Good.PtID={0} AND", cboPtName.SelectedValue)
 
     If lbxGGroups.CheckedIndices.Count > 0 Then
       SQL &= " Good.GGID IN("
@@ -151,7 +151,7 @@ Partial Public Class frmGood
     ' Stock per good is the rounded sum of Tedad over invoice lines up to the chosen date,
     ' counting only Main=1 documents and lines that carry a storage.
     SQL &= ")A LEFT OUTER JOIN (SELECT GID,Round(SUM(Tedad),4)SumTedad FROM IVHistory INNER JOIN InVoice ON IVHistory.IVID = InVoice.ID INNER JOIN Sanad ON InVoice.SanadID = Sanad.ID WHERE IDate<='" & mskIDate.SelectedDate & "' AND Main=1 AND ISNULL(SID,0)>0"
-    If Not IsDBNull(cboSName.SelectedValue) Then SQL += " AND SID=" & cboSName.SelectedValue
+    If Not IsNothing(cboSName.SelectedValue) AndAlso Not IsDBNull(cboSName.SelectedValue) Then SQL += " AND SID=" & cboSName.SelectedValue
     ' Invoices that are not locked count only when chkTemp is checked.
     If Not chkTemp.Checked Then SQL &= " AND InVoice.Lock=1"
 
