@@ -19,7 +19,7 @@ Partial Public Class frmGood
             Dim dv = New DataView(ds.Tables("GName"))
             ' Doubles single quotes so the typed text stays inside the RowFilter string literal;
             ' the % on both sides matches the text anywhere in GName.
-            dv.RowFilter = $"GName LIKE '%{txt.Replace("'", "''")}%'"
+            dv.RowFilter = $"GName LIKE '%{EscapeLike(txt)}%'"
             If dv.Count > 0 Then
                 RefreshDataSource(cboGName, dv, "GName", "Code", True)
             Else
@@ -60,7 +60,7 @@ Partial Public Class frmGood
 
     Private Sub cboGName_PreviewKeyDown(sender As Object, e As PreviewKeyDownEventArgs) Handles cboGName.PreviewKeyDown
         ' Only printable keys open the list; Enter, arrows and other control keys leave it closed.
-        If Not Char.IsControl(Chr(e.KeyValue)) Then sender.DroppedDown = True
+        If Not Char.IsControl(Chr(e.KeyValue)) AndAlso Not (e.KeyCode >= Keys.PageUp AndAlso e.KeyCode <= Keys.Help) AndAlso Not (e.KeyCode >= Keys.F1 AndAlso e.KeyCode <= Keys.F24) Then sender.DroppedDown = True
     End Sub
     Private Sub cboGName_KeyDown(sender As Object, e As KeyEventArgs) Handles cboGName.KeyDown
         If e.KeyCode = Keys.Enter Then
