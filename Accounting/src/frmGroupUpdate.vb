@@ -60,7 +60,7 @@ Public Class frmGroupUpdate
             Else
                 ' The percent becomes a fraction inside the SQL text, e.g. 10 gives 0.1, so 1000
                 ' becomes 1100.
-                cmd.CommandText = String.Format("Update Good set {0}={0}+({0}*{1}) where", cboFi.SelectedValue, Val(txtAmount.Text.Replace(",", "")) / 100)
+                cmd.CommandText = String.Format(InvariantCulture, "Update Good set {0}={0}+({0}*{1}) where", cboFi.SelectedValue, Val(txtAmount.Text.Replace(",", "")) / 100)
             End If
             If Not IsDBNull(cboPtName.SelectedValue) Then
                 cmd.CommandText += String.Format(" PtID={0} and", cboPtName.SelectedValue.ToString)
