@@ -69,7 +69,7 @@ Public Class frmHTInsert
             cmdHTInsert.ExecuteNonQuery()
             cmdHTInsert.Transaction.Commit()
         Catch myEx As Exception
-            cmdHTInsert.Transaction.Rollback()
+            If cmdHTInsert.Transaction IsNot Nothing Then cmdHTInsert.Transaction.Rollback()
             MsgBox("خطایی در روند ثبت اطلاعات به وجود آمده است" & vbCrLf & "اطلاعات ثبت نشد" & vbCrLf & myEx.Message, MsgBoxStyle.Critical, Err.Number)
             cmdHTInsert.Dispose()
             Exit Sub
