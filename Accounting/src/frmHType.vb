@@ -25,7 +25,6 @@ Public Class frmHType
         If GetRegistryValue("Settings", "FontStyle", 0) = 1 Then FontStyles = FontStyle.Bold
         dgv.Font = New Font(Me.Font.Name, CSng(GetRegistryValue("Settings", "FontSize", Me.Font.Size)), FontStyles)
 
-        dgv.Font = New Font(Me.Font.Name, 10, FontStyle.Regular)
         ' This is reached only when LoadData succeeds. If loading fails, the form is never shown.
         Me.Show()
 
