@@ -45,7 +45,6 @@ Public Class frmHazineh
         Dim fs = FontStyle.Regular
         If GetRegistryValue("Settings", "FontStyle", 0) = 1 Then fs = FontStyle.Bold
         dgv.Font = New Font(Me.Font.Name, GetRegistryValue("Settings", "FontSize", Me.Font.Size), fs)
-        dgv.Font = New Font(Me.Font.Name, 10, FontStyle.Regular)
 
         Me.Show()
     End Sub
@@ -434,7 +433,7 @@ Public Class frmHazineh
             ' Quotes are doubled so typed text cannot break the RowFilter expression. When nothing
             ' matches, the full list is kept instead of an empty one.
             Dim dv As DataView = New DataView(ds.Tables("PName"))
-            dv.RowFilter = String.Format("{1} LIKE '%{0}%'", CStr(ct).Replace("'", "''"), cboPName.DisplayMember)
+            dv.RowFilter = String.Format("{1} LIKE '%{0}%'", EscapeLike(ct), cboPName.DisplayMember)
 
             If dv.Count > 0 Then
                 RefreshDataSource(cboPName, dv, cboPName.DisplayMember, cboPName.ValueMember, True)
