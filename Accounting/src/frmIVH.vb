@@ -254,7 +254,6 @@ Public Class frmIVH
                                                 GName.Visible = False
                                             End If
 
-                                            dgv.Font = New Font(Font.Name, 10, FontStyle.Regular)
                                             Show()
 
                                             Return True
@@ -321,7 +320,7 @@ Public Class frmIVH
 
         txtSum.Text = Val(txtSum.Text.Replace(",", "")) + Val(dgv.Rows(e.RowIndex).Cells("Tedad").Value.ToString.Replace(",", ""))
         txtTotal.Text = Val(txtTotal.Text.Replace(",", "")) + Val(dgv.Rows(e.RowIndex).Cells("Amount").Value.ToString.Replace(",", ""))
-        txtAverage.Text = Val(txtAverage.Text.Replace(",", "")) + Val(dgv.Rows(e.RowIndex).Cells("Average").Value.ToString.Replace(",", ""))
+        txtAverage.Text = Val(txtTotal.Text.Replace(",", "")) / Val(txtSum.Text.Replace(",", ""))
     End Sub
 
 #Region "Filter"
@@ -347,10 +346,11 @@ Public Class frmIVH
         If Not CheckDate(mskTDate) Then Return
 
         Dim dt As DataTable = LoadTable("select ID from Users", cnnAccounting)
+        AllowedIDs = String.Empty
 
         For Each dr As DataRow In dt.Rows
             If RCheck(CurrentUser_Value, "20000" & Math.Abs(Tag).ToString.PadLeft(2).Substring(1) & dr("ID"), False) Then
-                If Not AllowedIDs.Contains(dr("ID").ToString) Then
+                If Not ("," & AllowedIDs).Contains("," & dr("ID").ToString & ",") Then
                     AllowedIDs += dr("ID") & ","
                 End If
             End If
@@ -480,7 +480,6 @@ Public Class frmIVH
         Else
             txtSum.Tag = 0
             txtTotal.Tag = 0
-            txtAverage.Tag = 0
 
             For Each dr As DataGridViewRow In dgv.Rows
                 If dr.Visible AndAlso dr.Selected Then
@@ -490,7 +489,6 @@ Public Class frmIVH
                        Format(Val(dr.Cells("Average").Value.ToString.Replace(",", "")), "###,0.####"))
                     txtSum.Tag += Val(dr.Cells("Tedad").Value.ToString.Replace(",", ""))
                     txtTotal.Tag += Val(dr.Cells("Amount").Value.ToString.Replace(",", ""))
-                    txtAverage.Tag += Val(dr.Cells("Average").Value.ToString.Replace(",", ""))
                 End If
             Next
 
@@ -500,7 +498,7 @@ Public Class frmIVH
             frmCReporting.Reporting(rpath & "\Reports", "ivh", ds.Tables("ivh"),
                 "IDate=" & frmMain.lblNow.Text & "&Filter=" & dgv.Tag & "&Sum=" & Format(txtSum.Tag, "###,0.####") &
                 "&Total=" & Format(txtTotal.Tag, "###,0.####") &
-                "&Average=" & Format(txtAverage.Tag, "###,0.####") & "&Title=" & "گزارش " & Text)
+                "&Average=" & Format(txtTotal.Tag / txtSum.Tag, "###,0.####") & "&Title=" & "گزارش " & Text)
         End If
 
         InsertToLog("چاپ گزارش " & Text & " " & dgv.Tag, 23)
@@ -642,7 +640,7 @@ Public Class frmIVH
 
         If Not String.IsNullOrWhiteSpace(str) Then
             Dim dv = New DataView(ds.Tables("GName"))
-            dv.RowFilter = String.Format("GName LIKE '%{0}%'", str)
+            dv.RowFilter = String.Format("GName LIKE '%{0}%'", EscapeLike(str))
 
             If dv.Count > 0 Then
                 RefreshDataSource(cboGName, dv, "GName", "Code")
@@ -681,7 +679,7 @@ Public Class frmIVH
             End If
 
             If IsNothing(cboGName.SelectedValue) Then
-                Dim cr As String = String.Format("SpecialCode = '{0}'", sID)
+                Dim cr As String = String.Format("SpecialCode = '{0}'", sID.ToString().Replace("'", "''"))
                 Dim dr() As DataRow = ds.Tables("GName").Select(cr)
 
                 If dr.Length > 0 Then
@@ -762,7 +760,7 @@ Public Class frmIVH
 
         If Not String.IsNullOrWhiteSpace(str) Then
             Dim dv = New DataView(ds.Tables("PName"))
-            dv.RowFilter = String.Format("PName LIKE '%{0}%'", str)
+            dv.RowFilter = String.Format("PName LIKE '%{0}%'", EscapeLike(str))
 
             If dv.Count > 0 Then
                 RefreshDataSource(cboPName, dv, "PName", "Code")
