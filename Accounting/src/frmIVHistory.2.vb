@@ -255,7 +255,6 @@ Partial Public Class frmIVHistory
         If Not String.IsNullOrWhiteSpace(cboPName.Tag) Then AddHandler cboPName.TextUpdate, AddressOf cboPName_TextUpdate
         If Not String.IsNullOrWhiteSpace(cboGName.Tag) Then AddHandler cboGName.TextUpdate, AddressOf cboGName_TextUpdate
 
-        dgv.Font = New Font(Font.Name, 10, FontStyle.Regular)
         Show()
     End Sub
 End Class
