@@ -114,7 +114,7 @@ Partial Public Class frmIVHistory
     End Sub
     Private Sub cboGName_PreviewKeyDown(sender As Object, e As PreviewKeyDownEventArgs) Handles cboGName.PreviewKeyDown
         ' A printable key opens the list. Control keys such as Enter (13) or Escape (27) do not.
-        If Not Char.IsControl(Chr(e.KeyValue)) Then sender.DroppedDown = True
+        If Not Char.IsControl(Chr(e.KeyValue)) AndAlso Not (e.KeyCode >= Keys.PageUp AndAlso e.KeyCode <= Keys.Help) AndAlso Not (e.KeyCode >= Keys.F1 AndAlso e.KeyCode <= Keys.F24) Then sender.DroppedDown = True
     End Sub
     Private Sub cboGName_KeyDown(ByVal sender As Object, e As KeyEventArgs) Handles cboGName.KeyDown
         ' Only Enter triggers the lookup. The text is tried as a Code first, then as a
@@ -150,7 +150,7 @@ Partial Public Class frmIVHistory
             If cboGName.SelectedValue Is Nothing AndAlso strV.PadRight(20, "0").Substring(13, 1) Then
                 Using cmd As New SqlCommand
                     cmd.CommandText = "select GID from BarCode where BarCode=@BarCode"
-                    cmd.Parameters.AddWithValue("@BarCode", cboGName.Text)
+                    cmd.Parameters.AddWithValue("@BarCode", slct.ToString)
                     cmd.Connection = cnnAccounting
                     Dim dr As Object = cmd.ExecuteScalar
                     If Not IsDBNull(dr) AndAlso Not IsNothing(dr) Then
