@@ -89,7 +89,7 @@ Partial Public Class frmIVHistory
             Dim dv As New DataView(ds.Tables("GName"))
             ' Doubling single quotes keeps typed text inside the RowFilter literal. The % on both
             ' sides matches the text anywhere in the name.
-            dv.RowFilter = String.Format("GName LIKE '%{0}%'", CboText.Replace("'", "''"))
+            dv.RowFilter = String.Format("GName LIKE '%{0}%'", EscapeLike(CboText))
             ' When nothing matches, the full list stays bound so the drop-down never goes empty.
             ' It is rebound only if a filtered view is showing.
             If dv.Count > 0 Then
@@ -164,7 +164,7 @@ Partial Public Class frmIVHistory
         Dim CboText As String = cboPName.Text
         If Not String.IsNullOrWhiteSpace(CboText) Then
             Dim dv As New DataView(ds.Tables("PName"))
-            dv.RowFilter = String.Format("PName LIKE '%{0}%'", CboText.Replace("'", "''"))
+            dv.RowFilter = String.Format("PName LIKE '%{0}%'", EscapeLike(CboText))
             If dv.Count > 0 Then
                 RefreshDataSource(cboPName, dv, "PName", "Code", True)
             Else
