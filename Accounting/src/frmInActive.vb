@@ -21,7 +21,6 @@ Public Class frmInActive
         Dim fs = FontStyle.Regular
         If GetRegistryValue("Settings", "FontStyle", 0) = 1 Then fs = FontStyle.Bold
         dgv.Font = New Font(Font.Name, GetRegistryValue("Settings", "FontSize", Font.Size), fs)
-        dgv.Font = New Font(Font.Name, 10, FontStyle.Regular)
         Me.Show()
     End Sub
     Private Sub btnClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClose.Click
@@ -71,7 +70,6 @@ Public Class frmInActive
         SQL = "select ID,Code,GName,SID from Good where ID not in(SELECT GID from vewIVHistory WHERE DID=-2 and Main=1 and IDate<='" & mskTDate.SelectedDate & "'and IDate>='" & mskFDate.SelectedDate & "') and"
         ' Removes the trailing " and" (4 characters), so "...') and" becomes "...')".
         If SQL.EndsWith("and") Then SQL = SQL.Remove(SQL.Length - 4)
-        If chkQuantity.Checked Then dgv.Tag = "محاسبه موجودی در تاریخ " & mskTDate.SelectedDate Else dgv.Tag = "موجودی کالاها محاسبه نشده است"
         ' SQL is kept in a field so that Refresh reruns the last confirmed filter.
         btnRefresh_Click(sender, New System.EventArgs)
     End Sub
@@ -97,9 +95,9 @@ Public Class frmInActive
                 dgv.Rows.Insert(dgv.RowCount, dgv.RowCount + 1, row("Code"), row("GName"), Val(0))
             End If
         Next
-        dgv.Tag = "از " & mskFDate.SelectedDate & " تا " & mskTDate.SelectedDate
+        dgv.Tag = "از " & mskFDate.SelectedDate & " تا " & mskTDate.SelectedDate & " - " & If(chkQuantity.Checked, "محاسبه موجودی در تاریخ " & mskTDate.SelectedDate, "موجودی کالاها محاسبه نشده است")
         gbxFilter.Visible = False
-        ' Each load is logged with the form title and the date range.
+        ' Each load is logged with the form title, the date range and whether stock was computed.
         InsertToLog("مشاهده ی " + Me.Text + " " + dgv.Tag, 23)
     End Sub
     Private Sub btnPrint_Click(sender As Object, e As EventArgs) Handles mnuAllRows.Click, mnuSelectedRows.Click
