@@ -41,6 +41,7 @@ Partial Public Class frmInVoiceFF
             cboPName.Focus()
             Exit Sub
         End If
+        If Not RCheck(CurrentUser_Value, 200002, True) Then Exit Sub
         Dim frm As New frmIVHistory
         frmMain.clcIVHistory.Add(frm, "-2")
         frm.Tag = -2
@@ -387,7 +388,7 @@ Partial Public Class frmInVoiceFF
         If e.KeyCode = Keys.F8 AndAlso btnCash.Enabled Then btnPayment_Click(btnCash, EventArgs.Empty)
         If e.KeyCode = Keys.F9 AndAlso btnCredit.Enabled Then btnPayment_Click(btnCredit, EventArgs.Empty)
         If e.KeyCode = Keys.F11 AndAlso btnBHIn.Enabled Then btnPayment_Click(btnBHIn, EventArgs.Empty)
-        If e.KeyCode = Keys.F12 Then btnPayment_Click(btnPayment, EventArgs.Empty)
+        If e.KeyCode = Keys.F12 AndAlso btnPayment.Enabled Then btnPayment_Click(btnPayment, EventArgs.Empty)
     End Sub
 
     Private Sub txtDiscount_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles _
