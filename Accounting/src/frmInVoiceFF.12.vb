@@ -57,7 +57,7 @@ Partial Public Class frmInVoiceFF
             dr.Cells("Discount").Value = mDisc : dr.Cells("WDiscount").Value = mWDisc
             dr.Cells("WDiscountedFi").Value = mWDFi
             dr.Cells("Tax").Value = mTax
-            dr.Cells("WFi").Value = mWFi : dr.Cells("Fee").Value = mFee : dr.Cells("Amount").Value = dblAmount
+            dr.Cells("WFi").Value = mWFi : dr.Cells("Fee").Value = mFee : dr.Cells("GheymatKol").Value = BFi * dblNum : dr.Cells("Amount").Value = dblAmount
         Next
         ' Runs once after every row has changed, with Nothing as the event argument.
         dgv_RowsRemoved(dgv, Nothing)
@@ -151,7 +151,7 @@ Partial Public Class frmInVoiceFF
 
     Private Sub txtBedBes_TextChanged(sender As Object, e As EventArgs) Handles txtBedBes.TextChanged
         FormatCur(sender, False, False)
-        If txtBedBes.Text.Contains("-") Then txtBedBes.ForeColor = Drawing.Color.Green
+        If txtBedBes.Text.Contains("-") Then txtBedBes.ForeColor = Drawing.Color.Green Else txtBedBes.ResetForeColor()
         If pnlTop.Tag = -2 OrElse pnlTop.Tag = -22 Then
             txtBedBesKol.Text = Val(txtBedBes.Text.Replace(",", "")) + Val(txtSum.Text.Replace(",", ""))
         ElseIf pnlTop.Tag = -1 OrElse pnlTop.Tag = -11 Then
@@ -160,7 +160,7 @@ Partial Public Class frmInVoiceFF
     End Sub
 
     Private Sub txtBedBesKol_TextChanged(sender As Object, e As EventArgs) Handles txtBedBesKol.TextChanged
-        If txtBedBesKol.Text.Contains("-") Then txtBedBesKol.ForeColor = Drawing.Color.Green
+        If txtBedBesKol.Text.Contains("-") Then txtBedBesKol.ForeColor = Drawing.Color.Green Else txtBedBesKol.ResetForeColor()
         FormatCur(sender, False, False)
     End Sub
 
