@@ -312,9 +312,9 @@ Partial Public Class frmInVoiceFF
             dgvRowAdd(idx + 1, cboGName.SelectedValue, txtGID.Tag.ToString, cboGName.Text, txtGID.Text, txtGGName.Text,
         MFrom,
             q, oft, RUnit, WUnit, fiRial, Discount, Tax, Discount1, DiscountStr, Tax2, StrFi, cboSName.Text, CInt(Val(cboSName.SelectedValue)),
-        cboPtName.Text, cboPtName.SelectedValue, cboProp1.Text.Trim, cboProp2.Text.Trim, mskExpireDate.SelectedDate, cboProp4.Text.Trim, cboProp5.Text.Trim, cboProp6.Text.Trim, nudMtPercent.Value, txtGSDescription.Text.Trim, txtAmount.Text, 0,
+        cboPtName.Text, cboPtName.SelectedValue, cboProp1.Text.Trim, cboProp2.Text.Trim, mskExpireDate.SelectedDate, cboProp4.Text.Trim, cboProp5.Text.Trim, cboProp6.Text.Trim, nudMtPercent.Value, txtGSDescription.Text.Trim, txtAmount.Text, ivhid,
         Fi, CurrencyRate, Convert.ToInt32(CurrencyID),
-            "Insert")
+            rState)
 
             dgv.Rows.RemoveAt(idx)
         Else
