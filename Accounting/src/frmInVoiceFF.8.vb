@@ -184,7 +184,7 @@ Partial Public Class frmInVoiceFF
                                           "&Cr=" & Format(Math.Round(CrMablagh), "###,0.####") &
                                           "&Dc=" & Format(Math.Round(Math.Abs(DiscountMablagh)), "###,0.####") &
                                           "&Daryafty=" & Format(Math.Round(Math.Abs(Mablagh - (SPrice + DiscountMablagh))), "###,0.####") &
-                                          "&Sum=" & Format(Math.Round(Math.Abs(Mablagh - TaxMablagh)), "###,0.####") &
+                                          "&Sum=" & Format(Math.Round(Math.Abs(Math.Abs(Mablagh) - TaxMablagh)), "###,0.####") &
                                           "&BedBes=" & Format(Math.Round(BedBes_BS), "###,0.####") &
                                           "&strSum=" & strMablagh &
                                           "&Before=" & Format(Math.Round(BMablagh), "###,0.####") &
@@ -261,7 +261,7 @@ Partial Public Class frmInVoiceFF
                                           "&Cr=" & Format(Math.Round(CrMablagh), "###,0.####") &
                                           "&Dc=" & Format(Math.Round(Math.Abs(DiscountMablagh)), "###,0.####") &
                                           "&Daryafty=" & Format(Math.Round(Math.Abs(Mablagh - (SPrice + DiscountMablagh))), "###,0.####") &
-                                          "&Sum=" & Format(Math.Round(Math.Abs(Mablagh - TaxMablagh)), "###,0.####") &
+                                          "&Sum=" & Format(Math.Round(Math.Abs(Math.Abs(Mablagh) - TaxMablagh)), "###,0.####") &
                                           "&BedBes=" & Format(Math.Round(BedBes_BS), "###,0.####") &
                                           "&strSum=" & strMablagh &
                                           "&Before=" & Format(Math.Round(BMablagh), "###,0.####") &
