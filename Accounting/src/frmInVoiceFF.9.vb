@@ -93,9 +93,9 @@ Partial Public Class frmInVoiceFF
             ' characters 3 to 7 and the quantity in thousandths in 8 to 12; 22 carries a whole
             ' quantity.
             If cboGName.SelectedValue Is Nothing AndAlso strV.PadRight(20, "0").Substring(13, 1) Then
-                If j.StartsWith("20") OrElse j.StartsWith("21") Then
+                If j.Length >= 7 AndAlso (j.StartsWith("20") OrElse j.StartsWith("21")) Then
                     lblTedad.Tag = Val(j.PadRight(12, "0").Substring(7, 5)) / 1000 : j = j.Substring(2, 5)
-                ElseIf j.StartsWith("22") Then
+                ElseIf j.Length >= 7 AndAlso j.StartsWith("22") Then
                     lblTedad.Tag = Val(j.PadRight(12, "0").Substring(7, 5)) : j = j.Substring(2, 5)
                 End If
                 Using cmd As New SqlCommand("select GID from BarCode where BarCode=@BarCode", cnnAccounting)
@@ -238,7 +238,7 @@ Partial Public Class frmInVoiceFF
 
         ' The warehouse can be chosen only when the product has an SID of 1 or more. Otherwise it
         ' is set to 0 and locked.
-        If Not (ds.Tables("GName").Rows.Find(cboGName.SelectedValue)("SID") < 1 OrElse IsDBNull(ds.Tables("GName").Rows.Find(cboGName.SelectedValue)("SID")) OrElse IsNothing(ds.Tables("GName").Rows.Find(cboGName.SelectedValue)("SID"))) Then
+        If Not (IsNothing(ds.Tables("GName").Rows.Find(cboGName.SelectedValue)("SID")) OrElse IsDBNull(ds.Tables("GName").Rows.Find(cboGName.SelectedValue)("SID")) OrElse ds.Tables("GName").Rows.Find(cboGName.SelectedValue)("SID") < 1) Then
             cboSName.Enabled = True
             lblSName.Enabled = True
             Dim SID = Nothing
@@ -493,7 +493,7 @@ Partial Public Class frmInVoiceFF
             ' Character 8 of the panel name gives its number, so leaving pnlProp3 checks pnlProp4
             ' next. A non-digit gives 0, so the search starts at pnlProp1.
             For ii As Integer = CInt(Val(sender.Parent.Name.Substring(7, 1))) To pnlInsert.Controls.Count
-                If pnlInsert.Controls("pnlProp" & ii + 1).Controls(0).TabStop = True Then
+                If pnlInsert.Controls("pnlProp" & ii + 1) IsNot Nothing AndAlso pnlInsert.Controls("pnlProp" & ii + 1).Controls(0).TabStop = True Then
                     pnlInsert.Controls("pnlProp" & ii + 1).Controls(0).Focus()
                     Exit Sub
                 End If
