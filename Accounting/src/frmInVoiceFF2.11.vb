@@ -110,7 +110,7 @@ Partial Public Class frmInVoiceFF2
                 cmd.Connection = cnnAccounting
                 R = cmd.ExecuteScalar
             End Using
-            If IsNothing(R) OrElse IsDBNull(R) Then R = 1
+            If IsNothing(R) OrElse IsDBNull(R) Then R = 0
             Return R + i
         Else
             ' Used by btnCode. It starts from MaxCode, so a step of 1 yields MaxCode itself; with
@@ -125,7 +125,7 @@ Partial Public Class frmInVoiceFF2
                 cmd.Connection = cnnAccounting
                 R = cmd.ExecuteScalar
             End Using
-            If IsNothing(R) OrElse IsDBNull(R) Then R = 1
+            If IsNothing(R) OrElse IsDBNull(R) Then R = 0
             Return R + i
         End If
     End Function
@@ -147,7 +147,7 @@ Partial Public Class frmInVoiceFF2
         If Not String.IsNullOrWhiteSpace(Phrase) Then
             Dim dv As New DataView(ds.Tables("InFactP"))
             ' Quotes are doubled because the phrase sits inside a RowFilter string literal.
-            dv.RowFilter = String.Format("PName LIKE '%{0}%'", Phrase.Replace("'", "''"))
+            dv.RowFilter = String.Format("PName LIKE '%{0}%'", EscapeLike(Phrase))
             If dv.Count > 0 Then
                 RefreshDataSource(cboPName, dv, "PName", "Code", True)
             ElseIf Not cboPName.DataSource Is ds.Tables("InFactP") Then
@@ -192,7 +192,7 @@ Partial Public Class frmInVoiceFF2
         If Not String.IsNullOrWhiteSpace(Phrase) Then
             Dim dv As New DataView(ds.Tables("GName"))
             ' Same filtering as the people list, applied to goods by GName.
-            dv.RowFilter = String.Format("GName LIKE '%{0}%'", Phrase.Replace("'", "''"))
+            dv.RowFilter = String.Format("GName LIKE '%{0}%'", EscapeLike(Phrase))
             If dv.Count > 0 Then
                 RefreshDataSource(cboGName, dv, "GName", "Code", True)
             ElseIf Not cboGName.DataSource Is ds.Tables("GName") Then
