@@ -67,6 +67,7 @@ Partial Public Class frmInVoiceFF2
             r.Cells("Tax").Value = Tax
             r.Cells("WFi").Value = T_Fi
             r.Cells("Fee").Value = T_Fee
+            r.Cells("GheymatKol").Value = DiscountedFi * Quantity
             r.Cells("Amount").Value = Amount
 
         Next
@@ -206,7 +207,7 @@ Partial Public Class frmInVoiceFF2
 
     Private Sub txtBedBes_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtBedBes.TextChanged
         FormatCur(sender, False, False)
-        If txtBedBes.Text.Contains("-") Then txtBedBes.ForeColor = Color.Green
+        If txtBedBes.Text.Contains("-") Then txtBedBes.ForeColor = Color.Green Else txtBedBes.ResetForeColor()
 
         If pnlTop.Tag = -2 _
         OrElse pnlTop.Tag = -22 Then
@@ -219,7 +220,7 @@ Partial Public Class frmInVoiceFF2
     End Sub
 
     Private Sub txtBedBesKol_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtBedBesKol.TextChanged
-        If txtBedBesKol.Text.Contains("-") Then txtBedBesKol.ForeColor = Color.Green
+        If txtBedBesKol.Text.Contains("-") Then txtBedBesKol.ForeColor = Color.Green Else txtBedBesKol.ResetForeColor()
         FormatCur(sender, False, False)
     End Sub
 
