@@ -120,11 +120,11 @@ Partial Public Class frmInVoiceFF2
                     ' For codes starting 20, 21 or 22, characters 3 to 7 are the item barcode and
                     ' characters 8 to 12 the quantity. For example, "2012345012500" looks up
                     ' "12345" with quantity 1250 / 1000 = 1.25; with prefix 22 the quantity stays
-                    ' 1250. Such text must have at least 7 characters, or Substring throws.
-                    If j.StartsWith("20") OrElse j.StartsWith("21") Then
+                    ' 1250. Text shorter than 7 characters is looked up as typed.
+                    If j.Length >= 7 AndAlso (j.StartsWith("20") OrElse j.StartsWith("21")) Then
                         lblTedad.Tag = Val(j.PadRight(12, "0").Substring(7, 5)) / 1000
                         j = j.Substring(2, 5)
-                    ElseIf j.StartsWith("22") Then
+                    ElseIf j.Length >= 7 AndAlso j.StartsWith("22") Then
                         lblTedad.Tag = Val(j.PadRight(12, "0").Substring(7, 5))
                         j = j.Substring(2, 5)
                     End If
@@ -261,7 +261,7 @@ Partial Public Class frmInVoiceFF2
         End If
         txtOft.Text = 0
         ' Storage selection is only enabled when the good has a storage ID of 1 or more.
-        If ds.Tables("GName").Rows.Find(cboGName.SelectedValue)("SID") < 1 OrElse IsDBNull(ds.Tables("GName").Rows.Find(cboGName.SelectedValue)("SID")) OrElse IsNothing(ds.Tables("GName").Rows.Find(cboGName.SelectedValue)("SID")) Then
+        If IsDBNull(ds.Tables("GName").Rows.Find(cboGName.SelectedValue)("SID")) OrElse IsNothing(ds.Tables("GName").Rows.Find(cboGName.SelectedValue)("SID")) OrElse ds.Tables("GName").Rows.Find(cboGName.SelectedValue)("SID") < 1 Then
             cboSName.Enabled = False
             lblSName.Enabled = False
             cboSName.SelectedValue = 0
