@@ -13,10 +13,9 @@ Public Class frmLogs
         FormSettings(Me, False, 0)
         GridSettings(dgv, False)
 
-        Dim uDS As New DataSet
         ' If the user list cannot be loaded, the whole program ends.
-        If LoadData("select UName,ID from Users ", "users", uDS, cnnAccounting, True) = False Then End
-        Me.cboPName.DataSource = uDS.Tables("users")
+        If LoadData("select UName,ID from Users ", "PName", ds, cnnAccounting, True) = False Then End
+        Me.cboPName.DataSource = ds.Tables("PName")
         Me.cboPName.DisplayMember = "UName"
         Me.cboPName.ValueMember = "ID"
 
@@ -31,7 +30,6 @@ Public Class frmLogs
         Dim FontStyle As FontStyle = Drawing.FontStyle.Regular
         If GetRegistryValue("Settings", "FontStyle", 0) = 1 Then FontStyle = Drawing.FontStyle.Bold
         dgv.Font = New Font(Me.Font.Name, GetRegistryValue("Settings", "FontSize", Me.Font.Size), FontStyle)
-        dgv.Font = New Font(Me.Font.Name, 10, FontStyle.Regular)
         Me.Show()
     End Sub
 
@@ -126,7 +124,8 @@ Public Class frmLogs
         ' Each kind clause ends with " or". Removing the last 3 characters drops that trailing "
         ' or". When the report term is added last, it ends in "23 ", so nothing is trimmed.
         If wr.EndsWith("or") Then wr = wr.Remove(wr.Length - 3)
-        If wr <> "" Then SQL = SQL & " and (" & wr & ")" & Op
+        If wr <> "" Then SQL = SQL & " and (" & wr & ")"
+        SQL = SQL & Op
         If SQL.EndsWith("and") Then SQL = SQL.Remove(SQL.Length - 4)
         If SQL.EndsWith("where") Then SQL = SQL.Remove(SQL.Length - 6)
 
@@ -246,7 +245,7 @@ Public Class frmLogs
         If Not String.IsNullOrWhiteSpace(txt) Then
             Dim dv = New DataView(ds.Tables("PName"))
             ' For typed "ali" this gives "UName LIKE '%ali%'".
-            dv.RowFilter = String.Format("{1} LIKE '%{0}%'", CStr(txt).Replace("'", "''"), cboPName.DisplayMember)
+            dv.RowFilter = String.Format("{1} LIKE '%{0}%'", EscapeLike(txt), cboPName.DisplayMember)
             If dv.Count > 0 Then
                 RefreshDataSource(cboPName, dv, cboPName.DisplayMember, cboPName.ValueMember, True)
             Else
