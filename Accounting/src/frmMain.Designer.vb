@@ -1023,8 +1023,9 @@ Partial Class frmMain
         'mnuBanks
         '
         Me.mnuBanks.Name = "mnuBanks"
-        Me.mnuBanks.ShortcutKeyDisplayString = "Ctrl + ب"
-        Me.mnuBanks.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.F), System.Windows.Forms.Keys)
+        Me.mnuBanks.ShortcutKeyDisplayString = "Ctrl + Shift + ب"
+        Me.mnuBanks.ShortcutKeys = CType(((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.Shift) _
+            Or System.Windows.Forms.Keys.F), System.Windows.Forms.Keys)
         Me.mnuBanks.Size = New System.Drawing.Size(217, 22)
         Me.mnuBanks.Text = "لیست بانکها"
         '
