@@ -29,7 +29,6 @@ Public Class frmMarketing
         If GetRegistryValue("Settings", "FontStyle", 0) = 1 Then fs = Drawing.FontStyle.Bold
 
         dgv.Font = New System.Drawing.Font(Me.Font.Name, CSng(GetRegistryValue("Settings", "FontSize", Me.Font.Size)), fs)
-        dgv.Font = New System.Drawing.Font(Me.Font.Name, 10, Drawing.FontStyle.Regular)
 
         Me.Show()
     End Sub
@@ -151,11 +150,10 @@ Public Class frmMarketing
                         Exit For
                     End If
                 Next
-                cboMtID.SelectedValue = drMar.Item("MtID")
                 Dim Mpr = drMar.Item("MtPercent")
                 ' Return lines (DID -11) get the negated percentage, so they lower the agent's
                 ' total.
-                If drMar.Item("DID") = -11 Then drMar.Item("MtPercent") = Mpr * -1
+                If drMar.Item("DID") = -11 Then drMar.Item("MtPercent") = Mpr * -1 : Mpr = drMar.Item("MtPercent")
                 ' For the percentage type the amount is the line value times the percent. For
                 ' example, 600,000 at 5 gives 30,000. For the fixed type the stored MtPercent
                 ' value itself is shown as the amount.
@@ -337,13 +335,13 @@ Public Class frmMarketing
             frmCReporting.Reporting(bp & "\Reports", "mar", ds.Tables("mar"), _
                                     "IDate=" + frmMain.lblNow.Text + "&BName=" + Me.Text + "&Filter=" + dgv.Tag + "&Sum=" + txtSum.Text)
         Else
-            ' For selected rows the Sum parameter totals their Amount column. The all-rows branch
+            ' For selected rows the Sum parameter totals their AmPercent column. The all-rows branch
             ' passes txtSum instead.
             txtSum.Tag = 0
             For Each dr As DataGridViewRow In dgv.Rows
                 If dr.Visible AndAlso dr.Selected Then
                     ds.Tables("mar").Rows.Add(dr.Cells("SanadID").Value.ToString.Replace(",", ""), dr.Cells("RDate").Value, dr.Cells("Column3").Value, dr.Cells("Column4").Value, Format(Val(dr.Cells("Amount").Value.ToString.Replace(",", "")), "###,0.####"), dr.Cells("GName").Value, dr.Cells("PName").Value, dr.Cells("MtPercent").Value, dr.Cells("AmPercent").Value, dr.Cells("ID").Value)
-                    txtSum.Tag += Val(dr.Cells("Amount").Value.ToString.Replace(",", ""))
+                    txtSum.Tag += Val(dr.Cells("AmPercent").Value.ToString.Replace(",", ""))
                 End If
             Next
             frmCReporting.Reporting(bp & "\Reports", "mar", ds.Tables("mar"), _
