@@ -178,7 +178,7 @@ Public Class frmOpticalProps
         If Not String.IsNullOrWhiteSpace(tmpText) Then
             Dim dv As New DataView(ds.Tables("PName"))
             ' Single quotes are doubled for the RowFilter literal, e.g. O'Neil becomes O''Neil.
-            dv.RowFilter = String.Format("{1} LIKE '%{0}%'", CStr(tmpText).Replace("'", "''"), cboPName.DisplayMember)
+            dv.RowFilter = String.Format("{1} LIKE '%{0}%'", EscapeLike(tmpText), cboPName.DisplayMember)
             If dv.Count > 0 Then
                 RefreshDataSource(cboPName, dv, cboPName.DisplayMember, cboPName.ValueMember, True)
             ElseIf cboPName.DataSource IsNot ds.Tables("PName") Then
@@ -263,7 +263,7 @@ Public Class frmOpticalProps
         End Using
         btnRefresh.PerformClick()
         dgv.ClearSelection()
-        dgv.Rows(index).Selected = True
+        If index < dgv.Rows.Count Then dgv.Rows(index).Selected = True
     End Sub
 
     Private Sub btnDelete_Click(sender As Object, e As EventArgs) Handles btnDelete.Click
@@ -335,7 +335,7 @@ Public Class frmOpticalProps
         ' Drops the last five characters of the database folder, e.g. "C:\App\Data" becomes
         ' "C:\App", giving "C:\App\Reports".
         rptPath = rptPath.Substring(0, rptPath.Length - 5)
-        frmCReporting.Reporting(rptPath & "\Reports", "opt", ds.Tables("opt"), "Filter=" & dgv.Tag.ToString & "&IDate=" & frmMain.lblNow.Text & "&PName=" & Me.Text)
+        frmCReporting.Reporting(rptPath & "\Reports", "opt", ds.Tables("opt"), "Filter=" & CStr(dgv.Tag) & "&IDate=" & frmMain.lblNow.Text & "&PName=" & Me.Text)
         InsertToLog("چاپ  " + Me.Text + " " + dgv.Tag, 8)
     End Sub
 
