@@ -51,10 +51,11 @@ Public Class frmOpticalPropsInsert
             txtColorPercentage.Text = boOpticalProps.ColorPercentage
 
             If boOpticalProps.Prescription IsNot Nothing Then
-                Using MS As New MemoryStream(boOpticalProps.Prescription, 0, boOpticalProps.Prescription.Length)
-                    MS.Write(boOpticalProps.Prescription, 0, boOpticalProps.Prescription.Length)
-                    pbxPrescription.BackgroundImage = Image.FromStream(MS, True)
-                End Using
+                ' The stream stays open for as long as the image uses it.
+                Dim MS As New MemoryStream(boOpticalProps.Prescription, 0, boOpticalProps.Prescription.Length)
+                MS.Write(boOpticalProps.Prescription, 0, boOpticalProps.Prescription.Length)
+                MS.Position = 0
+                pbxPrescription.BackgroundImage = Image.FromStream(MS, True)
 
             End If
         Else
@@ -93,7 +94,7 @@ Public Class frmOpticalPropsInsert
             If pbxPrescription.BackgroundImage IsNot Nothing Then
                 Using MS As New MemoryStream
                     pbxPrescription.BackgroundImage.Save(MS, pbxPrescription.BackgroundImage.RawFormat)
-                    boOpticalProps.Prescription = MS.GetBuffer()
+                    boOpticalProps.Prescription = MS.ToArray()
                 End Using
             Else
                 boOpticalProps.Prescription = Nothing
@@ -121,7 +122,7 @@ Public Class frmOpticalPropsInsert
             If pbxPrescription.BackgroundImage IsNot Nothing Then
                 Using MS As New MemoryStream
                     pbxPrescription.BackgroundImage.Save(MS, pbxPrescription.BackgroundImage.RawFormat)
-                    boOpticalProps.Prescription = MS.GetBuffer()
+                    boOpticalProps.Prescription = MS.ToArray()
                 End Using
             Else
                 boOpticalProps.Prescription = Nothing
@@ -175,13 +176,17 @@ Public Class frmOpticalPropsInsert
         dlg.Filter = "ImageFiles|*.jpg"
         If dlg.ShowDialog = DialogResult.OK Then
             txtPath.Text = dlg.FileName
-            pbxPrescription.BackgroundImage = Image.FromFile(dlg.FileName)
+            Dim oldImage As Image = pbxPrescription.BackgroundImage
+            pbxPrescription.BackgroundImage = Image.FromStream(New MemoryStream(File.ReadAllBytes(dlg.FileName)))
+            If oldImage IsNot Nothing Then oldImage.Dispose()
         End If
     End Sub
 
     Private Sub RemovePrescription_Click(sender As Object, e As EventArgs) Handles RemovePrescription.Click
         ' Clearing the picture makes OK store no image for the saved eyes.
+        Dim oldImage As Image = pbxPrescription.BackgroundImage
         pbxPrescription.BackgroundImage = Nothing
+        If oldImage IsNot Nothing Then oldImage.Dispose()
         txtPath.Clear()
     End Sub
 
