@@ -53,7 +53,6 @@ Public Class frmPGInsert
                 cmd = New SqlCommand("insert into PGroups(PGName,FiCode,Description) values(@PGName," & Me.nudRDate.Value.ToString & ",@Description)", cnnAccounting)
                 cmd.Parameters.AddWithValue("@PGName", txtPGName.Text.Trim)
                 cmd.Parameters.AddWithValue("@Description", txtDescription.Text.Trim)
-                InsertToLog("ثبت گروه " & txtPGName.Text.Trim, 8)
             Else
                 ' The index is taken before saving because the grid row is replaced after the
                 ' update succeeds.
@@ -62,7 +61,6 @@ Public Class frmPGInsert
                 cmd.Parameters.AddWithValue("@PGName", txtPGName.Text.Trim)
                 cmd.Parameters.AddWithValue("@Description", txtDescription.Text.Trim)
                 cmd.Parameters.AddWithValue("@ID", txtID.Text)
-                InsertToLog("ویرایش گروه " & txtPGName.Text.Trim, 8)
             End If
             ' The command must carry this transaction before it runs on the connection.
             cmd.Transaction = cnnAccounting.BeginTransaction
@@ -76,6 +74,7 @@ Public Class frmPGInsert
             Exit Sub
         End Try
         If Me.Tag = "Insert" Then
+            InsertToLog("ثبت گروه " & txtPGName.Text.Trim, 8)
             If frmPGroups.Created = True Then
                 cmd = New SqlCommand("select max(ID) from PGroups", cnnAccounting)
                 ' Values follow the grid column order: row number, name, days, description, then
@@ -89,6 +88,7 @@ Public Class frmPGInsert
             Me.txtPGName.Clear()
             Me.txtPGName.Focus()
         Else
+            InsertToLog("ویرایش گروه " & txtPGName.Text.Trim, 8)
             ' The new row goes in just below the old one, and the old one is then removed, so the
             ' edited group keeps its position and row number.
             frmPGroups.dgv.Rows.Insert(row + 1, row + 1, txtPGName.Text.Trim, nudRDate.Value, txtDescription.Text.Trim, CLng(Val(txtID.Text)))
