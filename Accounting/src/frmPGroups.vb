@@ -80,22 +80,21 @@ Friend Class frmPGroups
             iRow = dgv.SelectedRows(0).Index
             cmd = New SqlCommand("delete  from PGroups where ID=@ID", cnnAccounting)
             cmd.Parameters.AddWithValue("@ID", dgv.SelectedRows(0).Cells("ID").Value)
-            ' The row is deleted inside a transaction before the user is asked; nothing is
-            ' committed until the answer is Yes, and any other answer rolls it back.
-            cmd.Transaction = cnnAccounting.BeginTransaction
-            cmd.ExecuteNonQuery()
+            ' The user is asked first; the row is deleted inside a transaction only when the
+            ' answer is Yes, and any other answer leaves it untouched.
             If MsgBox("در صورت حذف امکان بازیابی وجود ندارد" & vbNewLine & _
                       "آیا مطمئن به حذف گروه زیر هستید؟" & vbNewLine & dgv.SelectedRows(0).Cells("PGName").Value, MsgBoxStyle.Question + MsgBoxStyle.YesNo + MsgBoxStyle.DefaultButton2 + MsgBoxStyle.MsgBoxRight, _
                         "حسابداری فارس") = MsgBoxResult.Yes Then
+                cmd.Transaction = cnnAccounting.BeginTransaction
+                cmd.ExecuteNonQuery()
                 cmd.Transaction.Commit()
                 InsertToLog("حذف گروه " & dgv.SelectedRows(0).Cells("PGName").Value.ToString, 8)
             Else
-                cmd.Transaction.Rollback()
                 cmd.Dispose()
                 Exit Sub
             End If
         Catch ex As Exception
-            cmd.Transaction.Rollback()
+            If cmd.Transaction IsNot Nothing Then cmd.Transaction.Rollback()
             MsgBox("خطایی در روند کار برنامه به وجود آمده است" & vbNewLine & _
                    "ردیف انتخاب شده حذف نگردید" & vbNewLine & ex.Message, MsgBoxStyle.Critical, Err.Number)
             cmd.Dispose()
