@@ -514,7 +514,7 @@ Public Class frmPHistory
     End Sub
 
     Private Sub btnPrint_Click(sender As Object, e As EventArgs) Handles mnuSelectedRows.Click, mnuAllRows.Click
-        cmd = New SqlCommand("select Caption from Persons where ID=@ID", cnnAccounting)
+        Dim cmd As New SqlCommand("select Caption from Persons where ID=@ID", cnnAccounting)
         cmd.Parameters.AddWithValue("@ID", Me.Tag)
 
         ' This column list must keep the same order as the values in AddRowsToTable.
@@ -619,7 +619,11 @@ Public Class frmPHistory
         Catch ex As SqlException
             Tcmd.Transaction.Rollback()
             MsgBox("خطایی در روند ثبت اطلاعات به وجود آمده است" & vbNewLine & "اطلاعات ثبت نشد" & vbNewLine & ex.Message, MsgBoxStyle.Critical, ex.Number)
-            cmd.Dispose()
+        Finally
+            If Tcmd IsNot Nothing Then
+                If Tcmd.Transaction IsNot Nothing Then Tcmd.Transaction.Dispose()
+                Tcmd.Dispose()
+            End If
         End Try
     End Sub
 
@@ -633,7 +637,7 @@ Public Class frmPHistory
             Dim DV As New DataView(ds.Tables("PName"))
             ' Matches any part of the name, with quotes doubled for the RowFilter expression. When
             ' nothing matches, the full list stays.
-            DV.RowFilter = String.Format("PName LIKE '%{0}%'", FText.Replace("'", "''"))
+            DV.RowFilter = String.Format("PName LIKE '%{0}%'", EscapeLike(FText))
 
             If DV.Count > 0 Then
                 RefreshDataSource(cboPName, DV, "PName", "Code", True)
