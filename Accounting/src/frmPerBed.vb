@@ -302,7 +302,7 @@ Friend Class frmPerBed
         cboPName.Enabled = sender.Checked
         ' Checking selects the first person (Not True gives 0); unchecking gives -1 and clears the
         ' selection.
-        cboPName.SelectedIndex = Not sender.Checked
+        If cboPName.Items.Count > 0 Then cboPName.SelectedIndex = Not sender.Checked
         ' The name and group filters exclude each other; each handler unchecks the other box.
         If sender.Checked Then chkPGName.Checked = False
     End Sub
