@@ -253,9 +253,9 @@ Friend Class frmPersons
         End If
         If Not String.IsNullOrWhiteSpace(txtDescription.Text.Trim) Then
             If cboDescription.SelectedIndex = 0 Then
-                SQL &= " Persons.Description like '%" & txtDescription.Text.Trim.Replace("'", "''") & "%' and"
+                SQL &= " Persons.Description like N'%" & txtDescription.Text.Trim.Replace("'", "''") & "%' and"
             Else
-                SQL &= " Persons.Description Not like '%" & txtDescription.Text.Trim.Replace("'", "''") & "%' and"
+                SQL &= " Persons.Description Not like N'%" & txtDescription.Text.Trim.Replace("'", "''") & "%' and"
             End If
         End If
         Dim fromValue As Decimal, toValue As Decimal
@@ -721,7 +721,7 @@ Friend Class frmPersons
         If Not String.IsNullOrWhiteSpace(s) Then
             ' Narrows the list to names containing the typed text. If nothing matches, the full
             ' list is shown.
-            Dim dv As New DataView(ds.Tables("PName")) With {.RowFilter = String.Format("PName LIKE '%{0}%'", s)}
+            Dim dv As New DataView(ds.Tables("PName")) With {.RowFilter = String.Format("PName LIKE '%{0}%'", EscapeLike(s))}
             If dv.Count > 0 Then
                 RefreshDataSource(cboPName, dv, "PName", "Code", True)
             Else
