@@ -48,6 +48,7 @@ Public Class frmPropHistory
         ' The filter box starts with only the date, product and button rows; the property rows
         ' below add their height.
         gbxFilter.Height = cboGName.Bottom + pnlSBottom.Height + 8
+        i = 0
 
 
         ' The character at index 6 of strV, padded with "0" to 20 characters, is the highest
@@ -78,11 +79,11 @@ Public Class frmPropHistory
                 pnlProp2.Top = cboGName.Bottom + (i / 2 * 32) + 4
                 pnlProp2.Left = gbxFilter.Width - pnlProp2.Width - 10
             Else
-                pnlProp2.Top = gbxFilter.Controls("pnlProp" & i).Top
+                pnlProp2.Top = cboGName.Bottom + ((i - 1) / 2 * 32) + 4
                 pnlProp2.Left = 12
             End If
             i += 1
-            gbxFilter.Controls("pnlProp" & i).Visible = True
+            pnlProp2.Visible = True
 
             If i Mod 2 <> 0 Then
                 gbxFilter.Height += 32
@@ -94,11 +95,11 @@ Public Class frmPropHistory
                 pnlProp3.Top = cboGName.Bottom + (i / 2 * 32) + 4
                 pnlProp3.Left = gbxFilter.Width - pnlProp3.Width - 10
             Else
-                pnlProp3.Top = gbxFilter.Controls("pnlProp" & i).Top
+                pnlProp3.Top = cboGName.Bottom + ((i - 1) / 2 * 32) + 4
                 pnlProp3.Left = 12
             End If
             i += 1
-            gbxFilter.Controls("pnlProp" & i).Visible = True
+            pnlProp3.Visible = True
 
             If i Mod 2 <> 0 Then
                 gbxFilter.Height += 32
@@ -110,11 +111,11 @@ Public Class frmPropHistory
                 pnlProp4.Top = cboGName.Bottom + (i / 2 * 32) + 4
                 pnlProp4.Left = gbxFilter.Width - pnlProp4.Width - 10
             Else
-                pnlProp4.Top = gbxFilter.Controls("pnlProp" & i).Top
+                pnlProp4.Top = cboGName.Bottom + ((i - 1) / 2 * 32) + 4
                 pnlProp4.Left = 12
             End If
             i += 1
-            gbxFilter.Controls("pnlProp" & i).Visible = True
+            pnlProp4.Visible = True
 
             If i Mod 2 <> 0 Then
                 gbxFilter.Height += 32
@@ -126,11 +127,11 @@ Public Class frmPropHistory
                 pnlProp5.Top = cboGName.Bottom + (i / 2 * 32) + 4
                 pnlProp5.Left = gbxFilter.Width - pnlProp5.Width - 10
             Else
-                pnlProp5.Top = gbxFilter.Controls("pnlProp" & i).Top
+                pnlProp5.Top = cboGName.Bottom + ((i - 1) / 2 * 32) + 4
                 pnlProp5.Left = 12
             End If
             i += 1
-            gbxFilter.Controls("pnlProp" & i).Visible = True
+            pnlProp5.Visible = True
 
             If i Mod 2 <> 0 Then
                 gbxFilter.Height += 32
@@ -142,11 +143,11 @@ Public Class frmPropHistory
                 pnlProp6.Top = cboGName.Bottom + (i / 2 * 32) + 4
                 pnlProp6.Left = gbxFilter.Width - pnlProp6.Width - 10
             Else
-                pnlProp6.Top = gbxFilter.Controls("pnlProp" & i).Top
+                pnlProp6.Top = cboGName.Bottom + ((i - 1) / 2 * 32) + 4
                 pnlProp6.Left = 12
             End If
             i += 1
-            gbxFilter.Controls("pnlProp" & i).Visible = True
+            pnlProp6.Visible = True
 
             If i Mod 2 <> 0 Then
                 gbxFilter.Height += 32
@@ -220,7 +221,6 @@ Public Class frmPropHistory
         End If
 
         dgv.Font = New Font(Me.Font.Name, IxneVio.GetRegistryValue("Settings", "FontSize", Me.Font.Size), fs)
-        dgv.Font = New Font(Me.Font.Name, 10, FontStyle.Regular)
         Me.Show()
     End Sub
     Private Sub btnClose_Click(sender As Object, e As EventArgs) Handles btnClose.Click
@@ -461,8 +461,9 @@ Public Class frmPropHistory
         Dim SelTxt = cboGName.Text
         If Not String.IsNullOrWhiteSpace(SelTxt) Then
             Dim dv As New DataView(ds.Tables("GName"))
-            ' Single quotes are doubled so the typed text cannot break the filter expression.
-            dv.RowFilter = String.Format("{1} LIKE '%{0}%'", SelTxt.Replace("'", "''"), cboGName.DisplayMember)
+            ' Single quotes are doubled and wildcard and bracket characters are enclosed in brackets
+            ' so the typed text cannot break the filter expression.
+            dv.RowFilter = String.Format("{1} LIKE '%{0}%'", EscapeLike(SelTxt), cboGName.DisplayMember)
 
             ' When nothing matches, the full list is restored only if a filtered view is still
             ' bound.
