@@ -5,6 +5,7 @@ Imports System.Data.SqlClient
 Public Class frmRCOut
     Dim ds As New DataSet
     Dim cmd As SqlCommand
+    Dim SavedRows As New List(Of DataGridViewRow)
 
     Friend Sub MeIni(ByVal Action As Enums.TriAction, Optional ByVal Returned As Boolean = False)
         If CYear = False Then Exit Sub
@@ -63,6 +64,7 @@ Public Class frmRCOut
             cboPName.Tag = cboPName.Text.Trim
         End If
         For Each r As DataGridViewRow In dgv.Rows
+            If SavedRows.Contains(r) Then Continue For
             Dim Amount As Object = 0.0
             Dim ATitle As Object = String.Empty
             Dim SerialNo As Object = Nothing
@@ -109,6 +111,7 @@ Public Class frmRCOut
 
             ' Passing the current RowCount appends the line after the voucher's existing rows.
             frmDocInsert.dgvRowAdd(frmDocInsert.dgv.RowCount, Amount, ATitle, Me.Text, Val(cboPName.SelectedValue), cboPName.Tag, Nothing, Nothing, SerialNo, RDate, Nothing, Nothing, BName, AccountNo, AccountOwner, State, RCID, OCID, ORCID, Nothing, Nothing, Nothing, "", Nothing, Nothing, Nothing, Nothing, Nothing, txtDescription.Text.Trim, "Delete")
+            SavedRows.Add(r)
         Next
 
         ' btnClose has DialogResult Cancel, so clicking it closes the dialog.
