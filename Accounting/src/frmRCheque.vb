@@ -383,7 +383,7 @@ Public Class frmRCheque
             If Not IsDBNull(dr("ODID")) Then
                 ODBabs = FnBabat(dr("ODID")) : strState = FnStateD(dr("ODID"), dr("State"))
             Else
-                ODBabs = String.Empty : strState = String.Empty
+                ODBabs = String.Empty : strState = FnStateD(0, dr("State"))
             End If
             ' Negative originals are stored as 0, so 0 alone means "no original".
             If Val(dr("OriginalChequeID")) < 0 Then dr("OriginalChequeID") = 0
@@ -577,7 +577,7 @@ Public Class frmRCheque
         If Not String.IsNullOrWhiteSpace(strTmp) Then
             Dim dv As New DataView(ds.Tables("PName"))
             ' Quotes are doubled so that names containing ' stay valid in RowFilter.
-            dv.RowFilter = String.Format("PName LIKE '%{0}%'", strTmp.Replace("'", "''"))
+            dv.RowFilter = String.Format("PName LIKE '%{0}%'", EscapeLike(strTmp))
             If dv.Count > 0 Then
                 RefreshDataSource(cboPName, dv, "PName", "Code", True)
             ElseIf cboPName.DataSource IsNot ds.Tables("PName") Then
@@ -607,14 +607,14 @@ Public Class frmRCheque
         If sender Is mnuSmsAll Then
             For Each r As DataGridViewRow In dgv.Rows
                 ' Rows without a mobile number are skipped. If none are left, no SMS window opens.
-                If String.IsNullOrWhiteSpace(r.Cells("MTel").Value) Then Continue For
+                If String.IsNullOrWhiteSpace(Convert.ToString(r.Cells("MTel").Value)) Then Continue For
                 dt.Rows.Add(r.Cells("MTel").Value, "با سلام" & vbCrLf &
                             "شما یک فقره چک بانک " & r.Cells("BName").Value & " به شماره چک " & r.Cells("SerialNo").Value & " به تاریخ " & r.Cells("RDate").Value & vbCrLf &
                             "و به مبلغ " & r.Cells("Amount").Value & " ریال دارید")
             Next
         Else
             For Each r As DataGridViewRow In dgv.SelectedRows
-                If String.IsNullOrWhiteSpace(r.Cells("MTel").Value) Then Continue For
+                If String.IsNullOrWhiteSpace(Convert.ToString(r.Cells("MTel").Value)) Then Continue For
                 dt.Rows.Add(r.Cells("MTel").Value, "با سلام" & vbCrLf &
                             "شما یک فقره چک بانک " & r.Cells("BName").Value & " به شماره چک " & r.Cells("SerialNo").Value & " به تاریخ " & r.Cells("RDate").Value & vbCrLf &
                             "و به مبلغ " & r.Cells("Amount").Value & " ریال دارید")
