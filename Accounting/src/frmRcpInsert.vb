@@ -93,7 +93,7 @@ Public Class frmRcpInsert
 
         If Not String.IsNullOrWhiteSpace(txt) Then
             Dim DView = New DataView(ds.Tables("GName"))
-            DView.RowFilter = $"GName LIKE '%{txt}%'"
+            DView.RowFilter = $"GName LIKE '%{EscapeLike(txt)}%'"
             If DView.Count > 0 Then
                 RefreshDataSource(cboGName, DView, "GName", "Code", True)
             ElseIf cboGName.DataSource IsNot ds.Tables("GName") Then
@@ -152,7 +152,7 @@ Public Class frmRcpInsert
 
             ' If no Code matched, the text is tried as a SpecialCode.
             If IsNothing(cboGName.SelectedValue) Then
-                Dim strSqlCode As String = String.Format("SpecialCode = '{0}'", txt)
+                Dim strSqlCode As String = String.Format("SpecialCode = '{0}'", txt.Replace("'", "''"))
                 Dim fila = ds.Tables("GName").Select(strSqlCode)
                 If fila.Length > 0 Then
                     If cboGName.DataSource IsNot ds.Tables("GName") Then
@@ -414,7 +414,7 @@ Public Class frmRcpInsert
 
         If Not String.IsNullOrWhiteSpace(txt) Then
             Dim DView = New DataView(ds.Tables("PName"))
-            DView.RowFilter = $"PName LIKE '%{txt}%'"
+            DView.RowFilter = $"PName LIKE '%{EscapeLike(txt)}%'"
             If DView.Count > 0 Then
                 RefreshDataSource(cboPName, DView, "PName", "Code", True)
             ElseIf cboPName.DataSource IsNot ds.Tables("PName") Then
