@@ -306,7 +306,7 @@ Public Class frmReceipt
 
         If Not String.IsNullOrWhiteSpace(GNameText) Then
             Dim dv As New DataView(ds.Tables("GName"))
-            dv.RowFilter = String.Format("GName LIKE '%{0}%'", GNameText.Replace("'", "''"))
+            dv.RowFilter = String.Format("GName LIKE '%{0}%'", EscapeLike(GNameText))
             If dv.Count > 0 Then
                 RefreshDataSource(cboGName, dv, "GName", "Code", True)
             ElseIf cboGName.DataSource IsNot ds.Tables("GName") Then
@@ -379,7 +379,7 @@ Public Class frmReceipt
                     Using Cmd As New SqlCommand
                         Dim bcGID As Object
                         Cmd.CommandText = "select GID from BarCode where BarCode=@BarCode"
-                        Cmd.Parameters.AddWithValue("@BarCode", cboGName.Text)
+                        Cmd.Parameters.AddWithValue("@BarCode", CVal)
                         Cmd.Connection = cnnAccounting
                         bcGID = Cmd.ExecuteScalar
                         If Not IsDBNull(bcGID) AndAlso Not IsNothing(bcGID) Then
@@ -446,7 +446,7 @@ Public Class frmReceipt
 
         If Not String.IsNullOrWhiteSpace(PNameText) Then
             Dim dv As New DataView(ds.Tables("PName"))
-            dv.RowFilter = String.Format("PName LIKE '%{0}%'", PNameText.Replace("'", "''"))
+            dv.RowFilter = String.Format("PName LIKE '%{0}%'", EscapeLike(PNameText))
             If dv.Count > 0 Then
                 RefreshDataSource(cboPName, dv, "PName", "Code", True)
             ElseIf cboPName.DataSource IsNot ds.Tables("PName") Then
