@@ -366,7 +366,7 @@ Public Class frmSHistory
                 Sharh = Sharh & "(سند افتتاحیه)"
             End If
 
-            If dgv.RowCount > 1 AndAlso dgv.Rows(dgv.RowCount - 1).Cells("SanadID").Value <> DR.Item("SanadID") OrElse DR.Item("IVID") Is DBNull.Value Then
+            If dgv.RowCount > 0 AndAlso dgv.Rows(dgv.RowCount - 1).Cells("SanadID").Value <> DR.Item("SanadID") OrElse DR.Item("IVID") Is DBNull.Value Then
                 blnIsOK = True
             End If
 
