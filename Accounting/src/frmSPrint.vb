@@ -86,9 +86,9 @@ Public Class frmSPrint
         If Not CheckDate(mskFDate) Then Exit Sub
         If Not CheckDate(mskTDate) Then Exit Sub
         ' Dates are compared as text. This orders correctly only while SelectedDate stays
-        ' zero-padded like "1399/02/26". Both ends of the range are included. This query is not
+        ' zero-padded like "1399/02/26". Both ends of the range are included. This query is
         ' limited to the voucher in Tag.
-        SQL = "select * from vewSHistory where DID>-100 and IDate>='" & mskFDate.SelectedDate & "' and IDate<='" & mskTDate.SelectedDate & "' ORDER BY IDate,SanadID,Amount DESC"
+        SQL = "select * from vewSHistory where DID>-100 and SanadID=" & Tag & " and IDate>='" & mskFDate.SelectedDate & "' and IDate<='" & mskTDate.SelectedDate & "' ORDER BY IDate,SanadID,Amount DESC"
         If SQL.EndsWith("and") Then SQL = SQL.Remove(SQL.Length - 4)
         If SQL.EndsWith("where") Then SQL = SQL.Remove(SQL.Length - 6)
         ' dgv.Tag carries the date range text into the view and print log messages.
