@@ -52,7 +52,7 @@ Public Class frmSearch
                     If cboCompare.Text = "=" Then
                         ' Under Option Compare Text, "=" is already case-insensitive. An empty
                         ' cell (Nothing) becomes "", so an empty search text matches it.
-                        If LCase(dgvObj.Rows(I).Cells(J).Value) = LCase(txtSearch.Text) Then
+                        If LCase(Convert.ToString(dgvObj.Rows(I).Cells(J).Value)) = LCase(txtSearch.Text) Then
                             IxneVio.SelRow(dgvObj, I)
                             IxneVio.MouseUnWait()
                             Return
@@ -60,7 +60,7 @@ Public Class frmSearch
                     Else
                         ' InStr returns 1 when the search text is empty. An empty partial
                         ' search therefore matches the first row that has a visible column.
-                        If InStr(LCase(dgvObj.Rows(I).Cells(J).Value), LCase(txtSearch.Text)) <> 0 Then
+                        If InStr(LCase(Convert.ToString(dgvObj.Rows(I).Cells(J).Value)), LCase(txtSearch.Text)) <> 0 Then
                             IxneVio.SelRow(dgvObj, I)
                             IxneVio.MouseUnWait()
                             Return
@@ -74,13 +74,13 @@ Public Class frmSearch
             For I = 0 To dgvObj.RowCount - 1
                 If cboCompare.Text = "=" Then
                     ' SelectedValue is the column Name, which is used here as the cell key.
-                    If LCase(dgvObj.Rows(I).Cells(cboCols.SelectedValue).Value) = LCase(txtSearch.Text) Then
+                    If LCase(Convert.ToString(dgvObj.Rows(I).Cells(cboCols.SelectedValue).Value)) = LCase(txtSearch.Text) Then
                         IxneVio.SelRow(dgvObj, I)
                         IxneVio.MouseUnWait()
                         Return
                     End If
                 Else
-                    If InStr(LCase(dgvObj.Rows(I).Cells(cboCols.SelectedValue).Value), LCase(txtSearch.Text)) <> 0 Then
+                    If InStr(LCase(Convert.ToString(dgvObj.Rows(I).Cells(cboCols.SelectedValue).Value)), LCase(txtSearch.Text)) <> 0 Then
                         IxneVio.SelRow(dgvObj, I)
                         IxneVio.MouseUnWait()
                         Return
@@ -108,14 +108,14 @@ Public Class frmSearch
                 For J = 0 To dgvObj.ColumnCount - 1
                     If dgvObj.Columns(J).Visible = False Then Continue For
                     If cboCompare.Text = "=" Then
-                        If LCase(dgvObj.Rows(I).Cells(J).Value) = LCase(txtSearch.Text) Then
+                        If LCase(Convert.ToString(dgvObj.Rows(I).Cells(J).Value)) = LCase(txtSearch.Text) Then
                             IxneVio.SelRow(dgvObj, I)
                             IxneVio.MouseUnWait()
                             I1 = I
                             Return
                         End If
                     Else
-                        If InStr(LCase(dgvObj.Rows(I).Cells(J).Value), LCase(txtSearch.Text)) <> 0 Then
+                        If InStr(LCase(Convert.ToString(dgvObj.Rows(I).Cells(J).Value)), LCase(txtSearch.Text)) <> 0 Then
                             IxneVio.SelRow(dgvObj, I)
                             IxneVio.MouseUnWait()
                             I1 = I
@@ -129,14 +129,14 @@ Public Class frmSearch
 
             For I = I + 1 To dgvObj.RowCount - 1
                 If cboCompare.Text = "=" Then
-                    If LCase(dgvObj.Rows(I).Cells(cboCols.SelectedValue).Value) = LCase(txtSearch.Text) Then
+                    If LCase(Convert.ToString(dgvObj.Rows(I).Cells(cboCols.SelectedValue).Value)) = LCase(txtSearch.Text) Then
                         IxneVio.SelRow(dgvObj, I)
                         IxneVio.MouseUnWait()
                         I1 = I
                         Return
                     End If
                 Else
-                    If InStr(LCase(dgvObj.Rows(I).Cells(cboCols.SelectedValue).Value), LCase(txtSearch.Text)) <> 0 Then
+                    If InStr(LCase(Convert.ToString(dgvObj.Rows(I).Cells(cboCols.SelectedValue).Value)), LCase(txtSearch.Text)) <> 0 Then
                         IxneVio.SelRow(dgvObj, I)
                         IxneVio.MouseUnWait()
                         I1 = I
