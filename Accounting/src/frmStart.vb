@@ -243,8 +243,10 @@ Public Class frmStart
     End Function
 
     Private Sub pbxLoGo_Paint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles pbxLoGo.Paint
-        e.Graphics.DrawString("Version " + My.Application.Info.Version.Major.ToString().Trim() & "." & My.Application.Info.Version.Minor.ToString().Trim() & "." & My.Application.Info.Version.Build & "." & My.Application.Info.Version.Revision.ToString().Trim(), New Font("Tahoma", 9, FontStyle.Regular, GraphicsUnit.Point), Brushes.DeepSkyBlue, 2, pbxLoGo.Bottom - 20)
-        e.Graphics.DrawString("Tel: 0912 000 0000", New Font("Tahoma", 10, FontStyle.Regular, GraphicsUnit.Point), Brushes.DeepSkyBlue, pbxLoGo.Right - 130, pbxLoGo.Bottom - 20)
+        Using fntVersion As New Font("Tahoma", 9, FontStyle.Regular, GraphicsUnit.Point), fntTel As New Font("Tahoma", 10, FontStyle.Regular, GraphicsUnit.Point)
+            e.Graphics.DrawString("Version " + My.Application.Info.Version.Major.ToString().Trim() & "." & My.Application.Info.Version.Minor.ToString().Trim() & "." & My.Application.Info.Version.Build & "." & My.Application.Info.Version.Revision.ToString().Trim(), fntVersion, Brushes.DeepSkyBlue, 2, pbxLoGo.Bottom - 20)
+            e.Graphics.DrawString("Tel: 0912 000 0000", fntTel, Brushes.DeepSkyBlue, pbxLoGo.Right - 130, pbxLoGo.Bottom - 20)
+        End Using
 
     End Sub
 
