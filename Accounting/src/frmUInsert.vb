@@ -58,7 +58,7 @@ Public Class frmUInsert
             cmd = New SqlCommand("select count(ID) from Users where Active=1 and ID<>@ID", cnnAccounting)
             cmd.Parameters.AddWithValue("@ID", frmUsers.dgv.SelectedRows(0).Cells("ID").Value)
             If Val(cmd.ExecuteScalar.ToString) = 0 Then
-                MsgBox("با اين عمل كليه كاربران غير فعال شده" & vbCrLf & "و ديگر امكان ورود به برنامه وجود نخواهد داشت", MsgBoxStyle.Question + MsgBoxStyle.Critical + MsgBoxStyle.MsgBoxRight, "حسابداری فارس")
+                MsgBox("با اين عمل كليه كاربران غير فعال شده" & vbCrLf & "و ديگر امكان ورود به برنامه وجود نخواهد داشت", MsgBoxStyle.Critical + MsgBoxStyle.MsgBoxRight, "حسابداری فارس")
                 chkActive.Focus()
                 cmd.Dispose()
                 Exit Sub
