@@ -105,7 +105,7 @@ L0:
         If ItIsDate(obj.Text) = True Then
             txt = obj.Text
             Dim KT As Short
-            KT = Y + Int(Y / 4) + (M - 1) * 3 - (M > 7) * (M - 7) + D + 1
+            KT = Y + Int(Y / 4) + (M - 1) * 3 + (M > 7) * (M - 7) + D + 1
             KT = KT Mod 7
             DayDate = Choose(KT + 1, "شنبه", "یکشنبه", "دوشنبه", "سه شنبه", ChrW(&H8D) & "چهارشنبه", "پنج شنبه", "جمعه")
         End If
@@ -258,7 +258,7 @@ L0:
                 Case 11
                     If D < 13 Then D = D + 19 Else D = D - 12
                 Case 12
-                    If D < 12 Then D = D + 19 Else D = D - 11
+                    If D < 11 Then D = D + 18 Else D = D - 10
             End Select
         Else
             HY = MYear(XD)
