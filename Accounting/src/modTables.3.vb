@@ -34,10 +34,10 @@ Partial Module modTables
         Try
             Dim prms As New List(Of SqlParameter)
             If Action = Enums.TriAction.Insert Then
-                cmdText = String.Format("Insert into RCheque(SanadID,PID,PName,SerialNo,Amount,RDate,BName,AccountNo,AccountOwner,State,Description,BID,OriginalChequeID) values({0},{1},@PName,@SerialNo,{2},@RDate,@BName,@AccountNo,@AccountOwner,{3},@Description,{4},{5})", SanadID, PID, Amount, State, BID, OriginalChequeID)
+                cmdText = String.Format("Insert into RCheque(SanadID,PID,PName,SerialNo,Amount,RDate,BName,AccountNo,AccountOwner,State,Description,BID,OriginalChequeID) values({0},{1},@PName,@SerialNo,{2},@RDate,@BName,@AccountNo,@AccountOwner,{3},@Description,{4},{5}); select SCOPE_IDENTITY()", SanadID, PID, Amount.ToString(System.Globalization.CultureInfo.InvariantCulture), State, BID, OriginalChequeID)
                 prms.Add(New SqlParameter("@PName", PName.Trim))
                 prms.Add(New SqlParameter("@SerialNo", SerialNo.Trim))
-                prms.Add(New SqlParameter("@RDate", RDate))
+                prms.Add(New SqlParameter("@RDate", RDate.Trim))
                 prms.Add(New SqlParameter("@BName", BName.Trim))
                 prms.Add(New SqlParameter("@AccountNo", AccountNo.Trim))
                 prms.Add(New SqlParameter("@AccountOwner", AccountOwner.Trim))
@@ -83,7 +83,7 @@ a0:
                 If PID > -1 Then cmdText &= "PID=" & PID.ToString & ","
                 If PName <> " " Then cmdText &= "PName=@PName," : prms.Add(New SqlParameter("@PName", PName.Trim))
                 If SerialNo <> " " Then cmdText &= "SerialNo=@SerialNo," : prms.Add(New SqlParameter("@SerialNo", SerialNo.Trim))
-                If Amount > 0 Then cmdText &= "Amount=" & Amount.ToString & ","
+                If Amount > 0 Then cmdText &= "Amount=" & Amount.ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
                 If RDate <> " " Then cmdText &= "RDate=@RDate," : prms.Add(New SqlParameter("@RDate", RDate.Trim))
                 If BName <> " " Then cmdText &= "BName=@BName," : prms.Add(New SqlParameter("@BName", BName.Trim))
                 If AccountNo <> " " Then cmdText &= "AccountNo=@AccountNo," : prms.Add(New SqlParameter("@AccountNo", AccountNo.Trim))
@@ -135,21 +135,18 @@ a0:
                 If DELmsg AndAlso MsgBox("آیا مطمئن به حذف چك انتخاب شده هستید؟", MsgBoxStyle.Question + MsgBoxStyle.YesNo + MsgBoxStyle.DefaultButton2, "حسابداری فارس") = MsgBoxResult.No Then Return 0
             End If
 
+            Dim newID As Object
             Using cmdE As New SqlCommand
                 cmdE.CommandText = cmdText
                 ' Parameters are added only for the fields placed in the statement, so every
                 ' placeholder has a matching parameter.
                 cmdE.Parameters.AddRange(prms.ToArray)
                 cmdE.Connection = cnnAccounting
-                cmdE.ExecuteNonQuery()
+                newID = cmdE.ExecuteScalar()
             End Using
-            ' The new ID is read as the largest ID in the table.
+            ' The new ID is returned by the insert statement itself.
             If Action = Enums.TriAction.Insert Then
-                Using cmdV As New SqlCommand
-                    cmdV.CommandText = "select max(ID) from RCheque"
-                    cmdV.Connection = cnnAccounting
-                    Return Val(cmdV.ExecuteScalar.ToString)
-                End Using
+                Return Val(newID.ToString)
             End If
             Return ID
 
@@ -186,7 +183,7 @@ a0:
             Dim prms As New List(Of SqlParameter)
             If Action = Enums.TriAction.Insert Then
                 cmdText = "Insert into ORCheque(SanadID,PID,PName,Amount,Description,RCID) values(" & SanadID.ToString & "," & _
-                    PID.ToString & ",@PName," & Amount.ToString & ",@Description," & RCID.ToString & ")"
+                    PID.ToString & ",@PName," & Amount.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",@Description," & RCID.ToString & "); select SCOPE_IDENTITY()"
                 prms.Add(New SqlParameter("@PName", PName.Trim))
                 prms.Add(New SqlParameter("@Description", Description.Trim))
 
@@ -195,7 +192,7 @@ a0:
                 If SanadID > 0 Then cmdText &= "SanadID=" & SanadID.ToString & ","
                 If PID > -1 Then cmdText &= "PID=" & PID.ToString & ","
                 If PName <> " " Then cmdText &= "PName=@PName," : prms.Add(New SqlParameter("@PName", PName.Trim))
-                If Amount <> 0 Then cmdText &= "Amount=" & Amount.ToString & ","
+                If Amount <> 0 Then cmdText &= "Amount=" & Amount.ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
                 If Description <> " " Then cmdText &= "Description=@Description," : prms.Add(New SqlParameter("@Description", Description.Trim))
                 If RCID > 0 Then cmdText &= "RCID=" & RCID.ToString
 
@@ -212,18 +209,15 @@ a0:
                 If DELmsg AndAlso MsgBox("آیا مطمئن به حذف چك انتخاب شده هستید؟", MsgBoxStyle.Question + MsgBoxStyle.YesNo + MsgBoxStyle.DefaultButton2, "حسابداری فارس") = MsgBoxResult.No Then Return 0
             End If
 
+            Dim newID As Object
             Using cmdE As New SqlCommand
                 cmdE.CommandText = cmdText
                 cmdE.Parameters.AddRange(prms.ToArray)
                 cmdE.Connection = cnnAccounting
-                cmdE.ExecuteNonQuery()
+                newID = cmdE.ExecuteScalar()
             End Using
             If Action = Enums.TriAction.Insert Then
-                Using cmdV As New SqlCommand
-                    cmdV.CommandText = "select max(ID) from ORCheque"
-                    cmdV.Connection = cnnAccounting
-                    Return Val(cmdV.ExecuteScalar.ToString)
-                End Using
+                Return Val(newID.ToString)
             End If
             Return ID
 
@@ -270,8 +264,8 @@ a0:
             If Action = Enums.TriAction.Insert Then
                 cmdText = "Insert into Discount(SanadID,PID,PName,Amount,DPercent,Description,PtID) values(" & SanadID.ToString & "," & _
                     PID.ToString & ",@PName," & _
-                    Amount.ToString & "," & Format(DPercent, "###,0.####") & ",@Description," & _
-                    PtID.ToString & ")"
+                    Amount.ToString(System.Globalization.CultureInfo.InvariantCulture) & "," & DPercent.ToString("###,0.####", System.Globalization.CultureInfo.InvariantCulture) & ",@Description," & _
+                    PtID.ToString & "); select SCOPE_IDENTITY()"
                 prms.Add(New SqlParameter("@PName", PName.Trim))
                 prms.Add(New SqlParameter("@Description", Description.Trim))
 
@@ -280,8 +274,8 @@ a0:
                 If SanadID > 0 Then cmdText &= "SanadID=" & SanadID.ToString & ","
                 If PID > -1 Then cmdText &= "PID=" & PID.ToString & ","
                 If PName <> " " Then cmdText &= "PName=@PName," : prms.Add(New SqlParameter("@PName", PName.Trim))
-                If Amount <> 0 Then cmdText &= "Amount=" & Amount.ToString & ","
-                If DPercent <> 0 Then cmdText &= "DPercent=" & Format(DPercent, "###,0.####") & ","
+                If Amount <> 0 Then cmdText &= "Amount=" & Amount.ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+                If DPercent <> 0 Then cmdText &= "DPercent=" & DPercent.ToString("###,0.####", System.Globalization.CultureInfo.InvariantCulture) & ","
                 If Description <> " " Then cmdText &= "Description=@Description," : prms.Add(New SqlParameter("@Description", Description.Trim))
                 If PtID > 0 Then cmdText &= "PtID=" & PtID.ToString
 
@@ -296,18 +290,15 @@ a0:
                 If DELmsg AndAlso MsgBox("آیا مطمئن به حذف رديف انتخاب شده هستید؟", MsgBoxStyle.Question + MsgBoxStyle.YesNo + MsgBoxStyle.DefaultButton2, "حسابداری فارس") = MsgBoxResult.No Then Return 0
             End If
 
+            Dim newID As Object
             Using cmdE As New SqlCommand
                 cmdE.CommandText = cmdText
                 cmdE.Parameters.AddRange(prms.ToArray)
                 cmdE.Connection = cnnAccounting
-                cmdE.ExecuteNonQuery()
+                newID = cmdE.ExecuteScalar()
             End Using
             If Action = Enums.TriAction.Insert Then
-                Using cmdV As New SqlCommand
-                    cmdV.CommandText = "select max(ID) from Discount"
-                    cmdV.Connection = cnnAccounting
-                    Return Val(cmdV.ExecuteScalar.ToString)
-                End Using
+                Return Val(newID.ToString)
             End If
             Return ID
 
@@ -355,7 +346,7 @@ a0:
         Try
             Dim prms As New List(Of SqlParameter)
             If Action = Enums.TriAction.Insert Then
-                cmdText = String.Format("Insert into Bank(Code,BName,AccountNo,AccountType,Description,PosIP,PosPort,PosType) values({0},@BName,@AccountNo,@AccountType,@Description,@PosIP,{1},{2})", Code, PosPort, PosType)
+                cmdText = String.Format("Insert into Bank(Code,BName,AccountNo,AccountType,Description,PosIP,PosPort,PosType) values({0},@BName,@AccountNo,@AccountType,@Description,@PosIP,{1},{2}); select SCOPE_IDENTITY()", Code, PosPort, PosType)
                 prms.Add(New SqlParameter("@BName", BName.Trim))
                 prms.Add(New SqlParameter("@AccountNo", AccountNo.Trim))
                 prms.Add(New SqlParameter("@AccountType", AccountType.Trim))
@@ -391,18 +382,15 @@ a0:
                 If DELmsg AndAlso MsgBox("آیا مطمئن به حذف بانک انتخاب شده هستید؟", MsgBoxStyle.Question + MsgBoxStyle.YesNo + MsgBoxStyle.DefaultButton2, "حسابداری فارس") = MsgBoxResult.No Then Return 0
             End If
 
+            Dim newID As Object
             Using cmdE As New SqlCommand
                 cmdE.CommandText = cmdText
                 cmdE.Parameters.AddRange(prms.ToArray)
                 cmdE.Connection = cnnAccounting
-                cmdE.ExecuteNonQuery()
+                newID = cmdE.ExecuteScalar()
             End Using
             If Action = Enums.TriAction.Insert Then
-                Using cmdV As New SqlCommand
-                    cmdV.CommandText = "select max(ID) from Bank"
-                    cmdV.Connection = cnnAccounting
-                    Return Val(cmdV.ExecuteScalar.ToString)
-                End Using
+                Return Val(newID.ToString)
             End If
             Return ID
 
