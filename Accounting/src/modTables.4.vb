@@ -52,8 +52,9 @@ Friend Module modTables
             End If
         End If
         Try
+            Dim newID As Object = Nothing
             If Action = Enums.TriAction.Insert Then
-                cmdText = String.Format("insert into BarCode(BarCode,GID) values(@BarCode,{0})", GID)
+                cmdText = String.Format("insert into BarCode(BarCode,GID) values(@BarCode,{0}); select SCOPE_IDENTITY()", GID)
             ElseIf Action = Enums.TriAction.Update Then
                 cmdText = "Update BarCode set "
                 If BarCode <> " " Then cmdText &= "BarCode=@BarCode,"
@@ -74,16 +75,11 @@ Friend Module modTables
                 cmd.CommandText = cmdText
                 cmd.Connection = cnnAccounting
                 cmd.Parameters.AddWithValue("@BarCode", If(BarCode, String.Empty).Trim)
-                cmd.ExecuteNonQuery()
+                newID = cmd.ExecuteScalar
             End Using
             If Action = Enums.TriAction.Insert Then
-                Dim myRes As Object = Nothing
-                Using cmd As New SqlCommand
-                    cmd.CommandText = "select max(ID) from BarCode"
-                    cmd.Connection = cnnAccounting
-                    myRes = cmd.ExecuteScalar
-                    If IsNothing(myRes) OrElse IsDBNull(myRes) Then myRes = 0
-                End Using
+                Dim myRes As Object = newID
+                If IsNothing(myRes) OrElse IsDBNull(myRes) Then myRes = 0
                 Return myRes
             Else
                 Return ID
@@ -136,9 +132,10 @@ Friend Module modTables
             End If
         End If
         Try
+            Dim newID As Object = Nothing
             If Action = Enums.TriAction.Insert Then
                 cmdText = String.Format("Insert into Storage(Code,SName,Description,InvCodeFrom,InvCodeTo)" & _
-                                        " values({0},@SName,@Description,{1},{2})", Code, InvCodeFrom, InvCodeTo)
+                                        " values({0},@SName,@Description,{1},{2}); select SCOPE_IDENTITY()", Code, InvCodeFrom, InvCodeTo)
             ElseIf Action = Enums.TriAction.Update Then
                 cmdText = "Update Storage set "
                 If Code > 0 Then cmdText &= "Code=" & Code.ToString & ","
@@ -163,14 +160,10 @@ Friend Module modTables
                 cmd.Connection = cnnAccounting
                 cmd.Parameters.AddWithValue("@SName", If(SName, String.Empty).Trim)
                 cmd.Parameters.AddWithValue("@Description", If(Description, String.Empty).Trim)
-                cmd.ExecuteNonQuery()
+                newID = cmd.ExecuteScalar
             End Using
             If Action = Enums.TriAction.Insert Then
-                Using cmd As New SqlCommand
-                    cmd.CommandText = "select max(ID) from Storage"
-                    cmd.Connection = cnnAccounting
-                    Return Val(cmd.ExecuteScalar.ToString)
-                End Using
+                Return Val(Convert.ToString(newID))
             Else
                 Return ID
             End If
@@ -217,9 +210,10 @@ Friend Module modTables
             End Using
         End If
         Try
+            Dim newID As Object = Nothing
             If Action = Enums.TriAction.Insert Then
                 cmdText = "Insert into Part(Code,PtName,Description)" & _
-                          " values(" & Code.ToString & ",@PtName,@Description)"
+                          " values(" & Code.ToString & ",@PtName,@Description); select SCOPE_IDENTITY()"
             ElseIf Action = Enums.TriAction.Update Then
                 cmdText = "Update Part set "
                 If Code > 0 Then cmdText &= "Code=" & Code.ToString & ","
@@ -242,14 +236,10 @@ Friend Module modTables
                 cmd.Connection = cnnAccounting
                 cmd.Parameters.AddWithValue("@PtName", If(PtName, String.Empty).Trim)
                 cmd.Parameters.AddWithValue("@Description", If(Description, String.Empty).Trim)
-                cmd.ExecuteNonQuery()
+                newID = cmd.ExecuteScalar
             End Using
             If Action = Enums.TriAction.Insert Then
-                Using cmd As New SqlCommand
-                    cmd.CommandText = "select max(ID) from Part"
-                    cmd.Connection = cnnAccounting
-                    Return Val(cmd.ExecuteScalar.ToString)
-                End Using
+                Return Val(Convert.ToString(newID))
             Else
                 Return ID
             End If
@@ -300,16 +290,17 @@ Friend Module modTables
             End Using
         End If
         Try
+            Dim newID As Object = Nothing
             If Action = Enums.TriAction.Insert Then
                 cmdText = "Insert into Hazineh(SanadID,PID,PName,Amount,PtID,Description,HTID)" & _
-                          " values(" & SanadID.ToString & "," & PID.ToString & ",@PName," & Amount.ToString & "," & _
-                          PtID.ToString & ",@Description," & HTID.ToString & ")"
+                          " values(" & SanadID.ToString & "," & PID.ToString & ",@PName," & Amount.ToString(System.Globalization.CultureInfo.InvariantCulture) & "," & _
+                          PtID.ToString & ",@Description," & HTID.ToString & "); select SCOPE_IDENTITY()"
             ElseIf Action = Enums.TriAction.Update Then
                 cmdText = "Update Hazineh set "
                 If SanadID > 0 Then cmdText &= "SanadID=" & SanadID.ToString & ","
                 If PID > -1 Then cmdText &= "PID=" & PID.ToString & ","
                 If PName <> " " Then cmdText &= "PName=@PName,"
-                If Amount <> 0 Then cmdText &= "Amount=" & Amount.ToString & ","
+                If Amount <> 0 Then cmdText &= "Amount=" & Amount.ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
                 If PtID <> 0 Then cmdText &= "PtID=" & PtID.ToString & ","
                 If Description <> " " Then cmdText &= "Description=@Description,"
                 If HTID <> 0 Then cmdText &= "HTID=" & HTID.ToString & ","
@@ -330,14 +321,10 @@ Friend Module modTables
                 cmd.Connection = cnnAccounting
                 cmd.Parameters.AddWithValue("@PName", If(PName, String.Empty).Trim)
                 cmd.Parameters.AddWithValue("@Description", If(Description, String.Empty).Trim)
-                cmd.ExecuteNonQuery()
+                newID = cmd.ExecuteScalar
             End Using
             If Action = Enums.TriAction.Insert Then
-                Using cmd As New SqlCommand
-                    cmd.CommandText = "select max(ID) from Hazineh"
-                    cmd.Connection = cnnAccounting
-                    Return Val(cmd.ExecuteScalar.ToString)
-                End Using
+                Return Val(Convert.ToString(newID))
             Else
                 Return ID
             End If
