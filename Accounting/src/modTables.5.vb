@@ -29,7 +29,7 @@ Partial Module modTables
         End If
         Try
             If Action = Enums.TriAction.Insert Then
-                cmdText = "Insert into Level2(Code,L2Name,Description,L1ID) values(@Code,@Name,@Description," & GpID.ToString & ")"
+                cmdText = "Insert into Level2(Code,L2Name,Description,L1ID) values(@Code,@Name,@Description," & GpID.ToString & ");select SCOPE_IDENTITY()"
             ElseIf Action = Enums.TriAction.Update Then
                 cmdText = "Update Level2 set "
                 ' A single space is the "not supplied" marker, and only arguments differing from
@@ -55,6 +55,7 @@ Partial Module modTables
                 ' skips the prompt for callers that confirm on their own.
                 If DELmsg Then If MsgBox("آیا مطمئن به حذف رديف انتخاب شده هستید؟", MsgBoxStyle.YesNo + MsgBoxStyle.Question + MsgBoxStyle.DefaultButton2, "حسابداری فارس") = MsgBoxResult.No Then Return 0
             End If
+            Dim NewID As Object = Nothing
             Using cmd As New SqlCommand
                 cmd.CommandText = cmdText
                 cmd.Connection = cnn
@@ -64,15 +65,11 @@ Partial Module modTables
                 cmd.Parameters.AddWithValue("@Code", Code.Trim)
                 cmd.Parameters.AddWithValue("@Name", LgName.Trim)
                 cmd.Parameters.AddWithValue("@Description", Description.Trim)
-                cmd.ExecuteNonQuery()
+                NewID = cmd.ExecuteScalar()
             End Using
             If Action = Enums.TriAction.Insert Then
-                Using cmd As New SqlCommand
-                    ' The new ID is taken as the highest ID in the table after the insert.
-                    cmd.CommandText = "select max(ID) from Level2"
-                    cmd.Connection = cnn
-                    Return Val(cmd.ExecuteScalar.ToString)
-                End Using
+                ' The new ID is the identity value produced by the insert in the same batch.
+                Return Val(NewID.ToString)
             End If
             Return ID
         Catch ex As SqlException
@@ -100,7 +97,7 @@ Partial Module modTables
         End If
         Try
             If Action = Enums.TriAction.Insert Then
-                cmdText = "Insert into Level3(Code,L3Name,Description,L2ID) values(@Code,@Name,@Description," & LgID.ToString & ")"
+                cmdText = "Insert into Level3(Code,L3Name,Description,L2ID) values(@Code,@Name,@Description," & LgID.ToString & ");select SCOPE_IDENTITY()"
             ElseIf Action = Enums.TriAction.Update Then
                 cmdText = "Update Level3 set "
                 If Code <> " " Then cmdText &= "Code=@Code,"
@@ -115,20 +112,17 @@ Partial Module modTables
             If Action = Enums.TriAction.Delete Then
                 If DELmsg Then If MsgBox("آیا مطمئن به حذف رديف انتخاب شده هستید؟", MsgBoxStyle.YesNo + MsgBoxStyle.Question + MsgBoxStyle.DefaultButton2, "حسابداری فارس") = MsgBoxResult.No Then Return 0
             End If
+            Dim NewID As Object = Nothing
             Using cmd As New SqlCommand
                 cmd.CommandText = cmdText
                 cmd.Connection = cnn
                 cmd.Parameters.AddWithValue("@Code", Code.Trim)
                 cmd.Parameters.AddWithValue("@Name", SbName.Trim)
                 cmd.Parameters.AddWithValue("@Description", Description.Trim)
-                cmd.ExecuteNonQuery()
+                NewID = cmd.ExecuteScalar()
             End Using
             If Action = Enums.TriAction.Insert Then
-                Using cmd As New SqlCommand
-                    cmd.CommandText = "select max(ID) from Level3"
-                    cmd.Connection = cnn
-                    Return Val(cmd.ExecuteScalar.ToString)
-                End Using
+                Return Val(NewID.ToString)
             End If
             Return ID
         Catch ex As SqlException
@@ -156,7 +150,7 @@ Partial Module modTables
         End If
         Try
             If Action = Enums.TriAction.Insert Then
-                cmdText = "Insert into Level4(Code,L4Name,Description,L3ID) values(@Code,@Name,@Description," & SbID.ToString & ")"
+                cmdText = "Insert into Level4(Code,L4Name,Description,L3ID) values(@Code,@Name,@Description," & SbID.ToString & ");select SCOPE_IDENTITY()"
             ElseIf Action = Enums.TriAction.Update Then
                 cmdText = "Update Level4 set "
                 If Code <> " " Then cmdText &= "Code=@Code,"
@@ -171,20 +165,17 @@ Partial Module modTables
             If Action = Enums.TriAction.Delete Then
                 If DELmsg Then If MsgBox("آیا مطمئن به حذف رديف انتخاب شده هستید؟", MsgBoxStyle.YesNo + MsgBoxStyle.Question + MsgBoxStyle.DefaultButton2, "حسابداری فارس") = MsgBoxResult.No Then Return 0
             End If
+            Dim NewID As Object = Nothing
             Using cmd As New SqlCommand
                 cmd.CommandText = cmdText
                 cmd.Connection = cnn
                 cmd.Parameters.AddWithValue("@Code", Code.Trim)
                 cmd.Parameters.AddWithValue("@Name", ScName.Trim)
                 cmd.Parameters.AddWithValue("@Description", Description.Trim)
-                cmd.ExecuteNonQuery()
+                NewID = cmd.ExecuteScalar()
             End Using
             If Action = Enums.TriAction.Insert Then
-                Using cmd As New SqlCommand
-                    cmd.CommandText = "select max(ID) from Level4"
-                    cmd.Connection = cnn
-                    Return Val(cmd.ExecuteScalar.ToString)
-                End Using
+                Return Val(NewID.ToString)
             End If
             Return ID
         Catch ex As SqlException
@@ -212,7 +203,7 @@ Partial Module modTables
         End If
         Try
             If Action = Enums.TriAction.Insert Then
-                cmdText = "Insert into Level5(Code,L5Name,Description,L4ID) values(@Code,@Name,@Description," & L4ID.ToString & ")"
+                cmdText = "Insert into Level5(Code,L5Name,Description,L4ID) values(@Code,@Name,@Description," & L4ID.ToString & ");select SCOPE_IDENTITY()"
             ElseIf Action = Enums.TriAction.Update Then
                 cmdText = "Update Level5 set "
                 If Code <> " " Then cmdText &= "Code=@Code,"
@@ -227,20 +218,17 @@ Partial Module modTables
             If Action = Enums.TriAction.Delete Then
                 If DELmsg Then If MsgBox("آیا مطمئن به حذف رديف انتخاب شده هستید؟", MsgBoxStyle.YesNo + MsgBoxStyle.Question + MsgBoxStyle.DefaultButton2, "حسابداری فارس") = MsgBoxResult.No Then Return 0
             End If
+            Dim NewID As Object = Nothing
             Using cmd As New SqlCommand
                 cmd.CommandText = cmdText
                 cmd.Connection = cnn
                 cmd.Parameters.AddWithValue("@Code", Code.Trim)
                 cmd.Parameters.AddWithValue("@Name", L5Name.Trim)
                 cmd.Parameters.AddWithValue("@Description", Description.Trim)
-                cmd.ExecuteNonQuery()
+                NewID = cmd.ExecuteScalar()
             End Using
             If Action = Enums.TriAction.Insert Then
-                Using cmd As New SqlCommand
-                    cmd.CommandText = "select max(ID) from Level5"
-                    cmd.Connection = cnn
-                    Return Val(cmd.ExecuteScalar.ToString)
-                End Using
+                Return Val(NewID.ToString)
             End If
             Return ID
         Catch ex As SqlException
@@ -268,7 +256,7 @@ Partial Module modTables
         End If
         Try
             If Action = Enums.TriAction.Insert Then
-                cmdText = "Insert into Level6(Code,L6Name,Description,L5ID) values(@Code,@Name,@Description," & L5ID.ToString & ")"
+                cmdText = "Insert into Level6(Code,L6Name,Description,L5ID) values(@Code,@Name,@Description," & L5ID.ToString & ");select SCOPE_IDENTITY()"
             ElseIf Action = Enums.TriAction.Update Then
                 cmdText = "Update Level6 set "
                 If Code <> " " Then cmdText &= "Code=@Code,"
@@ -283,20 +271,17 @@ Partial Module modTables
             If Action = Enums.TriAction.Delete Then
                 If DELmsg Then If MsgBox("آیا مطمئن به حذف رديف انتخاب شده هستید؟", MsgBoxStyle.YesNo + MsgBoxStyle.Question + MsgBoxStyle.DefaultButton2, "حسابداری فارس") = MsgBoxResult.No Then Return 0
             End If
+            Dim NewID As Object = Nothing
             Using cmd As New SqlCommand
                 cmd.CommandText = cmdText
                 cmd.Connection = cnn
                 cmd.Parameters.AddWithValue("@Code", Code.Trim)
                 cmd.Parameters.AddWithValue("@Name", L6Name.Trim)
                 cmd.Parameters.AddWithValue("@Description", Description.Trim)
-                cmd.ExecuteNonQuery()
+                NewID = cmd.ExecuteScalar()
             End Using
             If Action = Enums.TriAction.Insert Then
-                Using cmd As New SqlCommand
-                    cmd.CommandText = "select max(ID) from Level6"
-                    cmd.Connection = cnn
-                    Return Val(cmd.ExecuteScalar.ToString)
-                End Using
+                Return Val(NewID.ToString)
             End If
             Return ID
         Catch ex As SqlException
@@ -328,7 +313,7 @@ Partial Module modTables
             If Action = Enums.TriAction.Insert Then
                 ' DocID, Amount, LID and State go into the text as literals, and only the string
                 ' fields are parameters. State is -1 when not given.
-                cmdText = "Insert into L" & No & "History(DocID,Amount,Description,L" & No & "ID,SerialNo,RDate,BName,AccNo,AccOwner,State) values(" & DocID.ToString & "," & Amount.ToString & ",@Description," & LID.ToString & ",@SerialNo,@RDate,@BName,@AccNo,@AccOwner," & State.ToString & ")"
+                cmdText = "Insert into L" & No & "History(DocID,Amount,Description,L" & No & "ID,SerialNo,RDate,BName,AccNo,AccOwner,State) values(" & DocID.ToString & "," & Amount.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",@Description," & LID.ToString & ",@SerialNo,@RDate,@BName,@AccNo,@AccOwner," & State.ToString & ");select SCOPE_IDENTITY()"
             ElseIf Action = Enums.TriAction.Update Then
             ElseIf Action = Enums.TriAction.Delete Then
                 ' A cheque can be deleted only when vewRCCheck has no row for its ID. This check
@@ -367,6 +352,7 @@ Partial Module modTables
             If Action = Enums.TriAction.Delete Then
                 If DELmsg Then If MsgBox("آیا مطمئن به حذف چك انتخاب شده هستید؟", MsgBoxStyle.YesNo + MsgBoxStyle.Question + MsgBoxStyle.DefaultButton2, "حسابداری فارس") = MsgBoxResult.No Then Return 0
             End If
+            Dim NewID As Object = Nothing
             Using cmd As New SqlCommand
                 cmd.CommandText = cmdText
                 cmd.Connection = cnn
@@ -377,15 +363,10 @@ Partial Module modTables
                 cmd.Parameters.AddWithValue("@BName", BName.Trim)
                 cmd.Parameters.AddWithValue("@AccNo", AccNo.Trim)
                 cmd.Parameters.AddWithValue("@AccOwner", AccOwner.Trim)
-                cmd.ExecuteNonQuery()
+                NewID = cmd.ExecuteScalar()
             End Using
             If Action = Enums.TriAction.Insert Then
-                Using cmd As New SqlCommand
-                    ' The new ID is the highest ID in this level's history table after the insert.
-                    cmd.CommandText = "select max(ID) from L" & No & "History"
-                    cmd.Connection = cnn
-                    Return Val(cmd.ExecuteScalar.ToString)
-                End Using
+                Return Val(NewID.ToString)
             End If
             Return ID
         Catch ex As SqlException
