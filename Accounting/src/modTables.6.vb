@@ -31,7 +31,7 @@ Partial Module modTables
         Try
             If Action = TriAction.Insert Then
                 cmdText = "Insert into Properties(Prop1,Prop2,Prop3,Prop4,Prop5,Prop6) " &
-                          "values(@Prop1,@Prop2,@Prop3,@Prop4,@Prop5,@Prop6)"
+                          "values(@Prop1,@Prop2,@Prop3,@Prop4,@Prop5,@Prop6);select SCOPE_IDENTITY()"
 
             ElseIf Action = TriAction.Update Then
                 ' Only given fields go into SET. For example, Prop2 alone with ID 5 gives "Update
@@ -57,6 +57,7 @@ Partial Module modTables
                 End If
             End If
 
+            Dim NewID As Object = Nothing
             Using cmd As New SqlCommand With {.CommandText = cmdText, .Connection = cnn}
                 ' All six parameters are added even if the update text uses only some of them.
                 If Action <> TriAction.Delete Then
@@ -67,15 +68,13 @@ Partial Module modTables
                     cmd.Parameters.AddWithValue("@Prop5", Prop5.Trim)
                     cmd.Parameters.AddWithValue("@Prop6", Prop6.Trim)
                 End If
-                cmd.ExecuteNonQuery()
+                NewID = cmd.ExecuteScalar()
             End Using
 
             If Action = TriAction.Insert Then
-                ' The new record's number is taken as the highest ID in the table after the
-                ' insert.
-                Using cmd10 As New SqlCommand With {.CommandText = "select max(ID) from Properties", .Connection = cnn}
-                    Return CLng(Val(cmd10.ExecuteScalar.ToString))
-                End Using
+                ' The new record's number is the identity value made by the insert in the same
+                ' batch.
+                Return CLng(Val(NewID.ToString))
             Else
                 Return ID
             End If
@@ -110,7 +109,7 @@ Partial Module modTables
             If Action = TriAction.Insert Then
                 ' IVHID is written into the SQL text, so every insert stores it, 0 when not given.
                 cmdText = "Insert into Props(Prop1,Prop2,Prop3,Prop4,Prop5,Prop6,IVHID) " &
-                      "values(@Prop1,@Prop2,@Prop3,@Prop4,@Prop5,@Prop6," & IVHID.ToString & ")"
+                      "values(@Prop1,@Prop2,@Prop3,@Prop4,@Prop5,@Prop6," & IVHID.ToString & ");select SCOPE_IDENTITY()"
             ElseIf Action = TriAction.Update Then
                 cmdText = "Update Props set "
                 If Not Prop1 = " " Then cmdText &= "Prop1=@Prop1,"
@@ -133,6 +132,7 @@ Partial Module modTables
                 End If
             End If
 
+            Dim NewID As Object = Nothing
             Using cmd As New SqlCommand With {.CommandText = cmdText, .Connection = cnnAccounting}
                 If Action <> TriAction.Delete Then
                     cmd.Parameters.AddWithValue("@Prop1", Prop1.Trim)
@@ -142,13 +142,11 @@ Partial Module modTables
                     cmd.Parameters.AddWithValue("@Prop5", Prop5.Trim)
                     cmd.Parameters.AddWithValue("@Prop6", Prop6.Trim)
                 End If
-                cmd.ExecuteNonQuery()
+                NewID = cmd.ExecuteScalar()
             End Using
 
             If Action = TriAction.Insert Then
-                Using cmd10 As New SqlCommand With {.CommandText = "select max(ID) from Props", .Connection = cnnAccounting}
-                    Return CLng(Val(cmd10.ExecuteScalar.ToString))
-                End Using
+                Return CLng(Val(NewID.ToString))
             Else
                 Return ID
             End If
