@@ -73,7 +73,7 @@ Partial Module modTables
         End If
         Try
             If Action = TriAction.Insert Then
-                cmdText = "Insert into Sanad(IDate,ITime,PID,PName,Description,DID,UserID) values(@IDate,'" & Now.TimeOfDay.ToString.Substring(0, 8) & "'," & PID.ToString & ",@PName,@Description," & DID.ToString & "," & CurrentUser_Value.ToString & ")"
+                cmdText = "Insert into Sanad(IDate,ITime,PID,PName,Description,DID,UserID) values(@IDate,'" & Now.TimeOfDay.ToString.Substring(0, 8) & "'," & PID.ToString & ",@PName,@Description," & DID.ToString & "," & CurrentUser_Value.ToString & ");select SCOPE_IDENTITY()"
             ElseIf Action = TriAction.Update Then
                 cmdText = "Update Sanad set "
                 ' A single space here, -1 for PID or 0 for DID means leave the column unchanged,
@@ -110,8 +110,12 @@ Partial Module modTables
                         ' The linked voucher found with State 1 is deleted first, with no prompt
                         ' of its own and with a blank date, so the back-dating check is skipped
                         ' for it. Any result below 1 stops this deletion: cancelled, locked,
-                        ' denied or failed. This runs before this voucher's confirmation below, so
-                        ' answering No there leaves the linked voucher already deleted.
+                        ' denied or failed. This voucher's confirmation is asked here first, so
+                        ' answering No leaves the linked voucher in place.
+                        If DELmsg = True AndAlso MsgBox("آیا مطمئن به حذف سند انتخاب شده هستید؟", MsgBoxStyle.Question + MsgBoxStyle.YesNo + MsgBoxStyle.DefaultButton2, "حسابداری فارس") = vbNo Then
+                            Return 0
+                        End If
+                        DELmsg = False
                         If stpD(TriAction.Delete,
                                PID:=-1,
                                ID:=m,
@@ -155,7 +159,7 @@ Partial Module modTables
                     cmd.Parameters.AddWithValue("@PName", If(PName, "").Trim)
                     cmd.Parameters.AddWithValue("@Description", If(Description, "").Trim)
                 End If
-                cmd.ExecuteNonQuery()
+                If Action = TriAction.Insert Then ID = Val(cmd.ExecuteScalar.ToString) Else cmd.ExecuteNonQuery()
                 If Action = TriAction.Delete Then
                     InsertToLog("حذف سند به شماره ی  " & ID.ToString, 3)
                 ElseIf Action = TriAction.Update Then
@@ -163,14 +167,10 @@ Partial Module modTables
                 End If
             End Using
             If Action = TriAction.Insert Then
-                Using cmd As New SqlCommand
-                    cmd.CommandText = "select max(ID) from Sanad"
-                    cmd.Connection = cnnAccounting
-                    InsertToLog("ثبت سند به شماره ی  " & cmd.ExecuteScalar.ToString, 3)
-                    ' The new voucher number is read as the highest ID in Sanad, and Val turns an
-                    ' empty result into 0.
-                    Return Val(cmd.ExecuteScalar.ToString)
-                End Using
+                InsertToLog("ثبت سند به شماره ی  " & ID.ToString, 3)
+                ' The new voucher number is the identity produced by this insert, and Val turns an
+                ' empty result into 0.
+                Return ID
             End If
             Return ID
         Catch ex As SqlException
@@ -200,7 +200,7 @@ Partial Module modTables
         End If
         Try
             If Action = TriAction.Insert Then
-                cmdText = "Insert into SHistory(SanadID,IVHID,HID,MID,FrID,CHID,BHID,OBHID,RCID,ORCID,DcID,CrID) values(" & SanadID.ToString & "," & IVHID.ToString & "," & HID.ToString & "," & MID.ToString & "," & FrID.ToString & "," & CHID.ToString & "," & BHID.ToString & "," & OBHID.ToString & "," & RCID.ToString & "," & ORCID.ToString & "," & DcID.ToString & "," & CrID.ToString & ")"
+                cmdText = "Insert into SHistory(SanadID,IVHID,HID,MID,FrID,CHID,BHID,OBHID,RCID,ORCID,DcID,CrID) values(" & SanadID.ToString & "," & IVHID.ToString & "," & HID.ToString & "," & MID.ToString & "," & FrID.ToString & "," & CHID.ToString & "," & BHID.ToString & "," & OBHID.ToString & "," & RCID.ToString & "," & ORCID.ToString & "," & DcID.ToString & "," & CrID.ToString & ");select SCOPE_IDENTITY()"
             ElseIf Action = TriAction.Update Then
                 cmdText = "Update SHistory set "
                 ' SanadID is written only when above 0 and the other links only when not 0, so
@@ -239,15 +239,8 @@ Partial Module modTables
             Using cmd As New SqlCommand
                 cmd.CommandText = cmdText
                 cmd.Connection = cnn
-                cmd.ExecuteNonQuery()
+                If Action = TriAction.Insert Then ID = Val(cmd.ExecuteScalar.ToString) Else cmd.ExecuteNonQuery()
             End Using
-            If Action = TriAction.Insert Then
-                Using cmd As New SqlCommand
-                    cmd.CommandText = "select max(ID) from SHistory"
-                    cmd.Connection = cnn
-                    Return Val(cmd.ExecuteScalar.ToString)
-                End Using
-            End If
             Return ID
         Catch ex As SqlException 'when an error occur
             If Action = TriAction.Delete Then
@@ -273,12 +266,12 @@ Partial Module modTables
         End If
         Try
             If Action = TriAction.Insert Then
-                cmdText = "Insert into Money(SanadID,PID,Amount,Description) values(" & SanadID.ToString & "," & PID.ToString & "," & Amount.ToString & ",@Description)"
+                cmdText = "Insert into Money(SanadID,PID,Amount,Description) values(" & SanadID.ToString & "," & PID.ToString & "," & Amount.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",@Description);select SCOPE_IDENTITY()"
             ElseIf Action = TriAction.Update Then
                 cmdText = "Update Money set "
                 If SanadID > 0 Then cmdText &= "SanadID=" & SanadID.ToString & ","
                 If PID > 0 Then cmdText &= "PID=" & PID.ToString & ","
-                If Amount <> 0 Then cmdText &= "Amount=" & Amount.ToString & ","
+                If Amount <> 0 Then cmdText &= "Amount=" & Amount.ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
                 ' Description has no trailing comma, so it must stay the last assignment. Amount 0
                 ' means unchanged, so an amount cannot be updated to zero.
                 If Description <> " " Then cmdText &= "Description=@Description"
@@ -297,17 +290,8 @@ Partial Module modTables
                     ' Insert stores Description untrimmed, while update trims it.
                     cmd.Parameters.AddWithValue("@Description", If(Action = TriAction.Insert, If(Description, ""), If(Description, "").Trim))
                 End If
-                cmd.ExecuteNonQuery()
+                If Action = TriAction.Insert Then ID = Val(cmd.ExecuteScalar.ToString) Else cmd.ExecuteNonQuery()
             End Using
-            If Action = TriAction.Insert Then
-                Using cmd As New SqlCommand
-                    cmd.CommandText = "select max(ID) from Money"
-                    cmd.Connection = cnnAccounting
-                    ID = cmd.ExecuteScalar
-                    If IsDBNull(ID) OrElse IsNothing(ID) Then ID = 0
-                    Return ID
-                End Using
-            End If
             Return ID
         Catch ex As SqlException 'when an error occur
             MsgBox("خطایی در روند ثبت اطلاعات به وجود آمده است" & vbCrLf & "امکان ثبت/اصلاح سرمايه وجود ندارد" & vbCrLf & ex.Message, 16, ex.Number)
@@ -329,7 +313,7 @@ Partial Module modTables
         End If
         Try
             If Action = TriAction.Insert Then
-                cmdText = "Insert into Users(UName,UPass,Active) values(@UName,'" & TH(UPass.Trim, strH) & "'," & (CInt(Active) * -1).ToString & ")"
+                cmdText = "Insert into Users(UName,UPass,Active) values(@UName,'" & TH(UPass.Trim, strH) & "'," & (CInt(Active) * -1).ToString & ");select SCOPE_IDENTITY()"
             ElseIf Action = TriAction.Update Then
                 cmdText = "Update Users set "
                 If UName <> " " Then cmdText &= "UName=@UName,"
@@ -354,15 +338,8 @@ Partial Module modTables
                 If Action <> TriAction.Delete Then
                     cmd.Parameters.AddWithValue("@UName", If(UName, "").Trim)
                 End If
-                cmd.ExecuteNonQuery()
+                If Action = TriAction.Insert Then ID = Val(cmd.ExecuteScalar.ToString) Else cmd.ExecuteNonQuery()
             End Using
-            If Action = TriAction.Insert Then
-                Using cmd As New SqlCommand
-                    cmd.CommandText = "select max(ID) from Users"
-                    cmd.Connection = cnnAccounting
-                    Return Val(cmd.ExecuteScalar.ToString)
-                End Using
-            End If
             Return ID
         Catch ex As SqlException 'when an error occur
             If Action = TriAction.Delete Then
