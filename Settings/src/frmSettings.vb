@@ -20,11 +20,10 @@ Public Class frmSettings
                         ' only its first row.
                         cmd = New SqlClient.SqlCommand("delete from Custom", cnn, cnn.BeginTransaction)
                         cmd.ExecuteNonQuery()
-                        cmd.Transaction.Commit()
                         cmd.Dispose()
                         ' A checked box converts to -1 in VB, so multiplying by -1 stores 1, and
                         ' an unchecked box stores 0.
-                        cmd = New SqlClient.SqlCommand("insert into Custom(Prop1,Key1,Prop2,Key2,Prop3,Key3,Prop4,Key4,Prop5,Key5,Prop6,Key6) values(@Prop1," & (chkKey1.Checked * -1).ToString & ",@Prop2," & (chkKey2.Checked * -1).ToString & ",@Prop3," & (chkKey3.Checked * -1).ToString & ",@Prop4," & (chkKey4.Checked * -1).ToString & ",@Prop5," & (chkKey5.Checked * -1).ToString & ",@Prop6," & (chkKey6.Checked * -1).ToString & ")", cnn, cnn.BeginTransaction)
+                        cmd = New SqlClient.SqlCommand("insert into Custom(Prop1,Key1,Prop2,Key2,Prop3,Key3,Prop4,Key4,Prop5,Key5,Prop6,Key6) values(@Prop1," & (chkKey1.Checked * -1).ToString & ",@Prop2," & (chkKey2.Checked * -1).ToString & ",@Prop3," & (chkKey3.Checked * -1).ToString & ",@Prop4," & (chkKey4.Checked * -1).ToString & ",@Prop5," & (chkKey5.Checked * -1).ToString & ",@Prop6," & (chkKey6.Checked * -1).ToString & ")", cnn, cmd.Transaction)
                         cmd.Parameters.AddWithValue("@Prop1", cboProp1.Text.Trim)
                         cmd.Parameters.AddWithValue("@Prop2", cboProp2.Text.Trim)
                         cmd.Parameters.AddWithValue("@Prop3", cboProp3.Text.Trim)
@@ -100,9 +99,8 @@ Public Class frmSettings
             If pnlBottom.Visible = True Then
                 cmd = New SqlClient.SqlCommand("delete from Custom", cnn, cnn.BeginTransaction)
                 cmd.ExecuteNonQuery()
-                cmd.Transaction.Commit()
                 cmd.Dispose()
-                cmd = New SqlClient.SqlCommand("insert into Custom(Prop1,Key1,Prop2,Key2,Prop3,Key3,Prop4,Key4,Prop5,Key5,Prop6,Key6) values(@Prop1," & (chkKey1.Checked * -1).ToString & ",@Prop2," & (chkKey2.Checked * -1).ToString & ",@Prop3," & (chkKey3.Checked * -1).ToString & ",@Prop4," & (chkKey4.Checked * -1).ToString & ",@Prop5," & (chkKey5.Checked * -1).ToString & ",@Prop6," & (chkKey6.Checked * -1).ToString & ")", cnn, cnn.BeginTransaction)
+                cmd = New SqlClient.SqlCommand("insert into Custom(Prop1,Key1,Prop2,Key2,Prop3,Key3,Prop4,Key4,Prop5,Key5,Prop6,Key6) values(@Prop1," & (chkKey1.Checked * -1).ToString & ",@Prop2," & (chkKey2.Checked * -1).ToString & ",@Prop3," & (chkKey3.Checked * -1).ToString & ",@Prop4," & (chkKey4.Checked * -1).ToString & ",@Prop5," & (chkKey5.Checked * -1).ToString & ",@Prop6," & (chkKey6.Checked * -1).ToString & ")", cnn, cmd.Transaction)
                 cmd.Parameters.AddWithValue("@Prop1", cboProp1.Text.Trim)
                 cmd.Parameters.AddWithValue("@Prop2", cboProp2.Text.Trim)
                 cmd.Parameters.AddWithValue("@Prop3", cboProp3.Text.Trim)
@@ -115,7 +113,7 @@ Public Class frmSettings
             End If
             MsgBox("عملیات با موفقیت انجام شد", MsgBoxStyle.Information + MsgBoxStyle.ApplicationModal, "")
         Catch ex As SqlException
-            cmd.Transaction.Rollback()
+            If cmd.Transaction IsNot Nothing Then cmd.Transaction.Rollback()
             MsgBox("خطایی در روند ثبت اطلاعات به وجود آمده است" & vbCrLf & ex.Message, MsgBoxStyle.Critical + MsgBoxStyle.ApplicationModal, ex.Number)
         End Try
         cnn.Close()
@@ -148,6 +146,7 @@ Public Class frmSettings
                 Exit Sub
             End If
             MsgBox("امکان جداکردن فایل حاوی اطلاعات وجود ندارد" & vbCrLf & ex.Message, MsgBoxStyle.Critical + MsgBoxStyle.ApplicationModal, "Detach " & ex.Number)
+            cnn.Close()
         End Try
     End Sub
 
