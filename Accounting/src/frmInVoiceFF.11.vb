@@ -188,7 +188,7 @@ Partial Public Class frmInVoiceFF
         If Not String.IsNullOrWhiteSpace(s) Then
             Dim dv = New DataView(ds.Tables("InFactP"))
             ' Single quotes are doubled so a name containing ' does not end the filter literal.
-            dv.RowFilter = String.Format("PName LIKE '%{0}%'", s.Replace("'", "''"))
+            dv.RowFilter = String.Format("PName LIKE '%{0}%'", EscapeLike(s))
             If dv.Count > 0 Then
                 RefreshDataSource(cboPName, dv, "PName", "Code", True)
             ElseIf Not cboPName.DataSource Is ds.Tables("InFactP") Then
@@ -238,7 +238,7 @@ Partial Public Class frmInVoiceFF
 
         If Not String.IsNullOrWhiteSpace(s) Then
             Dim dv = New DataView(ds.Tables("GName"))
-            dv.RowFilter = String.Format("GName LIKE '%{0}%'", s.Replace("'", "''"))
+            dv.RowFilter = String.Format("GName LIKE '%{0}%'", EscapeLike(s))
             If dv.Count > 0 Then
                 RefreshDataSource(cboGName, dv, "GName", "Code", True)
             ElseIf Not cboGName.DataSource Is ds.Tables("GName") Then
