@@ -46,9 +46,6 @@ Public Class frmBarCodePrinter
         Dim fs As FontStyle = Drawing.FontStyle.Regular
         If GetRegistryValue("Settings", "FontStyle", 0) = 1 Then fs = Drawing.FontStyle.Bold
         dgv.Font = New Font(Me.Font.Name, CSng(GetRegistryValue("Settings", "FontSize", Me.Font.Size)), fs)
-        ' This assignment replaces the registry-based font above, so the grid always uses the
-        ' form's font name at 10 regular.
-        dgv.Font = New Font(Me.Font.Name, 10, FontStyle.Regular)
         ' A positive Tag is treated as an invoice ID, and that invoice's lines are preloaded.
         If Me.Tag > 0 Then FillInvoices()
         Me.Show()

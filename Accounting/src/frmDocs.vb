@@ -34,7 +34,6 @@ Public Class frmDocs
         Dim fs As FontStyle = FontStyle.Regular
         If GetRegistryValue("Settings", "FontStyle", 0) = 1 Then fs = FontStyle.Bold
         dgv.Font = New Font(Font.Name, GetRegistryValue("Settings", "FontSize", Font.Size), fs)
-        dgv.Font = New Font(Font.Name, 10, FontStyle.Regular)
 
         Show()
     End Sub

@@ -40,7 +40,6 @@ Public Class frmGGroups
         ' A stored FontStyle of 1 means bold; any other value keeps regular.
         If GetRegistryValue("Settings", "FontStyle", 0) = 1 Then fs = FontStyle.Bold
         dgv.Font = New Font(Me.Font.Name, CSng(GetRegistryValue("Settings", "FontSize", Me.Font.Size)), fs)
-        dgv.Font = New Font(Me.Font.Name, 10, FontStyle.Regular)
 
         Me.Show()
         '--------------------------------------------------------

@@ -30,12 +30,9 @@ Public Class frmGoodInvoice
         If Not RCheck(CurrentUser_Value, 20, True) Then Exit Sub
         btnC = btn
         GridSettings(dgv, False)
-        Dim fs As FontStyle = FontStyle.Bold
+        Dim fs As FontStyle = FontStyle.Regular
         If GetRegistryValue("Settings", "FontStyle", 0) = 1 Then fs = FontStyle.Bold
         dgv.Font = New Font(Font.Name, GetRegistryValue("Settings", "FontSize", Font.Size), fs)
-        ' This replaces the font set on the line above, so the grid ends up at 10-point Regular
-        ' whatever the registry holds.
-        dgv.Font = New Font(Font.Name, 10, FontStyle.Regular)
 
         setdgv()
         ' Owned by the main window, as the report view is, or it opens below it.

@@ -420,8 +420,6 @@ Partial Public Class frmInVoiceFF
         cboGName.SelectedIndex = -1
         cboGName.Text = String.Empty
         If String.IsNullOrWhiteSpace(cboGName.Tag) = False Then AddHandler cboGName.TextUpdate, AddressOf cboGName_TextUpdate
-        ' This replaces the grid font that was chosen from the registry settings above.
-        dgv.Font = New Font("Tahoma", 11, FontStyle.Regular)
         cboGName.DropDownHeight = 145
         cboPName.DropDownHeight = 145
         ' A user without this right cannot edit the header of an invoice dated before

@@ -415,9 +415,6 @@ Partial Public Class frmInVoiceFF2
         cboGName.Text = String.Empty
         If String.IsNullOrWhiteSpace(cboGName.Tag) = False Then AddHandler cboGName.TextUpdate, AddressOf cboGName_TextUpdate
 
-        ' This replaces the registry-based grid font set above with Tahoma 11.
-        Dim F1 = New Font("Tahoma", 11, FontStyle.Regular)
-        dgv.Font = F1
         cboGName.DropDownHeight = 145
 
         cboPName.DropDownHeight = 145

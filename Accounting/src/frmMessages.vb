@@ -21,7 +21,6 @@ Public Class frmMessages
         If GetRegistryValue("Settings", "FontStyle", 0) = 1 Then Style = FontStyle.Bold
 
         dgv.Font = New Font(Me.Font.Name, GetRegistryValue("Settings", "FontSize", Me.Font.Size), Style)
-        dgv.Font = New Font(Me.Font.Name, 10, FontStyle.Regular)
 
         Me.Show()
     End Sub
