@@ -137,7 +137,7 @@ Public Class frmBSheet
                 ds.Tables("Custom").Rows(0)("Key3") = 0 AndAlso ds.Tables("Custom").Rows(0)("Key4") = 0 AndAlso
                 ds.Tables("Custom").Rows(0)("Key5") = 0 AndAlso ds.Tables("Custom").Rows(0)("Key6") = 0 Then 'Use Date
 
-                    Y = "select Tedad,Fi from vewIVHistory where Main=1 and GID=" & Trw("ID")
+                    Y = "select Tedad,Fi,IDate from vewIVHistory where Main=1 and GID=" & Trw("ID")
                     If YI < 0 Then
                         Y += " and Tedad<0"
                     Else
@@ -147,9 +147,10 @@ Public Class frmBSheet
                     Y += " ORDER BY IDate DESC,IVHID DESC"
                     If Not LoadData(Y, "Rial", ds, cnnAccounting, True) Then Exit Sub
                     For Each Z As DataRow In ds.Tables("Rial").Rows
-                        ' Rows come newest first, so stock is valued at the latest prices. For
-                        ' example, with YI = 10 and rows of 4 @ 100 and 8 @ 120, the total is 400,
-                        ' then 6 × 120 = 720, giving 1120.
+                        If Z("IDate") > mskDate.SelectedDate Then Continue For
+                        ' Rows come newest first, so stock is valued at the latest prices up to the
+                        ' report date. For example, with YI = 10 and rows of 4 @ 100 and 8 @ 120,
+                        ' the total is 400, then 6 × 120 = 720, giving 1120.
                         If Math.Abs(Z("Tedad")) >= Math.Abs(YI) Then
                             Jam += Math.Round(YI * Z("Fi"))
                             Exit For
