@@ -327,10 +327,11 @@ Public Class frmFormalBenefit
                     ' Incoming rows are read newest first and used up until the on-hand quantity
                     ' is covered. For example, with 10 on hand, a newest row of 6 at 100 and an
                     ' older row of 8 at 90 give 600 + 4 × 90 = 960. Each product is rounded.
-                    Dim strCom = "select Tedad,Fi from vewIVHistory where Main=1 and Tedad>0 and GID=" & dtr.Item("ID") & " order by "
+                    Dim strCom = "select Tedad,Fi,IDate from vewIVHistory where Main=1 and Tedad>0 and GID=" & dtr.Item("ID") & " order by "
                     strCom &= "IDate DESC,IVHID DESC"
                     If Not LoadData(strCom, "Rial", ds, cnnAccounting, True) Then Exit Function
                     For Each dtrR In ds.Tables("Rial").Rows
+                        If If(bolFrom, dtrR.Item("IDate") >= IDate, dtrR.Item("IDate") > IDate) Then Continue For
                         If dtrR.Item("Tedad") >= intTedad Then
                             dblMojoodi += Math.Round(intTedad * dtrR.Item("Fi"))
                             Exit For
