@@ -231,7 +231,7 @@ Partial Public Class frmGood
       Dim Rial As Object = 0.0
       ' Value is computed only for positive stock, so zero or negative stock shows 0.
       If chkRial.Checked AndAlso Ted > 0 Then
-        Rial = SumRial(ROw("ID"), Ted)
+        Rial = SumRial(ROw("ID"), Ted, mskIDate.SelectedDate)
       End If
 
       ' With the order point filter on, goods with no order point are skipped, as are goods above

@@ -154,12 +154,13 @@ Partial Module modTables
     ''' The value of Tedad units of good GID at its latest incoming prices, as frmBSheet and
     ''' frmFormalBenefit value stock by date: rows newest first, each used up until Tedad is
     ''' covered. For example, 10 units with a newest row of 6 at 100 and an older row of 8 at 90
-    ''' give 600 + 4 × 90 = 960.
+    ''' give 600 + 4 × 90 = 960. Only rows dated up to IDate count.
     ''' </summary>
-    Friend Function SumRial(ByVal GID As Long, ByVal Tedad As Double) As Double
+    Friend Function SumRial(ByVal GID As Long, ByVal Tedad As Double, ByVal IDate As String) As Double
         Dim Sum As Double = 0
-        Using cmd As New SqlCommand("select Tedad,Fi from vewIVHistory where Main=1 and Tedad>0 and GID=@GID order by IDate DESC,IVHID DESC", cnnAccounting)
+        Using cmd As New SqlCommand("select Tedad,Fi from vewIVHistory where Main=1 and Tedad>0 and GID=@GID and IDate<=@IDate order by IDate DESC,IVHID DESC", cnnAccounting)
             cmd.Parameters.AddWithValue("@GID", GID)
+            cmd.Parameters.AddWithValue("@IDate", IDate)
             Using rd = cmd.ExecuteReader
                 While Tedad > 0 AndAlso rd.Read
                     Sum += Math.Round(Math.Min(Tedad, CDbl(rd("Tedad"))) * CDbl(rd("Fi")))
