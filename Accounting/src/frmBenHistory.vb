@@ -179,7 +179,7 @@ Public Class frmBenHistory
                         End If
                     End If
                 Next
-                MGID = rowS("GID") : Mstr1 = rowS("Prop1") : Mstr2 = rowS("Prop2") : Mstr3 = rowS("Prop3") : Mstr4 = rowS("Prop4") : Mstr5 = rowS("Prop5") : Mstr6 = rowS("Prop6")
+                MGID = rowS("GID") : Mstr1 = rowS("Prop1").ToString : Mstr2 = rowS("Prop2").ToString : Mstr3 = rowS("Prop3").ToString : Mstr4 = rowS("Prop4").ToString : Mstr5 = rowS("Prop5").ToString : Mstr6 = rowS("Prop6").ToString
             Next
             '---------------------خريد اصلاحي
             sql = "select * from vewBenefit where (DID = - 11) AND SID>0 AND Bnf=1 AND IDate>='" & mskFDate.SelectedDate & "' AND IDate<='" & mskTDate.SelectedDate & "' AND " & "PtID=" & rowPt("ID")
