@@ -212,12 +212,12 @@ Public Class frmBSheet
                             Jam += R1("Fi") * R1("Tedad")
                         End If
                         temp = R1("GID")
-                        P1 = R1("Prop1")
-                        P2 = R1("Prop2")
-                        P3 = R1("Prop3")
-                        P4 = R1("Prop4")
-                        P5 = R1("Prop5")
-                        P6 = R1("Prop6")
+                        P1 = R1("Prop1").ToString
+                        P2 = R1("Prop2").ToString
+                        P3 = R1("Prop3").ToString
+                        P4 = R1("Prop4").ToString
+                        P5 = R1("Prop5").ToString
+                        P6 = R1("Prop6").ToString
                     Next R1
                 End If
             End If
