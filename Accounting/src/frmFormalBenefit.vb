@@ -397,12 +397,12 @@ Public Class frmFormalBenefit
                         If If(bolFrom, dtrB("IDate") < IDate, dtrB("IDate") <= IDate) AndAlso dtrB("Tedad") > 0 Then dblMojoodi += dtrB("Fi") * dtrB("Tedad")
                         intStartID = dtrB("GID")
                         ' These values are kept to detect a group change on the next lot.
-                        k1 = dtrB("Prop1")
-                        k2 = dtrB("Prop2")
-                        k3 = dtrB("Prop3")
-                        k4 = dtrB("Prop4")
-                        k5 = dtrB("Prop5")
-                        k6 = dtrB("Prop6")
+                        k1 = dtrB("Prop1").ToString
+                        k2 = dtrB("Prop2").ToString
+                        k3 = dtrB("Prop3").ToString
+                        k4 = dtrB("Prop4").ToString
+                        k5 = dtrB("Prop5").ToString
+                        k6 = dtrB("Prop6").ToString
                     Next
                 End If
             End If
