@@ -140,7 +140,7 @@ Partial Public Class frmIVHistory
                             End If
                         Next
                         GID = drSold("GID")
-                        _Prop1 = drSold("Prop1") : _Prop2 = drSold("Prop2") : _Prop3 = drSold("Prop3") : _Prop4 = drSold("Prop4") : _Prop5 = drSold("Prop5") : _Prop6 = drSold("Prop6")
+                        _Prop1 = drSold("Prop1").ToString : _Prop2 = drSold("Prop2").ToString : _Prop3 = drSold("Prop3").ToString : _Prop4 = drSold("Prop4").ToString : _Prop5 = drSold("Prop5").ToString : _Prop6 = drSold("Prop6").ToString
                     Next
                 End If
                 If Tag = -2 Then
