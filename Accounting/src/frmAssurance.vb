@@ -49,7 +49,7 @@ Public Class frmAssurance
     cmd = New SqlClient.SqlCommand("select count(ID) from Assurance where ID=@ID", cnnAccounting)
     cmd.Parameters.AddWithValue("@ID", dgv.SelectedRows(0).Cells("ID").Value.ToString)
     If Val(cmd.ExecuteScalar.ToString) < 1 Then
-      MsgBox("امکان اصلاح این ردیف وجود ندارد" & vbNewLine & "این ردیف توسط کاربر دیگری حذف شده است", MsgBoxStyle.Critical + MsgBoxStyle.Question + MsgBoxStyle.MsgBoxRight, "حسابداری فارس")
+      MsgBox("امکان اصلاح این ردیف وجود ندارد" & vbNewLine & "این ردیف توسط کاربر دیگری حذف شده است", MsgBoxStyle.Critical + MsgBoxStyle.MsgBoxRight, "حسابداری فارس")
     Else
       frmAsnInsert.Tag = "Update"
       frmAsnInsert.MeIni()
@@ -65,7 +65,7 @@ Public Class frmAssurance
     cmd = New SqlClient.SqlCommand("select count(ID) from Assurance where ID=@ID", cnnAccounting)
     cmd.Parameters.AddWithValue("@ID", dgv.SelectedRows(0).Cells("ID").Value.ToString)
     If Val(cmd.ExecuteScalar.ToString) < 1 Then
-      MsgBox("امکان اصلاح این ردیف وجود ندارد" & vbNewLine & "این ردیف توسط کاربر دیگری حذف شده است", MsgBoxStyle.Critical + MsgBoxStyle.Question + MsgBoxStyle.MsgBoxRight, "حسابداری فارس")
+      MsgBox("امکان اصلاح این ردیف وجود ندارد" & vbNewLine & "این ردیف توسط کاربر دیگری حذف شده است", MsgBoxStyle.Critical + MsgBoxStyle.MsgBoxRight, "حسابداری فارس")
       Exit Sub
     End If
     ' A result below 1 stops before logging, and the grid row is kept.

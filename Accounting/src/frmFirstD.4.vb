@@ -19,7 +19,7 @@ Partial Public Class frmFirstD
             ' BHistory.
             If IsDBNull(Newcode) OrElse IsNothing(Newcode) Then Newcode = 0
             If Newcode < 1 Then
-                MsgBox("امکان اصلاح این رکورد وجود ندارد" + ControlChars.CrLf + "این رکورد توسط کاربر دیگری حذف شده است", MsgBoxStyle.Critical + MsgBoxStyle.Question + MsgBoxStyle.MsgBoxRight, "حسابداری فارس")
+                MsgBox("امکان اصلاح این رکورد وجود ندارد" + ControlChars.CrLf + "این رکورد توسط کاربر دیگری حذف شده است", MsgBoxStyle.Critical + MsgBoxStyle.MsgBoxRight, "حسابداری فارس")
                 Exit Sub
             End If
             frmBHOut.MeIni(Enums.TriAction.Update)
@@ -95,7 +95,7 @@ Partial Public Class frmFirstD
                 ' AndAlso skips the lookup for unsaved rows (RCID 0 or below), which can always be
                 ' edited.
                 If Val(dgvRCheque.SelectedRows(0).Cells("RCID").Value.ToString) > 0 AndAlso Val(cmd.ExecuteScalar.ToString) < 1 Then
-                    MsgBox("امکان اصلاح این ردیف وجود ندارد" + ControlChars.CrLf + "این ردیف توسط کاربر دیگری حذف شده است", MsgBoxStyle.Critical + MsgBoxStyle.Question + MsgBoxStyle.MsgBoxRight, "حسابداری فارس")
+                    MsgBox("امکان اصلاح این ردیف وجود ندارد" + ControlChars.CrLf + "این ردیف توسط کاربر دیگری حذف شده است", MsgBoxStyle.Critical + MsgBoxStyle.MsgBoxRight, "حسابداری فارس")
                     Exit Sub
                 End If
             Finally

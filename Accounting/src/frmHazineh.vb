@@ -129,7 +129,7 @@ Public Class frmHazineh
         cmd = New SqlCommand("select count(ID) from Hazineh where ID=@ID", cnnAccounting)
         cmd.Parameters.AddWithValue("@ID", dgv.SelectedRows(0).Cells("ID").Value)
         If Val(cmd.ExecuteScalar.ToString) < 1 Then
-            MsgBox("امکان اصلاح این ردیف وجود ندارد" & vbCrLf & "این ردیف توسط کاربر دیگری حذف شده است", MsgBoxStyle.Critical + MsgBoxStyle.Question + MsgBoxStyle.MsgBoxRight, "حسابداری فارس")
+            MsgBox("امکان اصلاح این ردیف وجود ندارد" & vbCrLf & "این ردیف توسط کاربر دیگری حذف شده است", MsgBoxStyle.Critical + MsgBoxStyle.MsgBoxRight, "حسابداری فارس")
             Exit Sub
         End If
 

@@ -70,7 +70,7 @@ Public Class frmReceipt
         ' A null or DBNull result is treated as zero rows so the comparison below does not fail.
         If IsNothing(RecordCount) OrElse IsDBNull(RecordCount) Then RecordCount = 0
         If RecordCount < 1 Then
-            MsgBox("امکان اصلاح این ردیف وجود ندارد" & vbCrLf & "این ردیف توسط کاربر دیگری حذف شده است", MsgBoxStyle.Critical + MsgBoxStyle.MsgBoxRight Or MsgBoxStyle.Question, "حسابداری نمونه")
+            MsgBox("امکان اصلاح این ردیف وجود ندارد" & vbCrLf & "این ردیف توسط کاربر دیگری حذف شده است", MsgBoxStyle.Critical + MsgBoxStyle.MsgBoxRight, "حسابداری نمونه")
             Exit Sub
         End If
 
@@ -96,7 +96,7 @@ Public Class frmReceipt
         End Using
         If IsNothing(RecordCount) OrElse IsDBNull(RecordCount) Then RecordCount = 0
         If RecordCount < 1 Then
-            MsgBox("امکان اصلاح این ردیف وجود ندارد" & vbCrLf & "این ردیف توسط کاربر دیگری حذف شده است", MsgBoxStyle.Critical + MsgBoxStyle.MsgBoxRight Or MsgBoxStyle.Question, "حسابداری نمونه")
+            MsgBox("امکان اصلاح این ردیف وجود ندارد" & vbCrLf & "این ردیف توسط کاربر دیگری حذف شده است", MsgBoxStyle.Critical + MsgBoxStyle.MsgBoxRight, "حسابداری نمونه")
             Exit Sub
         End If
 

@@ -60,7 +60,7 @@ Public Class frmRentals
         cmd.Parameters.AddWithValue("@ID", dgv.SelectedRows(0).Cells("ID").Value)
         ' A count of 0 means the row was removed after this list was loaded.
         If Val(cmd.ExecuteScalar.ToString) < 1 Then
-            MsgBox("امکان اصلاح این ردیف وجود ندارد" & vbNewLine & "این ردیف توسط کاربر دیگری حذف شده است", MsgBoxStyle.Critical + MsgBoxStyle.Question + MsgBoxStyle.MsgBoxRight, "حسابداری فارس")
+            MsgBox("امکان اصلاح این ردیف وجود ندارد" & vbNewLine & "این ردیف توسط کاربر دیگری حذف شده است", MsgBoxStyle.Critical + MsgBoxStyle.MsgBoxRight, "حسابداری فارس")
         Else
             frmRental.Tag = "Update"
             If Not frmRental.Created Then frmRental.MeIni()

@@ -48,7 +48,7 @@ Public Class frmUsers
         If Val(cmd.ExecuteScalar.ToString) < 1 Then
             MsgBox("امکان اصلاح این ردیف وجود ندارد" & vbNewLine &
                    "این ردیف توسط کاربر دیگری حذف شده است",
-                   MsgBoxStyle.Critical + MsgBoxStyle.Question + MsgBoxStyle.MsgBoxRight, "حسابداری فارس")
+                   MsgBoxStyle.Critical + MsgBoxStyle.MsgBoxRight, "حسابداری فارس")
             Exit Sub
         End If
         'اگر ردیف در حین کار توسط کاربر دیگری حذف شده باشد
@@ -125,7 +125,7 @@ Public Class frmUsers
         If Val(cmd.ExecuteScalar.ToString) < 1 Then
             MsgBox("امکان اصلاح این ردیف وجود ندارد" & vbNewLine &
                    "این ردیف توسط کاربر دیگری حذف شده است",
-                   MsgBoxStyle.Critical + MsgBoxStyle.Question + MsgBoxStyle.MsgBoxRight, "حسابداری فارس")
+                   MsgBoxStyle.Critical + MsgBoxStyle.MsgBoxRight, "حسابداری فارس")
             Exit Sub
         End If
         'اگر ردیف در حین کار توسط کاربر دیگری حذف شده باشد
@@ -142,7 +142,7 @@ Public Class frmUsers
         If Val(cmd.ExecuteScalar.ToString) < 1 Then
             MsgBox("امکان اصلاح این ردیف وجود ندارد" & vbNewLine &
                    "این ردیف توسط کاربر دیگری حذف شده است",
-                   MsgBoxStyle.Critical + MsgBoxStyle.Question + MsgBoxStyle.MsgBoxRight, "حسابداری فارس")
+                   MsgBoxStyle.Critical + MsgBoxStyle.MsgBoxRight, "حسابداری فارس")
             Exit Sub
         End If
         'اگر ردیف در حین کار توسط کاربر دیگری حذف شده باشد

@@ -78,7 +78,7 @@ Partial Module modTables
                 ' The count is 0 when another user has already deleted the row, and the update
                 ' stops there.
                 If Val(cmd.ExecuteScalar.ToString) < 1 Then
-                    MsgBox("امکان اصلاح این رکورد وجود ندارد" & vbCrLf & "این رکورد توسط کاربر دیگری حذف شده است", MsgBoxStyle.Critical Or MsgBoxStyle.MsgBoxRight Or MsgBoxStyle.Question, "حسابداری فارس")
+                    MsgBox("امکان اصلاح این رکورد وجود ندارد" & vbCrLf & "این رکورد توسط کاربر دیگری حذف شده است", MsgBoxStyle.Critical Or MsgBoxStyle.MsgBoxRight, "حسابداری فارس")
                     Return Nothing
                 End If
             End Using
@@ -238,7 +238,7 @@ Partial Module modTables
                 cmd.CommandText = "select count(ID) from IVHistory where ID=" & ID.ToString
                 cmd.Connection = cnnAccounting
                 If Val(cmd.ExecuteScalar.ToString) < 1 Then
-                    MsgBox("امکان اصلاح این رکورد وجود ندارد" & vbCrLf & "این رکورد توسط کاربر دیگری حذف شده است", MsgBoxStyle.Critical Or MsgBoxStyle.MsgBoxRight Or MsgBoxStyle.Question, "حسابداری فارس")
+                    MsgBox("امکان اصلاح این رکورد وجود ندارد" & vbCrLf & "این رکورد توسط کاربر دیگری حذف شده است", MsgBoxStyle.Critical Or MsgBoxStyle.MsgBoxRight, "حسابداری فارس")
                     Return Nothing
                 End If
             End Using
@@ -346,7 +346,7 @@ Partial Module modTables
                 cmd.CommandText = "select count(ID) from Credit where ID=" & ID.ToString
                 cmd.Connection = cnnAccounting
                 If Val(cmd.ExecuteScalar.ToString) < 1 Then
-                    MsgBox("امکان اصلاح این رکورد وجود ندارد" & vbCrLf & "این رکورد توسط کاربر دیگری حذف شده است", MsgBoxStyle.Critical Or MsgBoxStyle.MsgBoxRight Or MsgBoxStyle.Question, "حسابداری فارس")
+                    MsgBox("امکان اصلاح این رکورد وجود ندارد" & vbCrLf & "این رکورد توسط کاربر دیگری حذف شده است", MsgBoxStyle.Critical Or MsgBoxStyle.MsgBoxRight, "حسابداری فارس")
                     Return Nothing
                 End If
             End Using

@@ -26,7 +26,7 @@ Partial Module modTables
                 ' This check runs before the Try, so a SqlException here reaches the caller
                 ' instead of the error message below.
                 If Val(cmdV.ExecuteScalar.ToString) < 1 Then
-                    MsgBox("امکان اصلاح این رکورد وجود ندارد" & vbNewLine & "این رکورد توسط کاربر دیگری حذف شده است", MsgBoxStyle.Critical + MsgBoxStyle.Question + MsgBoxStyle.MsgBoxRight, "حسابداری فارس")
+                    MsgBox("امکان اصلاح این رکورد وجود ندارد" & vbNewLine & "این رکورد توسط کاربر دیگری حذف شده است", MsgBoxStyle.Critical + MsgBoxStyle.MsgBoxRight, "حسابداری فارس")
                     Return 0
                 End If
             End Using
@@ -174,7 +174,7 @@ a0:
                 cmdV.Connection = cnnAccounting
                 ' This check runs before the Try, so a SqlException here is not caught below.
                 If Val(cmdV.ExecuteScalar.ToString) < 1 Then
-                    MsgBox("امکان اصلاح این رکورد وجود ندارد" & vbNewLine & "این رکورد توسط کاربر دیگری حذف شده است", MsgBoxStyle.Critical + MsgBoxStyle.Question + MsgBoxStyle.MsgBoxRight, "حسابداری فارس")
+                    MsgBox("امکان اصلاح این رکورد وجود ندارد" & vbNewLine & "این رکورد توسط کاربر دیگری حذف شده است", MsgBoxStyle.Critical + MsgBoxStyle.MsgBoxRight, "حسابداری فارس")
                     Return 0
                 End If
             End Using
@@ -254,7 +254,7 @@ a0:
                 cmdV.CommandText = "select count(ID) from Discount where ID=" & ID.ToString
                 cmdV.Connection = cnnAccounting
                 If Val(cmdV.ExecuteScalar.ToString) < 1 Then
-                    MsgBox("امکان اصلاح این رکورد وجود ندارد" & vbNewLine & "این رکورد توسط کاربر دیگری حذف شده است", MsgBoxStyle.Critical + MsgBoxStyle.Question + MsgBoxStyle.MsgBoxRight, "حسابداری فارس")
+                    MsgBox("امکان اصلاح این رکورد وجود ندارد" & vbNewLine & "این رکورد توسط کاربر دیگری حذف شده است", MsgBoxStyle.Critical + MsgBoxStyle.MsgBoxRight, "حسابداری فارس")
                     Return 0
                 End If
             End Using
@@ -338,7 +338,7 @@ a0:
                 cmdV.CommandText = "select count(ID) from Bank where ID=" & ID.ToString
                 cmdV.Connection = cnnAccounting
                 If Val(cmdV.ExecuteScalar.ToString) < 1 Then
-                    MsgBox("امکان اصلاح این رکورد وجود ندارد" & vbNewLine & "این رکورد توسط کاربر دیگری حذف شده است", MsgBoxStyle.Critical + MsgBoxStyle.Question + MsgBoxStyle.MsgBoxRight, "حسابداری فارس")
+                    MsgBox("امکان اصلاح این رکورد وجود ندارد" & vbNewLine & "این رکورد توسط کاربر دیگری حذف شده است", MsgBoxStyle.Critical + MsgBoxStyle.MsgBoxRight, "حسابداری فارس")
                     Return 0
                 End If
             End Using

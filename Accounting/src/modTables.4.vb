@@ -47,7 +47,7 @@ Friend Module modTables
             End Using
             If myRes < 1 Then
                 MsgBox("امکان اصلاح این رکورد وجود ندارد" & vbCrLf _
-                        & "این رکورد توسط کاربر دیگری حذف شده است", vbCritical + vbMsgBoxRight + vbQuestion, "حسابداری فارس")
+                        & "این رکورد توسط کاربر دیگری حذف شده است", vbCritical + vbMsgBoxRight, "حسابداری فارس")
                 Return 0
             End If
         End If
@@ -204,7 +204,7 @@ Friend Module modTables
                 cmd.Connection = cnnAccounting
                 If Val(cmd.ExecuteScalar.ToString) < 1 Then
                     MsgBox("امکان اصلاح این رکورد وجود ندارد" & vbCrLf _
-                            & "این رکورد توسط کاربر دیگری حذف شده است", vbCritical + vbMsgBoxRight + vbQuestion, "حسابداری فارس")
+                            & "این رکورد توسط کاربر دیگری حذف شده است", vbCritical + vbMsgBoxRight, "حسابداری فارس")
                     Return 0
                 End If
             End Using
@@ -284,7 +284,7 @@ Friend Module modTables
                 cmd.Connection = cnnAccounting
                 If Val(cmd.ExecuteScalar.ToString) < 1 Then
                     MsgBox("امکان اصلاح این رکورد وجود ندارد" & vbCrLf _
-                            & "این رکورد توسط کاربر دیگری حذف شده است", vbCritical + vbMsgBoxRight + vbQuestion, "حسابداری فارس")
+                            & "این رکورد توسط کاربر دیگری حذف شده است", vbCritical + vbMsgBoxRight, "حسابداری فارس")
                     Return 0
                 End If
             End Using

@@ -22,7 +22,7 @@ Partial Module modTables
                 cmd.CommandText = "select count(ID) from Level2 where ID=" & ID.ToString
                 cmd.Connection = cnn
                 If Val(cmd.ExecuteScalar.ToString) < 1.0 Then
-                    MsgBox("امکان اصلاح این رکورد وجود ندارد" & vbCrLf & "این رکورد توسط کاربر دیگری حذف شده است", MsgBoxStyle.Critical + MsgBoxStyle.Question + MsgBoxStyle.MsgBoxRight, "حسابداری فارس")
+                    MsgBox("امکان اصلاح این رکورد وجود ندارد" & vbCrLf & "این رکورد توسط کاربر دیگری حذف شده است", MsgBoxStyle.Critical + MsgBoxStyle.MsgBoxRight, "حسابداری فارس")
                     Return False
                 End If
             End Using
@@ -90,7 +90,7 @@ Partial Module modTables
                 cmd.CommandText = "select count(ID) from Level3 where ID=" & ID.ToString
                 cmd.Connection = cnn
                 If Val(cmd.ExecuteScalar.ToString) < 1.0 Then
-                    MsgBox("امکان اصلاح این رکورد وجود ندارد" & vbCrLf & "این رکورد توسط کاربر دیگری حذف شده است", MsgBoxStyle.Critical + MsgBoxStyle.Question + MsgBoxStyle.MsgBoxRight, "حسابداری فارس")
+                    MsgBox("امکان اصلاح این رکورد وجود ندارد" & vbCrLf & "این رکورد توسط کاربر دیگری حذف شده است", MsgBoxStyle.Critical + MsgBoxStyle.MsgBoxRight, "حسابداری فارس")
                     Return False
                 End If
             End Using
@@ -143,7 +143,7 @@ Partial Module modTables
                 cmd.CommandText = "select count(ID) from Level4 where ID=" & ID.ToString
                 cmd.Connection = cnn
                 If Val(cmd.ExecuteScalar.ToString) < 1.0 Then
-                    MsgBox("امکان اصلاح این رکورد وجود ندارد" & vbCrLf & "این رکورد توسط کاربر دیگری حذف شده است", MsgBoxStyle.Critical + MsgBoxStyle.Question + MsgBoxStyle.MsgBoxRight, "حسابداری فارس")
+                    MsgBox("امکان اصلاح این رکورد وجود ندارد" & vbCrLf & "این رکورد توسط کاربر دیگری حذف شده است", MsgBoxStyle.Critical + MsgBoxStyle.MsgBoxRight, "حسابداری فارس")
                     Return False
                 End If
             End Using
@@ -196,7 +196,7 @@ Partial Module modTables
                 cmd.CommandText = "select count(ID) from Level5 where ID=" & ID.ToString
                 cmd.Connection = cnn
                 If Val(cmd.ExecuteScalar.ToString) < 1.0 Then
-                    MsgBox("امکان اصلاح این رکورد وجود ندارد" & vbCrLf & "این رکورد توسط کاربر دیگری حذف شده است", MsgBoxStyle.Critical + MsgBoxStyle.Question + MsgBoxStyle.MsgBoxRight, "حسابداری فارس")
+                    MsgBox("امکان اصلاح این رکورد وجود ندارد" & vbCrLf & "این رکورد توسط کاربر دیگری حذف شده است", MsgBoxStyle.Critical + MsgBoxStyle.MsgBoxRight, "حسابداری فارس")
                     Return False
                 End If
             End Using
@@ -249,7 +249,7 @@ Partial Module modTables
                 cmd.CommandText = "select count(ID) from Level6 where ID=" & ID.ToString
                 cmd.Connection = cnn
                 If Val(cmd.ExecuteScalar.ToString) < 1.0 Then
-                    MsgBox("امکان اصلاح این رکورد وجود ندارد" & vbCrLf & "این رکورد توسط کاربر دیگری حذف شده است", MsgBoxStyle.Critical + MsgBoxStyle.Question + MsgBoxStyle.MsgBoxRight, "حسابداری فارس")
+                    MsgBox("امکان اصلاح این رکورد وجود ندارد" & vbCrLf & "این رکورد توسط کاربر دیگری حذف شده است", MsgBoxStyle.Critical + MsgBoxStyle.MsgBoxRight, "حسابداری فارس")
                     Return False
                 End If
             End Using
@@ -304,7 +304,7 @@ Partial Module modTables
                 cmd.CommandText = "select count(ID) from L" & No & "History where ID=" & ID.ToString
                 cmd.Connection = cnn
                 If Val(cmd.ExecuteScalar.ToString) < 1.0 Then
-                    MsgBox("امکان اصلاح این رکورد وجود ندارد" & vbCrLf & "این رکورد توسط کاربر دیگری حذف شده است", MsgBoxStyle.Critical + MsgBoxStyle.Question + MsgBoxStyle.MsgBoxRight, "حسابداری فارس")
+                    MsgBox("امکان اصلاح این رکورد وجود ندارد" & vbCrLf & "این رکورد توسط کاربر دیگری حذف شده است", MsgBoxStyle.Critical + MsgBoxStyle.MsgBoxRight, "حسابداری فارس")
                     Return False
                 End If
             End Using

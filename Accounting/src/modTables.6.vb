@@ -21,7 +21,7 @@ Partial Module modTables
             ' below.
             Using cmd2 As New SqlCommand With {.CommandText = "select count(ID) from Properties where ID=" & ID.ToString, .Connection = cnn}
                 If Val(cmd2.ExecuteScalar.ToString) < 1 Then
-                    MsgBox("امکان اصلاح این رکورد وجود ندارد" & vbCrLf & "این رکورد توسط کاربر دیگری حذف شده است", MsgBoxStyle.Critical Or MsgBoxStyle.Question Or MsgBoxStyle.MsgBoxRight, "حسابداری فارس")
+                    MsgBox("امکان اصلاح این رکورد وجود ندارد" & vbCrLf & "این رکورد توسط کاربر دیگری حذف شده است", MsgBoxStyle.Critical Or MsgBoxStyle.MsgBoxRight, "حسابداری فارس")
                     ' False becomes 0 in this Long function.
                     Return False
                 End If
@@ -99,7 +99,7 @@ Partial Module modTables
         If Action = TriAction.Update Then
             Using cmd2 As New SqlCommand With {.CommandText = "select count(ID) from Props where ID=" & ID.ToString, .Connection = cnnAccounting}
                 If Val(cmd2.ExecuteScalar.ToString) < 1 Then
-                    MsgBox("امکان اصلاح این رکورد وجود ندارد" & vbCrLf & "این رکورد توسط کاربر دیگری حذف شده است", MsgBoxStyle.Critical Or MsgBoxStyle.Question Or MsgBoxStyle.MsgBoxRight, "حسابداری فارس")
+                    MsgBox("امکان اصلاح این رکورد وجود ندارد" & vbCrLf & "این رکورد توسط کاربر دیگری حذف شده است", MsgBoxStyle.Critical Or MsgBoxStyle.MsgBoxRight, "حسابداری فارس")
                     Return False
                 End If
             End Using

@@ -18,7 +18,7 @@ Partial Module modTables
             Using cmd As New SqlCommand("select count(ID) from " & Table & " where ID=@ID", cnn)
                 cmd.Parameters.AddWithValue("@ID", ID)
                 If Val(cmd.ExecuteScalar.ToString) < 1 Then
-                    MsgBox("امکان اصلاح این رکورد وجود ندارد" & vbCrLf & "این رکورد توسط کاربر دیگری حذف شده است", MsgBoxStyle.Critical + MsgBoxStyle.Question + MsgBoxStyle.MsgBoxRight, "حسابداری فارس")
+                    MsgBox("امکان اصلاح این رکورد وجود ندارد" & vbCrLf & "این رکورد توسط کاربر دیگری حذف شده است", MsgBoxStyle.Critical + MsgBoxStyle.MsgBoxRight, "حسابداری فارس")
                     Return 0
                 End If
             End Using

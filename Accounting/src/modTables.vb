@@ -66,7 +66,7 @@ Partial Module modTables
                 ' Val turns the count into a number. Below 1 the row no longer exists, and 0 is
                 ' returned.
                 If Val(cmd.ExecuteScalar.ToString) < 1 Then
-                    MsgBox("امکان اصلاح این رکورد وجود ندارد" & vbCrLf & "این رکورد توسط کاربر دیگری حذف شده است", 16 + 32 + 262144, "حسابداری فارس")
+                    MsgBox("امکان اصلاح این رکورد وجود ندارد" & vbCrLf & "این رکورد توسط کاربر دیگری حذف شده است", 16 + 262144, "حسابداری فارس")
                     Return False
                 End If
             End Using
@@ -193,7 +193,7 @@ Partial Module modTables
                 cmd.CommandText = "select count(ID) from SHistory where ID=" & ID.ToString
                 cmd.Connection = cnn
                 If Val(cmd.ExecuteScalar.ToString) < 1 Then
-                    MsgBox("امکان اصلاح این رکورد وجود ندارد" & vbCrLf & "این رکورد توسط کاربر دیگری حذف شده است", 16 + 32 + 262144, "حسابداری فارس")
+                    MsgBox("امکان اصلاح این رکورد وجود ندارد" & vbCrLf & "این رکورد توسط کاربر دیگری حذف شده است", 16 + 262144, "حسابداری فارس")
                     Return 0
                 End If
             End Using
@@ -259,7 +259,7 @@ Partial Module modTables
                 cmd.CommandText = "select count(ID) from Money where ID=" & ID.ToString
                 cmd.Connection = cnnAccounting
                 If Val(cmd.ExecuteScalar.ToString) < 1 Then
-                    MsgBox("امکان اصلاح این رکورد وجود ندارد" & vbCrLf & "این رکورد توسط کاربر دیگری حذف شده است", 16 + 32 + 262144, "حسابداری فارس")
+                    MsgBox("امکان اصلاح این رکورد وجود ندارد" & vbCrLf & "این رکورد توسط کاربر دیگری حذف شده است", 16 + 262144, "حسابداری فارس")
                     Return 0
                 End If
             End Using
@@ -306,7 +306,7 @@ Partial Module modTables
                 cmd.CommandText = "select count(ID) from Users where ID=" & ID.ToString
                 cmd.Connection = cnnAccounting
                 If Val(cmd.ExecuteScalar.ToString) < 1 Then
-                    MsgBox("امکان اصلاح این رکورد وجود ندارد" & vbCrLf & "این رکورد توسط کاربر دیگری حذف شده است", 16 + 32 + 262144, "حسابداری فارس")
+                    MsgBox("امکان اصلاح این رکورد وجود ندارد" & vbCrLf & "این رکورد توسط کاربر دیگری حذف شده است", 16 + 262144, "حسابداری فارس")
                     Return 0
                 End If
             End Using
