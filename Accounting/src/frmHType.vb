@@ -134,7 +134,7 @@ Public Class frmHType
                     cmdHType.ExecuteNonQuery()
                     cmdHType.Transaction.Commit()
                 Catch ex As Exception
-                    cmdHType.Transaction.Rollback()
+                    If cmdHType.Transaction IsNot Nothing Then cmdHType.Transaction.Rollback()
                     MsgBox("خطایی در روند ثبت اطلاعات به وجود آمده است" & vbCrLf & "اطلاعات ثبت نشد" & vbCrLf & ex.Message, MsgBoxStyle.Critical, Err.Number)
                     cmdHType.Dispose()
                     Exit Sub
