@@ -121,7 +121,7 @@ Public Class frmGGroups
             cmd.ExecuteNonQuery()
             cmd.Transaction.Commit()
         Catch ex As Exception
-            cmd.Transaction.Rollback()
+            If cmd.Transaction IsNot Nothing Then cmd.Transaction.Rollback()
             MsgBox("خطایی در روند ثبت اطلاعات به وجود آمده است" & vbNewLine & _
             "اطلاعات ثبت نشد" & vbNewLine & ex.Message, MsgBoxStyle.Critical, Err.Number)
             cmd.Dispose()
@@ -201,7 +201,7 @@ Public Class frmGGroups
                 Exit Sub
             End If
         Catch ex As Exception
-            cmd.Transaction.Rollback()
+            If cmd.Transaction IsNot Nothing Then cmd.Transaction.Rollback()
             MsgBox("خطایی در روند کار برنامه به وجود آمده است" & vbNewLine & _
             "ردیف انتخاب شده حذف نگردید" & vbNewLine & ex.Message, _
             MsgBoxStyle.Critical, Err.Number)
