@@ -60,7 +60,7 @@ Public Class frmGGInsert
             cmd.Transaction.Commit()
             cmd.Dispose()
         Catch ex As SqlException
-            cmd.Transaction.Rollback()
+            If cmd.Transaction IsNot Nothing Then cmd.Transaction.Rollback()
             MsgBox("خطایی در روند ثبت اطلاعات به وجود آمده است" & vbCrLf & "اطلاعات ثبت نشد" & vbCrLf & ex.Message, MsgBoxStyle.Critical, ex.Number)
             cmd.Dispose()
             Exit Sub
