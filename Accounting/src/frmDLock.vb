@@ -119,7 +119,7 @@ Public Class frmDLock
             ' Closes the dialog through the Cancel button's DialogResult.
             btnCancel.PerformClick()
         Catch ex As SqlException
-            cmd.Transaction.Rollback()
+            If cmd IsNot Nothing AndAlso cmd.Transaction IsNot Nothing Then cmd.Transaction.Rollback()
             MsgBox("خطایی در روند کار برنامه به وجود آمده است" & vbNewLine & ex.Message, MsgBoxStyle.Critical, ex.Number)
         End Try
 
