@@ -282,7 +282,7 @@ Public Class frmAttach
                 cmd.Dispose()
                 MsgBox("عملیات با موفقیت انجام شد", MsgBoxStyle.Information, "")
             Catch ex As SqlException
-                cmd.Transaction.Rollback()
+                If cmd IsNot Nothing AndAlso cmd.Transaction IsNot Nothing Then cmd.Transaction.Rollback()
                 MsgBox("خطایی در روند ثبت اطلاعات به وجود آمده است" + vbNewLine + ex.Message, MsgBoxStyle.Critical, ex.Number)
             Finally
                 cnn.Close()
