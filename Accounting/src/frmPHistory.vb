@@ -617,7 +617,7 @@ Public Class frmPHistory
 
             MsgBox("سررسيد حذف گرديد", MsgBoxStyle.Information, "حسابداری فارس")
         Catch ex As SqlException
-            Tcmd.Transaction.Rollback()
+            If Tcmd IsNot Nothing AndAlso Tcmd.Transaction IsNot Nothing Then Tcmd.Transaction.Rollback()
             MsgBox("خطایی در روند ثبت اطلاعات به وجود آمده است" & vbNewLine & "اطلاعات ثبت نشد" & vbNewLine & ex.Message, MsgBoxStyle.Critical, ex.Number)
         Finally
             If Tcmd IsNot Nothing Then
