@@ -115,7 +115,7 @@ Public Class frmBank
                 Exit Sub
             End If
         Catch ex As Exception
-            cmd.Transaction.Rollback()
+            If cmd.Transaction IsNot Nothing Then cmd.Transaction.Rollback()
             MsgBox("خطایی در روند کار برنامه به وجود آمده است" & vbNewLine & "ردیف انتخاب شده حذف نگردید" & vbNewLine & ex.Message, MsgBoxStyle.Critical, Err.Number)
             cmd.Dispose()
             Exit Sub
