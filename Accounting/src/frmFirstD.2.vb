@@ -312,7 +312,7 @@ Partial Public Class frmFirstD
                 Next
 
             Catch ex As SqlException
-                Cmd.Transaction.Rollback()
+                If Cmd.Transaction IsNot Nothing Then Cmd.Transaction.Rollback()
                 MsgBox("خطایی در روند ثبت اطلاعات به وجود آمده است" & vbNewLine & ex.Message, MsgBoxStyle.Critical, ex.Number)
                 Cmd.Dispose()
                 e.Cancel = True
