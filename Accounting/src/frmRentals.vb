@@ -49,7 +49,7 @@ Public Class frmRentals
             dgv.Rows.Remove(dgv.SelectedRows(0))
             cmd.Dispose()
         Catch ex As SqlClient.SqlException
-            cmd.Transaction.Rollback()
+            If cmd IsNot Nothing AndAlso cmd.Transaction IsNot Nothing Then cmd.Transaction.Rollback()
             MsgBox("خطایی در روند حذف اطلاعات به وجود آمده است" & vbNewLine & ex.Message, MsgBoxStyle.Critical + MsgBoxStyle.MsgBoxRight, ex.Number)
         End Try
     End Sub
