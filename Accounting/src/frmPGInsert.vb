@@ -68,7 +68,7 @@ Public Class frmPGInsert
             cmd.Transaction.Commit()
             cmd.Dispose()
         Catch ex As SqlException
-            cmd.Transaction.Rollback()
+            If cmd.Transaction IsNot Nothing Then cmd.Transaction.Rollback()
             MsgBox("خطایی در روند ثبت اطلاعات به وجود آمده است" & vbCrLf & "اطلاعات ثبت نشد" & vbCrLf & ex.Message, vbCritical, ex.Number)
             cmd.Dispose()
             Exit Sub
