@@ -41,7 +41,7 @@ Partial Public Class frmFirstD
                 cmd.Transaction.Commit()
                 cmd.Dispose()
             Catch exp As SqlException
-                cmd.Transaction.Rollback()
+                If cmd.Transaction IsNot Nothing Then cmd.Transaction.Rollback()
                 MsgBox("خطایی در روند کار برنامه به وجود آمده است" + ControlChars.CrLf + "امکان حذف چک از لیست جزئیات سند وجود ندارد" + ControlChars.CrLf + exp.Message, MsgBoxStyle.Critical, exp.Number)
                 cmd.Dispose()
                 Exit Sub
@@ -119,7 +119,7 @@ Partial Public Class frmFirstD
                 cmd.Transaction.Commit()
                 cmd.Dispose()
             Catch exp As SqlException
-                cmd.Transaction.Rollback()
+                If cmd.Transaction IsNot Nothing Then cmd.Transaction.Rollback()
                 MsgBox("خطایی در روند کار برنامه به وجود آمده است" + ControlChars.CrLf + "امکان حذف چک از لیست جزئیات سند وجود ندارد" + ControlChars.CrLf + exp.Message, MsgBoxStyle.Critical, exp.Number)
                 cmd.Dispose()
                 Exit Sub
