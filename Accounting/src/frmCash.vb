@@ -94,7 +94,7 @@ Public Class frmCash
                 Return
             End If
         Catch ex As Exception
-            cmdCash.Transaction.Rollback()
+            If cmdCash.Transaction IsNot Nothing Then cmdCash.Transaction.Rollback()
             MsgBox("خطایی در روند کار برنامه به وجود آمده است" & vbCrLf & "ردیف انتخاب شده حذف نگردید" & vbCrLf & ex.Message, MsgBoxStyle.Critical, Err.Number)
             cmdCash.Dispose()
             Return
