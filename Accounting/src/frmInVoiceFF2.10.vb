@@ -212,6 +212,8 @@ Partial Public Class frmInVoiceFF2
             cboPName.Focus()
         Else
 
+            If Not RCheck(CurrentUser_Value, 200002, True) Then Exit Sub
+
             Dim ivh As New frmIVHistory
 
             frmMain.clcIVHistory.Add(ivh, -2)
