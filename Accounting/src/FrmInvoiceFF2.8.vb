@@ -227,7 +227,7 @@ Partial Public Class frmInVoiceFF2
             Dim Submitkind As String = "Insert"
             Dim IVHID As UInteger = 0
             If Me.Tag = "Update" AndAlso dgv.Rows(RowIndex).Cells("RState").Value = Nothing Then Submitkind = "Update" : IVHID = Val(txtIVHID.Text)
-            dgvRowAdd(RowIndex + 1, cboGName.SelectedValue, txtGID.Tag.ToString, cboGName.Text, txtGID.Text, txtGGName.Text, dblRatio, lmTedad, lmOft, RUnit, WUnit, dblAmount, NewFiName, dblTax, dblDiscount, strDis, dblTaxValue, lclsPrice, cboSName.Text, CInt(Val(cboSName.SelectedValue)), cboPtName.Text, cboPtName.SelectedValue, cboProp1.Text.Trim, cboProp2.Text.Trim, mskExpireDate.SelectedDate, cboProp4.Text.Trim, cboProp5.Text.Trim, cboProp6.Text.Trim, nudMtPercent.Value, txtGSDescription.Text.Trim, txtAmount.Text, 0, Fi, CurrencyRate, Convert.ToInt32(Currencyid), "Insert")
+            dgvRowAdd(RowIndex + 1, cboGName.SelectedValue, txtGID.Tag.ToString, cboGName.Text, txtGID.Text, txtGGName.Text, dblRatio, lmTedad, lmOft, RUnit, WUnit, dblAmount, NewFiName, dblTax, dblDiscount, strDis, dblTaxValue, lclsPrice, cboSName.Text, CInt(Val(cboSName.SelectedValue)), cboPtName.Text, cboPtName.SelectedValue, cboProp1.Text.Trim, cboProp2.Text.Trim, mskExpireDate.SelectedDate, cboProp4.Text.Trim, cboProp5.Text.Trim, cboProp6.Text.Trim, nudMtPercent.Value, txtGSDescription.Text.Trim, txtAmount.Text, IVHID, Fi, CurrencyRate, Convert.ToInt32(Currencyid), Submitkind)
             dgv.Rows.RemoveAt(RowIndex)
         Else
             If SimilarRowIndex = -1 Then
