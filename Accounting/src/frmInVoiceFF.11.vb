@@ -116,7 +116,7 @@ Partial Public Class frmInVoiceFF
     ''' The suggested code is a base value plus a per-kind counter, and pnlBottom.Tag selects the
     ''' alternate counter for -1 and -2. With the Reset setting, numbering restarts per date: if the
     ''' highest code that day is 41 and the counter is 1, the result is 42. A day with no invoices
-    ''' gives 1 + 1 = 2.
+    ''' gives 0 + 1 = 1.
     ''' </summary>
     Public Function GetLastCode(Optional ByVal max As Boolean = False) As ULong
         Dim Counter As Object = 0
@@ -143,7 +143,7 @@ Partial Public Class frmInVoiceFF
                 q1.Connection = cnnAccounting
                 q = q1.ExecuteScalar
             End Using
-            If IsNothing(q) OrElse IsDBNull(q) Then q = 1
+            If IsNothing(q) OrElse IsDBNull(q) Then q = 0
             Return q + Counter
         Else
             If max Then
@@ -159,7 +159,7 @@ Partial Public Class frmInVoiceFF
                     q1.Connection = cnnAccounting
                     q = q1.ExecuteScalar
                 End Using
-                If IsNothing(q) OrElse IsDBNull(q) Then q = 1
+                If IsNothing(q) OrElse IsDBNull(q) Then q = 0
                 Return q + Counter
             End If
         End If
