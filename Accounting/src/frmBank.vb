@@ -103,14 +103,13 @@ Public Class frmBank
             RowSel = dgv.SelectedRows(0).Index
             cmd = New SqlCommand("delete  from Bank where ID=@ID", cnnAccounting)
             cmd.Parameters.AddWithValue("@ID", dgv.SelectedRows(0).Cells("ID").Value)
-            ' The delete runs inside a transaction before the user is asked. It is committed only
-            ' on Yes; No or an error rolls it back.
-            cmd.Transaction = cnnAccounting.BeginTransaction
-            cmd.ExecuteNonQuery()
+            ' The user is asked first; the delete runs inside a transaction only on Yes, and an
+            ' error rolls it back.
             If MsgBox("در صورت حذف امکان بازیابی وجود ندارد" & vbNewLine & "آیا مطمئن به حذف بانک زیر هستید؟" & vbNewLine & dgv.SelectedRows(0).Cells("BName").Value, MsgBoxStyle.Critical Or MsgBoxStyle.YesNo Or MsgBoxStyle.DefaultButton2 Or MsgBoxStyle.MsgBoxRight, "حسابداری فارس") = MsgBoxResult.Yes Then
+                cmd.Transaction = cnnAccounting.BeginTransaction
+                cmd.ExecuteNonQuery()
                 cmd.Transaction.Commit()
             Else
-                cmd.Transaction.Rollback()
                 cmd.Dispose()
                 Exit Sub
             End If

@@ -81,15 +81,13 @@ Public Class frmCash
             lRow = dgv.SelectedRows(0).Index
             cmdCash = New SqlCommand("delete  from Cash where ID=@ID", cnnAccounting)
             cmdCash.Parameters.AddWithValue("@ID", dgv.SelectedRows(0).Cells("ID").Value)
-            ' The delete runs inside an open transaction before the prompt. Only a Yes commits it;
-            ' No rolls it back and leaves the grid unchanged.
-            cmdCash.Transaction = cnnAccounting.BeginTransaction
-
-            cmdCash.ExecuteNonQuery()
+            ' The prompt comes first. Only a Yes runs the delete, inside a transaction; No leaves the
+            ' row and the grid unchanged.
             If MsgBox("در صورت حذف امکان بازیابی وجود ندارد" + vbCrLf + "آیا مطمئن به حذف صندوق زیر هستید؟" + vbCrLf + dgv.SelectedRows(0).Cells("CName").Value, MsgBoxStyle.Critical + vbYesNo + vbDefaultButton2 + vbMsgBoxRight, "نرم افزار نمونه") = MsgBoxResult.Yes Then
+                cmdCash.Transaction = cnnAccounting.BeginTransaction
+                cmdCash.ExecuteNonQuery()
                 cmdCash.Transaction.Commit()
             Else
-                cmdCash.Transaction.Rollback()
                 cmdCash.Dispose()
                 Return
             End If

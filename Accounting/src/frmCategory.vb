@@ -82,11 +82,11 @@ Public Class frmCategory
             i = dgv.SelectedRows(0).Index
             cmdGCategory = New SqlCommand("delete  from GCategory where ID=@ID", cnnAccounting)
             cmdGCategory.Parameters.AddWithValue("@ID", dgv.SelectedRows(0).Cells("ID").Value.ToString)
-            ' The category row is deleted inside an open transaction before the user is asked, so
-            ' the answer decides between commit and rollback.
-            cmdGCategory.Transaction = cnnAccounting.BeginTransaction
-            cmdGCategory.ExecuteNonQuery()
+            ' The user is asked first; the category row is deleted inside a transaction only when
+            ' the answer is Yes.
             If MsgBox(("در صورت حذف امکان بازیابی وجود ندارد" & vbCrLf & "آیا مطمئن به حذف دسته بندی زیر هستید؟" & vbCrLf) + dgv.SelectedRows(0).Cells("CName").Value, CType(MsgBoxStyle.YesNo Or MsgBoxStyle.Critical Or MsgBoxStyle.DefaultButton2 Or MsgBoxStyle.MsgBoxRight, MsgBoxStyle), "حسابداری نمونه") = MsgBoxResult.Yes Then
+                cmdGCategory.Transaction = cnnAccounting.BeginTransaction
+                cmdGCategory.ExecuteNonQuery()
                 Dim tr As SqlTransaction = cmdGCategory.Transaction
                 ' Buttons with this CID are deleted in the same transaction as the category,
                 ' and both are committed together.
@@ -96,7 +96,6 @@ Public Class frmCategory
                 cmdGCategory.ExecuteNonQuery()
                 cmdGCategory.Transaction.Commit()
             Else
-                cmdGCategory.Transaction.Rollback()
                 cmdGCategory.Dispose()
                 Exit Sub
             End If

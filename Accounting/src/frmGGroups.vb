@@ -181,22 +181,21 @@ Public Class frmGGroups
             RowIndex = dgv.SelectedRows(0).Index
             cmd = New SqlCommand("delete  from GGroups where ID=@ID", cnnAccounting)
             cmd.Parameters.AddWithValue("@ID", dgv.SelectedRows(0).Cells("ID").Value)
-            cmd.Transaction = cnnAccounting.BeginTransaction
 
-            ' The delete runs inside the transaction before the user confirms; Yes commits it, and
-            ' No or an error rolls it back.
-            cmd.ExecuteNonQuery()
+            ' The user confirms first; only Yes runs the delete inside the transaction, and an error
+            ' rolls it back.
             If MsgBox("در صورت حذف امکان بازیابی وجود ندارد" & vbNewLine & _
             "آیا مطمئن به حذف گروه زیر هستید؟" & vbNewLine & _
             dgv.SelectedRows(0).Cells("GGName").Value, _
           MsgBoxStyle.Critical + MsgBoxStyle.YesNo + MsgBoxStyle.DefaultButton2 + _
           MsgBoxStyle.MsgBoxRight, "نرم افزار آرمان") = MsgBoxResult.Yes Then
+                cmd.Transaction = cnnAccounting.BeginTransaction
+                cmd.ExecuteNonQuery()
                 cmd.Transaction.Commit()
                 '----------------------------------
                 InsertToLog("حذف گروه کالای " & dgv.SelectedRows(0).Cells("GGName").Value.ToString, UsersActivities.Reports)
                 '----------------------------------
             Else
-                cmd.Transaction.Rollback()
                 cmd.Dispose()
                 Exit Sub
             End If

@@ -63,14 +63,13 @@ Public Class frmParts
             SelIndex = dgv.SelectedRows(0).Index
             cmd = New SqlCommand("delete  from Part where ID=@ID", cnnAccounting)
             cmd.Parameters.AddWithValue("@ID", dgv.SelectedRows(0).Cells("ID").Value)
-            ' The delete runs inside an open transaction before the user is asked; Yes commits and
-            ' No rolls back, so nothing is kept without confirmation.
-            cmd.Transaction = cnnAccounting.BeginTransaction
-            cmd.ExecuteNonQuery()
+            ' The user is asked first; only Yes runs the delete inside a transaction, so nothing is
+            ' deleted without confirmation.
             If MsgBox("در صورت حذف امکان بازیابی وجود ندارد" + vbCrLf + "آیا مطمئن به حذف بخش زیر هستید؟" + vbCrLf + dgv.SelectedRows(0).Cells("PtName").Value, MsgBoxStyle.YesNo + MsgBoxStyle.Critical + MsgBoxStyle.MsgBoxRight + MsgBoxStyle.DefaultButton2, "نرم افزار نمونه") = vbYes Then
+                cmd.Transaction = cnnAccounting.BeginTransaction
+                cmd.ExecuteNonQuery()
                 cmd.Transaction.Commit()
             Else
-                cmd.Transaction.Rollback()
                 cmd.Dispose()
                 Exit Sub
             End If

@@ -32,16 +32,16 @@ Public Class frmRentals
         If Not IxneVio.CYear Then Exit Sub
         If dgv.SelectedRows.Count = 0 Then Exit Sub
         Try
-            ' The delete runs inside a transaction opened before the user is asked. Answering No
-            ' rolls it back and Yes commits it.
-            cmd = New SqlClient.SqlCommand("delete from Rental where ID=@ID", IxneVio.cnnAccounting, IxneVio.cnnAccounting.BeginTransaction)
+            ' The user is asked first. Answering No leaves the row; Yes runs the delete inside a
+            ' transaction and commits it.
+            cmd = New SqlClient.SqlCommand("delete from Rental where ID=@ID", IxneVio.cnnAccounting)
             cmd.Parameters.AddWithValue("@ID", dgv.SelectedRows(0).Cells("ID").Value)
-            cmd.ExecuteNonQuery()
             If MsgBox("آیا مطمئن به حذف ردیف انتخاب شده هستید؟", MsgBoxStyle.YesNo + MsgBoxStyle.Question + MsgBoxStyle.DefaultButton2, "حسابداری فارس") = MsgBoxResult.No Then
-                cmd.Transaction.Rollback()
                 cmd.Dispose()
                 Exit Sub
             End If
+            cmd.Transaction = IxneVio.cnnAccounting.BeginTransaction
+            cmd.ExecuteNonQuery()
             cmd.Transaction.Commit()
             ' The ID is read from the selected row before the next line removes it. Swapping these
             ' two lines would lose the row.
