@@ -593,11 +593,11 @@ Friend Class frmPerBed
         dt.Columns.Add("Bed", GetType(String))
         If sender Is mnuSmsAll Then
             For Each r As DataGridViewRow In dgv.Rows
-                If Not String.IsNullOrWhiteSpace(r.Cells("MTel").Value) Then dt.Rows.Add(r.Cells("MTel").Value, Format(r.Cells("Bed").Value, "###,0.####"))
+                If Not String.IsNullOrWhiteSpace(Convert.ToString(r.Cells("MTel").Value)) Then dt.Rows.Add(r.Cells("MTel").Value, Format(r.Cells("Bed").Value, "###,0.####"))
             Next
         Else
             For Each r As DataGridViewRow In dgv.SelectedRows
-                If Not String.IsNullOrWhiteSpace(r.Cells("MTel").Value) Then dt.Rows.Add(r.Cells("MTel").Value, Format(r.Cells("Bed").Value, "###,0.####"))
+                If Not String.IsNullOrWhiteSpace(Convert.ToString(r.Cells("MTel").Value)) Then dt.Rows.Add(r.Cells("MTel").Value, Format(r.Cells("Bed").Value, "###,0.####"))
             Next
         End If
         If dt.Rows.Count < 1 Then Exit Sub

@@ -630,14 +630,14 @@ Friend Class frmPersons
             For Each r As DataGridViewRow In dgv.Rows
                 ' Rows with a blank mobile number are left out. If no number remains, the SMS form
                 ' is not opened.
-                If Not String.IsNullOrWhiteSpace(r.Cells("MTel").Value) Then
+                If Not String.IsNullOrWhiteSpace(Convert.ToString(r.Cells("MTel").Value)) Then
                     dt.Rows.Add(r.Cells("MTel").Value)
                 End If
 
             Next
         Else
             For Each r As DataGridViewRow In dgv.SelectedRows
-                If Not String.IsNullOrWhiteSpace(r.Cells("MTel").Value) Then
+                If Not String.IsNullOrWhiteSpace(Convert.ToString(r.Cells("MTel").Value)) Then
                     dt.Rows.Add(r.Cells("MTel").Value)
                 End If
             Next
