@@ -111,7 +111,7 @@ Public Class FilterableComboBox
                     ' Maps the entered barcode to a goods ID, then maps that ID to the row's Code.
                     Using cmd As New SqlClient.SqlCommand
                         cmd.CommandText = "select GID from BarCode where BarCode=@BarCode"
-                        cmd.Parameters.AddWithValue("@BarCode", sender.Text)
+                        cmd.Parameters.AddWithValue("@BarCode", SelText)
                         cmd.Connection = cnnAccounting
                         Dim GId = cmd.ExecuteScalar
                         ' ExecuteScalar gives Nothing when no row matches and DBNull when GID is

@@ -388,7 +388,7 @@ Public Class frmBarCodePrinter
             If cboGName.SelectedValue Is Nothing AndAlso strV.PadRight(20, "0").Substring(13, 1) Then 'Barcode
                 Using cmd As New SqlClient.SqlCommand
                     cmd.CommandText = "select GID from BarCode where BarCode=@BarCode"
-                    cmd.Parameters.AddWithValue("@BarCode", cboGName.Text)
+                    cmd.Parameters.AddWithValue("@BarCode", T)
                     cmd.Connection = cnnAccounting
                     Dim gtemp = cmd.ExecuteScalar
                     If Not IsDBNull(gtemp) AndAlso Not IsNothing(gtemp) Then

@@ -568,7 +568,7 @@ Public Class frmGHistory
                 If cboGName.SelectedValue Is Nothing AndAlso strV.PadRight(20, "0").Substring(13, 1) Then
                     Using cmd As New SqlCommand
                         cmd.CommandText = "select GID from BarCode where BarCode=@BarCode"
-                        cmd.Parameters.AddWithValue("@BarCode", cboGName.Text)
+                        cmd.Parameters.AddWithValue("@BarCode", V)
                         cmd.Connection = cnnAccounting
                         Dim OBJ As Object = cmd.ExecuteScalar
                         If Not IsDBNull(OBJ) AndAlso Not IsNothing(OBJ) Then

@@ -96,7 +96,7 @@ Partial Public Class frmGood
                 If cboGName.SelectedValue Is Nothing AndAlso strV.PadRight(20, "0").Substring(13, 1) Then
                     Using cmd As New SqlCommand
                         cmd.CommandText = "select GID from BarCode where BarCode=@BarCode"
-                        cmd.Parameters.AddWithValue("@BarCode", cboGName.Text)
+                        cmd.Parameters.AddWithValue("@BarCode", txt)
                         cmd.Connection = cnnAccounting
                         Dim GID = cmd.ExecuteScalar
                         If Not (IsDBNull(GID) OrElse IsNothing(GID)) Then

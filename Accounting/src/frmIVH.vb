@@ -691,7 +691,7 @@ Public Class frmIVH
             If cboGName.SelectedValue Is Nothing AndAlso strV.PadRight(20, "0").Substring(13, 1) Then
                 Using cmd As New SqlCommand
                     cmd.CommandText = "select GID from BarCode where BarCode=@BarCode"
-                    cmd.Parameters.AddWithValue("@BarCode", cboGName.Text)
+                    cmd.Parameters.AddWithValue("@BarCode", sID)
                     cmd.Connection = cnnAccounting
 
                     Dim v As Object = cmd.ExecuteScalar

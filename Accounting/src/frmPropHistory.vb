@@ -551,7 +551,7 @@ Public Class frmPropHistory
             If cboGName.SelectedValue Is Nothing AndAlso strV.PadRight(20, "0").Substring(13, 1) Then
                 Using cmd As New SqlCommand
                     cmd.CommandText = "select GID from BarCode where BarCode=@BarCode"
-                    cmd.Parameters.AddWithValue("@BarCode", cboGName.Text)
+                    cmd.Parameters.AddWithValue("@BarCode", ActV)
                     cmd.Connection = IxneVio.cnnAccounting
                     Dim id As Object = cmd.ExecuteScalar
 

@@ -167,7 +167,7 @@ Public Class frmRcpInsert
             If cboGName.SelectedValue Is Nothing AndAlso strV.PadRight(20, "0").Substring(13, 1) Then
                 Using cmd As New SqlCommand
                     cmd.CommandText = "select GID from BarCode where BarCode=@BarCode"
-                    cmd.Parameters.AddWithValue("@BarCode", cboGName.Text)
+                    cmd.Parameters.AddWithValue("@BarCode", txt)
                     cmd.Connection = cnnAccounting
                     Dim retval = cmd.ExecuteScalar()
                     If Not IsDBNull(retval) AndAlso Not IsNothing(retval) Then
