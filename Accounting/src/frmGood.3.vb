@@ -38,7 +38,7 @@ Partial Public Class frmGood
         End If
       Next
       frmCReporting.Reporting(strPath & "\Reports", "god", ds.Tables("god"), "IDate=" & frmMain.lblNow.Text & "&Sum=" & txtSum.Text & "&Rial=" & txtRial.Text & "&Filter=" &
-                              dgv.Tag.ToString)
+                              CStr(dgv.Tag))
     Else
       ' Tag is used as an accumulator, so the selected-rows report gets totals for just the rows
       ' it prints.
@@ -58,7 +58,7 @@ Partial Public Class frmGood
           txtRial.Tag += Val(iRow.Cells("Rial").Value.ToString.Replace(",", ""))
         End If
       Next
-      frmCReporting.Reporting(strPath & "\Reports", "god", ds.Tables("god"), "IDate=" & frmMain.lblNow.Text & "&Sum=" & Format(txtSum.Tag, "###,0.####") & "&Rial=" & Format(txtRial.Tag, "###,0.####") & "&Filter=" & dgv.Tag.ToString)
+      frmCReporting.Reporting(strPath & "\Reports", "god", ds.Tables("god"), "IDate=" & frmMain.lblNow.Text & "&Sum=" & Format(txtSum.Tag, "###,0.####") & "&Rial=" & Format(txtRial.Tag, "###,0.####") & "&Filter=" & CStr(dgv.Tag))
       InsertToLog("چاپ " + Me.Text + " " + dgv.Tag, ePart.Good)
     End If
   End Sub

@@ -120,7 +120,7 @@ Public Class frmInActive
         ' example, "C:\App\Data" becomes "C:\App", and the reports are then read from
         ' "C:\App\Reports".
         st = st.Substring(0, st.Length - 5)
-        frmCReporting.Reporting(st & "\Reports", "ina", ds.Tables("ina"), "IDate=" & frmMain.lblNow.Text & "&Sum=" & txtSum.Text & "&Filter=" & dgv.Tag.ToString)
+        frmCReporting.Reporting(st & "\Reports", "ina", ds.Tables("ina"), "IDate=" & frmMain.lblNow.Text & "&Sum=" & txtSum.Text & "&Filter=" & CStr(dgv.Tag))
         InsertToLog("چاپ " + Me.Text + " " + dgv.Tag, 23)
     End Sub
     Private Sub mskFDate_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs)

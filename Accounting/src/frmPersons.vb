@@ -484,7 +484,7 @@ Friend Class frmPersons
         ' becomes "D:\Acc", and the Reports folder is expected there.
         dbDir = dbDir.Substring(0, dbDir.Length - 5)
         ' The report parameters are passed as one name=value string joined with "&".
-        frmCReporting.Reporting(dbDir & "\Reports", "prs", ds.Tables("prs"), "Bed=" & txtBed.Text & "&Bes=" & txtBes.Text & "&Filter=" & dgv.Tag.ToString & "&IDate=" & frmMain.lblNow.Text, New DataTable() {})
+        frmCReporting.Reporting(dbDir & "\Reports", "prs", ds.Tables("prs"), "Bed=" & txtBed.Text & "&Bes=" & txtBes.Text & "&Filter=" & CStr(dgv.Tag) & "&IDate=" & frmMain.lblNow.Text, New DataTable() {})
         InsertToLog("چاپ  " & Text & " " & dgv.Tag, TrackerType.Abdehkar)
     End Sub
 
