@@ -303,12 +303,12 @@ Public Class frmGHistory
         End If
 
         ' Single quotes are doubled because the text is placed inside a SQL string literal.
-        If chkProp1.Enabled AndAlso chkProp1.Checked Then SQL += " and Prop1='" & cboProp1.Text.Trim.Replace("'", "''") & "'" : cmdText += " and Prop1='" & cboProp1.Text.Trim.Replace("'", "''") & "'"
-        If chkProp2.Enabled AndAlso chkProp2.Checked Then SQL += " and Prop2='" & cboProp2.Text.Trim.Replace("'", "''") & "'" : cmdText += " and Prop2='" & cboProp2.Text.Trim.Replace("'", "''") & "'"
-        If chkProp3.Enabled AndAlso chkProp3.Checked Then SQL += " and Prop3='" & cboProp3.Text.Trim.Replace("'", "''") & "'" : cmdText += " and Prop3='" & cboProp3.Text.Trim.Replace("'", "''") & "'"
-        If chkProp4.Enabled AndAlso chkProp4.Checked Then SQL += " and Prop4='" & cboProp4.Text.Trim.Replace("'", "''") & "'" : cmdText += " and Prop4='" & cboProp4.Text.Trim.Replace("'", "''") & "'"
-        If chkProp5.Enabled AndAlso chkProp5.Checked Then SQL += " and Prop5='" & cboProp5.Text.Trim.Replace("'", "''") & "'" : cmdText += " and Prop5='" & cboProp5.Text.Trim.Replace("'", "''") & "'"
-        If chkProp6.Enabled AndAlso chkProp6.Checked Then SQL += " and Prop6='" & cboProp6.Text.Trim.Replace("'", "''") & "'" : cmdText += " and Prop6='" & cboProp6.Text.Trim.Replace("'", "''") & "'"
+        If chkProp1.Enabled AndAlso chkProp1.Checked Then SQL += " and Prop1=N'" & cboProp1.Text.Trim.Replace("'", "''") & "'" : cmdText += " and Prop1=N'" & cboProp1.Text.Trim.Replace("'", "''") & "'"
+        If chkProp2.Enabled AndAlso chkProp2.Checked Then SQL += " and Prop2=N'" & cboProp2.Text.Trim.Replace("'", "''") & "'" : cmdText += " and Prop2=N'" & cboProp2.Text.Trim.Replace("'", "''") & "'"
+        If chkProp3.Enabled AndAlso chkProp3.Checked Then SQL += " and Prop3=N'" & cboProp3.Text.Trim.Replace("'", "''") & "'" : cmdText += " and Prop3=N'" & cboProp3.Text.Trim.Replace("'", "''") & "'"
+        If chkProp4.Enabled AndAlso chkProp4.Checked Then SQL += " and Prop4=N'" & cboProp4.Text.Trim.Replace("'", "''") & "'" : cmdText += " and Prop4=N'" & cboProp4.Text.Trim.Replace("'", "''") & "'"
+        If chkProp5.Enabled AndAlso chkProp5.Checked Then SQL += " and Prop5=N'" & cboProp5.Text.Trim.Replace("'", "''") & "'" : cmdText += " and Prop5=N'" & cboProp5.Text.Trim.Replace("'", "''") & "'"
+        If chkProp6.Enabled AndAlso chkProp6.Checked Then SQL += " and Prop6=N'" & cboProp6.Text.Trim.Replace("'", "''") & "'" : cmdText += " and Prop6=N'" & cboProp6.Text.Trim.Replace("'", "''") & "'"
 
         If SQL.EndsWith("and") Then SQL = SQL.Remove(SQL.Length - 4)
         If cmdText.EndsWith("and") Then cmdText = cmdText.Remove(cmdText.Length - 4)

@@ -188,7 +188,7 @@ Public Class frmHazineh
         ' to a substring match on the name stored in Hazineh. The character replacements apply to
         ' the search pattern only, not to the column.
         If IsNothing(cboPName.SelectedValue) Then
-            SQL += " Hazineh.PName like replace(replace('%" & cboPName.Text.Trim.Replace("'", "''") & "%',nchar(1610),nchar(1740)),nchar(1603),nchar(1705)) and"
+            SQL += " Hazineh.PName like replace(replace(N'%" & cboPName.Text.Trim.Replace("'", "''") & "%',nchar(1610),nchar(1740)),nchar(1603),nchar(1705)) and"
         Else
             ' Find searches the primary key set in FillcboPName, which is Code, the combo's
             ' ValueMember. The matching ID is what Hazineh.PID holds.

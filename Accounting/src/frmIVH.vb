@@ -397,18 +397,18 @@ Public Class frmIVH
 
         If Not cboGName.SelectedValue Is Nothing Then SQL &= " Good.Code=" & cboGName.SelectedValue.ToString() & " and"
 
-        If pnlProp1.Visible AndAlso Not String.IsNullOrWhiteSpace(cboProp1.Text) Then SQL &= " IVHistory.Prop1='" & cboProp1.Text.Trim.Replace("'", "''") & "' and"
-        If pnlProp2.Visible AndAlso Not String.IsNullOrWhiteSpace(cboProp2.Text) Then SQL &= " IVHistory.Prop2='" & cboProp2.Text.Trim.Replace("'", "''") & "' and"
-        If pnlProp3.Visible AndAlso Not String.IsNullOrWhiteSpace(cboProp3.Text) Then SQL &= " IVHistory.Prop3='" & cboProp3.Text.Trim.Replace("'", "''") & "' and"
-        If pnlProp4.Visible AndAlso Not String.IsNullOrWhiteSpace(cboProp4.Text) Then SQL &= " IVHistory.Prop4='" & cboProp4.Text.Trim.Replace("'", "''") & "' and"
-        If pnlProp5.Visible AndAlso Not String.IsNullOrWhiteSpace(cboProp5.Text) Then SQL &= " IVHistory.Prop5='" & cboProp5.Text.Trim.Replace("'", "''") & "' and"
-        If pnlProp6.Visible AndAlso Not String.IsNullOrWhiteSpace(cboProp6.Text) Then SQL &= " IVHistory.Prop6='" & cboProp6.Text.Trim.Replace("'", "''") & "' and"
+        If pnlProp1.Visible AndAlso Not String.IsNullOrWhiteSpace(cboProp1.Text) Then SQL &= " IVHistory.Prop1=N'" & cboProp1.Text.Trim.Replace("'", "''") & "' and"
+        If pnlProp2.Visible AndAlso Not String.IsNullOrWhiteSpace(cboProp2.Text) Then SQL &= " IVHistory.Prop2=N'" & cboProp2.Text.Trim.Replace("'", "''") & "' and"
+        If pnlProp3.Visible AndAlso Not String.IsNullOrWhiteSpace(cboProp3.Text) Then SQL &= " IVHistory.Prop3=N'" & cboProp3.Text.Trim.Replace("'", "''") & "' and"
+        If pnlProp4.Visible AndAlso Not String.IsNullOrWhiteSpace(cboProp4.Text) Then SQL &= " IVHistory.Prop4=N'" & cboProp4.Text.Trim.Replace("'", "''") & "' and"
+        If pnlProp5.Visible AndAlso Not String.IsNullOrWhiteSpace(cboProp5.Text) Then SQL &= " IVHistory.Prop5=N'" & cboProp5.Text.Trim.Replace("'", "''") & "' and"
+        If pnlProp6.Visible AndAlso Not String.IsNullOrWhiteSpace(cboProp6.Text) Then SQL &= " IVHistory.Prop6=N'" & cboProp6.Text.Trim.Replace("'", "''") & "' and"
 
         If Not String.IsNullOrWhiteSpace(cboPName.Text) Then
             If Not cboPName.SelectedValue Is Nothing Then
                 SQL &= " Persons.Code=" & cboPName.SelectedValue.ToString() & " and"
             Else
-                SQL &= " InVoice.PName like '%" & cboPName.Text.Trim.Replace("'", "''") & "%' and"
+                SQL &= " InVoice.PName like N'%" & cboPName.Text.Trim.Replace("'", "''") & "%' and"
             End If
         End If
 

@@ -94,16 +94,16 @@ Partial Public Class frmIVHistory
            cboGName.SelectedValue IsNot Nothing Then SQL += " GCode=" & cboGName.SelectedValue & " and"
         ' Property panels that are hidden are skipped even if their combo still holds text. Single
         ' quotes are doubled so the value stays inside its SQL literal.
-        If pnlProp1.Visible AndAlso Not String.IsNullOrWhiteSpace(cboProp1.Text) Then SQL += $" Prop1='{cboProp1.Text.Trim().Replace("'", "''")}' and"
-        If pnlProp2.Visible AndAlso Not String.IsNullOrWhiteSpace(cboProp2.Text) Then SQL += $" Prop2='{cboProp2.Text.Trim().Replace("'", "''")}' and"
-        If pnlProp3.Visible AndAlso Not String.IsNullOrWhiteSpace(cboProp3.Text) Then SQL += $" Prop3='{cboProp3.Text.Trim().Replace("'", "''")}' and"
-        If pnlProp4.Visible AndAlso Not String.IsNullOrWhiteSpace(cboProp4.Text) Then SQL += $" Prop4='{cboProp4.Text.Trim().Replace("'", "''")}' and"
-        If pnlProp5.Visible AndAlso Not String.IsNullOrWhiteSpace(cboProp5.Text) Then SQL += $" Prop5='{cboProp5.Text.Trim().Replace("'", "''")}' and"
-        If pnlProp6.Visible AndAlso Not String.IsNullOrWhiteSpace(cboProp6.Text) Then SQL += $" Prop6='{cboProp6.Text.Trim().Replace("'", "''")}' and"
+        If pnlProp1.Visible AndAlso Not String.IsNullOrWhiteSpace(cboProp1.Text) Then SQL += $" Prop1=N'{cboProp1.Text.Trim().Replace("'", "''")}' and"
+        If pnlProp2.Visible AndAlso Not String.IsNullOrWhiteSpace(cboProp2.Text) Then SQL += $" Prop2=N'{cboProp2.Text.Trim().Replace("'", "''")}' and"
+        If pnlProp3.Visible AndAlso Not String.IsNullOrWhiteSpace(cboProp3.Text) Then SQL += $" Prop3=N'{cboProp3.Text.Trim().Replace("'", "''")}' and"
+        If pnlProp4.Visible AndAlso Not String.IsNullOrWhiteSpace(cboProp4.Text) Then SQL += $" Prop4=N'{cboProp4.Text.Trim().Replace("'", "''")}' and"
+        If pnlProp5.Visible AndAlso Not String.IsNullOrWhiteSpace(cboProp5.Text) Then SQL += $" Prop5=N'{cboProp5.Text.Trim().Replace("'", "''")}' and"
+        If pnlProp6.Visible AndAlso Not String.IsNullOrWhiteSpace(cboProp6.Text) Then SQL += $" Prop6=N'{cboProp6.Text.Trim().Replace("'", "''")}' and"
         If Not String.IsNullOrWhiteSpace(cboPName.Text) Then
             ' A product picked from the list filters by exact PCode. Text typed with no matching
             ' item falls back to a substring match on IVPName.
-            If cboPName.SelectedValue IsNot Nothing Then SQL += " PCode=" & cboPName.SelectedValue.ToString & " and" Else SQL += $" IVPName like '%{cboPName.Text.Trim.Replace("'", "''")}%' and"
+            If cboPName.SelectedValue IsNot Nothing Then SQL += " PCode=" & cboPName.SelectedValue.ToString & " and" Else SQL += $" IVPName like N'%{cboPName.Text.Trim.Replace("'", "''")}%' and"
         End If
         If cboMtID.SelectedValue IsNot DBNull.Value Then SQL += " MtID=" + cboMtID.SelectedValue.ToString & " and"
         If Not IsDBNull(cboGGName.SelectedValue) Then SQL += " GGID=" + cboGGName.SelectedValue.ToString & " and"

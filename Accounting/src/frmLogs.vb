@@ -90,27 +90,27 @@ Public Class frmLogs
         ' Single quotes are doubled so the value stays inside its literal.
         SQL = "select UName,Description,IDate,ITime from UsersLog inner join Users on Users.ID=UsersLog.UserID where IDate>='" + Me.mskFDate.SelectedDate.Replace("'", "''") + "' and IDate<='" + Me.mskTDate.SelectedDate.Replace("'", "''") + "'"
         If Me.chkview.Checked = True Then
-            wr = wr & " Description like '%مشاهده%'  or"
+            wr = wr & " Description like N'%مشاهده%'  or"
 
         End If
         If Me.chksabt.Checked = True Then
-            wr = wr + " Description like '%ثبت%' or"
+            wr = wr + " Description like N'%ثبت%' or"
 
         End If
         If Me.chkdel.Checked = True Then
-            wr = wr + " Description like '%حذف%' or"
+            wr = wr + " Description like N'%حذف%' or"
 
         End If
         If Me.chkupdate.Checked = True Then
-            wr = wr + " Description like '%ویرایش%' or"
+            wr = wr + " Description like N'%ویرایش%' or"
 
         End If
         If Me.Chklogin.Checked = True Then
-            wr = wr + " Description like '%ورود%' or Description like '%خروج%' or"
+            wr = wr + " Description like N'%ورود%' or Description like N'%خروج%' or"
 
         End If
         If txtdesc.Text.Trim <> "" Then
-            wr = wr + " Description like '%" + txtdesc.Text.Trim.Replace("'", "''") + "%' or"
+            wr = wr + " Description like N'%" + txtdesc.Text.Trim.Replace("'", "''") + "%' or"
         End If
         If Me.chKreport.Checked = True Then
             wr = wr + " Status=23 "

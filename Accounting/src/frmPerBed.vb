@@ -201,7 +201,7 @@ Friend Class frmPerBed
         ' The Else belongs to the inner If. With chkPName checked, a typed name that matches no
         ' list item (SelectedValue Nothing) becomes a LIKE pattern with its quotes doubled, and a
         ' picked item becomes an exact ID match. With chkPName unchecked, neither clause is added.
-        If chkPName.Checked Then If cboPName.SelectedValue Is Nothing Then SQL &= " Persons.PName like '%" _
+        If chkPName.Checked Then If cboPName.SelectedValue Is Nothing Then SQL &= " Persons.PName like N'%" _
         & cboPName.Text.Trim.Replace("'", "''") & "%' and" Else SQL &= " Persons.ID = " & _
         cboPName.SelectedValue.ToString & " and"
         ' Val turns a missing group selection into 0, which gives PGID=0.

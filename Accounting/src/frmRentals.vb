@@ -78,8 +78,8 @@ Public Class frmRentals
         ' Dates are compared as text, so the range only orders correctly for fixed-width values
         ' like 1399/02/26. Single quotes are doubled so typed text stays inside its literal.
         SQL = "select * from Rental Where IDate>='" & mskFDate.SelectedDate.Replace("'", "''") & "' and IDate<='" & mskTDate.SelectedDate.Replace("'", "''") & "' and"
-        If chkOwner.Checked Then SQL += " Owner like '%" & txtOwner.Text.Trim.Replace("'", "''") & "%' and"
-        If chkLodger.Checked Then SQL += " Lodger like '%" & txtLodger.Text.Trim.Replace("'", "''") & "%' and"
+        If chkOwner.Checked Then SQL += " Owner like N'%" & txtOwner.Text.Trim.Replace("'", "''") & "%' and"
+        If chkLodger.Checked Then SQL += " Lodger like N'%" & txtLodger.Text.Trim.Replace("'", "''") & "%' and"
         If chkSIMNo.Checked Then SQL += " SIMNo like '%" & txtSIMNo.Text.Trim.Replace("'", "''") & "%' and"
 
         ' The date clause always ends in "and", so this always runs and strips the trailing " and"
