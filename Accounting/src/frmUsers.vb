@@ -81,7 +81,7 @@ Public Class frmUsers
         If Val(cmd.ExecuteScalar.ToString) = 0 Then
             MsgBox("با حذف اين كاربر كليه كاربران غير فعال شده" & vbNewLine &
                    "و ديگر امكان ورود به برنامه وجود نخواهد داشت",
-                   MsgBoxStyle.Critical + MsgBoxStyle.Question + MsgBoxStyle.MsgBoxRight, "حسابداری فارس")
+                   MsgBoxStyle.Critical + MsgBoxStyle.MsgBoxRight, "حسابداری فارس")
             cmd.Dispose()
             Exit Sub
         End If
