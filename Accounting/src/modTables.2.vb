@@ -90,7 +90,7 @@ Partial Module modTables
                     "SanadID,PID,PName,Code,Description,IsQ,DID,Main,MtID,MtPercent,DriverId,PDName,bnf,Lock,Price2" &
                     ") values(" & SanadID.ToString & "," & PID.ToString & ",@PName," & Code.ToString & "," &
                     "@Description,@IsQ," & DID.ToString & "," & (-Main).ToString & "," & MtID.ToString & "," & MtPercent.ToString & "," &
-                    driverId.ToString & ",@PDName," & (-bnf).ToString & "," & (-Lock).ToString & ",@Price2)"
+                    driverId.ToString & ",@PDName," & (-bnf).ToString & "," & (-Lock).ToString & ",@Price2);select SCOPE_IDENTITY()"
             ElseIf Action = Enums.TriAction.Update Then
                 cmdText = "Update InVoice set "
                 ' For the optional arguments, a value still at its default sentinel leaves that
@@ -139,18 +139,9 @@ Partial Module modTables
                 Cmd.Parameters.AddWithValue("@IsQ", If(IsQ, "").Trim)
                 Cmd.Parameters.AddWithValue("@PDName", If(PDName, ""))
                 Cmd.Parameters.AddWithValue("@Price2", If(Price2, "").Trim)
-                Cmd.ExecuteNonQuery()
+                If Action = Enums.TriAction.Insert Then ID = Val(Cmd.ExecuteScalar.ToString) Else Cmd.ExecuteNonQuery()
             End Using
-            If Action = Enums.TriAction.Insert Then
-                Using Cmd As New SqlClient.SqlCommand
-                    ' The highest ID in the table is taken as the ID of the row just inserted.
-                    Cmd.CommandText = "select max(ID) from InVoice"
-                    Cmd.Connection = cnnAccounting
-                    Return Val(Cmd.ExecuteScalar.ToString)
-                End Using
-            Else
-                Return ID
-            End If
+            Return ID
         Catch ex As SqlException
             If Action = Enums.TriAction.Delete Then
                 MsgBox("خطایی در روند ثبت اطلاعات به وجود آمده است" & vbCrLf & "امکان حذف فاكتور وجود ندارد" & vbCrLf & ex.Message, MsgBoxStyle.Critical, ex.Number)
@@ -253,7 +244,7 @@ Partial Module modTables
                     FiMain.ToString & "," & Tedad.ToString & "," & Fi.ToString & "," & FiNP.ToString & "," & DiscountedFi.ToString & "," &
                     "@Prop1,@Prop2,@Prop3,@Prop4,@Prop5,@Prop6," &
                     "@Description," & GID.ToString & "," & SID.ToString & "," & PtID.ToString & "," &
-                    IVID.ToString & "," & Val(Rial).ToString & "," & MtPercent.ToString & "," & IIf(BaseQuantity.HasValue, BaseQuantity, "null").ToString & "," & IIf(Oft.HasValue, Oft, "null").ToString & ")"
+                    IVID.ToString & "," & Val(Rial).ToString & "," & MtPercent.ToString & "," & IIf(BaseQuantity.HasValue, BaseQuantity, "null").ToString & "," & IIf(Oft.HasValue, Oft, "null").ToString & ");select SCOPE_IDENTITY()"
             ElseIf Action = Enums.TriAction.Update Then
                 cmdText = "Update IVHistory set "
                 If currency <> 0 Then cmdText &= "Currency=" & currency.ToString & ","
@@ -304,17 +295,9 @@ Partial Module modTables
                 Cmd.Parameters.AddWithValue("@Prop5", If(Prop5, "").Trim)
                 Cmd.Parameters.AddWithValue("@Prop6", If(Prop6, "").Trim)
                 Cmd.Parameters.AddWithValue("@Description", If(Description, "").Trim)
-                Cmd.ExecuteNonQuery()
+                If Action = Enums.TriAction.Insert Then ID = Val(Cmd.ExecuteScalar.ToString) Else Cmd.ExecuteNonQuery()
             End Using
-            If Action = Enums.TriAction.Insert Then
-                Using Cmd As New SqlClient.SqlCommand
-                    Cmd.CommandText = "select max(ID) from IVHistory"
-                    Cmd.Connection = cnnAccounting
-                    Return Val(Cmd.ExecuteScalar.ToString)
-                End Using
-            Else
-                Return ID
-            End If
+            Return ID
         Catch ex As SqlException
             If Action = Enums.TriAction.Delete Then
                 MsgBox("خطایی در روند ثبت اطلاعات به وجود آمده است" & vbCrLf & "امکان حذف وجود ندارد" & vbCrLf & ex.Message, MsgBoxStyle.Critical, ex.Number)
@@ -358,7 +341,7 @@ Partial Module modTables
                     "SanadID,PID,Amount,RDate,Description,Active" &
                     ") values(" & SanadID.ToString & "," & PID.ToString & "," &
                     Amount.ToString & ",@RDate,@Description," &
-                    Val(Active).ToString & ")"
+                    Val(Active).ToString & ");select SCOPE_IDENTITY()"
             ElseIf Action = Enums.TriAction.Update Then
                 cmdText = "Update Credit set "
                 If SanadID > 0 Then cmdText &= "SanadID=" & SanadID.ToString & ","
@@ -390,17 +373,9 @@ Partial Module modTables
                 ' default single space is stored as a space.
                 Cmd.Parameters.AddWithValue("@RDate", If(Action = Enums.TriAction.Update, If(RDate, "").Trim, If(RDate, "")))
                 Cmd.Parameters.AddWithValue("@Description", If(Description, "").Trim)
-                Cmd.ExecuteNonQuery()
+                If Action = Enums.TriAction.Insert Then ID = Val(Cmd.ExecuteScalar.ToString) Else Cmd.ExecuteNonQuery()
             End Using
-            If Action = Enums.TriAction.Insert Then
-                Using Cmd As New SqlClient.SqlCommand
-                    Cmd.CommandText = "select max(ID) from Credit"
-                    Cmd.Connection = cnnAccounting
-                    Return Val(Cmd.ExecuteScalar.ToString)
-                End Using
-            Else
-                Return ID
-            End If
+            Return ID
         Catch ex As SqlException
             If Action = Enums.TriAction.Delete Then
                 MsgBox("خطایی در روند ثبت اطلاعات به وجود آمده است" & vbCrLf & "امکان حذف وجود ندارد" & vbCrLf & ex.Message, MsgBoxStyle.Critical, ex.Number)
