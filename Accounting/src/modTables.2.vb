@@ -89,7 +89,7 @@ Partial Module modTables
                 cmdText = "Insert into InVoice(" &
                     "SanadID,PID,PName,Code,Description,IsQ,DID,Main,MtID,MtPercent,DriverId,PDName,bnf,Lock,Price2" &
                     ") values(" & SanadID.ToString & "," & PID.ToString & ",@PName," & Code.ToString & "," &
-                    "@Description,@IsQ," & DID.ToString & "," & (-Main).ToString & "," & MtID.ToString & "," & MtPercent.ToString & "," &
+                    "@Description,@IsQ," & DID.ToString & "," & (-Main).ToString & "," & MtID.ToString & "," & MtPercent.ToString(System.Globalization.CultureInfo.InvariantCulture) & "," &
                     driverId.ToString & ",@PDName," & (-bnf).ToString & "," & (-Lock).ToString & ",@Price2);select SCOPE_IDENTITY()"
             ElseIf Action = Enums.TriAction.Update Then
                 cmdText = "Update InVoice set "
@@ -105,7 +105,7 @@ Partial Module modTables
                 If Description <> " " Then cmdText &= "Description=@Description,"
                 If DID <> 0 Then cmdText &= "DID=" & DID.ToString & ","
                 If MtID > -1 Then cmdText &= "MtID=" & MtID.ToString & ","
-                If MtPercent > -1 Then cmdText &= "MtPercent=" & MtPercent.ToString & ","
+                If MtPercent > -1 Then cmdText &= "MtPercent=" & MtPercent.ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
                 ' driverId defaults to 0, which passes this test. DriverID is therefore written
                 ' unless a value below 0 is passed.
                 If driverId > -1 Then cmdText &= "DriverID=" & driverId.ToString & ","
@@ -240,20 +240,20 @@ Partial Module modTables
                 cmdText = "Insert into IVHistory(" &
                     "Currency,Currency_id,FiMain,Tedad,Fi,FiNP,DiscountedFi," &
                     "Prop1,Prop2,Prop3,Prop4,Prop5,Prop6,Description,GID,SID,PtID,IVID,Rial,MtPercent,BaseQuantity,Oft" &
-                    ") values(" & currency.ToString & "," & Currency_id.ToString & "," &
-                    FiMain.ToString & "," & Tedad.ToString & "," & Fi.ToString & "," & FiNP.ToString & "," & DiscountedFi.ToString & "," &
+                    ") values(" & currency.ToString(System.Globalization.CultureInfo.InvariantCulture) & "," & Currency_id.ToString & "," &
+                    FiMain.ToString(System.Globalization.CultureInfo.InvariantCulture) & "," & Tedad.ToString(System.Globalization.CultureInfo.InvariantCulture) & "," & Fi.ToString(System.Globalization.CultureInfo.InvariantCulture) & "," & FiNP.ToString(System.Globalization.CultureInfo.InvariantCulture) & "," & DiscountedFi.ToString(System.Globalization.CultureInfo.InvariantCulture) & "," &
                     "@Prop1,@Prop2,@Prop3,@Prop4,@Prop5,@Prop6," &
                     "@Description," & GID.ToString & "," & SID.ToString & "," & PtID.ToString & "," &
-                    IVID.ToString & "," & Val(Rial).ToString & "," & MtPercent.ToString & "," & IIf(BaseQuantity.HasValue, BaseQuantity, "null").ToString & "," & IIf(Oft.HasValue, Oft, "null").ToString & ");select SCOPE_IDENTITY()"
+                    IVID.ToString & "," & Val(Rial).ToString & "," & MtPercent.ToString(System.Globalization.CultureInfo.InvariantCulture) & "," & Convert.ToString(IIf(BaseQuantity.HasValue, BaseQuantity, "null"), System.Globalization.CultureInfo.InvariantCulture) & "," & Convert.ToString(IIf(Oft.HasValue, Oft, "null"), System.Globalization.CultureInfo.InvariantCulture) & ");select SCOPE_IDENTITY()"
             ElseIf Action = Enums.TriAction.Update Then
                 cmdText = "Update IVHistory set "
-                If currency <> 0 Then cmdText &= "Currency=" & currency.ToString & ","
+                If currency <> 0 Then cmdText &= "Currency=" & currency.ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
                 If Currency_id <> -1 Then cmdText &= "Currency_id=" & Currency_id.ToString & ","
-                If FiMain > -1 Then cmdText &= "FiMain=" & FiMain.ToString & ","
-                If Tedad <> 0 Then cmdText &= "Tedad=" & Tedad.ToString & ","
-                If Fi > -1 Then cmdText &= "Fi=" & Fi.ToString & ","
-                If FiNP > -1 Then cmdText &= "FiNP=" & FiNP.ToString & ","
-                If DiscountedFi > -1 Then cmdText &= "DiscountedFi=" & DiscountedFi.ToString & ","
+                If FiMain > -1 Then cmdText &= "FiMain=" & FiMain.ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+                If Tedad <> 0 Then cmdText &= "Tedad=" & Tedad.ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+                If Fi > -1 Then cmdText &= "Fi=" & Fi.ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+                If FiNP > -1 Then cmdText &= "FiNP=" & FiNP.ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+                If DiscountedFi > -1 Then cmdText &= "DiscountedFi=" & DiscountedFi.ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
                 If Prop1 <> " " Then cmdText &= "Prop1=@Prop1,"
                 If Prop2 <> " " Then cmdText &= "Prop2=@Prop2,"
                 If Prop3 <> " " Then cmdText &= "Prop3=@Prop3,"
@@ -265,11 +265,11 @@ Partial Module modTables
                 If SID <> 0 Then cmdText &= "SID=" & SID.ToString & ","
                 If PtID <> 0 Then cmdText &= "PtID=" & PtID.ToString & ","
                 If IVID > 0 Then cmdText &= "IVID=" & IVID.ToString & ","
-                If MtPercent > -1 Then cmdText &= "MtPercent=" & MtPercent.ToString & ","
+                If MtPercent > -1 Then cmdText &= "MtPercent=" & MtPercent.ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
                 ' On update, a missing BaseQuantity or Oft leaves the column unchanged; null
                 ' cannot be written back here.
-                If BaseQuantity.HasValue Then cmdText &= "BaseQuantity=" & BaseQuantity.ToString & ","
-                If Oft.HasValue Then cmdText &= "Oft=" & Oft.ToString & ","
+                If BaseQuantity.HasValue Then cmdText &= "BaseQuantity=" & BaseQuantity.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+                If Oft.HasValue Then cmdText &= "Oft=" & Oft.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
                 ' Rial is always written, so an update that omits it sets it to False.
                 cmdText &= "Rial=" & Val(Rial).ToString
                 If cmdText.EndsWith(",") Then
@@ -340,7 +340,7 @@ Partial Module modTables
                 cmdText = "Insert into Credit(" &
                     "SanadID,PID,Amount,RDate,Description,Active" &
                     ") values(" & SanadID.ToString & "," & PID.ToString & "," &
-                    Amount.ToString & ",@RDate,@Description," &
+                    Amount.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",@RDate,@Description," &
                     Val(Active).ToString & ");select SCOPE_IDENTITY()"
             ElseIf Action = Enums.TriAction.Update Then
                 cmdText = "Update Credit set "
@@ -348,7 +348,7 @@ Partial Module modTables
                 If PID <> 0 Then cmdText &= "PID=" & PID.ToString & ","
                 ' An Amount of 0 means the amount is left unchanged, so an update cannot set it to
                 ' 0.
-                If Amount <> 0 Then cmdText &= "Amount=" & Amount.ToString & ","
+                If Amount <> 0 Then cmdText &= "Amount=" & Amount.ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
                 If RDate <> " " Then cmdText &= "RDate=@RDate,"
                 If Description <> " " Then cmdText &= "Description=@Description,"
                 ' Active is always written, so an update that omits it sets the row active.
