@@ -26,7 +26,7 @@ Partial Module modTables
         Dim given = Fields.Where(Function(f) f IsNot Nothing AndAlso (Action = Enums.TriAction.Insert OrElse (Action = Enums.TriAction.Update AndAlso f(2)))).ToList
         Try
             If Action = Enums.TriAction.Insert Then
-                cmdText = "Insert into " & Table & "(" & String.Join(",", given.Select(Function(f) f(0))) & ") values(" & String.Join(",", given.Select(Function(f) "@" & f(0))) & ")"
+                cmdText = "Insert into " & Table & "(" & String.Join(",", given.Select(Function(f) f(0))) & ") values(" & String.Join(",", given.Select(Function(f) "@" & f(0))) & ");select SCOPE_IDENTITY()"
             ElseIf Action = Enums.TriAction.Update Then
                 cmdText = "Update " & Table & " set " & String.Join(",", given.Select(Function(f) f(0) & "=@" & f(0))) & " where ID=@ID"
             Else
@@ -38,13 +38,8 @@ Partial Module modTables
                     cmd.Parameters.AddWithValue("@" & f(0), If(If(TypeOf f(1) Is String, f(1).Trim, f(1)), DBNull.Value))
                 Next
                 If Action <> Enums.TriAction.Insert Then cmd.Parameters.AddWithValue("@ID", ID)
-                cmd.ExecuteNonQuery()
+                If Action = Enums.TriAction.Insert Then ID = Val(cmd.ExecuteScalar.ToString) Else cmd.ExecuteNonQuery()
             End Using
-            If Action = Enums.TriAction.Insert Then
-                Using cmd As New SqlCommand("select max(ID) from " & Table, cnn)
-                    Return Val(cmd.ExecuteScalar.ToString)
-                End Using
-            End If
             Return ID
         Catch ex As SqlException
             If Action = Enums.TriAction.Delete Then MsgBox("خطایی در روند ثبت اطلاعات به وجود آمده است" & vbCrLf & "امکان حذف وجود ندارد" & vbCrLf & ex.Message, MsgBoxStyle.Critical, ex.Number) Else MsgBox("خطایی در روند ثبت اطلاعات به وجود آمده است" & vbCrLf & "امکان ثبت/اصلاح وجود ندارد" & vbCrLf & ex.Message, MsgBoxStyle.Critical, ex.Number)
