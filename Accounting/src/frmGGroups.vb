@@ -104,10 +104,10 @@ Public Class frmGGroups
             txtGroupName.Focus()
             Exit Sub
         End If
-        Dim RowIndex As Integer
+        Dim RowIndex As Integer, NewID As Integer
         Try
             If Me.gbxGGroups.Tag = "Insert" Then
-                cmd = New SqlCommand("insert into GGroups(GGName) values(@GroupName)", cnnAccounting)
+                cmd = New SqlCommand("insert into GGroups(GGName) values(@GroupName);select SCOPE_IDENTITY()", cnnAccounting)
                 cmd.Parameters.AddWithValue("@GroupName", txtGroupName.Text.Trim)
             Else 'Update
                 ' The row index is kept before the grid changes, because the row is replaced
@@ -118,7 +118,7 @@ Public Class frmGGroups
                 cmd.Parameters.AddWithValue("@ID", dgv.SelectedRows(0).Cells("ID").Value)
             End If
             cmd.Transaction = cnnAccounting.BeginTransaction
-            cmd.ExecuteNonQuery()
+            If Me.gbxGGroups.Tag = "Insert" Then NewID = cmd.ExecuteScalar Else cmd.ExecuteNonQuery()
             cmd.Transaction.Commit()
         Catch ex As Exception
             If cmd.Transaction IsNot Nothing Then cmd.Transaction.Rollback()
@@ -128,9 +128,7 @@ Public Class frmGGroups
             Exit Sub
         End Try
         If Me.gbxGGroups.Tag = "Insert" Then
-            cmd = New SqlCommand("select max(ID) from GGroups", cnnAccounting)
-            ' The new row's ID is taken as the largest ID in the table after the insert.
-            dgv.Rows.Add(dgv.RowCount + 1, txtGroupName.Text.Trim, cmd.ExecuteScalar)
+            dgv.Rows.Add(dgv.RowCount + 1, txtGroupName.Text.Trim, NewID)
             cmd.Dispose()
 
             SelRow(Me.dgv, dgv.RowCount - 1)
