@@ -46,17 +46,18 @@ Public Class frmGGInsert
             Exit Sub
         End If
         cmd.Dispose()
+        Dim NewID As Integer
         Try
             If Me.Tag = "Update" Then
                 cmd = New SqlCommand("update GGroups set GGName=@GGName,Description=@Description where ID=@ID", cnnAccounting)
                 cmd.Parameters.AddWithValue("@ID", Val(txtID.Text))
             Else
-                cmd = New SqlCommand("insert into GGroups(GGName,Description) values(@GGName,@Description)", cnnAccounting)
+                cmd = New SqlCommand("insert into GGroups(GGName,Description) values(@GGName,@Description);select SCOPE_IDENTITY()", cnnAccounting)
             End If
             cmd.Parameters.AddWithValue("@GGName", txtGGName.Text.Trim)
             cmd.Parameters.AddWithValue("@Description", txtDescription.Text.Trim)
             cmd.Transaction = cnnAccounting.BeginTransaction
-            cmd.ExecuteNonQuery()
+            If Me.Tag = "Update" Then cmd.ExecuteNonQuery() Else NewID = cmd.ExecuteScalar
             cmd.Transaction.Commit()
             cmd.Dispose()
         Catch ex As SqlException
@@ -77,10 +78,8 @@ Public Class frmGGInsert
         Else
             InsertToLog("ثبت گروه کالای " & txtGGName.Text.Trim, 17)
             If frmGGroups.Created Then
-                cmd = New SqlCommand("select max(ID) from GGroups", cnnAccounting)
                 ' Values follow the grid's columns: row number, name, description, ID.
-                frmGGroups.dgv.Rows.Add(frmGGroups.dgv.RowCount + 1, txtGGName.Text.Trim, txtDescription.Text.Trim, cmd.ExecuteScalar)
-                cmd.Dispose()
+                frmGGroups.dgv.Rows.Add(frmGGroups.dgv.RowCount + 1, txtGGName.Text.Trim, txtDescription.Text.Trim, NewID)
             End If
             ' After an insert the dialog stays open and is cleared for the next group.
             txtGGName.Clear()
