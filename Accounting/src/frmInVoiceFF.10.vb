@@ -166,11 +166,9 @@ Partial Public Class frmInVoiceFF
             PayAmount *= PaySign
             Dim RowID As Long = 1
             If sender Is btnCash Then
-                Using cmd As New SqlCommand("Insert into CHistory(SanadID,CID,PID,PName,Amount,SerialNo,Description) values(@SanadID,@CID,@PID,@PName,@Amount,'',@Description)", cnnAccounting)
+                Using cmd As New SqlCommand("Insert into CHistory(SanadID,CID,PID,PName,Amount,SerialNo,Description) values(@SanadID,@CID,@PID,@PName,@Amount,'',@Description);select SCOPE_IDENTITY()", cnnAccounting)
                     cmd.Parameters.AddWithValue("@SanadID", SanadID) : cmd.Parameters.AddWithValue("@CID", cboCName.SelectedValue) : cmd.Parameters.AddWithValue("@PID", PID)
                     cmd.Parameters.AddWithValue("@PName", lblPName.Tag) : cmd.Parameters.AddWithValue("@Amount", PayAmount) : cmd.Parameters.AddWithValue("@Description", txtDescription.Text.Trim)
-                    cmd.ExecuteNonQuery()
-                    cmd.Parameters.Clear() : cmd.CommandText = "select max(ID) from CHistory"
                     RowID = stpSHistory(cnnAccounting, Enums.TriAction.Insert, SanadID, CHID:=cmd.ExecuteScalar)
                 End Using
                 SetRegistryValue(pnlTop.Tag.ToString, "SelectedValue", cboCName.SelectedValue, Microsoft.Win32.RegistryValueKind.String)
