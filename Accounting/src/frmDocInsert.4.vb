@@ -287,12 +287,10 @@ Partial Public Class frmDocInsert
         If Not RowBox(mnuCHInsert.Text, "select CName,ID from Cash order by CName", "صندوق:", True, CID, Amount, SerialNo, Description) Then Exit Sub
         Dim PID As Long = Val(Convert.ToString(cboPName.SelectedValue)), PName As String = IIf(PID > 0, "", cboPName.Text.Trim), CHID As Long
         Try
-            Using cmd As New SqlCommand("Insert into CHistory(SanadID,CID,PID,PName,Amount,SerialNo,Description) values(@SanadID,@CID,@PID,@PName,@Amount,@SerialNo,@Description)", cnnAccounting)
+            Using cmd As New SqlCommand("Insert into CHistory(SanadID,CID,PID,PName,Amount,SerialNo,Description) values(@SanadID,@CID,@PID,@PName,@Amount,@SerialNo,@Description);select SCOPE_IDENTITY()", cnnAccounting)
                 cmd.Parameters.AddWithValue("@SanadID", Val(txtSanadID.Text)) : cmd.Parameters.AddWithValue("@CID", CID) : cmd.Parameters.AddWithValue("@PID", PID)
                 cmd.Parameters.AddWithValue("@PName", PName) : cmd.Parameters.AddWithValue("@Amount", Amount) : cmd.Parameters.AddWithValue("@SerialNo", SerialNo)
                 cmd.Parameters.AddWithValue("@Description", Description)
-                cmd.ExecuteNonQuery()
-                cmd.Parameters.Clear() : cmd.CommandText = "select max(ID) from CHistory"
                 CHID = Val(Convert.ToString(cmd.ExecuteScalar))
             End Using
         Catch ex As SqlException
