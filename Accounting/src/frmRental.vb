@@ -66,23 +66,20 @@ Public Class frmRental
                     cmd.CommandText = "update Rental set IDate=@IDate,Owner=@Owner,Lodger=@Lodger,SIMNo=@SIMNo where ID=@ID"
                     cmd.Parameters.AddWithValue("@ID", Val(txtID.Text))
                 Else
-                    cmd.CommandText = "insert into Rental(IDate,Owner,Lodger,SIMNo) values(@IDate,@Owner,@Lodger,@SIMNo)"
+                    cmd.CommandText = "insert into Rental(IDate,Owner,Lodger,SIMNo) values(@IDate,@Owner,@Lodger,@SIMNo);select SCOPE_IDENTITY()"
                 End If
                 cmd.Parameters.AddWithValue("@IDate", mskIDate.SelectedDate)
                 cmd.Parameters.AddWithValue("@Owner", txtOwner.Text.Trim)
                 cmd.Parameters.AddWithValue("@Lodger", txtLodger.Text.Trim)
                 cmd.Parameters.AddWithValue("@SIMNo", txtSIMNo.Text.Trim)
                 ' An edit of a row another user deleted changes nothing.
-                If cmd.ExecuteNonQuery() < 1 Then
+                If Not Update Then
+                    txtID.Text = cmd.ExecuteScalar.ToString
+                ElseIf cmd.ExecuteNonQuery() < 1 Then
                     MsgBox("امکان اصلاح این ردیف وجود ندارد" & vbCrLf & "این ردیف توسط کاربر دیگری حذف شده است", MsgBoxStyle.Critical + MsgBoxStyle.MsgBoxRight, "حسابداری فارس")
                     Exit Sub
                 End If
             End Using
-            If Not Update Then
-                Using cmd As New SqlCommand("select max(ID) from Rental", cnnAccounting)
-                    txtID.Text = cmd.ExecuteScalar.ToString
-                End Using
-            End If
         Catch ex As SqlException
             MsgBox("خطایی در روند ثبت اطلاعات به وجود آمده است" & vbCrLf & "اطلاعات ثبت نشد" & vbCrLf & ex.Message, MsgBoxStyle.Critical + MsgBoxStyle.MsgBoxRight, ex.Number)
             Exit Sub
