@@ -92,7 +92,7 @@ Public Class frmHType
         ' reported as a duplicate.
         If gbxHType.Tag = "Update" Then cmdHType.CommandText &= " and ID<>" & dgv.SelectedRows(0).Cells("ID").Value.ToString
 
-        Dim rowindex As Integer
+        Dim rowindex As Integer, NewID As Integer
         If Val(cmdHType.ExecuteScalar.ToString) > 0 Then
             MsgBox("کد وارد شده تکراری است", MsgBoxStyle.Critical, "خطا")
             txtCode.Focus()
@@ -121,7 +121,7 @@ Public Class frmHType
                 Try
                     ' Any Tag other than "Insert" is handled as an update of the selected row.
                     If gbxHType.Tag = "Insert" Then
-                        cmdHType = New SqlClient.SqlCommand("insert into HType(Code,HName,Description) values(" & Val(txtCode.Text.Trim()).ToString & ",@HName,@Description)", cnnAccounting)
+                        cmdHType = New SqlClient.SqlCommand("insert into HType(Code,HName,Description) values(" & Val(txtCode.Text.Trim()).ToString & ",@HName,@Description);select SCOPE_IDENTITY()", cnnAccounting)
                     Else
                         ' The index is saved before the grid changes, because the rebuilt row is
                         ' placed by it later.
@@ -131,7 +131,7 @@ Public Class frmHType
                     cmdHType.Parameters.AddWithValue("@HName", txtHName.Text.Trim())
                     cmdHType.Parameters.AddWithValue("@Description", txtDescription.Text.Trim())
                     cmdHType.Transaction = cnnAccounting.BeginTransaction()
-                    cmdHType.ExecuteNonQuery()
+                    If gbxHType.Tag = "Insert" Then NewID = cmdHType.ExecuteScalar Else cmdHType.ExecuteNonQuery()
                     cmdHType.Transaction.Commit()
                 Catch ex As Exception
                     If cmdHType.Transaction IsNot Nothing Then cmdHType.Transaction.Rollback()
@@ -141,10 +141,7 @@ Public Class frmHType
                 End Try
                 'Updata End 
                 If gbxHType.Tag = "Insert" Then
-                    ' Takes the highest ID as the new row's ID, which relies on each insert
-                    ' getting a larger ID.
-                    cmdHType = New SqlClient.SqlCommand("select max(ID) from HType", cnnAccounting)
-                    dgv.Rows.Add(dgv.RowCount + 1, Val(txtCode.Text.Trim()), txtHName.Text.Trim(), txtDescription.Text.Trim(), cmdHType.ExecuteScalar)
+                    dgv.Rows.Add(dgv.RowCount + 1, Val(txtCode.Text.Trim()), txtHName.Text.Trim(), txtDescription.Text.Trim(), NewID)
                     cmdHType.Dispose()
                     SelRow(dgv, dgv.RowCount - 1)
                     'clear textboxes
