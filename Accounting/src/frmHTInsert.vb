@@ -56,9 +56,10 @@ Public Class frmHTInsert
         Else
             cmdHTInsert.Dispose()
         End If
+        Dim NewID As Integer
         Try
             If Me.Tag = "Insert" Then
-                cmdHTInsert = New SqlCommand("insert into HType(Code,HName,Description) values(" & Val(txtCode.Text).ToString & ",@HName,@Description)", cnnAccounting)
+                cmdHTInsert = New SqlCommand("insert into HType(Code,HName,Description) values(" & Val(txtCode.Text).ToString & ",@HName,@Description);select SCOPE_IDENTITY()", cnnAccounting)
             Else
                 cmdHTInsert = New SqlCommand("update HType set Code=" & Val(txtCode.Text).ToString & ",HName=@HName,Description=@Description where ID=@ID", cnnAccounting)
                 cmdHTInsert.Parameters.AddWithValue("@ID", txtID.Text)
@@ -66,7 +67,7 @@ Public Class frmHTInsert
             cmdHTInsert.Parameters.AddWithValue("@HName", txtHName.Text.Trim)
             cmdHTInsert.Parameters.AddWithValue("@Description", txtDescription.Text.Trim)
             cmdHTInsert.Transaction = cnnAccounting.BeginTransaction
-            cmdHTInsert.ExecuteNonQuery()
+            If Me.Tag = "Insert" Then NewID = cmdHTInsert.ExecuteScalar Else cmdHTInsert.ExecuteNonQuery()
             cmdHTInsert.Transaction.Commit()
         Catch myEx As Exception
             If cmdHTInsert.Transaction IsNot Nothing Then cmdHTInsert.Transaction.Rollback()
@@ -76,10 +77,8 @@ Public Class frmHTInsert
         End Try
         If Me.Tag = "Insert" Then 'INSERT MODE
             If My.Forms.frmHType.Created Then
-                ' The new row's ID is read as the highest ID in HType.
-                cmdHTInsert = New SqlCommand("select max(ID) from HType", cnnAccounting)
                 ' The first column holds the row number, one past the current count.
-                My.Forms.frmHType.dgv.Rows.Add(My.Forms.frmHType.dgv.RowCount + 1, Val(txtCode.Text.Trim), txtHName.Text.Trim, txtDescription.Text.Trim, cmdHTInsert.ExecuteScalar)
+                My.Forms.frmHType.dgv.Rows.Add(My.Forms.frmHType.dgv.RowCount + 1, Val(txtCode.Text.Trim), txtHName.Text.Trim, txtDescription.Text.Trim, NewID)
                 SelRow(My.Forms.frmHType.dgv, My.Forms.frmHType.dgv.RowCount - 1)
                 cmdHTInsert.Dispose()
             End If
