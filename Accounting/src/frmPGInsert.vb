@@ -46,11 +46,11 @@ Public Class frmPGInsert
             cmd.Dispose()
             Exit Sub
         End If
-        Dim row As Integer
+        Dim row As Integer, NewID As Integer
         Try
 
             If Me.Tag = "Insert" Then
-                cmd = New SqlCommand("insert into PGroups(PGName,FiCode,Description) values(@PGName," & Me.nudRDate.Value.ToString & ",@Description)", cnnAccounting)
+                cmd = New SqlCommand("insert into PGroups(PGName,FiCode,Description) values(@PGName," & Me.nudRDate.Value.ToString & ",@Description);select SCOPE_IDENTITY()", cnnAccounting)
                 cmd.Parameters.AddWithValue("@PGName", txtPGName.Text.Trim)
                 cmd.Parameters.AddWithValue("@Description", txtDescription.Text.Trim)
             Else
@@ -64,7 +64,7 @@ Public Class frmPGInsert
             End If
             ' The command must carry this transaction before it runs on the connection.
             cmd.Transaction = cnnAccounting.BeginTransaction
-            cmd.ExecuteNonQuery()
+            If Me.Tag = "Insert" Then NewID = cmd.ExecuteScalar Else cmd.ExecuteNonQuery()
             cmd.Transaction.Commit()
             cmd.Dispose()
         Catch ex As SqlException
@@ -76,11 +76,9 @@ Public Class frmPGInsert
         If Me.Tag = "Insert" Then
             InsertToLog("ثبت گروه " & txtPGName.Text.Trim, 8)
             If frmPGroups.Created = True Then
-                cmd = New SqlCommand("select max(ID) from PGroups", cnnAccounting)
                 ' Values follow the grid column order: row number, name, days, description, then
                 ' the new ID.
-                frmPGroups.dgv.Rows.Add(frmPGroups.dgv.RowCount + 1, txtPGName.Text.Trim, nudRDate.Value, txtDescription.Text.Trim, cmd.ExecuteScalar)
-                cmd.Dispose()
+                frmPGroups.dgv.Rows.Add(frmPGroups.dgv.RowCount + 1, txtPGName.Text.Trim, nudRDate.Value, txtDescription.Text.Trim, NewID)
             End If
             ' After an insert the dialog stays open and is cleared for the next group.
             Me.txtDescription.Clear()
