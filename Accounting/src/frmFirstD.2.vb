@@ -379,13 +379,11 @@ Partial Public Class frmFirstD
         For Each r As DataGridViewRow In dgvCash.Rows
             Dim Amount As Double = Val(Convert.ToString(r.Cells(3).Value).Replace(",", ""))
             If Amount = 0 Then Continue For
-            Cmd = New SqlCommand("Insert into CHistory(SanadID,CID,PID,PName,Amount,SerialNo,Description) values(@SanadID,@CID,0,'',@Amount,'',@Description)", cnnAccounting)
+            Cmd = New SqlCommand("Insert into CHistory(SanadID,CID,PID,PName,Amount,SerialNo,Description) values(@SanadID,@CID,0,'',@Amount,'',@Description);select SCOPE_IDENTITY()", cnnAccounting)
             Cmd.Parameters.AddWithValue("@SanadID", SanadID)
             Cmd.Parameters.AddWithValue("@CID", r.Cells("CID").Value)
             Cmd.Parameters.AddWithValue("@Amount", Amount)
             Cmd.Parameters.AddWithValue("@Description", Desc)
-            Cmd.ExecuteNonQuery()
-            Cmd = New SqlCommand("select max(ID) from CHistory", cnnAccounting)
             If stpSHistory(cnnAccounting, Enums.TriAction.Insert, SanadID, CHID:=Val(Convert.ToString(Cmd.ExecuteScalar))) < 1 Then Exit Sub
         Next
         For Each r As DataGridViewRow In dgvFurniture.Rows
