@@ -87,14 +87,11 @@ Partial Public Class frmInVoiceFF2
                 p = pp
             End If
         End If
-        Cmd = New SqlCommand("insert into GButton(CID) values('" & tabNum.ToString & "')", cnnAccounting)
+        Cmd = New SqlCommand("insert into GButton(CID) values('" & tabNum.ToString & "');select SCOPE_IDENTITY()", cnnAccounting)
         Cmd.Transaction = cnnAccounting.BeginTransaction
-        Cmd.ExecuteNonQuery()
-        Cmd.Transaction.Commit()
-        ' The highest ID is taken as the new row's ID. It goes into the button name so a right
-        ' click can pass it on.
-        Cmd = New SqlCommand("select max(ID) from GButton ", cnnAccounting)
         Dim i = Cmd.ExecuteScalar
+        Cmd.Transaction.Commit()
+        ' The new row's ID goes into the button name so a right click can pass it on.
         If Not IsNothing(i) Then
             Dim btn As New Button
             Me.Controls.Add(btn)
