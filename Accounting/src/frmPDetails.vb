@@ -576,21 +576,8 @@ Public Class frmPDetails
         End If
         Dim Str As String = cboPName.Text
         If Not String.IsNullOrWhiteSpace(Str) Then
-            Dim Pattern As New System.Text.StringBuilder
-            For Each Ch As Char In Str
-                Select Case Ch
-                    ' Brackets make [, ], * and % literal in a RowFilter LIKE, and quotes are
-                    ' doubled for the string literal. For example, 50% becomes 50[%].
-                    Case "["c, "]"c, "*"c, "%"c
-                        Pattern.Append("[").Append(Ch).Append("]")
-                    Case "'"c
-                        Pattern.Append("''")
-                    Case Else
-                        Pattern.Append(Ch)
-                End Select
-            Next
             Dim DV As New System.Data.DataView(ds.Tables("PName"))
-            DV.RowFilter = $"PName LIKE '%{Pattern}%'"
+            DV.RowFilter = $"PName LIKE '%{EscapeLike(Str)}%'"
             If DV.Count > 0 Then
                 RefreshDataSource(cboPName, DV, "PName", "Code", True)
             ElseIf cboPName.DataSource IsNot ds.Tables("PName") Then
