@@ -170,6 +170,30 @@ Public Class DocumentTests
     End Sub
 
     <Fact>
+    Public Sub J85_JournalWithoutDetailsListsEveryInvoiceVoucher()
+        Dim w = World.Make("J85"), day = "1401/03/03"
+        ' Two store receipts on a day of their own, then the journal of that day without details.
+        For i = 1 To 2
+            DatedInvoice(Sub() ProgramFixture.Main.rmnuStoreReceipt.PerformClick(), w, day)
+        Next
+        Dim ids = Ui.Run(Function() Rows("select ID from Sanad where PID=@p0 order by ID", w.PID))
+        Dim j = Open(Of frmSHistory)(Sub() ProgramFixture.Main.rmnuSHistory.PerformClick())
+        Try
+            Dim shown = Ui.Run(Function()
+                                   j.chkDetails.Checked = False
+                                   j.mskFDate.SelectedDate = day
+                                   j.mskTDate.SelectedDate = day
+                                   j.btnOK.PerformClick()
+                                   Return String.Join(";", j.dgv.Rows.Cast(Of DataGridViewRow)().Select(Function(r) Convert.ToString(r.Cells("SanadID").Value).Replace(",", "")))
+                               End Function)
+            Assert.Equal(2, ids.Split(";"c).Length)
+            Assert.Equal(ids, shown)
+        Finally
+            Close(j)
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub J83_ListsNewOpensWhatTheRibbonsItemOpensOnlyWhereTheLicenceTurnsItOn()
         Dim m = Open(Of frmDocsM)(Sub() ProgramFixture.Main.rmnuDocs.PerformClick())
         Dim seen As String = Nothing
@@ -268,6 +292,27 @@ Public Class DocumentTests
         Assert.DoesNotContain(Ui.Messages, Function(m) m.StartsWith("خطایی"))
     End Sub
 
+    <Fact>
+    Public Sub J88_FormalProfitShowsALossWhenGoodsAreSoldBelowTheirPurchasePrice()
+        Dim w = World.Make("J88"), day = "1401/02/02"
+        ' One bought at 1,000 and sold at 600 on a day of their own: a loss of 400.
+        DatedInvoice(Sub() ProgramFixture.Main.rmnuInFact.PerformClick(), w, day, w.CID)
+        DatedInvoice(Sub() ProgramFixture.Main.rmnuOutFact.PerformClick(), w, day, w.CID, "600")
+        Dim fb = Open(Of frmFormalBenefit)(Sub() ProgramFixture.Main.rmnuFormalBeneit.PerformClick())
+        Try
+            Dim shown = Ui.Run(Function()
+                                   fb.mskFDate.SelectedDate = day
+                                   fb.mskTDate.SelectedDate = day
+                                   fb.btnOK.PerformClick()
+                                   Return fb.dgv.Rows.Cast(Of DataGridViewRow)().ToDictionary(Function(r) Convert.ToString(r.Cells("Comment").Value), Function(r) Convert.ToString(r.Cells("Amount").Value))
+                               End Function)
+            Assert.Equal("-400", shown("سود ناويژه"))
+            Assert.Equal("-400", shown("سود ويژه دوره"))
+        Finally
+            Close(fb)
+        End Try
+    End Sub
+
     ' ---------- helpers ----------
 
     ''' <summary>What went wrong inside a modal form's handler, thrown again by Check.</summary>
@@ -345,6 +390,34 @@ Public Class DocumentTests
         Ui.Reset()
         Return sid
     End Function
+
+    ''' <summary>
+    ''' An invoice from the ribbon item dated iDate: one of the world's first good for its person,
+    ''' at the price typed when one is given, saved with the cash button (from the cash box given).
+    ''' </summary>
+    Private Shared Sub DatedInvoice(item As Action, w As World, iDate As String, Optional cash As Long = 0, Optional price As String = Nothing)
+        Dim f = Open(Of frmInVoiceFF)(item)
+        Try
+            Ui.Run(Sub()
+                       f.cboPName.Focus()
+                       f.cboPName.SelectedValue = w.PCode
+                       f.mskIDate.SelectedDate = iDate
+                       f.cboGName.Focus()
+                       f.cboGName.SelectedValue = w.G1Code
+                       f.txtTedad.Focus()
+                       f.txtTedad.Text = "1"
+                       If price IsNot Nothing Then
+                           f.cboFi.Focus()
+                           f.cboFi.Text = price
+                       End If
+                       f.btnOK.Focus()
+                       If cash > 0 Then f.cboCName.SelectedValue = cash
+                       f.btnCash.PerformClick()
+                   End Sub)
+        Finally
+            Close(f)
+        End Try
+    End Sub
 
     Private Shared Function GridText(g As DataGridView) As String
         Return String.Join(" ", g.Rows.Cast(Of DataGridViewRow)().SelectMany(Function(r) r.Cells.Cast(Of DataGridViewCell)()).Select(Function(c) Convert.ToString(c.FormattedValue) & "|" & Convert.ToString(c.Value)))
