@@ -48,6 +48,73 @@ Public Class InvoiceTests
         End Try
     End Sub
 
+    ''' <summary>
+    ''' J48: a purchase of a taxable good at a 10% rate, printed: the print's sum without tax is the
+    ''' total less the tax.
+    ''' </summary>
+    <Fact>
+    Public Sub J48_PurchasePrintShowsTheSumWithoutTax()
+        Dim w = World.Make("TAX")
+        Ui.Run(Sub() stpGood(Enums.TriAction.Update, Tax:=True, ID:=w.G1, DELmsg:=False))
+        Dim rate As String = Nothing
+        Settings(Sub(s)
+                     rate = s.txtTax.Text
+                     s.txtTax.Text = "10"
+                 End Sub)
+        Dim f As frmInVoiceFF = Nothing
+        Try
+            f = Open(Of frmInVoiceFF)(Sub() ProgramFixture.Main.rmnuInFact.PerformClick())
+            Ui.Run(Sub()
+                       Pick(f, w.PCode)
+                       AddLine(f, w.G1Code, 3)
+                       Assert.Equal("3,300", f.txtSum.Text)
+                       Assert.Equal("300", f.txtWTax.Text)
+                       f.chkPrint.Checked = True
+                       f.cboCName.SelectedValue = w.CID
+                       f.btnCash.PerformClick()
+                   End Sub)
+            Dim shown = Report().Split({vbCrLf}, StringSplitOptions.None)
+            Assert.Equal("Sum: 3,000", shown.Single(Function(l) l.StartsWith("Sum: ")))
+        Finally
+            NoPrint("-1")
+            Close(f)
+            Settings(Sub(s) s.txtTax.Text = rate)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' J48, J50: with the Reset setting on, the code button on a day without invoices of the kind
+    ''' gives 1, in the purchase and in the quick sale.
+    ''' </summary>
+    <Fact>
+    Public Sub J48_J50_WithResetTheFirstCodeOfADayIs1()
+        Dim reset As Boolean
+        Settings(Sub(s)
+                     reset = s.chkReset.Checked
+                     s.chkReset.Checked = True
+                 End Sub)
+        Dim f As frmInVoiceFF = Nothing, q As frmInVoiceFF2 = Nothing
+        Try
+            f = Open(Of frmInVoiceFF)(Sub() ProgramFixture.Main.rmnuInFact.PerformClick())
+            Assert.Equal("1", Ui.Run(Function()
+                                         f.mskIDate.SelectedDate = "1398/06/15"
+                                         f.btnCode.PerformClick()
+                                         Return f.txtCode.Text
+                                     End Function))
+            Close(f)
+            q = Open(Of frmInVoiceFF2)(Sub() ProgramFixture.Main.rmnuInvoiceQ.PerformClick())
+            Assert.Equal("1", Ui.Run(Function()
+                                         q.mskIDate.SelectedDate = "1398/06/15"
+                                         q.btnCode.PerformClick()
+                                         Return q.txtCode.Text
+                                     End Function))
+        Finally
+            Close(q)
+            Close(f)
+            Settings(Sub(s) s.chkReset.Checked = reset)
+        End Try
+    End Sub
+
     <Fact>
     Public Sub J49_SalesInvoiceIsSavedOnCreditWithADueDateAndPrinted()
         Dim w = World.Make("J49")
@@ -81,6 +148,32 @@ Public Class InvoiceTests
             Assert.Contains("Cr: 3,000", shown)
         Finally
             NoPrint("-2")
+            Close(f)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' J49: lines priced at the first sales price, then the second price applied to them: the
+    ''' line's total price follows the new price.
+    ''' </summary>
+    <Fact>
+    Public Sub J49_AnotherSalesPriceAppliedRepricesTheLinesTotal()
+        Dim w = World.Make("FEE")
+        Ui.Run(Sub() stpGood(Enums.TriAction.Update, Fi2:=1800, ID:=w.G1, DELmsg:=False))
+        Dim f = Open(Of frmInVoiceFF)(Sub() ProgramFixture.Main.rmnuOutFact.PerformClick())
+        Try
+            Ui.Run(Sub()
+                       Pick(f, w.PCode)
+                       ' A good of two prices asks for its price first; the OK again takes the first.
+                       AddLine(f, w.G1Code, 2)
+                       f.btnOK.Focus()
+                       Assert.Equal("3,000", f.dgv.Rows(0).Cells("GheymatKol").FormattedValue)
+                       f.cboFee.SelectedIndex = 1
+                       f.btnApplyFee.PerformClick()
+                       Assert.Equal("3,600", f.txtSum.Text)
+                       Assert.Equal("3,600", f.dgv.Rows(0).Cells("GheymatKol").FormattedValue)
+                   End Sub)
+        Finally
             Close(f)
         End Try
     End Sub
@@ -608,6 +701,15 @@ Public Class InvoiceTests
                           Return t
                       End Function)
     End Function
+
+    ''' <summary>Changes the program's settings in their window (ribbon item, OK).</summary>
+    Private Shared Sub Settings(change As Action(Of frmSettings))
+        Ui.OnShown(Of frmSettings)(Sub(s)
+                                       change(s)
+                                       s.btnOK.PerformClick()
+                                   End Sub)
+        Ui.Run(Sub() ProgramFixture.Main.rmnuSettings.PerformClick())
+    End Sub
 
     ''' <summary>The print choice is kept per invoice kind; a test that ticks it puts it back.</summary>
     Private Shared Sub NoPrint(kind As String)
