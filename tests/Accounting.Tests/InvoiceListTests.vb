@@ -104,6 +104,7 @@ Public Class InvoiceListTests
     Public Sub J60_J61_SummariesGroupPurchasesByGoodAndSalesByPerson()
         Dim w = World.Make("J60")
         Invoice(Sub() ProgramFixture.Main.rmnuInFact.PerformClick(), w, w.G1Code, 3, True)
+        Invoice(Sub() ProgramFixture.Main.rmnuInFact.PerformClick(), w, w.G2Code, 2, True)
         Invoice(Sub() ProgramFixture.Main.rmnuOutFact.PerformClick(), w, w.G2Code, 2, True)
         Invoice(Sub() ProgramFixture.Main.rmnuOutFact.PerformClick(), w, w.G2Code, 1, True)
         Dim bought = Open(Of frmIVH)(Sub() ProgramFixture.Main.rmnuBought.PerformClick())
@@ -112,6 +113,13 @@ Public Class InvoiceListTests
                                                                bought.btnOK.PerformClick()
                                                                Return Summary(bought)
                                                            End Function))
+            ' The person's purchases, 3 at 1,000 and 2 at 2,000: the average price is 7,000 / 5.
+            Assert.Equal(1400.0, Ui.Run(Function()
+                                            bought.btnFilter.PerformClick()
+                                            bought.cboPName.SelectedValue = w.PCode
+                                            bought.btnOK.PerformClick()
+                                            Return Val(bought.txtAverage.Text.Replace(",", ""))
+                                        End Function))
         Finally
             Close(bought)
         End Try
