@@ -52,13 +52,14 @@ Public Class PersonsTests
     ''' Receives from (or pays to) a person through the ribbon's receive/pay item; the document that
     ''' follows gets its cash side from the cash box given, or is closed without one.
     ''' </summary>
-    Private Shared Sub Settle(name As String, amount As String, Optional pay As Boolean = False, Optional cash As Long = 0)
+    Private Shared Sub Settle(name As String, amount As String, Optional pay As Boolean = False, Optional cash As Long = 0, Optional iDate As String = Nothing)
         Dim c = Code(name)
         OnShown(Of frmDocInsert)(Sub(d)
                                      If cash > 0 Then CashSide(d, cash) Else d.Close()
                                  End Sub)
         OnShown(Of frmEqInsert)(Sub(f)
                                     f.cboPName.SelectedValue = c
+                                    If iDate IsNot Nothing Then f.mskIDate.SelectedDate = iDate
                                     f.cboAmaliat.SelectedIndex = If(pay, 1, 0)
                                     f.txtAmount.Text = amount
                                     f.btnOK.PerformClick()
@@ -133,6 +134,37 @@ Public Class PersonsTests
                                Return l
                            End Function)
         Assert.Equal({a}, names)
+        ' With the person filter setting on, a name typed with a quote or a star narrows the name list to it.
+        Dim b = Unique("O'Neil a*b")
+        NewPerson(b)
+        Dim setting = Ui.Run(Function() CStr(GetRegistryValue("Settings", "cboPersonFilter", "")))
+        Ui.Run(Sub() SetRegistryValue("Settings", "cboPersonFilter", "PName"))
+        Try
+            Dim offered = Ui.Run(Function()
+                                     ProgramFixture.Main.rmnuPersons.PerformClick()
+                                     Dim f = Opened(Of frmPersons)()
+                                     Dim l As New List(Of String)
+                                     For Each typed In {"O'Neil", "a*b"}
+                                         TypeInto(f.cboPName, typed)
+                                         l.Add(String.Join("|", f.cboPName.Items.Cast(Of Object)().Select(Function(i) f.cboPName.GetItemText(i))))
+                                     Next
+                                     f.Close()
+                                     Return l
+                                 End Function)
+            Assert.Equal({b, b}, offered)
+        Finally
+            Ui.Run(Sub() SetRegistryValue("Settings", "cboPersonFilter", setting))
+        End Try
+    End Sub
+
+    ''' <summary>Types the text into the combo a key at a time, each key raising TextUpdate as typing does.</summary>
+    Private Shared Sub TypeInto(box As ComboBox, text As String)
+        Dim raise = GetType(ComboBox).GetMethod("OnTextUpdate", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        box.Text = ""
+        For i = 1 To text.Length
+            box.Text = text.Substring(0, i)
+            raise.Invoke(box, {EventArgs.Empty})
+        Next
     End Sub
 
     <Fact>
@@ -214,6 +246,28 @@ Public Class PersonsTests
         Assert.Equal(("پرداخت نقدی ", "بد", 700.0), rows(1))
         Assert.Equal(500.0, rows(2).Item3)
         Assert.Equal("بد", rows(4).Item2)
+        ' Seen from tomorrow, with a receipt of tomorrow: after a print, the refresh shows the same opening and running balances.
+        Dim pc As New Globalization.PersianCalendar, t = Now.AddDays(1)
+        Dim tomorrow = pc.GetYear(t).ToString("0000") & "/" & pc.GetMonth(t).ToString("00") & "/" & pc.GetDayOfMonth(t).ToString("00")
+        Settle(a, "100", cash:=cash, iDate:=tomorrow)
+        Dim balances = Ui.Run(Function()
+                                  ProgramFixture.Main.rmnuPHistory.PerformClick()
+                                  Dim f = Opened(Of frmPHistory)()
+                                  f.cboPName.SelectedValue = c
+                                  f.mskFDate.SelectedDate = tomorrow
+                                  f.mskTDate.SelectedDate = tomorrow
+                                  f.btnOK.Focus()
+                                  Dim shown = Function() String.Join(" ", f.dgv.Rows.Cast(Of DataGridViewRow)().Select(Function(r) CStr(r.Cells("MandehP").Value)))
+                                  Dim l As New List(Of String) From {shown()}
+                                  f.mnuAllRows.PerformClick()
+                                  Application.OpenForms.OfType(Of frmCReporting)().Last().Close()
+                                  f.btnRefresh.PerformClick()
+                                  l.Add(shown())
+                                  f.Close()
+                                  Return l
+                              End Function)
+        Assert.Equal("500 400 ---- 400", balances(0))
+        Assert.Equal(balances(0), balances(1))
     End Sub
 
     <Fact>
@@ -456,7 +510,13 @@ Public Class PersonsTests
                            x.btnOK.PerformClick()
                            Return x
                        End Function)
-        ' A bad date is refused; then both eyes are saved.
+        ' A bad date is refused; then both eyes are saved, with a small prescription image.
+        Dim png As Byte()
+        Using b As New Drawing.Bitmap(8, 8), ms As New IO.MemoryStream
+            b.SetPixel(3, 3, Drawing.Color.Red)
+            b.Save(ms, Drawing.Imaging.ImageFormat.Png)
+            png = ms.ToArray()
+        End Using
         OnShown(Of frmOpticalPropsInsert)(Sub(d)
                                               Dim today = d.mskIDate.SelectedDate
                                               d.mskIDate.SelectedDate = ""
@@ -465,16 +525,20 @@ Public Class PersonsTests
                                               d.cboSPH.Text = "-1.25" : d.cboCYL.Text = "-0.50" : d.cboAXIS.Text = "90"
                                               d.cboSPHL.Text = "-2.00" : d.cboCYLL.Text = "-0.75" : d.cboAXISL.Text = "180"
                                               d.txtColorPercentage.Text = "20"
+                                              d.pbxPrescription.BackgroundImage = Drawing.Image.FromStream(New IO.MemoryStream(png))
                                               d.btnOK.PerformClick()
                                           End Sub)
         Ui.Run(Sub() f.btnInsert.PerformClick())
         Assert.True(Failures.Count = 0, String.Join(vbLf, Failures))
         Assert.Contains("تاریخ وارد شده صحیح نیست", Ui.Messages)
+        ' Each eye's row holds the image's own bytes, no more.
+        Assert.Equal(png.Length & ";" & png.Length, Rows("select datalength(Prescription) from OpticalProps where PID=@p0", pid))
         Dim Eyes = Function() Ui.Run(Function() f.dgv.Rows.Cast(Of DataGridViewRow)().Select(Function(r) CStr(r.Cells("IsLeft").Value) & " " & CStr(r.Cells("SPH").Value)).ToList())
         Assert.Equal({"R -1.25", "L -2.00"}, Eyes())
         ' The left eye is edited alone.
         OnShown(Of frmOpticalPropsInsert)(Sub(d)
                                               Assert.False(d.gbxRight.Enabled)
+                                              Assert.NotNull(d.pbxPrescription.BackgroundImage)
                                               d.cboSPHL.Text = "-2.25"
                                               d.btnOK.PerformClick()
                                           End Sub)
