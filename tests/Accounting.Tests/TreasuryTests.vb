@@ -225,6 +225,17 @@ Public Class TreasuryTests
         d.mnuRCInsert.PerformClick()
     End Sub
 
+    ''' <summary>A voucher's credit row (frmCredit) for another person, paid to or received from them.</summary>
+    Private Shared Sub CreditRow(d As frmDocInsert, code As Long, pay As Boolean, amount As Double)
+        Answer(Of frmCredit)(Sub(c)
+                                 c.cboPName.SelectedValue = code
+                                 c.cboAmaliat.SelectedIndex = If(pay, 1, 0)
+                                 c.txtAmount.Text = amount.ToString()
+                                 c.btnOK.PerformClick()
+                             End Sub)
+        d.mnuCredit.PerformClick()
+    End Sub
+
     ''' <summary>Selects the rows whose column holds one of the values (on the UI thread).</summary>
     Private Shared Sub Pick(g As DataGridView, col As String, ParamArray values() As String)
         g.ClearSelection()
@@ -607,6 +618,8 @@ Public Class TreasuryTests
             Click(list.btnOK)
             Assert.Equal({"R1", "R2"}, GridValues(list.dgv, "SerialNo").OrderBy(Function(v) v))
             Assert.Equal("1,000", Ui.Run(Function() list.txtSum.Text))
+            ' Cheques neither passed nor spent show their state, received.
+            Assert.Equal({"دریافت شده", "دریافت شده"}, GridValues(list.dgv, "StateD"))
 
             Ui.Run(Sub() Pick(list.dgv, "SerialNo", "R2"))
             Answer(Of frmRCInsert)(Sub(f)
@@ -743,6 +756,28 @@ Public Class TreasuryTests
             Assert.Equal("-500,000|0", shown)
             Assert.Equal("-2500000", CStr(Scalar("select Amount from Credit where SanadID=@p0", sanad)))
             Assert.Equal(2500000.0, CDbl(Scalar("select sum(Amount) from CHistory where SanadID=@p0", sanad)))
+        Finally
+            CloseAll(Of frmEqulize)()
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' J30: a receipt whose voucher pays the amount on to a second person has two lines in the
+    ''' receipts and payments list; deleting it takes both lines off the list.
+    ''' </summary>
+    <Fact>
+    Public Sub DeletedReceiptTakesAllItsLinesOffTheList()
+        Dim person = NewPerson(), payee = NewPerson()
+        Dim sanad = Settle(person, False, 3000, Sub(d) CreditRow(d, payee, True, 3000))
+        Click(ProgramFixture.Main.rmnuEqulize)
+        Dim list = Opened(Of frmEqulize)()
+        Try
+            Ui.Run(Sub() list.cboPName.SelectedIndex = -1)
+            Click(list.btnOK)
+            Assert.Equal(2, GridValues(list.dgv, "SanadID").Where(Function(v) v = sanad.ToString()).Count())
+            SelectRow(list.dgv, "SanadID", sanad.ToString())
+            Click(list.btnDelete)
+            Assert.DoesNotContain(sanad.ToString(), GridValues(list.dgv, "SanadID"))
         Finally
             CloseAll(Of frmEqulize)()
         End Try
