@@ -214,6 +214,11 @@ Public Class ReportTests
         Dim f = Open(Of frmDiscounts)(Sub() ProgramFixture.Main.rmnuDiscounts.PerformClick())
         Try
             Ui.Run(Sub()
+                       ' With the filter box cancelled, Refresh lists every discount.
+                       f.btnCancel.PerformClick()
+                       f.btnRefresh.PerformClick()
+                       Assert.Contains(CStr(d.SanadID), Column(f.dgv, "SanadID").Select(Function(x) Num(x).ToString))
+                       f.btnFilter.PerformClick()
                        f.chkPName.Checked = True
                        f.cboPName.SelectedValue = d.CustomerID
                        f.btnOK.PerformClick()
@@ -408,6 +413,54 @@ Public Class ReportTests
                    End Sub)
         Finally
             Close(f)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub J97_FixedCommissionOfASalesReturnIsTakenOff()
+        Dim d = World()
+        Dim u = Guid.NewGuid().ToString("N").Substring(0, 6)
+        Dim customer, marketer, gCode, cid As Long
+        Ui.Run(Sub()
+                   customer = CLng(Scalar("select Code from Persons where ID=@p0", NewPerson("خریدار " & u, 0, "")))
+                   marketer = NewPerson("بازاریاب ثابت " & u, 10, "")
+                   cid = stpCash(Enums.TriAction.Insert, MaxCode("Cash", cnnAccounting), "صندوق " & u, "")
+                   gCode = MaxCode("Good", cnnAccounting)
+                   stpGood(Enums.TriAction.Insert, gCode, "", "کالا ثابت " & u, 0, CLng(Scalar("select min(ID) from Storage")), d.PtID, 1000, 1500, 0, 0, 0, 0, 0, 0, 0, 0, 0, False, False, False, False, False,
+                           1, "عدد", "", 0, 0, 0, 0, False, 0, False, 0, True, "")
+               End Sub)
+        ' One sold with a fixed commission of 30 on the line, then brought back with 10.
+        For Each e In {(CObj(ProgramFixture.Main.rmnuOutFact), 30), (CObj(ProgramFixture.Main.rmnuOutFactM), 10)}
+            Ui.Run(Sub()
+                       e.Item1.PerformClick()
+                       Dim f = Application.OpenForms.OfType(Of frmInVoiceFF)().Last()
+                       f.cboPName.Focus()
+                       f.cboPName.SelectedValue = customer
+                       f.cboMtID.Focus()
+                       f.cboMtID.SelectedValue = marketer
+                       f.cboGName.Focus()
+                       f.cboGName.SelectedValue = gCode
+                       f.nudMtPercent.Value = e.Item2
+                       f.txtTedad.Focus()
+                       f.txtTedad.Text = "1"
+                       f.btnOK.Focus()
+                       f.cboCName.SelectedValue = cid
+                       f.btnCash.PerformClick()
+                       f.Close()
+                   End Sub)
+        Next
+        Dim m = Open(Of frmMarketing)(Sub() ProgramFixture.Main.rmnuMarketing.PerformClick())
+        Try
+            Ui.Run(Sub()
+                       m.btnFilter.PerformClick()
+                       m.cboMtID.SelectedValue = marketer
+                       m.cboType.SelectedIndex = 1
+                       m.btnOK.PerformClick()
+                       Assert.Equal({-10.0, 30.0}, Column(m.dgv, "AmPercent").Select(AddressOf Num).OrderBy(Function(x) x).ToList())
+                       Assert.Equal(20.0, Num(m.txtSum.Text))
+                   End Sub)
+        Finally
+            Close(m)
         End Try
     End Sub
 End Class
