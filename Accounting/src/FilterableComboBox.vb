@@ -78,7 +78,7 @@ Public Class FilterableComboBox
     Private Sub cboFilter_PreviewKeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.PreviewKeyDownEventArgs) Handles cboFilter.PreviewKeyDown
         ' Keys that map to control characters, such as Enter, Tab, Escape and Backspace, do not
         ' open the list.
-        If Not Char.IsControl(Chr(e.KeyValue)) AndAlso Not (e.KeyCode >= Keys.PageUp AndAlso e.KeyCode <= Keys.Help) AndAlso Not (e.KeyCode >= Keys.F1 AndAlso e.KeyCode <= Keys.F24) Then
+        If IsTypingKey(e.KeyCode) Then
             cboFilter.DroppedDown = True
         End If
     End Sub

@@ -136,6 +136,14 @@ Module IxneVio
         Return sb.ToString
     End Function
     ''' <summary>
+    ''' True for a key that types a character, which opens a combo's list. Control keys are not, nor
+    ''' are the arrow, paging, Insert, Delete and function keys, whose key codes Chr would turn into
+    ''' printable characters (Left is 37, "%").
+    ''' </summary>
+    Friend Function IsTypingKey(KeyCode As Keys) As Boolean
+        Return Not Char.IsControl(Chr(KeyCode)) AndAlso Not (KeyCode >= Keys.PageUp AndAlso KeyCode <= Keys.Help) AndAlso Not (KeyCode >= Keys.F1 AndAlso KeyCode <= Keys.F24)
+    End Function
+    ''' <summary>
     ''' Only the Created test uses senderParent; the width comes from sender.Parent. The / result is
     ''' rounded on assignment, so 101 and 50 give 25.5, which becomes 26. The current Left is
     ''' returned even when nothing is moved.

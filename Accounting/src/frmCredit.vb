@@ -322,7 +322,7 @@ Public Class frmCredit
     End Sub
     Private Sub cboPName_PreviewKeyDown(sender As Object, e As PreviewKeyDownEventArgs) Handles cboPName.PreviewKeyDown
         ' Any non-control key opens the list.
-        If Not Char.IsControl(Chr(e.KeyValue)) AndAlso Not (e.KeyCode >= Keys.PageUp AndAlso e.KeyCode <= Keys.Help) AndAlso Not (e.KeyCode >= Keys.F1 AndAlso e.KeyCode <= Keys.F24) Then sender.DroppedDown = True
+        If IsTypingKey(e.KeyCode) Then sender.DroppedDown = True
     End Sub
     Private Sub cboPName_KeyDown(sender As Object, e As KeyEventArgs) Handles cboPName.KeyDown
         If e.KeyCode = Keys.Enter Then

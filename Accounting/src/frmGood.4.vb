@@ -60,7 +60,7 @@ Partial Public Class frmGood
 
     Private Sub cboGName_PreviewKeyDown(sender As Object, e As PreviewKeyDownEventArgs) Handles cboGName.PreviewKeyDown
         ' Only printable keys open the list; Enter, arrows and other control keys leave it closed.
-        If Not Char.IsControl(Chr(e.KeyValue)) AndAlso Not (e.KeyCode >= Keys.PageUp AndAlso e.KeyCode <= Keys.Help) AndAlso Not (e.KeyCode >= Keys.F1 AndAlso e.KeyCode <= Keys.F24) Then sender.DroppedDown = True
+        If IsTypingKey(e.KeyCode) Then sender.DroppedDown = True
     End Sub
     Private Sub cboGName_KeyDown(sender As Object, e As KeyEventArgs) Handles cboGName.KeyDown
         If e.KeyCode = Keys.Enter Then

@@ -114,7 +114,7 @@ Partial Public Class frmIVHistory
     End Sub
     Private Sub cboGName_PreviewKeyDown(sender As Object, e As PreviewKeyDownEventArgs) Handles cboGName.PreviewKeyDown
         ' A printable key opens the list. Control keys such as Enter (13) or Escape (27) do not.
-        If Not Char.IsControl(Chr(e.KeyValue)) AndAlso Not (e.KeyCode >= Keys.PageUp AndAlso e.KeyCode <= Keys.Help) AndAlso Not (e.KeyCode >= Keys.F1 AndAlso e.KeyCode <= Keys.F24) Then sender.DroppedDown = True
+        If IsTypingKey(e.KeyCode) Then sender.DroppedDown = True
     End Sub
     Private Sub cboGName_KeyDown(ByVal sender As Object, e As KeyEventArgs) Handles cboGName.KeyDown
         ' Only Enter triggers the lookup. The text is tried as a Code first, then as a

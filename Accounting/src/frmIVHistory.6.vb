@@ -127,7 +127,7 @@ Partial Public Class frmIVHistory
 
     Private Sub cboPName_PreviewKeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.PreviewKeyDownEventArgs) Handles cboPName.PreviewKeyDown
         ' Only printable keys open the list, so Enter, Tab and arrows keep their normal behaviour.
-        If Char.IsControl(Chr(e.KeyValue)) OrElse (e.KeyCode >= Keys.PageUp AndAlso e.KeyCode <= Keys.Help) OrElse (e.KeyCode >= Keys.F1 AndAlso e.KeyCode <= Keys.F24) Then Exit Sub
+        If Not IsTypingKey(e.KeyCode) Then Exit Sub
         sender.DroppedDown = True
     End Sub
     Private Sub cboPName_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles cboPName.KeyDown

@@ -186,7 +186,7 @@ Partial Public Class frmInVoiceFF2
         If IxneVio.GetRegistryValue("Settings\IV", "chkPageDown", False) Then
             cboPName.DroppedDown = False
         Else
-            If Char.IsControl(Chr(e.KeyValue)) = False AndAlso Not (e.KeyCode >= Keys.PageUp AndAlso e.KeyCode <= Keys.Help) AndAlso Not (e.KeyCode >= Keys.F1 AndAlso e.KeyCode <= Keys.F24) Then sender.DroppedDown = True
+            If IsTypingKey(e.KeyCode) Then sender.DroppedDown = True
         End If
     End Sub
 

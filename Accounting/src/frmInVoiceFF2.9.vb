@@ -69,7 +69,7 @@ Partial Public Class frmInVoiceFF2
     Private Sub cboGName_PreviewKeyDown(sender As Object, ByVal e As System.Windows.Forms.PreviewKeyDownEventArgs) Handles cboGName.PreviewKeyDown
         ' Key codes are read as characters. Enter, Tab, Escape and Backspace are control
         ' characters; arrow, paging and function keys are not, so they are excluded by key code.
-        If Not Char.IsControl(Chr(e.KeyValue)) AndAlso Not (e.KeyCode >= Keys.PageUp AndAlso e.KeyCode <= Keys.Help) AndAlso Not (e.KeyCode >= Keys.F1 AndAlso e.KeyCode <= Keys.F24) Then sender.DroppedDown = True
+        If IsTypingKey(e.KeyCode) Then sender.DroppedDown = True
     End Sub
 
     Private Sub cboGName_KeyDown(sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles cboGName.KeyDown

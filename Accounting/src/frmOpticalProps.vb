@@ -144,7 +144,7 @@ Public Class frmOpticalProps
     End Sub
 
     Private Sub cboPName_PreviewKeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.PreviewKeyDownEventArgs) Handles cboPName.PreviewKeyDown
-        If Not Char.IsControl(Chr(e.KeyValue)) AndAlso Not (e.KeyCode >= Keys.PageUp AndAlso e.KeyCode <= Keys.Help) AndAlso Not (e.KeyCode >= Keys.F1 AndAlso e.KeyCode <= Keys.F24) Then
+        If IsTypingKey(e.KeyCode) Then
             sender.DroppedDown = True
         End If
     End Sub

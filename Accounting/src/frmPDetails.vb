@@ -541,7 +541,7 @@ Public Class frmPDetails
     End Sub
 
     Private Sub cboPName_PreviewKeyDown(sender As Object, e As PreviewKeyDownEventArgs) Handles cboPName.PreviewKeyDown
-        If Not Char.IsControl(Chr(e.KeyValue)) AndAlso Not (e.KeyCode >= Keys.PageUp AndAlso e.KeyCode <= Keys.Help) AndAlso Not (e.KeyCode >= Keys.F1 AndAlso e.KeyCode <= Keys.F24) Then
+        If IsTypingKey(e.KeyCode) Then
             sender.DroppedDown = True
         End If
     End Sub

@@ -509,7 +509,7 @@ Public Class frmPropHistory
 
     Private Sub cboGName_PreviewKeyDown(sender As Object, e As PreviewKeyDownEventArgs) Handles cboGName.PreviewKeyDown
         'Prevent DropDown for enter KeyValue(13);Escape KeyValue(27);atl KeyValue(18);
-        If Char.IsControl(Chr(e.KeyValue)) OrElse (e.KeyCode >= Keys.PageUp AndAlso e.KeyCode <= Keys.Help) OrElse (e.KeyCode >= Keys.F1 AndAlso e.KeyCode <= Keys.F24) Then Exit Sub
+        If Not IsTypingKey(e.KeyCode) Then Exit Sub
         sender.DroppedDown = True
     End Sub
 

@@ -548,7 +548,7 @@ Public Class frmRCheque
     End Sub
     Private Sub cboPName_PreviewKeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.PreviewKeyDownEventArgs) Handles cboPName.PreviewKeyDown
         ' Opens the drop-down as soon as a printable key is pressed.
-        If Not Char.IsControl(Chr(e.KeyValue)) AndAlso Not (e.KeyCode >= Keys.PageUp AndAlso e.KeyCode <= Keys.Help) AndAlso Not (e.KeyCode >= Keys.F1 AndAlso e.KeyCode <= Keys.F24) Then sender.DroppedDown = True
+        If IsTypingKey(e.KeyCode) Then sender.DroppedDown = True
     End Sub
     Private Sub cboPName_KeyDown(sender As Object, e As KeyEventArgs) Handles cboPName.KeyDown
         If e.KeyCode = Keys.Enter Then

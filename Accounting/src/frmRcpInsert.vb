@@ -129,7 +129,7 @@ Public Class frmRcpInsert
     End Sub
     Private Sub cboGName_PreviewKeyDown(sender As Object, e As PreviewKeyDownEventArgs) Handles cboGName.PreviewKeyDown
         ' Printable keys open the list, so the type-to-filter results stay visible.
-        If Not Char.IsControl(Chr(e.KeyValue)) AndAlso Not (e.KeyCode >= Keys.PageUp AndAlso e.KeyCode <= Keys.Help) AndAlso Not (e.KeyCode >= Keys.F1 AndAlso e.KeyCode <= Keys.F24) Then
+        If IsTypingKey(e.KeyCode) Then
             sender.DroppedDown = True
         End If
     End Sub
@@ -386,7 +386,7 @@ Public Class frmRcpInsert
         sender.Text = sender.Text.Trim
     End Sub
     Private Sub cboPName_PreviewKeyDown(sender As Object, e As PreviewKeyDownEventArgs) Handles cboPName.PreviewKeyDown
-        If Not Char.IsControl(Chr(e.KeyValue)) AndAlso Not (e.KeyCode >= Keys.PageUp AndAlso e.KeyCode <= Keys.Help) AndAlso Not (e.KeyCode >= Keys.F1 AndAlso e.KeyCode <= Keys.F24) Then
+        If IsTypingKey(e.KeyCode) Then
             sender.DroppedDown = True
         End If
     End Sub
