@@ -47,9 +47,9 @@ Public Class frmSettings
                 SetRegistryValue("Attach", "DataSource", txtDataSource.Text.Trim, RegistryValueKind.String)
                 SetRegistryValue("Attach", "InitialCatalog", txtInitialCatalog.Text.Trim, RegistryValueKind.String)
                 ' Cuts characters off the end of the path until it ends with a backslash, so
-                ' "C:\Data\Fars.mdf" becomes "C:\Data\". The path must contain a backslash.
+                ' "C:\Data\Fars.mdf" becomes "C:\Data\". A path without one gives an empty folder.
                 btnPath.Tag = txtPath.Text.Trim
-                Do While Not btnPath.Tag.EndsWith(IO.Path.DirectorySeparatorChar)
+                Do While btnPath.Tag <> "" AndAlso Not btnPath.Tag.EndsWith(IO.Path.DirectorySeparatorChar)
                     btnPath.Tag = btnPath.Tag.Substring(0, btnPath.Tag.Length - 1)
                 Loop
                 SetRegistryValue("Attach", "Dir", btnPath.Tag, RegistryValueKind.String)
@@ -81,7 +81,7 @@ Public Class frmSettings
             SetRegistryValue("Attach", "DataSource", txtDataSource.Text.Trim, RegistryValueKind.String)
             SetRegistryValue("Attach", "InitialCatalog", txtInitialCatalog.Text.Trim, RegistryValueKind.String)
             btnPath.Tag = txtPath.Text.Trim
-            Do While Not btnPath.Tag.EndsWith(IO.Path.DirectorySeparatorChar)
+            Do While btnPath.Tag <> "" AndAlso Not btnPath.Tag.EndsWith(IO.Path.DirectorySeparatorChar)
                 btnPath.Tag = btnPath.Tag.Substring(0, btnPath.Tag.Length - 1)
             Loop
             SetRegistryValue("Attach", "Dir", btnPath.Tag, RegistryValueKind.String)

@@ -118,11 +118,14 @@ Public Class SettingsTests
         Assert.Equal({"127.0.0.1," & fx.Port, catalog, fx.Mdf}, Ui.Run(Function() {C(Of TextBox)(g, "txtDataSource").Text, C(Of TextBox)(g, "txtInitialCatalog").Text, C(Of TextBox)(g, "txtPath").Text}))
         Ui.Run(Sub()
                    C(Of Button)(g, "btnAttach").PerformClick()
+                   ' An attached database needs no file: with the path box emptied it is found attached as well.
+                   C(Of TextBox)(g, "txtPath").Text = ""
+                   C(Of Button)(g, "btnAttach").PerformClick()
                    C(Of Button)(g, "btnDettach").PerformClick()
                    C(Of Button)(g, "btnDettach").PerformClick()
                    g.Hide()
                End Sub)
-        Assert.Equal({"عملیات با موفقیت انجام شد", "اتصال از قبل برقرار بوده است", "عملیات با موفقیت انجام شد", "دوره وجود ندارد"}, Ui.Messages.ToArray())
+        Assert.Equal({"عملیات با موفقیت انجام شد", "اتصال از قبل برقرار بوده است", "اتصال از قبل برقرار بوده است", "عملیات با موفقیت انجام شد", "دوره وجود ندارد"}, Ui.Messages.ToArray())
         Assert.ThrowsAny(Of SqlException)(Function() Scalar(catalog, "select 1"))
     End Sub
 
