@@ -338,7 +338,7 @@ Module IxneVio
             stpLoadData = True
         Catch ex As Exception
             MsgBox("خطایی در روند مشاهده اطلاعات به وجود آمده است" & vbNewLine & "اطلاعات قابل مشاهده نیست" & vbNewLine & TableName & vbNewLine & ex.Message, MsgBoxStyle.Critical, Err.Number)
-            da.Dispose()
+            If da IsNot Nothing Then da.Dispose()
             MouseUnWait()
             stpLoadData = False
         End Try
