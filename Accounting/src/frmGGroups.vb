@@ -128,7 +128,7 @@ Public Class frmGGroups
             Exit Sub
         End Try
         If Me.gbxGGroups.Tag = "Insert" Then
-            dgv.Rows.Add(dgv.RowCount + 1, txtGroupName.Text.Trim, NewID)
+            dgv.Rows.Add(dgv.RowCount + 1, txtGroupName.Text.Trim, "", NewID)
             cmd.Dispose()
 
             SelRow(Me.dgv, dgv.RowCount - 1)
@@ -138,7 +138,7 @@ Public Class frmGGroups
             ' Adding at RowIndex + 1 and then removing RowIndex leaves the new row at the old position. For
             ' example, editing index 2 adds a row numbered 3 at index 3, and removing index 2
             ' moves it to 2.
-            dgv.Rows.Insert(RowIndex + 1, RowIndex + 1, txtGroupName.Text.Trim, dgv.SelectedRows(0).Cells("ID").Value)
+            dgv.Rows.Insert(RowIndex + 1, RowIndex + 1, txtGroupName.Text.Trim, dgv.SelectedRows(0).Cells("Description").Value, dgv.SelectedRows(0).Cells("ID").Value)
             dgv.Rows.RemoveAt(RowIndex)
 
             SelRow(Me.dgv, RowIndex)
