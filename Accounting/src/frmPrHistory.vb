@@ -115,9 +115,9 @@ Public Class frmPrHistory
 
         If Not CheckDate(mskFDate) Then Exit Sub
 
-        ' Builds the select list from the enabled properties. For example, Key1 and Key3 set gives
-        ' "Prop1,Prop3" once the trailing comma is removed.
-        Dim Props As String = ""
+        ' Builds the select list from the good and the enabled properties. For example, Key1 and
+        ' Key3 set gives "GID,Prop1,Prop3" once the trailing comma is removed.
+        Dim Props As String = "GID,"
         For i = 1 To 6
             If ds.Tables("Custom").Rows(0)("Key" & i) Then Props += "Prop" & i & ","
         Next
@@ -138,9 +138,9 @@ Public Class frmPrHistory
 
             'تحصيل جمع موجودي براي مجموعه خصوصيات مختلف کالا
             cmd = New SqlCommand("select Sum(Tedad)as Sum from vewIVHistory WHERE Main=1 and SID>0 and IDate<=@IDate and", cnnAccounting)
-            ' Each enabled property appends " PropN=@PropN and" and the product filter appends no
-            ' "and", so the query always ends in a condition or a dangling "and". With only Key1
-            ' set and no product, the result is "... IDate<=@IDate and Prop1=@Prop1".
+            ' Each enabled property appends " PropN=@PropN and" and the row's own good closes the
+            ' condition, so goods with the same properties keep their own stock. With only Key1 set,
+            ' the result is "... IDate<=@IDate and Prop1=@Prop1 and GID=7".
             cmd.Parameters.AddWithValue("@IDate", mskFDate.Text)
             For i = 1 To 6
                 If ds.Tables("Custom").Rows(0)("Key" & i) Then
@@ -148,7 +148,7 @@ Public Class frmPrHistory
                     cmd.Parameters.AddWithValue("@Prop" & i, row("Prop" & i).ToString)
                 End If
             Next
-            If chkGName.Checked Then cmd.CommandText += " GID=" & Val(cboGName.SelectedValue).ToString
+            cmd.CommandText += " GID=" & Val(row("GID")).ToString
             ' Drops the trailing "and" and keeps the space before it.
             If cmd.CommandText.EndsWith("and") Then cmd.CommandText = cmd.CommandText.Remove(cmd.CommandText.Length - 3)
             ' SUM over no matching rows returns NULL, which becomes 0 here.
@@ -164,7 +164,7 @@ Public Class frmPrHistory
                     cmd.Parameters.AddWithValue("@Prop" & i, row("Prop" & i).ToString)
                 End If
             Next
-            If chkGName.Checked Then cmd.CommandText += " GID=" & Val(cboGName.SelectedValue).ToString
+            cmd.CommandText += " GID=" & Val(row("GID")).ToString
             If cmd.CommandText.EndsWith("and") Then cmd.CommandText = cmd.CommandText.Remove(cmd.CommandText.Length - 3)
             ' This second query repeats the same conditions to take the product code and name from
             ' one matching row.
