@@ -293,7 +293,7 @@ Partial Module modTables
 
     ''' <summary>
     ''' No picks the level: with No = 4 the table is L4History and its parent column is L4ID.
-    ''' Returns the new ID after Insert and ID after Delete. Returns 0 after a refusal, a declined
+    ''' Returns the new ID after Insert and ID after Update or Delete. Returns 0 after a refusal, a declined
     ''' prompt, a missing row or a caught SQL error.
     ''' </summary>
     Friend Function stpLHistory(ByVal No As Integer, ByVal cnn As SqlConnection, ByVal Action As Enums.TriAction, Optional ByVal DocID As Long = 0, Optional ByVal Amount As Double = 0, Optional ByVal Description As String = " ", Optional ByVal LID As Long = 0, Optional ByVal SerialNo As String = " ", Optional ByVal RDate As String = " ", Optional ByVal BName As String = " ", Optional ByVal AccNo As String = " ", Optional ByVal AccOwner As String = " ", Optional ByVal State As Integer = -1, Optional ByVal ID As Long = 0, Optional ByVal DELmsg As Boolean = True) As Long
@@ -315,6 +315,20 @@ Partial Module modTables
                 ' fields are parameters. State is -1 when not given.
                 cmdText = "Insert into L" & No & "History(DocID,Amount,Description,L" & No & "ID,SerialNo,RDate,BName,AccNo,AccOwner,State) values(" & DocID.ToString & "," & Amount.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",@Description," & LID.ToString & ",@SerialNo,@RDate,@BName,@AccNo,@AccOwner," & State.ToString & ");select SCOPE_IDENTITY()"
             ElseIf Action = Enums.TriAction.Update Then
+                ' Only the fields given a value other than their default are set.
+                cmdText = "Update L" & No & "History set "
+                If DocID > 0 Then cmdText &= "DocID=" & DocID.ToString & ","
+                If Amount > 0 Then cmdText &= "Amount=" & Amount.ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+                If Description <> " " Then cmdText &= "Description=@Description,"
+                If LID > 0 Then cmdText &= "L" & No & "ID=" & LID.ToString & ","
+                If SerialNo <> " " Then cmdText &= "SerialNo=@SerialNo,"
+                If RDate <> " " Then cmdText &= "RDate=@RDate,"
+                If BName <> " " Then cmdText &= "BName=@BName,"
+                If AccNo <> " " Then cmdText &= "AccNo=@AccNo,"
+                If AccOwner <> " " Then cmdText &= "AccOwner=@AccOwner,"
+                If State > -1 Then cmdText &= "State=" & State.ToString & ","
+                If cmdText.EndsWith(",") Then cmdText = cmdText.Remove(cmdText.Length - 1)
+                cmdText &= " where ID=" & ID.ToString
             ElseIf Action = Enums.TriAction.Delete Then
                 ' A cheque can be deleted only when vewRCCheck has no row for its ID. This check
                 ' runs before the confirmation prompt, so the user is never asked about a cheque
