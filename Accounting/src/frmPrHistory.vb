@@ -149,8 +149,6 @@ Public Class frmPrHistory
                 End If
             Next
             cmd.CommandText += " GID=" & Val(row("GID")).ToString
-            ' Drops the trailing "and" and keeps the space before it.
-            If cmd.CommandText.EndsWith("and") Then cmd.CommandText = cmd.CommandText.Remove(cmd.CommandText.Length - 3)
             ' SUM over no matching rows returns NULL, which becomes 0 here.
             Tedad = Val(cmd.ExecuteScalar.ToString)
             cmd.Dispose()
@@ -165,7 +163,6 @@ Public Class frmPrHistory
                 End If
             Next
             cmd.CommandText += " GID=" & Val(row("GID")).ToString
-            If cmd.CommandText.EndsWith("and") Then cmd.CommandText = cmd.CommandText.Remove(cmd.CommandText.Length - 3)
             ' This second query repeats the same conditions to take the product code and name from
             ' one matching row.
             Dim sdr As SqlDataReader = cmd.ExecuteReader

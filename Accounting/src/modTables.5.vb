@@ -293,8 +293,8 @@ Partial Module modTables
 
     ''' <summary>
     ''' No picks the level: with No = 4 the table is L4History and its parent column is L4ID.
-    ''' Returns the new ID after Insert and ID after Update or Delete. Returns 0 after a refusal, a declined
-    ''' prompt, a missing row or a caught SQL error.
+    ''' Returns the new ID after Insert and ID after Update or Delete. Returns 0 after a refusal, a
+    ''' declined prompt, a missing row or a caught SQL error.
     ''' </summary>
     Friend Function stpLHistory(ByVal No As Integer, ByVal cnn As SqlConnection, ByVal Action As Enums.TriAction, Optional ByVal DocID As Long = 0, Optional ByVal Amount As Double = 0, Optional ByVal Description As String = " ", Optional ByVal LID As Long = 0, Optional ByVal SerialNo As String = " ", Optional ByVal RDate As String = " ", Optional ByVal BName As String = " ", Optional ByVal AccNo As String = " ", Optional ByVal AccOwner As String = " ", Optional ByVal State As Integer = -1, Optional ByVal ID As Long = 0, Optional ByVal DELmsg As Boolean = True) As Long
         If Not CYear AndAlso Action = Enums.TriAction.Insert Then Return 1
